@@ -1,0 +1,54 @@
+Partial Class visualizza
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pannel_dati As Panel
+    Friend WithEvents panel_promemoria As Panel
+    Friend WithEvents KryptonLabel6 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents GunaSeparator9 As Guna.UI.WinForms.GunaSeparator
+    Friend WithEvents KryptonLabel12 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents GunaSeparator13 As Guna.UI.WinForms.GunaSeparator
+    Friend WithEvents GunaSeparator7 As Guna.UI.WinForms.GunaSeparator
+    Friend WithEvents KryptonLabel1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonLabel4 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents ColumnHeader1 As ColumnHeader
+    Friend WithEvents ColumnHeader2 As ColumnHeader
+    Friend WithEvents ColumnHeader3 As ColumnHeader
+    Friend WithEvents ColumnHeader4 As ColumnHeader
+    Friend WithEvents bt_allegati_men As Guna.UI.WinForms.GunaAdvenceButton
+    Friend WithEvents pannel_Allegati As Panel
+    Friend WithEvents GunaSeparator18 As Guna.UI.WinForms.GunaSeparator
+    Friend WithEvents KryptonLabel23 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents GunaSeparator10 As Guna.UI.WinForms.GunaSeparator
+    Friend WithEvents lista_allegati As ListView
+    Friend WithEvents ColumnHeader7 As ColumnHeader
+    Friend WithEvents ColumnHeader9 As ColumnHeader
+    Friend WithEvents ColumnHeader10 As ColumnHeader
+    Friend WithEvents ColumnHeader11 As ColumnHeader
+    Friend WithEvents SalvaAllegatoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents bt_apri_file As Guna.UI.WinForms.GunaButton
+    Friend WithEvents men_allegati As ContextMenuStrip
+    Friend WithEvents AggiungiFileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProgressBar1 As DevComponents.DotNetBar.Controls.ProgressBarX
+    Friend WithEvents sopra As Guna.UI.WinForms.GunaPanel
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Private WithEvents SidePanel_button As Panel
+    Private WithEvents exprort As Button
+    Private WithEvents edit As Button
+    Private WithEvents invia_mail As Button
+    Private WithEvents stampa As Button
+    Private WithEvents ButtonX1 As Button
+    Private WithEvents bt_salva_chiudi As Button
+    Friend WithEvents BunifuToolTip1 As Bunifu.UI.WinForms.BunifuToolTip
+    Friend WithEvents BunifuDragControl1 As Bunifu.Framework.UI.BunifuDragControl
+    Friend WithEvents barra_sopra As TextBox
+    Friend WithEvents anteprima_img As PictureBox
+    Friend WithEvents carica_documento As Timer
+    Friend WithEvents pannello_strumenti_img As Panel
+    Friend WithEvents bt_radio_picture_allarga As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents bt_radio_picture_adatta As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents KryptonRadioButton1 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
+    Friend WithEvents pannello_picture As Panel
+    Private WithEvents bt_ruota As Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class principale
+    Inherits DevComponents.DotNetBar.RibbonForm
+
+    Friend WithEvents ordina_data_a As ComponentFactory.Krypton.Toolkit.KryptonDateTimePicker
+    Friend WithEvents KryptonPanel4 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonLabel7 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonPanel3 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonLabel6 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Private WithEvents bt_assistenza_chat As Button
+    Private WithEvents Button1 As Button
+    Private WithEvents RibbonBar6 As DevComponents.DotNetBar.RibbonBar
+    Private WithEvents Bt_add_rubrica As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents bt_gestione_password As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents RibbonBar5 As DevComponents.DotNetBar.RibbonBar
+    Private WithEvents bt_compatta_db As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents ButtonItem6 As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents bt_cancella_cache As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents bt_log As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents Panel4 As Panel
+    Private WithEvents Panel7 As Panel
+    Private WithEvents Panel6 As Panel
+    Private WithEvents Panel5 As Panel
+    Friend WithEvents Panel9 As Panel
+    Friend WithEvents Panel8 As Panel
+    Private WithEvents bt_send_mail As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents Button2 As Button
+    Friend WithEvents dlgapri As OpenFileDialog
+    Public WithEvents bt_add_Promemoria As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents CreaScorciatoiaSuDesktopToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator41 As ToolStripSeparator
+    Friend WithEvents apri_scorciatoia As Timer
+    Friend WithEvents ToolStripMenuItem9 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator42 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem10 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator43 As ToolStripSeparator
+    Friend WithEvents ItemContainer5 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents ItemContainer9 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents barr As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents ButtonItem60 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ItemContainer17 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem36 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelItem38 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ItemContainer18 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem39 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ItemContainer19 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem30 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents LabelItem43 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents LabelItem44 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ButtonItem63 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents LabelItem37 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents aggiorna_recenti As Timer
+    Friend WithEvents LabelItem45 As DevComponents.DotNetBar.LabelItem
+End Class

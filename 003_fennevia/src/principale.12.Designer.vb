@@ -1,0 +1,56 @@
+Partial Class principale
+    Inherits DevComponents.DotNetBar.RibbonForm
+
+    Friend WithEvents aggiorna_orario As Timer
+    Public WithEvents recente_contenitore As DevComponents.DotNetBar.GalleryContainer
+    Friend WithEvents BunifuFormDock1 As Bunifu.UI.WinForms.BunifuFormDock
+    Friend WithEvents cercaper As Bunifu.UI.WinForms.BunifuDropdown
+    Friend WithEvents ItemContainer20 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem54 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents bt_prome As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents bt_cronologia_doc As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents BunifuShadowPanel3 As Bunifu.UI.WinForm.BunifuShadowPanel.BunifuShadowPanel
+    Friend WithEvents KryptonPanel2 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonLabel5 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Private WithEvents Panel11 As Panel
+    Friend WithEvents Panel12 As Panel
+    Friend WithEvents Panel10 As Panel
+    Friend WithEvents Panel13 As Panel
+    Friend WithEvents Panel14 As Panel
+    Friend WithEvents Panel15 As Panel
+    Friend WithEvents bar1 As Panel
+    Friend WithEvents separatore As Label
+    Friend WithEvents tot_documenti As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents nomecarpetta As TextBox
+    Friend WithEvents total_doc_dimensione As Label
+    Friend WithEvents BunifuTextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents text_cerca As DevComponents.DotNetBar.Controls.TextBoxX
+    Private WithEvents Button3 As Button
+    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents CreaContenitoreToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CreaCarpettaToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As ToolStripSeparator
+    Friend WithEvents CreaSottocarpettaToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator26 As ToolStripSeparator
+    Friend WithEvents CreaFascicoloToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator25 As ToolStripSeparator
+    Friend WithEvents CreaSottofascicoloToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ck_rilievo As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
+    Friend WithEvents ItemContainer15 As DevComponents.DotNetBar.ItemContainer
+    Friend WithEvents LabelItem35 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents LabelItem11 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ButtonItem64 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolStripMenuItem11 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ck_titolo5 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents LabelItem48 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ck_titolo1 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents LabelItem47 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ck_titolo6 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents LabelItem50 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ck_titolo7 As DevComponents.DotNetBar.CheckBoxItem
+    Friend WithEvents LabelItem51 As DevComponents.DotNetBar.LabelItem
+    Friend WithEvents ck_titolo2 As DevComponents.DotNetBar.CheckBoxItem
+End Class

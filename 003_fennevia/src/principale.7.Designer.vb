@@ -1,0 +1,54 @@
+Partial Class principale
+    Inherits DevComponents.DotNetBar.RibbonForm
+
+    Friend WithEvents CloudPersonalizzatoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CloudPersonalizzatoToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents CambiaIPercorsiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents FolderBrowserDialog1 As FolderBrowserDialog
+    Friend WithEvents men_memo As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ProtezionePdfToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SsssToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModificaPasswordToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EliminaPasswordToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents sproteggi_doc As ToolStripMenuItem
+    Friend WithEvents SpostaInUnaltraCarpettaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ConvertiInSottocarpettaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents StampaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents AggiungiUnaMemoToolStripMenuItem As ToolStripMenuItem
+    Private WithEvents RibbonBar1 As DevComponents.DotNetBar.RibbonBar
+    Private WithEvents RibbonBar4 As DevComponents.DotNetBar.RibbonBar
+    Private WithEvents RibbonTabItemGroup3 As DevComponents.DotNetBar.RibbonTabItemGroup
+    Private WithEvents ApplicationButton1 As DevComponents.DotNetBar.ApplicationButton
+    Private WithEvents ItemContainer1 As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents ItemContainer2 As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents ItemContainer3 As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents ButtonItem9 As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents ButtonItem10 As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents ItemContainer4 As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents ButtonItem13 As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents ButtonItem62 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents CreaFascicoloToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents men_mail_entrata As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem12 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As ToolStripMenuItem
+    Private WithEvents ItemContainer10 As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents LabelItem14 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents visualelist As DevComponents.DotNetBar.ComboBoxItem
+    Private WithEvents LabelItem15 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents ItemContainer11 As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents LabelItem16 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents combo_vis_categorie_carpette As DevComponents.DotNetBar.ComboBoxItem
+    Private WithEvents LabelItem17 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents ItemContainer12 As DevComponents.DotNetBar.ItemContainer
+    Private WithEvents LabelItem18 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents combo_vis_categorie As DevComponents.DotNetBar.ComboBoxItem
+    Private WithEvents LabelItem6 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents LabelItem7 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents LabelItem24 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents LabelItem23 As DevComponents.DotNetBar.LabelItem
+    Private WithEvents LabelItem25 As DevComponents.DotNetBar.LabelItem
+End Class

@@ -1,0 +1,84 @@
+Public Class visualizza_cronologia
+    Public idappoggio As Integer
+    Public page As String
+    Private Sub bt_chiudi_Click(sender As Object, e As EventArgs)
+        Me.Close()
+
+    End Sub
+
+    Private Sub visualizza_cronologia_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.TopMost = True
+        Me.Icon = principale.Icon
+
+        Me.Text = Replace(Me.Text, " - v." & System.Diagnostics.FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, "")
+
+        'riempimento lista corrispondenze
+        Try
+            Dim ConnessionePOP As New ADODB.Connection
+            ConnessionePOP.ConnectionString = loading.stringa_connect_db
+            ConnessionePOP.Open()
+            Dim CorrezioneCop As New ADODB.Recordset
+
+            'CREO CONNESSIONE
+            CorrezioneCop.Open("Select * From doc_logmodifiche where id=" & idappoggio & " ORDER BY data_modifica DESC ", ConnessionePOP, 1, 3)
+            While Not CorrezioneCop.EOF
+
+                With lista_cronologia.Items.Add(CorrezioneCop.Fields("data_modifica").Value.ToString)
+                    .SubItems.Add(CorrezioneCop.Fields("autore_modifica").Value.ToString)
+                    ' The record id goes in a third subitem that has no column header, so it stays
+                    ' hidden; the double-click handler reads it back from SubItems(2).
+                    .SubItems.Add(CorrezioneCop.Fields("id_doc").Value.ToString)
+
+                End With
+                CorrezioneCop.MoveNext()
+            End While
+            CorrezioneCop.Close()
+            ConnessionePOP.Close()
+
+        Catch exception As Exception
+            ' After a failed query, the list keeps any rows already added and the title setup
+            ' below still runs.
+            MsgBox(exception.Message)
+        End Try
+
+        ' A width of -2 makes this last column fill the remaining width of the list.
+        lista_cronologia.Columns(1).Width = -2
+        sopra.Height = 32
+        sopra.BackColor = Color.FromArgb(loading.coloreuno, loading.coloredue, loading.coloretre)
+        titolo_form.Font = New Font("Segoe UI Semibold", 12.0!, FontStyle.Regular)
+        titolo_form.Left = (titolo_form.Parent.Width \ 2) - (titolo_form.Width \ 2)
+        titolo_form.Top = (titolo_form.Parent.Height \ 2) - (titolo_form.Height \ 2)
+        titolo_form.ForeColor = Color.White
+
+    End Sub
+
+    Private Sub lista_cronologia_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lista_cronologia.SelectedIndexChanged
+
+    End Sub
+
+    Private Sub lista_cronologia_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles lista_cronologia.MouseDoubleClick
+        If e.Button = MouseButtons.Left Then
+
+
+            ' Only "visualizza" and "visualizzamemo" open a viewer; any other page value ignores
+            ' the double-click.
+            If page = "visualizza" Then
+
+                visualizza.Dispose()
+                visualizza.page = "cronologia"
+                ' SubItems(2) is the hidden id_doc added while filling the list.
+                visualizza.idcronologia = lista_cronologia.SelectedItems(0).SubItems(2).Text
+
+                visualizza.ShowDialog()
+
+            ElseIf page = "visualizzamemo" Then
+
+                visualizzamemo.Dispose()
+                visualizzamemo.page = "cronologia"
+                visualizzamemo.idcronologia = lista_cronologia.SelectedItems(0).SubItems(2).Text
+                visualizzamemo.ShowDialog()
+
+            End If
+        End If
+    End Sub
+End Class

@@ -1,0 +1,53 @@
+Partial Class visualizza_fascicoli
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureBox3 As PictureBox
+    Friend WithEvents ToolStripMenuItem9 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents CondividiCarpettaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DropBoxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OneDriveToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As ToolStripMenuItem
+    Friend WithEvents CloudPersonalizzatoToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents sopra As Guna.UI.WinForms.GunaPanel
+    Friend WithEvents barra_superiore As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents men_listview As ContextMenuStrip
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents BunifuDragControl1 As Bunifu.Framework.UI.BunifuDragControl
+    Friend WithEvents ToolStripSeparator41 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator42 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem13 As ToolStripMenuItem
+    Private WithEvents bt_ricerca_avanzata As PictureBox
+    Friend WithEvents BunifuFormDock1 As Bunifu.UI.WinForms.BunifuFormDock
+    Friend WithEvents cercaper As Bunifu.UI.WinForms.BunifuDropdown
+    Friend WithEvents BunifuSeparator1 As Bunifu.UI.WinForms.BunifuSeparator
+    Friend WithEvents BunifuToolTip1 As Bunifu.UI.WinForms.BunifuToolTip
+    Friend WithEvents separator_filtro As Bunifu.UI.WinForms.BunifuSeparator
+    Friend WithEvents BunifuTextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents separator_cerca_text As Bunifu.UI.WinForms.BunifuSeparator
+    Friend WithEvents text_cerca As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ordinamento As Bunifu.UI.WinForms.BunifuDropdown
+    Friend WithEvents ordinamento1 As Bunifu.UI.WinForms.BunifuDropdown
+    Friend WithEvents ordina_data_da As Bunifu.UI.WinForms.BunifuDatePicker
+    Friend WithEvents ordina_data_a As Bunifu.UI.WinForms.BunifuDatePicker
+    Friend WithEvents KryptonLabel1 As PictureBox
+    Friend WithEvents KryptonPanel4 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonLabel7 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonPanel3 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonLabel6 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents img As PictureBox
+    Friend WithEvents ProgressBarX1 As DevComponents.DotNetBar.Controls.CircularProgress
+    Friend WithEvents loadingtxt As Label
+    Private WithEvents reflectionImage1 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Private WithEvents ReflectionImage2 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Friend WithEvents ToolStripMenuItem14 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem15 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents ButtonX3 As DevComponents.DotNetBar.ButtonX
+End Class

@@ -1,0 +1,49 @@
+Partial Class visualizza_fascicoli
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents ListView1 As System.Windows.Forms.ListView
+    Friend WithEvents PanelEx3 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents aggiungi As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents menu_documento As ContextMenuStrip
+    Friend WithEvents VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CondividiConToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents condividiconDropBoxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents OneDriveToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GoogleDriveToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CloudPersonalizzatoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents DividiUnDocumentoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InviaFilePerEmailToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EsportazioneFilesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProtezionePdfToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents sproteggi_doc As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents SaveFileDialog1 As SaveFileDialog
+    Friend WithEvents KryptonPanel8 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents txt_titolo As TextBox
+    Friend WithEvents menu_sottofascicolo As ContextMenuStrip
+    Friend WithEvents AggiungiUnDocumentoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SpostaInUnaltraCarpettaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RinominaCarpettaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EliminaCarpettaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ButtonX1 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ButtonX2 As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents men_memo As ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem7 As ToolStripMenuItem
+    Friend WithEvents StampaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents txt_memo As Label
+    Friend WithEvents txt_Doc As Label
+    Friend WithEvents txt_sottofasc As Label
+End Class

@@ -1,0 +1,57 @@
+Partial Class visualizza_sottocarpette
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents KryptonLabel7 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents KryptonPanel3 As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents KryptonLabel6 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+    Friend WithEvents PictureBox3 As PictureBox
+    Friend WithEvents txt_Doc As Label
+    Friend WithEvents txt_fasc As Label
+    Friend WithEvents txt_memo As Label
+    Friend WithEvents txt_titolo As TextBox
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem9 As ToolStripMenuItem
+    Friend WithEvents condividisuDropBoxToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents condividisuonedriveToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents GoogleDriveToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents condividisupersonalizzatoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CambiaIPercorsiToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents sopra As Guna.UI.WinForms.GunaPanel
+    Friend WithEvents barra_superiore As ComponentFactory.Krypton.Toolkit.KryptonPanel
+    Friend WithEvents men_listview As ContextMenuStrip
+    Friend WithEvents ToolStripSeparator41 As ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem10 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator42 As ToolStripSeparator
+    Friend WithEvents img As PictureBox
+    Friend WithEvents ProgressBarX1 As DevComponents.DotNetBar.Controls.CircularProgress
+    Friend WithEvents loadingtxt As Label
+    Private WithEvents bt_ricerca_avanzata As PictureBox
+    Friend WithEvents BunifuDragControl1 As Bunifu.Framework.UI.BunifuDragControl
+    Friend WithEvents BunifuFormDock1 As Bunifu.UI.WinForms.BunifuFormDock
+    Friend WithEvents cercaper As Bunifu.UI.WinForms.BunifuDropdown
+    Friend WithEvents BunifuSeparator1 As Bunifu.UI.WinForms.BunifuSeparator
+    Friend WithEvents KryptonLabel1 As PictureBox
+    Friend WithEvents BunifuToolTip1 As Bunifu.UI.WinForms.BunifuToolTip
+    Friend WithEvents text_cerca As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents separator_cerca_text As Bunifu.UI.WinForms.BunifuSeparator
+    Friend WithEvents separator_filtro As Bunifu.UI.WinForms.BunifuSeparator
+    Friend WithEvents BunifuTextBox1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents ordina_data_a As Bunifu.UI.WinForms.BunifuDatePicker
+    Friend WithEvents ordina_data_da As Bunifu.UI.WinForms.BunifuDatePicker
+    Friend WithEvents ordinamento As Bunifu.UI.WinForms.BunifuDropdown
+    Friend WithEvents ordinamento1 As Bunifu.UI.WinForms.BunifuDropdown
+    Private WithEvents reflectionImage1 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Private WithEvents ReflectionImage2 As DevComponents.DotNetBar.Controls.ReflectionImage
+    Friend WithEvents ToolStripMenuItem11 As ToolStripMenuItem
+End Class
