@@ -72,7 +72,7 @@ Public Class aggiornamento
     Public datascadenza = 0
     Public nuovoidgenerato As String
     Private versionefile As FileVersionInfo = FileVersionInfo.GetVersionInfo(Application.StartupPath & "\fennevia.exe")
-    Public cryptkey = "<CRYPT_KEY>"
+    Public cryptkey = "CRYPT_KEY_PLACEHOLDER"
 
     Public Function Crypt(ByVal input As String) As String
         Dim rijndaelAlg As New System.Security.Cryptography.RijndaelManaged

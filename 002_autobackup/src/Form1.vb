@@ -694,7 +694,7 @@ Public Class Form1
                         ' run as x86 for the connection to open. The database password is
                         ' decrypted with MyKey, which must match the key the cipher text was made
                         ' with.
-                        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & percorsodb.Text & ";Jet OLEDB:Database Password=" & decrypt("joI2wgYgjK+VZJ9IxJz3fYu5+g+JY8oe8CgziwT6euT=", Me.MyKey) 'imposta la pass dell'uente
+                        cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & percorsodb.Text & ";Jet OLEDB:Database Password=" & decrypt("AAAAAAAAAAAAAAAAAAAAAHm1K+ZYcWhu5sf8xdB583A=", Me.MyKey) 'imposta la pass dell'uente
                         cn.Open()
                         Dim strSQL As String
                         strSQL = "Select * From backup"
@@ -735,7 +735,7 @@ Public Class Form1
                         Dim rs4 As New ADODB.Recordset
                         Dim strSQL4 As String
                         Dim Reccounter As Integer = 0
-                        cn4.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & percorsodb.Text & ";Jet OLEDB:Database Password=" & decrypt("joI2wgYgjK+VZJ9IxJz3fYu5+g+JY8oe8CgziwT6euT=", Me.MyKey) 'imposta la pass dell'uente
+                        cn4.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & percorsodb.Text & ";Jet OLEDB:Database Password=" & decrypt("AAAAAAAAAAAAAAAAAAAAAHm1K+ZYcWhu5sf8xdB583A=", Me.MyKey) 'imposta la pass dell'uente
                         cn4.Open()
 
                         strSQL4 = "Select * From backup ORDER BY id DESC"

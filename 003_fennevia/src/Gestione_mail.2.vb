@@ -53,11 +53,11 @@ Partial Public Class gestione_mail
                 ' estensionenonpresente.png image under its own key.
                 If (IO.File.Exists(Application.StartupPath & "\icon\icons\" & IO.Path.GetExtension((loading.percorsodoc.Text & "\" & rs.Fields("percorso_allegato").Value.ToString)).ToLower.Replace(".", "") & ".png")) Then
                     If Not mImageList.Images.ContainsKey(estensione) Then
-                        mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & IO.Path.GetExtension((loading.percorsodoc.Text & "\" & rs.Fields("percorso_allegato").Value.ToString)).ToLower.Replace(".", "") & ".png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & IO.Path.GetExtension((loading.percorsodoc.Text & "\" & rs.Fields("percorso_allegato").Value.ToString)).ToLower.Replace(".", "") & ".png"))
                     End If
                 Else
                     If Not mImageList.Images.ContainsKey(estensione) Then
-                        mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
                     End If
                 End If
             End If
@@ -103,11 +103,11 @@ Partial Public Class gestione_mail
                 If Not mImageList.Images.ContainsKey(loading.percorsodoc.Text & "\" & principale.nomeallegatomail) Then
                     If (IO.File.Exists(Application.StartupPath & "\icon\icons\" & IO.Path.GetExtension((loading.percorsodoc.Text & "\" & principale.nomeallegatomail)).ToLower.Replace(".", "") & ".png")) Then
                         If Not mImageList.Images.ContainsKey(icona) Then
-                            mImageList.Images.Add(icona, Image.FromFile(Application.StartupPath & "\icon\icons\" & IO.Path.GetExtension((loading.percorsodoc.Text & "\" & principale.nomeallegatomail)).ToLower.Replace(".", "") & ".png"))
+                            mImageList.Images.Add(icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & IO.Path.GetExtension((loading.percorsodoc.Text & "\" & principale.nomeallegatomail)).ToLower.Replace(".", "") & ".png"))
                         End If
                     Else
                         If Not mImageList.Images.ContainsKey(icona) Then
-                            mImageList.Images.Add(icona, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                            mImageList.Images.Add(icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
                         End If
                     End If
                 End If
@@ -179,7 +179,7 @@ Partial Public Class gestione_mail
                     icona = Path.GetExtension(foundFile.Replace(".png", "").ToString.ToLower)
                     If (File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(foundFile.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png")) Then
                         If Not mImageList.Images.ContainsKey(icona) Then
-                            mImageList.Images.Add(icona, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(foundFile.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png"))
+                            mImageList.Images.Add(icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(foundFile.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png"))
                         End If
                     End If
                 End If

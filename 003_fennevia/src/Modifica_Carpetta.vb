@@ -322,7 +322,7 @@ Public Class Modifica_Carpetta
         For Each fi As IO.FileInfo In fiItems
             ' principale.mImageList is shared, so a file that is already loaded is not added again
             ' when the dialog is reopened.
-            If principale.mImageList.Images.ContainsKey(fi.Name) = False Then principale.mImageList.Images.Add(fi.Name, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\categorie\" & fi.Name))
+            If principale.mImageList.Images.ContainsKey(fi.Name) = False Then principale.mImageList.Images.Add(fi.Name, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & fi.Name))
             Dim fsent As String = fi.Name
             itemserack = list_icone.Items.Add(fi.Name, fi.Name)
             itemserack.SubItems.Add(fi.Name)

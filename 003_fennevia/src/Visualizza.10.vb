@@ -166,7 +166,7 @@ Partial Public Class visualizza
                     Case ".xls", ".xlsx", ".doc", ".docx", ".ppt", ".pptx"
                         pannello_lettore_pdf.Visible = False
                         anteprima_img.Visible = True
-                        anteprima_img.Image = Image.FromFile(Application.StartupPath & "\icon\anteprima\file_office.jpg")
+                        anteprima_img.Image = ImmagineDaFile(Application.StartupPath & "\icon\anteprima\file_office.jpg")
 
                     Case ".tif", ".tiff", ".png", ".bmp", ".jpeg", ".jpg", ".gif", ".emf", ".exif", ".wmf", ".mdl", ".pcd", ".pcx", ".pic", ".pnm", ".ico"
                         pannello_lettore_pdf.Visible = False
@@ -174,7 +174,7 @@ Partial Public Class visualizza
                         pannello_picture.Visible = True
 
                         ' Image.FromFile keeps the file open while the image is in use.
-                        anteprima_img.Image = Image.FromFile(url)
+                        anteprima_img.Image = ImmagineDaFile(url)
                         ' Only real images set the flag to 1. Clicks then cycle the zoom instead
                         ' of opening the file, and the image toolbar appears on hover.
                         flagbarraaggiuntivapicture = 1
@@ -185,7 +185,7 @@ Partial Public Class visualizza
                     Case ".psd"
                         pannello_lettore_pdf.Visible = False
                         anteprima_img.Visible = True
-                        anteprima_img.Image = Image.FromFile(Application.StartupPath & "\icon\anteprima\file_immagini.jpg")
+                        anteprima_img.Image = ImmagineDaFile(Application.StartupPath & "\icon\anteprima\file_immagini.jpg")
 
 
                     'video
@@ -196,14 +196,14 @@ Partial Public Class visualizza
                     Case ".zip", ".rar"
                         pannello_lettore_pdf.Visible = False
                         anteprima_img.Visible = True
-                        anteprima_img.Image = Image.FromFile(Application.StartupPath & "\icon\anteprima\file_compressi.jpg")
+                        anteprima_img.Image = ImmagineDaFile(Application.StartupPath & "\icon\anteprima\file_compressi.jpg")
 
                     Case Else
                         pannello_lettore_pdf.Visible = False
                         pannello_picture.Visible = True
                         pannello_lettore_pdf.Visible = False
 
-                        anteprima_img.Image = Image.FromFile(Application.StartupPath & "\icon\anteprima\file_vari.jpg")
+                        anteprima_img.Image = ImmagineDaFile(Application.StartupPath & "\icon\anteprima\file_vari.jpg")
 
 
                 End Select

@@ -104,7 +104,7 @@ Public Class aggiungi_email_entrata_outlook
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
 
 
-        barra.BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\logo_posta.png")
+        barra.BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\logo_posta.png")
 
         Me.DoubleBuffered = True
         Me.TopMost = True

@@ -70,13 +70,13 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
             If Not mImageList.Images.ContainsKey(Path.GetExtension(percorsofiletemp).ToLower) Then
                 If File.Exists(Application.StartupPath + "\icon\icons\" + Path.GetExtension(percorsofiletemp).ToLower.Replace(".", "") + ".png") Then
                     If Not mImageList.Images.ContainsKey(estensione) Then
-                        mImageList.Images.Add(estensione, System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(percorsofiletemp).ToLower.Replace(".", "") + ".png"))
-                        mImageList.Images.Add(estensione, System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(percorsofiletemp).ToLower.Replace(".", "") + ".png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(percorsofiletemp).ToLower.Replace(".", "") + ".png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(percorsofiletemp).ToLower.Replace(".", "") + ".png"))
                     End If
                 Else
                     If Not mImageList.Images.ContainsKey(estensione) Then
-                        mImageList.Images.Add(estensione, System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
-                        mImageList.Images.Add(estensione, System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
                     End If
                 End If
             End If

@@ -34,7 +34,7 @@ Public Class anteprima_email
                     Dim estensione As Object = IO.Path.GetExtension(ss.Replace(".png", "").ToString.ToLower())
                     If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(ss.Replace(".png", "").ToString.ToLower()).ToLower().Replace(".", "") & ".png") Then
                         If Not mImageList.Images.ContainsKey(estensione) Then
-                            Me.mImageList.Images.Add(estensione, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(ss.Replace(".png", "").ToString.ToLower()).ToLower().Replace(".", "") & ".png"))
+                            Me.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(ss.Replace(".png", "").ToString.ToLower()).ToLower().Replace(".", "") & ".png"))
                         End If
                     End If
                 End If
@@ -76,7 +76,7 @@ Public Class anteprima_email
             ' to percorsodoc, for example "a.pdf|b.docx" gives two rows.
             If Len(rs.Fields("allegato").Value.ToString) > 2 Then
                 If InStr(rs.Fields("allegato").Value, "Memo/id_") > 0 Then
-                    mImageList.Images().Add(".memo", System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\memo.png"))
+                    mImageList.Images().Add(".memo", ImmagineDaFile(Application.StartupPath & "\icon\icons\memo.png"))
                     Dim listitem As ListViewItem = lista_allegati.Items.Add(rs.Fields("allegato").Value, ".memo")
                     ' A memo row has only a size cell, shown as "0,00 Kb", and no MD5.
                     listitem.SubItems.Add("0,00 Kb")
@@ -113,11 +113,11 @@ Public Class anteprima_email
                                 If Not mImageList.Images.ContainsKey(loading.percorsodoc.Text & "\" & s(x)) Then
                                     If System.IO.File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(s(x)).ToLower().Replace(".", "") & ".png") Then
                                         If Not mImageList.Images.ContainsKey(estensione) Then
-                                            Me.mImageList.Images().Add(estensione, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(s(x)).ToLower().Replace(".", "") & ".png"))
+                                            Me.mImageList.Images().Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(s(x)).ToLower().Replace(".", "") & ".png"))
                                         End If
                                     Else
                                         If Not mImageList.Images.ContainsKey(estensione) Then
-                                            Me.mImageList.Images().Add(estensione, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                            Me.mImageList.Images().Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                                         End If
                                     End If
                                 End If

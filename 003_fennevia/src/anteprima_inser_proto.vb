@@ -43,12 +43,12 @@ Public Class anteprima_inser_proto
                     ' back to estensionenonpresente.png.
                     If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\icon\icons\" & estensionefile.Replace(".", "") & ".png") Then
                         If Not mImageList.Images.ContainsKey(estensionefile) Then
-                            mImageList.Images.Add(estensionefile, Image.FromFile(System.Windows.Forms.Application.StartupPath & "\icon\icons\" & estensionefile.Replace(".", "") & ".png"))
+                            mImageList.Images.Add(estensionefile, ImmagineDaFile(System.Windows.Forms.Application.StartupPath & "\icon\icons\" & estensionefile.Replace(".", "") & ".png"))
                         End If
 
                     Else
                         If Not mImageList.Images.ContainsKey(estensionefile) Then
-                            mImageList.Images.Add(estensionefile, Image.FromFile(System.Windows.Forms.Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                            mImageList.Images.Add(estensionefile, ImmagineDaFile(System.Windows.Forms.Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                         End If
 
                     End If

@@ -277,25 +277,25 @@ Public Class back_ftp
                 If IsNumeric1(loading.Decrypt(cod_giorni.Text)) = True Then
 
 
-                    verifica.Image = Image.FromFile(Application.StartupPath & "\icon\conferma.png")
+                    verifica.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma.png")
                     Dim scadenza_1 = CInt(donazione_mesi) + CInt(loading.Decrypt(cod_giorni.Text))
                     scadenza.Text = data1.AddDays(scadenza_1).ToString("dd/MM/yyyy")
                     verificabonus = "<< Codice Bonus utilizzato " + CStr(CInt(loading.Decrypt(cod_giorni.Text))) + " giorni. >>"
 
                 Else
-                    verifica.Image = Image.FromFile(Application.StartupPath & "\icon\conferma_1.png")
+                    verifica.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma_1.png")
                     scadenza.Text = data1.AddDays(CInt(donazione_mesi)).ToString("dd/MM/yyyy")
                     verificabonus = "<< Codice Bonus non utilizzato >>"
 
                 End If
             Else
-                verifica.Image = Image.FromFile(Application.StartupPath & "\icon\conferma_1.png")
+                verifica.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma_1.png")
                 scadenza.Text = data1.AddDays(CInt(donazione_mesi)).ToString("dd/MM/yyyy")
                 verificabonus = "<< Codice Bonus non utilizzato >>"
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
-            verifica.Image = Image.FromFile(Application.StartupPath & "\icon\conferma_1.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma_1.png")
             scadenza.Text = data1.AddDays(CInt(donazione_mesi)).ToString("dd/MM/yyyy")
             verificabonus = "<< Codice Bonus non utilizzato >>"
         End Try

@@ -57,9 +57,9 @@ Public Class cambiapasswordutente
 
 
         If Len(nuova.Text) <= 3 Then
-            PictureBox2.Image = Image.FromFile(Application.StartupPath & "\icon\conferma_1.png")
+            PictureBox2.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma_1.png")
         Else
-            PictureBox2.Image = Image.FromFile(Application.StartupPath & "\icon\conferma.png")
+            PictureBox2.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma.png")
         End If
 
 
@@ -167,9 +167,9 @@ Public Class cambiapasswordutente
 
     Private Sub nuova_TextChanged(sender As Object, e As EventArgs) Handles nuova.TextChanged
         If Len(nuova.Text) <= 3 Then
-            PictureBox2.Image = Image.FromFile(Application.StartupPath & "\icon\conferma_1.png")
+            PictureBox2.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma_1.png")
         Else
-            PictureBox2.Image = Image.FromFile(Application.StartupPath & "\icon\conferma.png")
+            PictureBox2.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma.png")
         End If
     End Sub
 
@@ -179,9 +179,9 @@ Public Class cambiapasswordutente
 
     Private Sub vecchia_TextChanged(sender As Object, e As EventArgs) Handles vecchia.TextChanged
         If Len(vecchia.Text) <= 3 Then
-            verifica.Image = Image.FromFile(Application.StartupPath & "\icon\conferma_1.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma_1.png")
         Else
-            verifica.Image = Image.FromFile(Application.StartupPath & "\icon\conferma.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath & "\icon\conferma.png")
         End If
     End Sub
 

@@ -26,133 +26,133 @@ Partial Public Class cercadoc
         mImageList.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
 
         '0
-        mImageList.Images.Add("0", Image.FromFile(Application.StartupPath & "\icon\carpette\categorie.png"))
+        mImageList.Images.Add("0", ImmagineDaFile(Application.StartupPath & "\icon\carpette\categorie.png"))
 
         '1
-        mImageList.Images.Add("1", Image.FromFile(Application.StartupPath & "\icon\carpette\docum.png"))
+        mImageList.Images.Add("1", ImmagineDaFile(Application.StartupPath & "\icon\carpette\docum.png"))
 
         '2
-        mImageList.Images.Add("2", Image.FromFile(Application.StartupPath & "\icon\carpette\docum1.png"))
+        mImageList.Images.Add("2", ImmagineDaFile(Application.StartupPath & "\icon\carpette\docum1.png"))
 
         '3
-        mImageList.Images.Add("3", Image.FromFile(Application.StartupPath & "\icon\pdf1.png"))
+        mImageList.Images.Add("3", ImmagineDaFile(Application.StartupPath & "\icon\pdf1.png"))
 
         '4
-        mImageList.Images.Add("4", Image.FromFile(Application.StartupPath & "\icon\pdf2.png"))
+        mImageList.Images.Add("4", ImmagineDaFile(Application.StartupPath & "\icon\pdf2.png"))
 
         '5
-        mImageList.Images.Add("5", Image.FromFile(Application.StartupPath & "\icon\pdflock.png"))
+        mImageList.Images.Add("5", ImmagineDaFile(Application.StartupPath & "\icon\pdflock.png"))
 
         '6
-        mImageList.Images.Add("6", Image.FromFile(Application.StartupPath & "\icon\evento.png"))
+        mImageList.Images.Add("6", ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
 
         '7
-        mImageList.Images.Add("7", Image.FromFile(Application.StartupPath & "\icon\memo.png"))
+        mImageList.Images.Add("7", ImmagineDaFile(Application.StartupPath & "\icon\memo.png"))
 
         '8
-        mImageList.Images.Add("8", Image.FromFile(Application.StartupPath & "\icon\memo1.png"))
+        mImageList.Images.Add("8", ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
 
         '9
-        mImageList.Images.Add("9", Image.FromFile(Application.StartupPath & "\icon\icone_grandi\xls.png"))
+        mImageList.Images.Add("9", ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\xls.png"))
 
         '10
-        mImageList.Images.Add(10, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum2.png"))
+        mImageList.Images.Add(10, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum2.png"))
 
         '11
-        mImageList.Images.Add(11, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum3.png"))
+        mImageList.Images.Add(11, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum3.png"))
 
         '12
-        mImageList.Images.Add(12, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum4.png"))
+        mImageList.Images.Add(12, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum4.png"))
 
         '13
-        mImageList.Images.Add(13, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum5.png"))
+        mImageList.Images.Add(13, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum5.png"))
 
         '14
-        mImageList.Images.Add(14, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum6.png"))
+        mImageList.Images.Add(14, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum6.png"))
 
         '15
-        mImageList.Images.Add(15, Image.FromFile(Application.StartupPath & "\icon\evento.png"))
+        mImageList.Images.Add(15, ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
 
         '16
-        mImageList.Images.Add(16, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\attiva_evento.png"))
+        mImageList.Images.Add(16, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\attiva_evento.png"))
 
 
         '17 sottofascicoli
-        mImageList.Images.Add(17, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum7.png"))
+        mImageList.Images.Add(17, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum7.png"))
 
         '18 sottofascicoli
-        mImageList.Images.Add(18, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum8.png"))
+        mImageList.Images.Add(18, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum8.png"))
 
         '19 sottofascicoli
-        mImageList.Images.Add(19, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum9.png"))
+        mImageList.Images.Add(19, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum9.png"))
 
         '20
-        mImageList.Images.Add(20, Image.FromFile(Application.StartupPath & "\icon\carpette\icon_note.png"))
+        mImageList.Images.Add(20, ImmagineDaFile(Application.StartupPath & "\icon\carpette\icon_note.png"))
 
         '21
-        mImageList.Images.Add(21, Image.FromFile(Application.StartupPath & "\icon\memo.png"))
+        mImageList.Images.Add(21, ImmagineDaFile(Application.StartupPath & "\icon\memo.png"))
 
         '22
-        mImageList.Images.Add(22, Image.FromFile(Application.StartupPath & "\icon\add_memo.png"))
+        mImageList.Images.Add(22, ImmagineDaFile(Application.StartupPath & "\icon\add_memo.png"))
 
         '23
-        mImageList.Images.Add(23, Image.FromFile(Application.StartupPath & "\icon\memo1.png"))
+        mImageList.Images.Add(23, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
 
         '24
-        mImageList.Images.Add(24, Image.FromFile(Application.StartupPath & "\icon\add_promemoria.png"))
+        mImageList.Images.Add(24, ImmagineDaFile(Application.StartupPath & "\icon\add_promemoria.png"))
 
         '25
-        mImageList.Images.Add(25, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\add_documento.png"))
+        mImageList.Images.Add(25, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\add_documento.png"))
 
         '26 sottofascicoli
-        mImageList.Images.Add(26, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum1a.png"))
+        mImageList.Images.Add(26, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum1a.png"))
 
         '27 sottofascicoli
-        mImageList.Images.Add(27, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum2a.png"))
+        mImageList.Images.Add(27, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum2a.png"))
 
         '28 sottofascicoli
-        mImageList.Images.Add(28, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum3a.png"))
+        mImageList.Images.Add(28, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum3a.png"))
 
         '29 sottofascicoli
-        mImageList.Images.Add(29, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum4a.png"))
+        mImageList.Images.Add(29, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum4a.png"))
 
         '30 sottofascicoli
-        mImageList.Images.Add(30, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum5a.png"))
+        mImageList.Images.Add(30, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum5a.png"))
 
         '31 sottofascicoli
-        mImageList.Images.Add(31, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum6a.png"))
+        mImageList.Images.Add(31, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum6a.png"))
 
         '32 sottofascicoli
-        mImageList.Images.Add(32, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum7a.png"))
+        mImageList.Images.Add(32, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum7a.png"))
 
 
         '33 sottofascicoli
-        mImageList.Images.Add(33, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum8a.png"))
+        mImageList.Images.Add(33, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum8a.png"))
 
 
         '34 sottofascicoli
-        mImageList.Images.Add(34, Image.FromFile(Application.StartupPath & "\icon\sottofascicoli\docum9a.png"))
+        mImageList.Images.Add(34, ImmagineDaFile(Application.StartupPath & "\icon\sottofascicoli\docum9a.png"))
 
         ' Keys 35 to 49 continue the same sequence; inserting or removing an entry above shifts
         ' every later index.
-        mImageList.Images.Add(35, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\add_memo.png"))
+        mImageList.Images.Add(35, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\add_memo.png"))
 
-        mImageList.Images.Add(36, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\add_fascicolo.png"))
+        mImageList.Images.Add(36, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\add_fascicolo.png"))
 
-        mImageList.Images.Add(37, Image.FromFile(Application.StartupPath & "\icon\carpette\archivia_email.png"))
+        mImageList.Images.Add(37, ImmagineDaFile(Application.StartupPath & "\icon\carpette\archivia_email.png"))
 
-        mImageList.Images.Add(38, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\add_email_entrata.png"))
-        mImageList.Images.Add(39, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\add_email_uscita.png"))
-        mImageList.Images.Add(40, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\email_inviate.png"))
-        mImageList.Images.Add(41, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\email_rubrica.png"))
-        mImageList.Images.Add(42, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\icon_email_entrata.png"))
-        mImageList.Images.Add(43, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\icon_email_uscita.png"))
-        mImageList.Images.Add(44, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\anno_archivio_email.png"))
-        mImageList.Images.Add(45, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\xls.png"))
-        mImageList.Images.Add(46, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\doc.png"))
-        mImageList.Images.Add(47, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\ppt.png"))
-        mImageList.Images.Add(48, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\zip.png"))
-        mImageList.Images.Add(49, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\rar.png"))
+        mImageList.Images.Add(38, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\add_email_entrata.png"))
+        mImageList.Images.Add(39, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\add_email_uscita.png"))
+        mImageList.Images.Add(40, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\email_inviate.png"))
+        mImageList.Images.Add(41, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\email_rubrica.png"))
+        mImageList.Images.Add(42, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\icon_email_entrata.png"))
+        mImageList.Images.Add(43, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\icon_email_uscita.png"))
+        mImageList.Images.Add(44, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\anno_archivio_email.png"))
+        mImageList.Images.Add(45, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\xls.png"))
+        mImageList.Images.Add(46, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\doc.png"))
+        mImageList.Images.Add(47, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\ppt.png"))
+        mImageList.Images.Add(48, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\zip.png"))
+        mImageList.Images.Add(49, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\rar.png"))
 
 
         ' Color.FromArgb throws when a component exceeds 255, so each theme component must be at
@@ -206,7 +206,7 @@ Partial Public Class cercadoc
                     ' Skips extensions already present, since an ImageList key can be added only
                     ' once.
                     If Not mImageList.Images.ContainsKey(icon) Then
-                        mImageList.Images.Add(icon, Image.FromFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(fileName.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") + ".png"))
+                        mImageList.Images.Add(icon, ImmagineDaFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(fileName.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") + ".png"))
                     End If
 
                 End If

@@ -130,15 +130,15 @@ Partial Public Class cercadoc
                     ' for "pdf.png" under icon\icons.
                     If File.Exists(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()).ToLower.Replace(".", "") & ".png") Then
                         If mImageList.Images.ContainsKey(categoriadoc) = False Then
-                            mImageList.Images.Add(categoriadoc, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()).ToLower.Replace(".", "") & ".png"))
-                            mImageList.Images.Add(categoriadoc, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()).ToLower.Replace(".", "") & ".png"))
+                            mImageList.Images.Add(categoriadoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()).ToLower.Replace(".", "") & ".png"))
+                            mImageList.Images.Add(categoriadoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()).ToLower.Replace(".", "") & ".png"))
                         End If
                     Else
                         ' Extensions with no matching icon file all get the generic image, under
                         ' their own key.
                         If mImageList.Images.ContainsKey(categoriadoc) = False Then
-                            mImageList.Images.Add(categoriadoc, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
-                            mImageList.Images.Add(categoriadoc, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                            mImageList.Images.Add(categoriadoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                            mImageList.Images.Add(categoriadoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
 
                         End If
                     End If

@@ -294,13 +294,13 @@ Partial Public Class cercadoc
                     If Not mImageList.Images.ContainsKey(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)) Then
                         If System.IO.File.Exists(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png") Then
                             If Not mImageList.Images.ContainsKey(immagine) Then
-                                mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
-                                mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
+                                mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
+                                mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
                             End If
                         Else
                             If Not mImageList.Images.ContainsKey(immagine) Then
-                                mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                                mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                             End If
                         End If
                     End If
@@ -557,13 +557,13 @@ Partial Public Class cercadoc
                         If Not mImageList.Images.ContainsKey(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)) Then
                             If System.IO.File.Exists(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png") Then
                                 If Not mImageList.Images.ContainsKey(immagine) Then
-                                    mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
-                                    mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
+                                    mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
+                                    mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & LCase(System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value.ToString)).ToString.Replace(".", "") & ".png"))
                                 End If
                             Else
                                 If Not mImageList.Images.ContainsKey(immagine) Then
-                                    mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                                    mImageList.Images.Add(immagine, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                    mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                    mImageList.Images.Add(immagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                                 End If
                             End If
                         End If

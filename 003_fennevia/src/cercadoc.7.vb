@@ -69,7 +69,7 @@ Partial Public Class cercadoc
         If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\icon\categorie\" & icona) Then
             If Not mImageList.Images.ContainsKey(icona) Then
                 Try
-                    mImageList.Images.Add(icona, System.Drawing.Image.FromFile(System.Windows.Forms.Application.StartupPath & "\icon\categorie\" & icona))
+                    mImageList.Images.Add(icona, ImmagineDaFile(System.Windows.Forms.Application.StartupPath & "\icon\categorie\" & icona))
                 Catch ex As Exception
                     loading.ScriviLogErroreData("  ***  ", False)
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)

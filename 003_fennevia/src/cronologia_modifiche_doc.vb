@@ -32,7 +32,7 @@ Public Class cronologia_modifiche_doc
                 extension = Path.GetExtension(percorso.Replace(".png", "").ToString.ToLower)
                 If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(percorso.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png") Then
                     If mImageList.Images.ContainsKey(extension) = False Then
-                        mImageList.Images.Add(extension, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(percorso.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png"))
+                        mImageList.Images.Add(extension, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(percorso.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png"))
                     End If
                 End If
                 loading.Pausa(90)
@@ -127,14 +127,14 @@ Public Class cronologia_modifiche_doc
                         If (oAccessRecordset.Fields("categorie").Value = "Memo") Then
                             fileeseguibile = ".memo"
                             If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                mImageList.Images.Add(fileeseguibile, Image.FromFile(Application.StartupPath & "\icon\memo1.png"))
+                                mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
                             End If
                         End If
 
                         If (oAccessRecordset.Fields("categorie").Value = "Eventi da ricordare") Then
                             fileeseguibile = ".eventi"
                             If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                mImageList.Images.Add(fileeseguibile, Image.FromFile(Application.StartupPath & "\icon\evento.png"))
+                                mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
                             End If
                         End If
 
@@ -144,11 +144,11 @@ Public Class cronologia_modifiche_doc
                             ' generic icon under the same key.
                             If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png") Then
                                 If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                    mImageList.Images.Add(fileeseguibile, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                                    mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
                                 End If
                             Else
                                 If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                    mImageList.Images.Add(fileeseguibile, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                    mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
 
                                 End If
                             End If

@@ -163,13 +163,13 @@ Partial Public Class inseriscidocumenti
 
                 If File.Exists(Application.StartupPath + "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomefileallegato).ToLower.Replace(".", "") & ".png") Then
                     If Not mImageList.Images.ContainsKey(estensione) Then
-                        mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomefileallegato).ToLower.Replace(".", "") & ".png"))
-                        mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomefileallegato).ToLower.Replace(".", "") & ".png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomefileallegato).ToLower.Replace(".", "") & ".png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomefileallegato).ToLower.Replace(".", "") & ".png"))
                     End If
                 Else
                     If Not mImageList.Images.ContainsKey(estensione) Then
-                        mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\" & "estensionenonpresente.png"))
-                        mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\" & "estensionenonpresente.png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & "estensionenonpresente.png"))
+                        mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & "estensionenonpresente.png"))
 
                     End If
                 End If

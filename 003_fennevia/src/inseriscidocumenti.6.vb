@@ -19,7 +19,7 @@ Partial Public Class inseriscidocumenti
         Me.Text = Replace(Me.Text, " - v." & FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, "")
         Me.Text = Me.Text & " - v." & FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion
 
-        barra.BackgroundImage = Image.FromFile(Application.StartupPath & "\icon\icone_grandi\logo_inserisci.png")
+        barra.BackgroundImage = ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\logo_inserisci.png")
         Me.Size = New Size(910, 708)
 
         data_ora.Start()
@@ -43,8 +43,8 @@ Partial Public Class inseriscidocumenti
 
         ' Index 0 holds the PDF icon and index 1 holds the bell icon. The integer keys are stored
         ' as the strings "0" and "1".
-        ImageList1.Images.Add(0, Image.FromFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf.png"))
-        ImageList1.Images.Add(1, Image.FromFile(Application.StartupPath & "\icon\icon_campana.png"))
+        ImageList1.Images.Add(0, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf.png"))
+        ImageList1.Images.Add(1, ImmagineDaFile(Application.StartupPath & "\icon\icon_campana.png"))
         lista_documenti_da_salvare.LargeImageList = ImageList1
         lista_documenti_da_salvare.SmallImageList = ImageList1
 

@@ -254,11 +254,11 @@ Partial Public Class inseriscidocumenti
             bt_documento.Enabled = True
             ' Both icon files must exist under the startup folder, because Image.FromFile throws
             ' if one is missing.
-            bt_documento.Image = Image.FromFile(Application.StartupPath & "\icon\icone_principali\doc_attivo.png")
+            bt_documento.Image = ImmagineDaFile(Application.StartupPath & "\icon\icone_principali\doc_attivo.png")
         Else
             bt_delte_doc.Visible = False
             bt_documento.Enabled = False
-            bt_documento.Image = Image.FromFile(Application.StartupPath & "\icon\icone_principali\doc_disabilitato.png")
+            bt_documento.Image = ImmagineDaFile(Application.StartupPath & "\icon\icone_principali\doc_disabilitato.png")
         End If
         ' With an empty title and auto-save on, ck_titolo alone decides whether the insert buttons
         ' are enabled.

@@ -96,13 +96,13 @@ Partial Public Class inseriscidocumenti
                 If ImageList1.Images.ContainsKey(Path.GetExtension(FileName.Text)) = False Then
                     If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(FileName.Text).ToLower.Replace(".", "") & ".png") = True Then
                         If ImageList1.Images.ContainsKey(estensione) = False Then
-                            ImageList1.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(FileName.Text).ToLower.Replace(".", "") & ".png"))
-                            ImageList1.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(FileName.Text).ToLower.Replace(".", "") & ".png"))
+                            ImageList1.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(FileName.Text).ToLower.Replace(".", "") & ".png"))
+                            ImageList1.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(FileName.Text).ToLower.Replace(".", "") & ".png"))
                         End If
                     Else
                         If ImageList1.Images.ContainsKey(estensione) = False Then
-                            ImageList1.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                            ImageList1.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                            ImageList1.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                            ImageList1.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                         End If
 
                     End If

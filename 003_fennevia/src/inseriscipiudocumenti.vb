@@ -533,7 +533,7 @@ Public Class inseriscipiudocumenti
         imageListSmall.ColorDepth = ColorDepth.Depth32Bit 'format32bppPArgb
 
 
-        imageListSmall.Images.Add(0, System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\vis_pdf.png"))
+        imageListSmall.Images.Add(0, ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\vis_pdf.png"))
 
         ' Set the view to show details.
         ListView1.Columns.Add("", 45, HorizontalAlignment.Left)

@@ -263,7 +263,7 @@ Public Class lista_preferiti
                         img = ".memo"
 
                         If principale.mImageList.Images.ContainsKey(img) = False Then
-                            principale.mImageList.Images.Add(img, Image.FromFile(Application.StartupPath & "\icon\memo1.png"))
+                            principale.mImageList.Images.Add(img, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
 
                         End If
 
@@ -273,21 +273,21 @@ Public Class lista_preferiti
                     ' ContainsKey check below keeps the memo icon.
                     If IO.File.Exists(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(oRs.Fields("documento").Value).ToLower.Replace(".", "") & ".png") Then
                         If principale.mImageList.Images.ContainsKey(img) = False Then
-                            principale.mImageList.Images.Add(img, Image.FromFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(oRs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
-                            principale.mImageList.Images.Add(img, Image.FromFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(oRs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                            principale.mImageList.Images.Add(img, ImmagineDaFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(oRs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                            principale.mImageList.Images.Add(img, ImmagineDaFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(oRs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
                         End If
 
                     Else
                         ' An extension without its own icon file is mapped to the generic icon
                         ' under its own key.
                         If principale.mImageList.Images.ContainsKey(img) = False Then
-                            principale.mImageList.Images.Add(img, Image.FromFile(Application.StartupPath & "\icon\" & "icons\estensionenonpresente.png"))
+                            principale.mImageList.Images.Add(img, ImmagineDaFile(Application.StartupPath & "\icon\" & "icons\estensionenonpresente.png"))
                         End If
 
                     End If
                 Else
                     If principale.mImageList.Images.ContainsKey(img) = False Then
-                        principale.mImageList.Images.Add(img, Image.FromFile(Application.StartupPath & "\icon\" & "icons\estensionenonpresente.png"))
+                        principale.mImageList.Images.Add(img, ImmagineDaFile(Application.StartupPath & "\icon\" & "icons\estensionenonpresente.png"))
                     End If
 
                 End If

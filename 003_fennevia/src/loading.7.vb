@@ -253,60 +253,60 @@ Partial Public Class loading
                 If Date.Now.Day >= "20" And Date.Now.Day <= "31" Then
                     ' If the image file is missing, FromFile throws. The Catch below then leaves
                     ' the ribbon background as it was.
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\merry_christmas.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\merry_christmas.png")
                 End If
             End If
             If Date.Now.Month = "1" Then
                 ' Fine Natale
                 If Date.Now.Day >= "1" And Date.Now.Day < "6" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\merry_christmas.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\merry_christmas.png")
                 End If
             End If
             If Date.Now.Month = "1" Then
                 '6 Gennaio - Epifania
                 If Date.Now.Day = "6" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\befanA.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\befanA.png")
                 End If
             End If
             If Date.Now.Month = "8" Then
                 ' 15 Agosto - Ferragosto
                 If Date.Now.Day = "15" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
                 End If
             End If
             If Date.Now.Month = "5" Then
                 ' 1 Maggio - Lavoro
                 If Date.Now.Day = "1" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
                 End If
             End If
             If Date.Now.Month = "4" Then
                 ' 25 Aprile - Liberazione
                 If Date.Now.Day = "25" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
                 End If
             End If
             If Date.Now.Month = "2" Then
                 ' Festa 14 febbraio - San Valentino
                 If Date.Now.Day = "14" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
                 End If
             End If
             If Date.Now.Month = "6" Then
                 ' Festa 2 Giugno - Fondazione Repubblica
                 If Date.Now.Day = "2" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
                 End If
             End If
             If Date.Now.Month = "11" Then
                 If Date.Now.Day >= "1" And Date.Now.Day <= "2" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
                 End If
             End If
             If Date.Now.Month = "12" Then
                 ' Festa 8 Dicembre - Immacolata Concezione
                 If Date.Now.Day = "8" Then
-                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
+                    DirectCast(My.Forms.principale.ribbonControl1, Control).BackgroundImage = ImmagineDaFile(Application.StartupPath + "\icon\icone_grandi\festa.png")
                 End If
             End If
         Catch ex As Exception

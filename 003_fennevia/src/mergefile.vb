@@ -236,12 +236,12 @@ Public Class mergefile
         miaimagelist.ImageSize = New System.Drawing.Size(50, 50)
         miaimagelist.ColorDepth = ColorDepth.Depth32Bit
         ' Aggiungiamo le immagini all'imagelist
-        miaimagelist.Images.Add(0, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf.png"))
+        miaimagelist.Images.Add(0, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf.png"))
         ' The index order must stay 0 plain, 1 plus, 2 locked, 3 plus locked. caricacat and the
         ' double-click handlers pick icons by these numbers.
-        miaimagelist.Images.Add(1, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf+.png"))
-        miaimagelist.Images.Add(2, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf_lock.png"))
-        miaimagelist.Images.Add(3, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf+_lock.png"))
+        miaimagelist.Images.Add(1, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf+.png"))
+        miaimagelist.Images.Add(2, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf_lock.png"))
+        miaimagelist.Images.Add(3, ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\vis_pdf+_lock.png"))
 
 
         ListView2.Columns.Add("Documento finale", 400, HorizontalAlignment.Left)

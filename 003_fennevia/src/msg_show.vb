@@ -44,19 +44,19 @@ Public Class msg_show
         ' icona is compared as a string. Any value not listed falls to the exclamation image, and
         ' Image.FromFile throws out of Load if the file is missing.
         If icona = "errore" Then
-            img_logo.Image = Image.FromFile(Application.StartupPath + "\icon\icone_principali\bt_errore.png")
+            img_logo.Image = ImmagineDaFile(Application.StartupPath + "\icon\icone_principali\bt_errore.png")
 
         ElseIf icona = "interrogativo" Then
-            img_logo.Image = Image.FromFile(Application.StartupPath + "\icon\icone_principali\bt_interrogativo.png")
+            img_logo.Image = ImmagineDaFile(Application.StartupPath + "\icon\icone_principali\bt_interrogativo.png")
         ElseIf icona = "esclamativo" Then
-            img_logo.Image = Image.FromFile(Application.StartupPath + "\icon\icone_principali\bt_esclamativo.png")
+            img_logo.Image = ImmagineDaFile(Application.StartupPath + "\icon\icone_principali\bt_esclamativo.png")
         ElseIf icona = "promemoria" Then
-            img_logo.Image = Image.FromFile(Application.StartupPath + "\icon\icone_principali\bt_promemoria.png")
+            img_logo.Image = ImmagineDaFile(Application.StartupPath + "\icon\icone_principali\bt_promemoria.png")
         ElseIf icona = "autoclose" Then
-            img_logo.Image = Image.FromFile(Application.StartupPath + "\icon\icone_principali\bt_esclamativo.png")
+            img_logo.Image = ImmagineDaFile(Application.StartupPath + "\icon\icone_principali\bt_esclamativo.png")
 
         Else
-            img_logo.Image = Image.FromFile(Application.StartupPath + "\icon\icone_principali\bt_esclamativo.png")
+            img_logo.Image = ImmagineDaFile(Application.StartupPath + "\icon\icone_principali\bt_esclamativo.png")
 
         End If
 

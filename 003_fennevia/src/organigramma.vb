@@ -22,8 +22,8 @@ Public Class organigramma
         Try
             ' The collapsed image is FolderClosed.png and the expanded one FolderOpen.png, as
             ' assigned below.
-            Dim cartellaaperta As Bitmap = CType(Image.FromFile(Application.StartupPath & "\icon\icone_gerarchia\FolderClosed.png"), Bitmap)
-            Dim cartellachiusa As Bitmap = CType(Image.FromFile(Application.StartupPath & "\icon\icone_gerarchia\FolderOpen.png"), Bitmap)
+            Dim cartellaaperta As Bitmap = CType(ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderClosed.png"), Bitmap)
+            Dim cartellachiusa As Bitmap = CType(ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderOpen.png"), Bitmap)
 
             Dim Cn As New ADODB.ConnectionClass
             Dim Rs As New ADODB.RecordsetClass
@@ -228,8 +228,8 @@ Public Class organigramma
                                 newRoot.Cells.Add(New DevComponents.AdvTree.Cell())
                                 newRoot.ExpandVisibility = DevComponents.AdvTree.eNodeExpandVisibility.Visible
                         End Select
-                        newRoot.Image = Image.FromFile(Application.StartupPath & "\icon\icone_gerarchia\FolderClosed.png")
-                        newRoot.ImageExpanded = Image.FromFile(Application.StartupPath & "\icon\icone_gerarchia\FolderOpen.png")
+                        newRoot.Image = ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderClosed.png")
+                        newRoot.ImageExpanded = ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderOpen.png")
                         expandedNode.Nodes.Add(newRoot)
                         Rs.MoveNext()
                     End While
@@ -272,12 +272,12 @@ Public Class organigramma
                         ' \icon\icons\pdf.png. A missing icon or any error falls back to
                         ' estensionenonpresente.png, always scaled to 30x30.
                         If File.Exists(Application.StartupPath + "\icon\icons\" & immagine.replace(".", "") & ".png") = True Then
-                            immagine = New Bitmap(Image.FromFile(Application.StartupPath + "\icon\icons\" & immagine.replace(".", "") & ".png"), New Size(30, 30))
+                            immagine = New Bitmap(ImmagineDaFile(Application.StartupPath + "\icon\icons\" & immagine.replace(".", "") & ".png"), New Size(30, 30))
                         Else
-                            immagine = New Bitmap(Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"), New Size(30, 30))
+                            immagine = New Bitmap(ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"), New Size(30, 30))
                         End If
                     Catch ex As Exception
-                        immagine = New Bitmap(Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"), New Size(30, 30))
+                        immagine = New Bitmap(ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"), New Size(30, 30))
                     End Try
 
                     If resultArray(1) = "fileallegato" Then
@@ -290,7 +290,7 @@ Public Class organigramma
                         newRoot.Cells.Add(New DevComponents.AdvTree.Cell("File Allegati"))
                         newRoot.Cells.Add(New DevComponents.AdvTree.Cell(Rs.Fields("percorso_allegato").Value))
                         newRoot.Image = immagine
-                        newRoot.ImageExpanded = Image.FromFile(Application.StartupPath & "\icon\icone_gerarchia\application.png")
+                        newRoot.ImageExpanded = ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\application.png")
                         newRoot.ExpandVisibility = DevComponents.AdvTree.eNodeExpandVisibility.Hidden
                     Else
                         ' The "in rilievo" filter only drops document rows, never attachments.
@@ -314,11 +314,11 @@ Public Class organigramma
                             newRoot.Cells.Add(New DevComponents.AdvTree.Cell(Rs.Fields("documento").Value))
                         End If
                         If Rs.Fields("categorie").Value = "Memo" Then
-                            newRoot.Image = New Bitmap(Image.FromFile(Application.StartupPath + "\icon\icons\memo.png"), New Size(30, 30))
-                            newRoot.ImageExpanded = Image.FromFile(Application.StartupPath & "\icon\icone_gerarchia\memo.png")
+                            newRoot.Image = New Bitmap(ImmagineDaFile(Application.StartupPath + "\icon\icons\memo.png"), New Size(30, 30))
+                            newRoot.ImageExpanded = ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\memo.png")
                         Else
                             newRoot.Image = immagine
-                            newRoot.ImageExpanded = Image.FromFile(Application.StartupPath & "\icon\icone_gerarchia\application.png")
+                            newRoot.ImageExpanded = ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\application.png")
                         End If
                         ' verificaallegato returns a String; its Boolean result converts to "True"
                         ' or "False", so this comparison depends on that text.

@@ -189,7 +189,6 @@ Partial Public Class principale
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Pulizia documenti temporanei avviata ", True)
         Process.Start(Application.StartupPath & "\pulizie.exe")
     End Sub
-    Public forzariavvioarkiv As String
 
 
     Private Sub ListView1_KeyDown(sender As Object, e As KeyEventArgs) Handles ListView1.KeyDown

@@ -63,7 +63,7 @@ Partial Public Class principale
             If msg_show.no = 1 Then Exit Sub
             If msg_show.si = 1 Then
                 login.icona = "user.png"
-                user_logo.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\icon\user_icone\" & login.icona)
+                user_logo.Image = ImmagineDaFile(Application.StartupPath & "\icon\user_icone\" & login.icona)
 
                 Connect_db.ConnectionString = loading.stringa_connect_db
                 Connect_db.Open()
@@ -144,7 +144,7 @@ Partial Public Class principale
                             login.icona = percorso_file_completo
                             ' Image.FromFile keeps the file locked while the image is loaded.
                             ' Deleting it during a later change can then fail and is only logged.
-                            user_logo.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\icon\user_icone\" & percorso_file_completo)
+                            user_logo.Image = ImmagineDaFile(Application.StartupPath & "\icon\user_icone\" & percorso_file_completo)
 
                             Try
 

@@ -44,7 +44,6 @@ Partial Public Class principale
     Private SmallImageList As New ImageList
     Public listagruppi As New Dictionary(Of Integer, String)
     Public flagdocumentoeliminato As String = False
-    Public forzariavvioarkiv = "no"
     Public appoggionomegruppo As String = ""
     Public filechiusura As String = ""
     Public partner As String = "no"

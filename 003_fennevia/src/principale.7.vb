@@ -78,25 +78,25 @@ Partial Public Class principale
                 ' The icon file is named after the lowercased extension without its dot. For
                 ' example, "Report.PDF" looks for "pdf.png".
                 If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(adoRs_.Fields("documento").Value.ToString.ToLower).ToLower.Replace(".", "") & ".png") Then
-                    i.Image = Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & adoRs_.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png")
+                    i.Image = ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & adoRs_.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png")
                 Else
-                    i.Image = Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png")
+                    i.Image = ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png")
                 End If
 
 
                 ' Each later check overrides the image set before it, so an encrypted document
                 ' always shows the lock icon.
                 If adoRs_.Fields("cat").Value = "Eventi da ricordare" Then
-                    i.Image = Image.FromFile(Application.StartupPath & "\icon\evento.png")
+                    i.Image = ImmagineDaFile(Application.StartupPath & "\icon\evento.png")
                 End If
                 If adoRs_.Fields("cat").Value = "Memo" Then
-                    i.Image = Image.FromFile(Application.StartupPath & "\icon\memo.png")
+                    i.Image = ImmagineDaFile(Application.StartupPath & "\icon\memo.png")
                 End If
                 If adoRs_.Fields("cat").Value = "Memo" AndAlso Len(adoRs_.Fields("legame_memo").Value) >= 1 Then
-                    i.Image = Image.FromFile(Application.StartupPath & "\icon\memo1.png")
+                    i.Image = ImmagineDaFile(Application.StartupPath & "\icon\memo1.png")
                 End If
                 If adoRs_.Fields("crypt").Value = True Then
-                    i.Image = Image.FromFile(Application.StartupPath & "\icon\pdflock.png")
+                    i.Image = ImmagineDaFile(Application.StartupPath & "\icon\pdflock.png")
                 End If
 
                 i.ButtonStyle = DevComponents.DotNetBar.eButtonStyle.ImageAndText

@@ -208,8 +208,8 @@ Partial Public Class principale
                             If Not LargeImageList.Images.ContainsKey(nomes) Then
 
                                 Try
-                                    LargeImageList.Images.Add(nomes, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\categorie\" & nomes))
-                                    SmallImageList.Images.Add(nomes, System.Drawing.Image.FromFile(Application.StartupPath & "\icon\categorie\" & nomes))
+                                    LargeImageList.Images.Add(nomes, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & nomes))
+                                    SmallImageList.Images.Add(nomes, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & nomes))
                                 Catch ex As Exception
 
 

@@ -382,9 +382,9 @@ Partial Public Class principale
                         If System.IO.File.Exists(Application.StartupPath & "\icon\categorie\" & vettore_icona) Then
                             If Not LargeImageList.Images.ContainsKey(vettore_icona) Then
                                 Try
-                                    LargeImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\categorie\" & vettore_icona))
+                                    LargeImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & vettore_icona))
 
-                                    SmallImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\categorie\" & vettore_icona))
+                                    SmallImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & vettore_icona))
                                 Catch ex As Exception
                                     loading.ScriviLogErroreData("  ***  ", False)
                                     loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -906,8 +906,8 @@ Partial Public Class principale
                                 If File.Exists(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png") Then
                                     If Not LargeImageList.Images.ContainsKey(vettore_icona) Then
                                         Try
-                                            LargeImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
-                                            SmallImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                            LargeImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                            SmallImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\" & "icons\" & Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
 
                                         Catch ex As Exception
                                             loading.ScriviLogErroreData("  ***  ", False)
@@ -919,8 +919,8 @@ Partial Public Class principale
                                             ' the placeholder is stored under the same key. Later
                                             ' files with that extension then reuse it instead of
                                             ' retrying the load.
-                                            LargeImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
-                                            SmallImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                                            LargeImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                                            SmallImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
 
                                         End Try
 
@@ -930,8 +930,8 @@ Partial Public Class principale
                                     ' under the extension key, so the lookup happens once per
                                     ' extension.
                                     If Not LargeImageList.Images.ContainsKey(vettore_icona) Then
-                                        LargeImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
-                                        SmallImageList.Images.Add(vettore_icona, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                                        LargeImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                                        SmallImageList.Images.Add(vettore_icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
                                     End If
 
 

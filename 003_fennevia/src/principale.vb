@@ -125,7 +125,7 @@ Partial Public Class principale
     ''' <summary>
     ''' All three are String because the final As clause covers every name in the list.
     ''' </summary>
-    Public forzariavvioarkiv As String
+    Public forzariavvioarkiv As String = "no"
     ''' <summary>
     ''' Font holds a GDI handle and implements IDisposable. Its properties are read-only, so a
     ''' different size or style needs a new Font, and overwriting this field does not free the

@@ -81,7 +81,6 @@ Partial Public Class principale
 
         End If
     End Sub
-    Public forzariavvioarkiv As String
 
     Private Sub principale_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Only the exact value "saltacontrollo" skips the confirmation. Any other value, including

@@ -55,9 +55,9 @@ Public Class proteggipdf
         ' A password needs at least 4 characters. With 3 or fewer, the grey icon shows and the
         ' button stays disabled. TextChanged applies the same rule on every edit.
         If Len(txt_password.Text) <= 3 Then
-            verifica.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\conferma_1.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma_1.png")
         Else
-            verifica.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\conferma.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma.png")
         End If
         If Len(txt_password.Text) <= 3 Then
             pulsante.Enabled = False
@@ -378,9 +378,9 @@ Public Class proteggipdf
     Private Sub txt_passwordnuova_TextChanged(sender As Object, e As EventArgs) Handles txt_password.TextChanged
 
         If Len(txt_password.Text) <= 3 Then
-            verifica.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\conferma_1.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma_1.png")
         Else
-            verifica.Image = System.Drawing.Image.FromFile(Application.StartupPath + "\icon\conferma.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma.png")
         End If
 
         If Len(txt_password.Text) <= 3 Then

@@ -50,14 +50,14 @@ Public Class proteggipdf_edit
         End If
         ' The threshold of 3 matches the 4-character minimum checked when the button is pressed.
         If Len(txt_passwordnuova.Text) <= 3 Then
-            verifica.Image = Image.FromFile(Application.StartupPath + "\icon\conferma_1.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma_1.png")
         Else
-            verifica.Image = Image.FromFile(Application.StartupPath + "\icon\conferma.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma.png")
         End If
         If Len(txt_vecchiapassword.Text) <= 3 Then
-            verifica_vecchia.Image = Image.FromFile(Application.StartupPath + "\icon\conferma_1.png")
+            verifica_vecchia.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma_1.png")
         Else
-            verifica_vecchia.Image = Image.FromFile(Application.StartupPath + "\icon\conferma.png")
+            verifica_vecchia.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma.png")
         End If
         Me.TopMost = False
 
@@ -238,9 +238,9 @@ Public Class proteggipdf_edit
 
     Private Sub txt_passwordnuova_TextChanged(sender As Object, e As EventArgs) Handles txt_passwordnuova.TextChanged
         If Len(txt_passwordnuova.Text) <= 3 Then
-            verifica.Image = Image.FromFile(Application.StartupPath + "\icon\conferma_1.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma_1.png")
         Else
-            verifica.Image = Image.FromFile(Application.StartupPath + "\icon\conferma.png")
+            verifica.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma.png")
         End If
     End Sub
 
@@ -250,9 +250,9 @@ Public Class proteggipdf_edit
 
     Private Sub KryptonTextBox1_TextChanged(sender As Object, e As EventArgs) Handles txt_vecchiapassword.TextChanged
         If Len(txt_vecchiapassword.Text) <= 3 Then
-            verifica_vecchia.Image = Image.FromFile(Application.StartupPath + "\icon\conferma_1.png")
+            verifica_vecchia.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma_1.png")
         Else
-            verifica_vecchia.Image = Image.FromFile(Application.StartupPath + "\icon\conferma.png")
+            verifica_vecchia.Image = ImmagineDaFile(Application.StartupPath + "\icon\conferma.png")
         End If
     End Sub
 

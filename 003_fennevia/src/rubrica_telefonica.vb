@@ -71,7 +71,7 @@ prosegui_apertura:
         Me.Text = Replace(Me.Text, " - v." & FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, "")
         Me.Text = Me.Text & " - v." & FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion
         ' The logo file must exist under the startup folder, because FromFile throws otherwise.
-        barra.BackgroundImage = System.Drawing.Image.FromFile(Application.StartupPath & "\icon\icone_grandi\logo_rubrica.png")
+        barra.BackgroundImage = ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\logo_rubrica.png")
         ' Screens wider than 1600 px get the designer size of 1080x740. Smaller screens get
         ' 910x700.
         If Val(My.Computer.Screen.Bounds.Width) > 1600 Then

@@ -217,7 +217,7 @@ Partial Public Class stampalista
                         If rs.Fields("categorie").Value = "Memo" Then
                             datazero = ".memo"
                             If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                principale.mImageList.Images.Add(datazero, Image.FromFile(Application.StartupPath & "\icon\memo1.png"))
+                                principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
                             End If
                         End If
 
@@ -225,7 +225,7 @@ Partial Public Class stampalista
                         If rs.Fields("categorie").Value = "Eventi da ricordare" Then
                             datazero = ".eventi"
                             If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                principale.mImageList.Images.Add(datazero, Image.FromFile(Application.StartupPath & "\icon\evento.png"))
+                                principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
                             End If
                         End If
 
@@ -237,11 +237,11 @@ Partial Public Class stampalista
                             'gestione icone che non sono associati ad estensioni in modo specifico
                             If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png") Then
                                 If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                    principale.mImageList.Images.Add(datazero, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                                    principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
                                 End If
                             Else
                                 If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                    principale.mImageList.Images.Add(datazero, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                                    principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
                                 End If
                             End If
 

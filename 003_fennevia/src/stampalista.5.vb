@@ -33,13 +33,13 @@ Partial Public Class stampalista
                 ' Extensions with no such file fall back to the generic icon below.
                 If System.IO.File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs_allegato.Fields("percorso_allegato").Value.ToString).ToLower.Replace(".", "") & ".png") = True Then
                     If principale.mImageList.Images.ContainsKey(estensione) = False Then
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs_allegato.Fields("percorso_allegato").Value.ToString).ToLower.Replace(".", "") & ".png"))
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs_allegato.Fields("percorso_allegato").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs_allegato.Fields("percorso_allegato").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs_allegato.Fields("percorso_allegato").Value.ToString).ToLower.Replace(".", "") & ".png"))
                     End If
                 Else
                     If principale.mImageList.Images.ContainsKey(estensione) = False Then
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                     End If
                 End If
             End If

@@ -344,14 +344,14 @@ Public Class verifica_categorie_mancanti
                     If RS.Fields("categorie").Value = "Memo" Then
                         ext = ".memo"
                         If Not mImageList.Images.ContainsKey(ext) Then
-                            mImageList.Images.Add(ext, Image.FromFile(Application.StartupPath + "\icon\memo1.png"))
+                            mImageList.Images.Add(ext, ImmagineDaFile(Application.StartupPath + "\icon\memo1.png"))
                         End If
                     End If
 
                     If RS.Fields("categorie").Value = "Eventi da ricordare" Then
                         ext = ".eventi"
                         If Not mImageList.Images.ContainsKey(ext) Then
-                            mImageList.Images.Add(ext, Image.FromFile(Application.StartupPath + "\icon\evento.png"))
+                            mImageList.Images.Add(ext, ImmagineDaFile(Application.StartupPath + "\icon\evento.png"))
                         End If
                     End If
 
@@ -362,11 +362,11 @@ Public Class verifica_categorie_mancanti
                         ' percorso. ..... icon\icons\123.png
                         If System.IO.File.Exists(Application.StartupPath + "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & RS.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png") = True Then
                             If Not mImageList.Images.ContainsKey(ext) Then
-                                mImageList.Images.Add(ext, Image.FromFile(Application.StartupPath + "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & RS.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                                mImageList.Images.Add(ext, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & RS.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
                             End If
                         Else
                             If Not mImageList.Images.ContainsKey(ext) Then
-                                mImageList.Images.Add(ext, Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                mImageList.Images.Add(ext, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
                             End If
                         End If
 
@@ -555,7 +555,7 @@ Public Class verifica_categorie_mancanti
                 Dim exttoadd = Path.GetExtension(fls.Replace(".png", "").ToString.ToLower)
                 If System.IO.File.Exists(Application.StartupPath + "\icon\icons\" & System.IO.Path.GetExtension(fls.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png") = True Then
                     If Not mImageList.Images.ContainsKey(exttoadd) Then
-                        mImageList.Images.Add(exttoadd, Image.FromFile(Application.StartupPath + "\icon\icons\" & System.IO.Path.GetExtension(fls.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png"))
+                        mImageList.Images.Add(exttoadd, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & System.IO.Path.GetExtension(fls.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png"))
                     End If
 
                 End If

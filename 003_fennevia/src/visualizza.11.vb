@@ -103,11 +103,11 @@ Partial Public Class visualizza
                     'controllo se presente da file
                     If File.Exists(Application.StartupPath & "\icon\icons\" & chiave & ".png") = True Then
                         If principale.mImageList.Images.ContainsKey(chiave) = False Then
-                            principale.mImageList.Images.Add(chiave, Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\" & chiave.ToLower().Replace(".", "") & ".png"))
+                            principale.mImageList.Images.Add(chiave, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & chiave.ToLower().Replace(".", "") & ".png"))
                         End If
                     Else
                         If principale.mImageList.Images.ContainsKey(chiave) = False Then
-                            principale.mImageList.Images.Add(chiave, Drawing.Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                            principale.mImageList.Images.Add(chiave, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                         End If
                     End If
                 End If

@@ -45,7 +45,7 @@ Partial Public Class visualizza
                     ' Saves before the button returns to "Modifica" mode and the form is released.
                     salvamodificheFatte()
                     Call loading.Pausa(9000)
-                    edit.Image = Image.FromFile(Application.StartupPath & "\icon\icone_principali\edit-validated256_25237.png")
+                    edit.Image = ImmagineDaFile(Application.StartupPath & "\icon\icone_principali\edit-validated256_25237.png")
 
                     Me.Hide()
                     Me.Dispose()

@@ -307,13 +307,13 @@ Partial Public Class visualizza
                     ' The key is the lowercased extension, the same key the list item uses below,
                     ' so each extension is added to the shared image list once.
                     If Not principale.mImageList.Images.ContainsKey(estensione) Then
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("percorso_allegato").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("percorso_allegato").Value.ToString).ToLower.Replace(".", "") & ".png"))
                     End If
 
                 Else
 
                     If Not principale.mImageList.Images.ContainsKey(estensione) Then
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
                     End If
 
                 End If

@@ -137,10 +137,10 @@ Partial Public Class visualizza
             ' "" and shows "Attiva".
             If RS.Fields("ricorda").Value.ToString = "False" Then
                 allarme.Text = "Non attiva"
-                PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana1.png")
+                PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana1.png")
             Else
                 allarme.Text = "Attiva"
-                PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana.png")
+                PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana.png")
             End If
 
             note_file.Text = RS.Fields("nota_file").Value.ToString
@@ -158,24 +158,24 @@ Partial Public Class visualizza
                         ' The ImageList belongs to principale, so each key is loaded once and
                         ' shared by later documents.
                         If Not principale.mImageList.Images.ContainsKey(numeroimg) Then
-                            principale.mImageList.Images.Add(numeroimg, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(RS.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
-                            principale.mImageList.Images.Add(numeroimg, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(RS.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                            principale.mImageList.Images.Add(numeroimg, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(RS.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                            principale.mImageList.Images.Add(numeroimg, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(RS.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
 
                         End If
                     Else
                         If Not principale.mImageList.Images.ContainsKey(numeroimg) Then
-                            principale.mImageList.Images.Add(numeroimg, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                            principale.mImageList.Images.Add(numeroimg, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                         End If
                     End If
 
                 Else
                     If Not principale.mImageList.Images.ContainsKey(numeroimg) Then
-                        principale.mImageList.Images.Add(numeroimg, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                        principale.mImageList.Images.Add(numeroimg, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                     End If
                 End If
             Else
                 If Not principale.mImageList.Images.ContainsKey(numeroimg) Then
-                    principale.mImageList.Images.Add(numeroimg, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                    principale.mImageList.Images.Add(numeroimg, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                 End If
             End If
 

@@ -295,7 +295,7 @@ Partial Public Class visualizza
             loading.pausa(9000)
             principale.operazioneconclusa()
             edit.Text = "Modifica"
-            edit.Image = Image.FromFile(Application.StartupPath & "\icon\icone_grandi\edit1.png")
+            edit.Image = ImmagineDaFile(Application.StartupPath & "\icon\icone_grandi\edit1.png")
 
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)

@@ -55,7 +55,7 @@ Partial Public Class visualizza
             bt_salva_chiudi.Visible = True
             AggiungiUnaPaginaAlDocumentoToolStripMenuItem.Enabled = True
             edit.Text = "Salva"
-            edit.Image = Image.FromFile(Application.StartupPath & "\icon\icone_principali\edit-validated_40458.png")
+            edit.Image = ImmagineDaFile(Application.StartupPath & "\icon\icone_principali\edit-validated_40458.png")
 
 
             Me.verifica.Start()
@@ -65,7 +65,7 @@ Partial Public Class visualizza
                 Me.salvamodifichefatte()
                 loading.Pausa(9000)
 
-                edit.Image = Image.FromFile(Application.StartupPath & "\icon\icone_principali\edit-validated256_25237.png")
+                edit.Image = ImmagineDaFile(Application.StartupPath & "\icon\icone_principali\edit-validated256_25237.png")
                 edit.Text = "Modifica"
                 Me.Text = titolo.Text
                 titolo.ReadOnly = True
@@ -213,9 +213,9 @@ Partial Public Class visualizza
         If allarme.Text = "Non attiva" Then
             ' Closed bell means "Non attiva", ringing bell means "Attiva"; the other alarm
             ' handlers set the same pair.
-            PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana1.png")
+            PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana1.png")
         ElseIf allarme.Text = "Attiva" Then
-            PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana.png")
+            PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana.png")
         End If
     End Sub
 
@@ -283,10 +283,10 @@ Partial Public Class visualizza
         If edit.Text = "Salva" Then
             If allarme.Text = "Non attiva" Then
                 allarme.Text = "Attiva"
-                PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana.png")
+                PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana.png")
             ElseIf allarme.Text = "Attiva" Then
                 allarme.Text = "Non attiva"
-                PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana1.png")
+                PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana1.png")
             End If
         End If
     End Sub
@@ -300,10 +300,10 @@ Partial Public Class visualizza
         ' none turns it off.
         If Len(testo.Text) > 1 Then
             allarme.Text = "Attiva"
-            PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana.png")
+            PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana.png")
         ElseIf Len(testo.Text) <= 1 Then
             allarme.Text = "Non attiva"
-            PictureBox1.Image = Image.FromFile(Application.StartupPath & "\icon\icon_campana1.png")
+            PictureBox1.Image = ImmagineDaFile(Application.StartupPath & "\icon\icon_campana1.png")
 
         End If
     End Sub
@@ -446,12 +446,12 @@ Partial Public Class visualizza
                         ' extension with no png of its own gets the generic icon.
                         If principale.mImageList.Images.ContainsKey(indiceimmagine) = False Then
 
-                            principale.mImageList.Images.Add(indiceimmagine, Image.FromFile(Application.StartupPath & "\icon\icons\" & (IO.Path.GetExtension(percorsointerno).ToLower.Replace(".", "")) & ".png"))
+                            principale.mImageList.Images.Add(indiceimmagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & (IO.Path.GetExtension(percorsointerno).ToLower.Replace(".", "")) & ".png"))
                         End If
                     Else
 
                         If principale.mImageList.Images.ContainsKey(indiceimmagine) = False Then
-                            principale.mImageList.Images.Add(indiceimmagine, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                            principale.mImageList.Images.Add(indiceimmagine, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                         End If
 
                     End If

@@ -293,11 +293,11 @@ Partial Public Class visualizza
             If principale.mImageList.Images.ContainsKey(Path.GetExtension(loading.percorsodoc.Text & "\" & nomeallegato).ToString) = False Then
                 If System.IO.File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomeallegato).ToLower.Replace(".", "") & ".png") Then
                     If principale.mImageList.Images.ContainsKey(estensione) = False Then
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomeallegato).ToLower.Replace(".", "") & ".png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & nomeallegato).ToLower.Replace(".", "") & ".png"))
                     End If
                 Else
                     If principale.mImageList.Images.ContainsKey(estensione) = False Then
-                        principale.mImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                        principale.mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                     End If
 
                 End If

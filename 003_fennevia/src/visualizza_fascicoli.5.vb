@@ -192,8 +192,8 @@ Partial Public Class visualizza_fascicoli
                     If Not LargeImageList.Images.ContainsKey(nomeicona) Then
                         Try
 
-                            LargeImageList.Images.Add(nomeicona, Image.FromFile(Application.StartupPath & "\icon\categorie\" & nomeicona))
-                            SmallImageList.Images.Add(nomeicona, Image.FromFile(Application.StartupPath & "\icon\categorie\" & nomeicona))
+                            LargeImageList.Images.Add(nomeicona, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & nomeicona))
+                            SmallImageList.Images.Add(nomeicona, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & nomeicona))
 
                         Catch ex As Exception
 
@@ -667,8 +667,8 @@ vaialprossimomemo:
                             If Not LargeImageList.Images.ContainsKey(immaginedoc) Then
                                 Try
 
-                                    LargeImageList.Images.Add(immaginedoc, Image.FromFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
-                                    SmallImageList.Images.Add(immaginedoc, Image.FromFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                    LargeImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                    SmallImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & System.IO.Path.GetExtension(rs.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
 
 
                                 Catch ex As Exception
@@ -679,8 +679,8 @@ vaialprossimomemo:
                                     loading.ScriviLogErroreData("  ***  ", False)
                                     ' A failed load still registers the key with the fallback
                                     ' image, so the key exists when the item is added below.
-                                    LargeImageList.Images.Add(immaginedoc, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                                    SmallImageList.Images.Add(immaginedoc, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                    LargeImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                    SmallImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                                 End Try
 
                             End If
@@ -689,8 +689,8 @@ vaialprossimomemo:
                             ' registered under the extension key.
                             If Not LargeImageList.Images.ContainsKey(immaginedoc) Then
 
-                                LargeImageList.Images.Add(immaginedoc, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                                SmallImageList.Images.Add(immaginedoc, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                LargeImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                SmallImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                             End If
                         End If
                     End If

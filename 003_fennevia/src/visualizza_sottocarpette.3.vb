@@ -133,8 +133,8 @@ Partial Class visualizza_sottocarpette
                     If File.Exists(Application.StartupPath & "\icon\categorie\" & percorso_docv) Then
                         If Not LargeImageList.Images.ContainsKey(percorso_docv) Then
                             Try
-                                LargeImageList.Images.Add(percorso_docv, Image.FromFile(Application.StartupPath & "\icon\categorie\" & percorso_docv))
-                                SmallImageList.Images.Add(percorso_docv, Image.FromFile(Application.StartupPath & "\icon\categorie\" & percorso_docv))
+                                LargeImageList.Images.Add(percorso_docv, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & percorso_docv))
+                                SmallImageList.Images.Add(percorso_docv, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & percorso_docv))
                             Catch ex As Exception
                                 loading.ScriviLogErroreData("  ***  ", False)
                                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -359,8 +359,8 @@ Partial Class visualizza_sottocarpette
                             If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(.Fields("documento").Value).ToLower.Replace(".", "") & ".png") Then
                                 If Not LargeImageList.Images.ContainsKey(imm_documento) Then
                                     Try
-                                        LargeImageList.Images.Add(imm_documento, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
-                                        SmallImageList.Images.Add(imm_documento, Image.FromFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                        LargeImageList.Images.Add(imm_documento, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                        SmallImageList.Images.Add(imm_documento, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(.Fields("documento").Value).ToLower.Replace(".", "") & ".png"))
                                     Catch ex As Exception
                                         loading.ScriviLogErroreData("  ***  ", False)
                                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -369,14 +369,14 @@ Partial Class visualizza_sottocarpette
                                         ' Both for a failed load and for a missing file,
                                         ' estensionenonpresente.png is cached under the extension
                                         ' key, so each extension is looked up only once.
-                                        LargeImageList.Images.Add(imm_documento, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                                        SmallImageList.Images.Add(imm_documento, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                        LargeImageList.Images.Add(imm_documento, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                        SmallImageList.Images.Add(imm_documento, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                                     End Try
                                 End If
                             Else
                                 If Not LargeImageList.Images.ContainsKey(imm_documento) Then
-                                    LargeImageList.Images.Add(imm_documento, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
-                                    SmallImageList.Images.Add(imm_documento, Image.FromFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                    LargeImageList.Images.Add(imm_documento, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                    SmallImageList.Images.Add(imm_documento, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
                                 End If
                             End If
                         End If

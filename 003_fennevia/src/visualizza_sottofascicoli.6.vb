@@ -344,8 +344,8 @@ Partial Public Class visualizza_sottofascicoli
                             ' later rows.
                             If Not LargeImageList.Images.ContainsKey(estensione) Then
                                 Try
-                                    LargeImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
-                                    SmallImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                    LargeImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                    SmallImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
                                 Catch ex As Exception
                                     ' If Image.FromFile fails on the extension's icon, the error
                                     ' is logged and the fallback icon is stored under the key
@@ -354,15 +354,15 @@ Partial Public Class visualizza_sottofascicoli
                                     My.Forms.loading.ScriviLogErroreData("  - Utente: " & My.Forms.principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
                                     My.Forms.loading.ScriviLogErroreData("  - Utente: " & My.Forms.principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                                     My.Forms.loading.ScriviLogErroreData("  ***  ", False)
-                                    LargeImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
-                                    SmallImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                    LargeImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                    SmallImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
                                 End Try
                             End If
 
                         Else
                             If Not LargeImageList.Images.ContainsKey(estensione) Then
-                                LargeImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
-                                SmallImageList.Images.Add(estensione, Image.FromFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                LargeImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                SmallImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
                             End If
 
                         End If
