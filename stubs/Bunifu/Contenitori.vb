@@ -52,7 +52,7 @@ Namespace Bunifu.UI.WinForms
         Public Property AllowFormResizing As Boolean
         Public Property AllowHidingBottomRegion As Boolean
         Public Property AllowOpacityChangesWhileDragging As Boolean
-        Public Property DockingIndicatorsColor As Color = Color.Empty
+        Public Property DockingIndicatorsColor As Color
         Public Property DockingIndicatorsOpacity As Double
         Public Property FormDraggingOpacity As Double
         Public Property ShowCursorChanges As Boolean
@@ -66,8 +66,8 @@ Namespace Bunifu.UI.WinForm.BunifuShadowPanel
     Public Class BunifuShadowPanel
         Inherits Panel
 
-        Public Property BorderColor As Color = Color.Empty
-        Public Property PanelColor As Color = Color.Empty
+        Public Property BorderColor As Color
+        Public Property PanelColor As Color
         Public Property ShadowDept As Integer
         Public Property ShadowTopLeftVisible As Boolean
     End Class

@@ -7,16 +7,21 @@ Namespace Bunifu.UI.WinForms
     Public Class BunifuTextBox
         Inherits TextBox
 
+        ' accetta lo sfondo trasparente che i form gli assegnano
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
+
         Public Enum _Style
             Bunifu
         End Enum
 
         ' Colori di uno stato (attivo, disabilitato, sotto il mouse, inattivo)
         Public Class StateProperties
-            Public Property BorderColor As Color = Color.Empty
-            Public Property FillColor As Color = Color.Empty
-            Public Property ForeColor As Color = Color.Empty
-            Public Property PlaceholderForeColor As Color = Color.Empty
+            Public Property BorderColor As Color
+            Public Property FillColor As Color
+            Public Property ForeColor As Color
+            Public Property PlaceholderForeColor As Color
         End Class
 
         Private _stile As _Style = _Style.Bunifu
@@ -30,27 +35,28 @@ Namespace Bunifu.UI.WinForms
                 _stile = value
             End Set
         End Property
+
         Public Property OnActiveState As New StateProperties
         Public Property OnDisabledState As New StateProperties
         Public Property OnHoverState As New StateProperties
         Public Property OnIdleState As New StateProperties
         Public Property AnimationSpeed As Integer
         Public Property AutoSizeHeight As Boolean
-        Public Property BorderColorActive As Color = Color.Empty
-        Public Property BorderColorDisabled As Color = Color.Empty
-        Public Property BorderColorHover As Color = Color.Empty
-        Public Property BorderColorIdle As Color = Color.Empty
+        Public Property BorderColorActive As Color
+        Public Property BorderColorDisabled As Color
+        Public Property BorderColorHover As Color
+        Public Property BorderColorIdle As Color
         Public Property BorderRadius As Integer
         Public Property BorderThickness As Integer
         Public Property DefaultText As String = ""
         Public Shadows Property DefaultFont As Font
-        Public Property FillColor As Color = Color.Empty
+        Public Property FillColor As Color
         Public Property IconLeft As Image
         Public Property IconLeftCursor As Cursor
         Public Property IconPadding As Integer
         Public Property IconRight As Image
         Public Property IconRightCursor As Cursor
-        Public Property PlaceholderForeColor As Color = Color.Empty
+        Public Property PlaceholderForeColor As Color
         Public Property PlaceholderText As String = ""
         Public Property TextPlaceholder As String = ""
         Public Property TextMarginBottom As Integer
@@ -78,34 +84,42 @@ Namespace Bunifu.UI.WinForms
             Thick
         End Enum
 
-        Public Property BackgroundColor As Color = System.Drawing.Color.Empty
-        Public Property BorderColor As Color = System.Drawing.Color.Empty
+        Public Property BackgroundColor As Color
+        Public Property BorderColor As Color
         Public Property BorderRadius As Integer
-        Public Property Color As Color = System.Drawing.Color.Empty
+        Public Property Color As Color
         Public Property Direction As Directions = Directions.Down
-        Public Property DisabledBackColor As Color = System.Drawing.Color.Empty
-        Public Property DisabledBorderColor As Color = System.Drawing.Color.Empty
-        Public Property DisabledColor As Color = System.Drawing.Color.Empty
-        Public Property DisabledForeColor As Color = System.Drawing.Color.Empty
-        Public Property DisabledIndicatorColor As Color = System.Drawing.Color.Empty
+        Public Property DisabledBackColor As Color
+        Public Property DisabledBorderColor As Color
+        Public Property DisabledColor As Color
+        Public Property DisabledForeColor As Color
+        Public Property DisabledIndicatorColor As Color
         Public Property DropdownBorderThickness As BorderThickness = BorderThickness.Thin
         Public Property DropDownTextAlign As TextAlign = TextAlign.Left
         Public Property FillDropDown As Boolean
         Public Property FillIndicator As Boolean
         Public Property Icon As Image
         Public Property IndicatorAlignment As Indicator = Indicator.Right
-        Public Property IndicatorColor As Color = System.Drawing.Color.Empty
+        Public Property IndicatorColor As Color
         Public Property IndicatorLocation As Indicator = Indicator.Right
         Public Property IndicatorThickness As Integer
         Public Property IsDropdownOpened As Boolean
-        Public Property ItemBackColor As Color = System.Drawing.Color.Empty
-        Public Property ItemBorderColor As Color = System.Drawing.Color.Empty
-        Public Property ItemForeColor As Color = System.Drawing.Color.Empty
-        Public Property ItemHighLightColor As Color = System.Drawing.Color.Empty
-        Public Property ItemHighLightForeColor As Color = System.Drawing.Color.Empty
+        Public Property ItemBackColor As Color
+        Public Property ItemBorderColor As Color
+        Public Property ItemForeColor As Color
+        Public Property ItemHighLightColor As Color
+        Public Property ItemHighLightForeColor As Color
         Public Property ItemTopMargin As Integer
         Public Property TextAlignment As TextAlign = TextAlign.Left
         Public Property TextLeftMargin As Integer
+
+        ' Con DrawMode OwnerDrawFixed (così nei form) le voci le disegna il controllo stesso
+        Protected Overrides Sub OnDrawItem(e As DrawItemEventArgs)
+            e.DrawBackground()
+            If e.Index >= 0 Then TextRenderer.DrawText(e.Graphics, GetItemText(Items(e.Index)), e.Font, e.Bounds, e.ForeColor, TextFormatFlags.Left Or TextFormatFlags.VerticalCenter)
+            e.DrawFocusRectangle()
+            MyBase.OnDrawItem(e)
+        End Sub
     End Class
 
     Public Class BunifuDatePicker

@@ -90,13 +90,13 @@ Namespace Bunifu.Framework.UI
         Public Property Active As Boolean
         Public Property selected As Boolean
         Public Property IsTab As Boolean
-        Public Property Activecolor As Color = Color.Empty
-        Public Property Normalcolor As Color = Color.Empty
-        Public Property OnHovercolor As Color = Color.Empty
-        Public Property OnHoverTextColor As Color = Color.Empty
-        Public Property DisabledColor As Color = Color.Empty
-        Public Property Iconcolor As Color = Color.Empty
-        Public Property Textcolor As Color = Color.Empty
+        Public Property Activecolor As Color
+        Public Property Normalcolor As Color
+        Public Property OnHovercolor As Color
+        Public Property OnHoverTextColor As Color
+        Public Property DisabledColor As Color
+        Public Property Iconcolor As Color
+        Public Property Textcolor As Color
         Public Property TextFont As Font
         Public Property BorderRadius As Integer
         Public Property Iconimage_right As Image

@@ -13,22 +13,22 @@ Namespace Guna.UI.WinForms
         Inherits Panel
 
         Public Property LineBottom As Integer
-        Public Property LineColor As Color = Color.Empty
+        Public Property LineColor As Color
         Public Property LineStyle As BorderStyle = BorderStyle.None
     End Class
 
     Public Class GunaShadowPanel
         Inherits Panel
 
-        Public Property BaseColor As Color = Color.Empty
-        Public Property ShadowColor As Color = Color.Empty
+        Public Property BaseColor As Color
+        Public Property ShadowColor As Color
         Public Property ShadowDepth As Integer
     End Class
 
     Public Class GunaElipsePanel
         Inherits Panel
 
-        Public Property BaseColor As Color = Color.Empty
+        Public Property BaseColor As Color
     End Class
 
     ' Premendo e muovendo il mouse sul controllo bersaglio si sposta il suo form

@@ -56,26 +56,44 @@ Namespace Guna.UI.WinForms
             MyBase.OnClick(e)
         End Sub
 
+        ' Allineamento orizzontale del testo, centrato in verticale
+        Public Shadows Property TextAlign As HorizontalAlignment
+            Get
+                Select Case MyBase.TextAlign
+                    Case ContentAlignment.MiddleLeft : Return HorizontalAlignment.Left
+                    Case ContentAlignment.MiddleRight : Return HorizontalAlignment.Right
+                    Case Else : Return HorizontalAlignment.Center
+                End Select
+            End Get
+            Set(value As HorizontalAlignment)
+                Select Case value
+                    Case HorizontalAlignment.Left : MyBase.TextAlign = ContentAlignment.MiddleLeft
+                    Case HorizontalAlignment.Right : MyBase.TextAlign = ContentAlignment.MiddleRight
+                    Case Else : MyBase.TextAlign = ContentAlignment.MiddleCenter
+                End Select
+            End Set
+        End Property
+
         Public Property Animated As Boolean
         Public Property AnimationHoverSpeed As Single
         Public Property AnimationSpeed As Single
-        Public Property BaseColor As Color = Color.Empty
-        Public Property BorderColor As Color = Color.Empty
-        Public Property CheckedBaseColor As Color = Color.Empty
-        Public Property CheckedBorderColor As Color = Color.Empty
-        Public Property CheckedForeColor As Color = Color.Empty
+        Public Property BaseColor As Color
+        Public Property BorderColor As Color
+        Public Property CheckedBaseColor As Color
+        Public Property CheckedBorderColor As Color
+        Public Property CheckedForeColor As Color
         Public Property CheckedImage As Image
-        Public Property CheckedLineColor As Color = Color.Empty
-        Public Property FocusedColor As Color = Color.Empty
+        Public Property CheckedLineColor As Color
+        Public Property FocusedColor As Color
         Public Property ImageSize As Size
         Public Property LineBottom As Integer
-        Public Property LineColor As Color = Color.Empty
-        Public Property OnHoverBaseColor As Color = Color.Empty
-        Public Property OnHoverBorderColor As Color = Color.Empty
-        Public Property OnHoverForeColor As Color = Color.Empty
+        Public Property LineColor As Color
+        Public Property OnHoverBaseColor As Color
+        Public Property OnHoverBorderColor As Color
+        Public Property OnHoverForeColor As Color
         Public Property OnHoverImage As Image
-        Public Property OnHoverLineColor As Color = Color.Empty
-        Public Property OnPressedColor As Color = Color.Empty
+        Public Property OnHoverLineColor As Color
+        Public Property OnPressedColor As Color
         Public Property OnPressedDepth As Integer
     End Class
 
@@ -84,15 +102,15 @@ Namespace Guna.UI.WinForms
 
         Public Property AnimationHoverSpeed As Single
         Public Property AnimationSpeed As Single
-        Public Property BaseColor As Color = Color.Empty
-        Public Property BorderColor As Color = Color.Empty
-        Public Property FocusedColor As Color = Color.Empty
+        Public Property BaseColor As Color
+        Public Property BorderColor As Color
+        Public Property FocusedColor As Color
         Public Property ImageSize As Size
-        Public Property OnHoverBaseColor As Color = Color.Empty
-        Public Property OnHoverBorderColor As Color = Color.Empty
-        Public Property OnHoverForeColor As Color = Color.Empty
+        Public Property OnHoverBaseColor As Color
+        Public Property OnHoverBorderColor As Color
+        Public Property OnHoverForeColor As Color
         Public Property OnHoverImage As Image
-        Public Property OnPressedColor As Color = Color.Empty
+        Public Property OnPressedColor As Color
     End Class
 
     Public Class GunaLabel
@@ -102,19 +120,24 @@ Namespace Guna.UI.WinForms
     Public Class GunaTextBox
         Inherits TextBox
 
-        Public Property BaseColor As Color = Color.Empty
-        Public Property BorderColor As Color = Color.Empty
+        ' accetta lo sfondo trasparente che i form gli assegnano
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
+
+        Public Property BaseColor As Color
+        Public Property BorderColor As Color
         Public Property BorderSize As Integer
-        Public Property FocusedBaseColor As Color = Color.Empty
-        Public Property FocusedBorderColor As Color = Color.Empty
-        Public Property FocusedForeColor As Color = Color.Empty
+        Public Property FocusedBaseColor As Color
+        Public Property FocusedBorderColor As Color
+        Public Property FocusedForeColor As Color
         Public Property Radius As Integer
     End Class
 
     Public Class GunaPictureBox
         Inherits PictureBox
 
-        Public Property BaseColor As Color = Color.Empty
+        Public Property BaseColor As Color
     End Class
 
     ' Linea orizzontale nel colore LineColor
@@ -138,12 +161,17 @@ Namespace Guna.UI.WinForms
     Public Class GunaProgressBar
         Inherits ProgressBar
 
-        Public Property BorderColor As Color = Color.Empty
+        ' accetta lo sfondo trasparente che i form gli assegnano
+        Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
+        End Sub
+
+        Public Property BorderColor As Color
         Public Property BorderSize As Integer
         Public Property ColorStyle As ColorStyle
-        Public Property IdleColor As Color = Color.Empty
-        Public Property ProgressMaxColor As Color = Color.Empty
-        Public Property ProgressMinColor As Color = Color.Empty
+        Public Property IdleColor As Color
+        Public Property ProgressMaxColor As Color
+        Public Property ProgressMinColor As Color
         Public Property Radius As Integer
     End Class
 
@@ -152,15 +180,15 @@ Namespace Guna.UI.WinForms
 
         Public Property Animated As Boolean
         Public Property AnimationSpeed As Single
-        Public Property BaseColor As Color = Color.Empty
-        Public Property IdleColor As Color = Color.Empty
+        Public Property BaseColor As Color
+        Public Property IdleColor As Color
         Public Property IdleOffset As Integer
         Public Property Image As Image
         Public Property ImageSize As Size
         Public Property LineEndCap As Drawing2D.LineCap
         Public Property LineStartCap As Drawing2D.LineCap
-        Public Property ProgressMaxColor As Color = Color.Empty
-        Public Property ProgressMinColor As Color = Color.Empty
+        Public Property ProgressMaxColor As Color
+        Public Property ProgressMinColor As Color
         Public Property ProgressOffset As Integer
         Public Property ProgressThickness As Integer
         Public Property TextRenderingHint As DrawingTextRenderingHint
@@ -170,10 +198,10 @@ Namespace Guna.UI.WinForms
     Public Class GunaVScrollBar
         Inherits VScrollBar
 
-        Public Property ScrollIdleColor As Color = Color.Empty
-        Public Property ThumbColor As Color = Color.Empty
-        Public Property ThumbHoverColor As Color = Color.Empty
-        Public Property ThumbPressedColor As Color = Color.Empty
+        Public Property ScrollIdleColor As Color
+        Public Property ThumbColor As Color
+        Public Property ThumbHoverColor As Color
+        Public Property ThumbPressedColor As Color
     End Class
 
 End Namespace

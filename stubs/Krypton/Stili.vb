@@ -57,27 +57,27 @@ Namespace ComponentFactory.Krypton.Toolkit
 
     ' Testo: colori e carattere (StateCommon.ShortText)
     Public Class StileTesto
-        Public Property Color1 As Color = Color.Empty
-        Public Property Color2 As Color = Color.Empty
+        Public Property Color1 As Color
+        Public Property Color2 As Color
         Public Property Font As Font
     End Class
 
     ' Sfondo: due colori (StateCommon.Back, StateCommon.Color1 del pannello)
     Public Class StileSfondo
-        Public Property Color1 As Color = Color.Empty
-        Public Property Color2 As Color = Color.Empty
+        Public Property Color1 As Color
+        Public Property Color2 As Color
     End Class
 
     ' Bordo: colori e lati disegnati
     Public Class StileBordo
-        Public Property Color1 As Color = Color.Empty
-        Public Property Color2 As Color = Color.Empty
+        Public Property Color1 As Color
+        Public Property Color2 As Color
         Public Property DrawBorders As PaletteDrawBorders = PaletteDrawBorders.Top Or PaletteDrawBorders.Bottom Or PaletteDrawBorders.Left Or PaletteDrawBorders.Right
     End Class
 
     ' Contenuto: colore e carattere, più il testo breve
     Public Class StileContenuto
-        Public Property Color1 As Color = Color.Empty
+        Public Property Color1 As Color
         Public Property Font As Font
         Public ReadOnly Property ShortText As New StileTesto
     End Class
@@ -137,7 +137,7 @@ Namespace ComponentFactory.Krypton.Toolkit
             End Set
         End Property
 
-        Public Property ImageTransparentColor As Color = Color.Empty
+        Public Property ImageTransparentColor As Color
     End Class
 
 End Namespace
