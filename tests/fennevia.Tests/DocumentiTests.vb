@@ -1,0 +1,271 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+Imports iTextSharp.text.pdf
+
+''' <summary>
+''' Lavori sui documenti fatti con i form e le classi del programma (split_pdf, inserisci_promemoria,
+''' inserisci_e_genera_qrcode, menu_mail, unlock_pdf, ElevatedDragDropManager) su una copia fresca
+''' del database spedito e una cartella documenti temporanea.
+''' </summary>
+<Collection("database")>
+Public Class DocumentiTests
+    Implements IDisposable
+
+    Private ReadOnly cartella As String
+    Private ReadOnly cartella_documenti As String
+    Private ReadOnly connessione As String
+    Private ReadOnly cultura_precedente As System.Globalization.CultureInfo
+
+    Public Sub New()
+        ' Il programma scrive e legge le date come dd/MM/yyyy: gira con la cultura italiana.
+        cultura_precedente = System.Threading.Thread.CurrentThread.CurrentCulture
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("it-IT")
+        cartella = Path.Combine(Path.GetTempPath(), "fennevia_documenti_" & Guid.NewGuid().ToString("N"))
+        cartella_documenti = Path.Combine(cartella, "documenti")
+        Directory.CreateDirectory(Path.Combine(cartella_documenti, "temp"))
+        Dim copia_db As String = Path.Combine(cartella, "fennevia.dan")
+        File.Copy(database_spedito(), copia_db)
+        connessione = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & copia_db & ";Jet OLEDB:Database Password="
+        Dim ld As Object = form_predefinito("loading")
+        ld.stringa_connect_db = connessione
+        controllo(ld, "percorsodoc").Text = cartella_documenti
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        System.Threading.Thread.CurrentThread.CurrentCulture = cultura_precedente
+        Try
+            Directory.Delete(cartella, True)
+        Catch
+        End Try
+    End Sub
+
+    ' --- aiuti -------------------------------------------------------------------------------
+
+    ''' <summary>FENNEVIA_TEST_DB, o fennevia.dan accanto ai test, o 003_fennevia/src/database/fennevia.dan.</summary>
+    Private Shared Function database_spedito() As String
+        Dim da_ambiente As String = Environment.GetEnvironmentVariable("FENNEVIA_TEST_DB")
+        If Not String.IsNullOrEmpty(da_ambiente) Then Return da_ambiente
+        Dim base As String = AppDomain.CurrentDomain.BaseDirectory
+        If File.Exists(Path.Combine(base, "fennevia.dan")) Then Return Path.Combine(base, "fennevia.dan")
+        Dim d As New DirectoryInfo(base)
+        While d IsNot Nothing
+            Dim candidato As String = Path.Combine(d.FullName, "003_fennevia", "src", "database", "fennevia.dan")
+            If File.Exists(candidato) Then Return candidato
+            d = d.Parent
+        End While
+        Throw New FileNotFoundException("Database spedito fennevia.dan non trovato")
+    End Function
+
+    ''' <summary>Istanza predefinita di un form del programma (My.Forms.nome).</summary>
+    Private Shared Function form_predefinito(ByVal nome As String) As Object
+        Dim programma As Assembly = GetType(Global.fennevia.split_pdf).Assembly
+        Dim my_project As Type = programma.GetType("fennevia.My.MyProject", True)
+        Dim forms As Object = my_project.GetProperty("Forms", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Nothing, Nothing)
+        Return forms.GetType().GetProperty(nome).GetValue(forms, Nothing)
+    End Function
+
+    ''' <summary>Controllo Friend WithEvents di un form (i campi WithEvents sono proprietà).</summary>
+    Private Shared Function controllo(ByVal form As Object, ByVal nome As String) As Control
+        Return CType(form.GetType().GetProperty(nome, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(form, Nothing), Control)
+    End Function
+
+    Private Function apri(ByVal sql As String) As ADODB.Recordset
+        Dim cn As New ADODB.Connection
+        cn.ConnectionString = connessione
+        cn.Open()
+        Dim rs As New ADODB.Recordset
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+        Return rs
+    End Function
+
+    Private Shared Sub crea_pdf(ByVal percorso As String, ByVal pagine As Integer, Optional ByVal password_proprietario As String = Nothing)
+        Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+        Using uscita As New FileStream(percorso, FileMode.Create)
+            Dim scrittore As PdfWriter = PdfWriter.GetInstance(documento, uscita)
+            If password_proprietario IsNot Nothing Then
+                scrittore.SetEncryption(Nothing, System.Text.Encoding.ASCII.GetBytes(password_proprietario), PdfWriter.ALLOW_SCREENREADERS, PdfWriter.STRENGTH128BITS)
+            End If
+            documento.Open()
+            For n As Integer = 1 To pagine
+                If n > 1 Then documento.NewPage()
+                documento.Add(New iTextSharp.text.Paragraph("Pagina " & n))
+            Next
+            documento.Close()
+        End Using
+    End Sub
+
+    ' --- lavori ------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Split_di_un_pdf_di_due_pagine_crea_due_documenti_nella_stessa_carpetta()
+        crea_pdf(Path.Combine(cartella_documenti, "originale.pdf"), 2)
+        Dim rs As ADODB.Recordset = apri("categorie")
+        rs.AddNew()
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("icona").Value = "0"
+        rs.Update()
+        rs.Close()
+        rs = apri("Select TOP 1 id From categorie ORDER BY id DESC")
+        Dim id_carpetta As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        rs = apri("doc")
+        rs.AddNew()
+        rs.Fields("descrizione").Value = "Contratto"
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("id_carpetta").Value = id_carpetta
+        rs.Fields("documento").Value = "originale.pdf"
+        rs.Fields("data").Value = Format(Now, "dd/MM/yyyy HH:mm")
+        rs.Update()
+        rs.Close()
+        rs = apri("Select TOP 1 id From doc ORDER BY id DESC")
+        Dim id_originale As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+
+        Dim f As New Global.fennevia.split_pdf()
+        f.page = "principale."
+        f.id_doc = id_originale
+        Dim pagine As List(Of String) = f.dividipagine()
+        Assert.Equal(2, pagine.Count)
+        Dim id1 As Integer = f.salvanuovodocumento({pagine(0)}, "Contratto - pag. 1")
+        Dim id2 As Integer = f.salvanuovodocumento({pagine(1)}, "Contratto - pag. 2")
+        Assert.True(id1 > id_originale)
+        Assert.True(id2 > id1)
+
+        Dim protocolli As New List(Of Integer)
+        For Each id As Integer In {id1, id2}
+            rs = apri("Select * From doc where id = " & id)
+            Assert.False(rs.EOF)
+            Assert.Equal("Contratti", rs.Fields("categorie").Value.ToString)
+            Assert.Equal(id_carpetta, CInt(rs.Fields("id_carpetta").Value))
+            Dim nome As String = rs.Fields("documento").Value.ToString
+            Assert.StartsWith("ID" & id & "-prot." & rs.Fields("numeroprotocollo").Value.ToString & "_" & Year(Now) & "-", nome)
+            protocolli.Add(CInt(rs.Fields("numeroprotocollo").Value))
+            rs.Close()
+            Dim lettore As New PdfReader(Path.Combine(cartella_documenti, nome))
+            Assert.Equal(1, lettore.NumberOfPages)
+            lettore.Close()
+        Next
+        Assert.Equal(protocolli(0) + 1, protocolli(1))
+    End Sub
+
+    <Fact>
+    Public Sub Un_promemoria_salvato_e_una_riga_di_eventi_da_ricordare()
+        Dim f As New Global.fennevia.inserisci_promemoria()
+        Dim scadenza As New Date(2030, 5, 1, 9, 30, 0)
+        Dim id As Integer = f.salvapromemoria("Bollo auto", "Pagare il bollo dell'auto", scadenza, 7)
+        Assert.True(id > 0)
+
+        Dim rs As ADODB.Recordset = apri("Select * From categorie where categorie='Eventi da ricordare'")
+        Dim id_eventi As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        rs = apri("Select * From doc where id = " & id)
+        Assert.Equal("Eventi da ricordare", rs.Fields("categorie").Value.ToString)
+        Assert.Equal(id_eventi, CInt(rs.Fields("id_carpetta").Value))
+        Assert.Equal("Bollo auto", rs.Fields("descrizione").Value.ToString)
+        Assert.Equal("Pagare il bollo dell'auto", rs.Fields("testo").Value.ToString)
+        Assert.Equal(7, CInt(rs.Fields("giorni_promemoria").Value))
+        Assert.Equal(scadenza, CDate(rs.Fields("datascadenza").Value))
+        Assert.True(CBool(rs.Fields("ricorda").Value))
+        rs.Close()
+
+        ' Come lo legge lista_promemoria (promemoria attivi).
+        rs = apri("Select * From doc where ( ricorda =True )  ORDER BY datascadenza Desc")
+        Dim trovato As Boolean = False
+        While Not rs.EOF
+            If CInt(rs.Fields("id").Value) = id Then trovato = True
+            rs.MoveNext()
+        End While
+        rs.Close()
+        Assert.True(trovato)
+    End Sub
+
+    <Fact>
+    Public Sub Un_qrcode_salvato_si_rilegge_dall_immagine_della_pagina()
+        Dim f As New Global.fennevia.inserisci_e_genera_qrcode()
+        Dim id As Integer = f.salvaqrcode("Fatture fornitori", "Fatture del mese", 0, 0, 0, 0, New Date(2030, 1, 31), "Pagare le fatture", 4, True)
+        Assert.True(id > 0)
+        Dim rs As ADODB.Recordset = apri("Select * From qrcode where id = " & id)
+        Dim codice As String = rs.Fields("codice").Value.ToString
+        Assert.Equal("Fatture fornitori", rs.Fields("titolo").Value.ToString)
+        Assert.True(CBool(rs.Fields("autosave").Value))
+        rs.Close()
+
+        ' La pagina scansionata: il QR code in alto a destra di un foglio bianco, salvata in bmp.
+        Dim pagina As String = Path.Combine(cartella_documenti, "scansione.bmp")
+        Using foglio As New System.Drawing.Bitmap(1240, 1754)
+            Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(foglio)
+                g.Clear(System.Drawing.Color.White)
+                Using qr As System.Drawing.Bitmap = f.generaqrcode(codice)
+                    g.DrawImage(qr, 800, 100, qr.Width, qr.Height)
+                End Using
+            End Using
+            foglio.Save(pagina, System.Drawing.Imaging.ImageFormat.Bmp)
+        End Using
+
+        Dim letto As String = f.leggiqrcode(pagina)
+        Assert.Equal(codice, letto)
+        ' Come inseriscidocumenti.leggi_idqrcode: l'id è dopo l'ultimo "=".
+        Dim parti() As String = letto.Split("="c)
+        Assert.Equal(id, CInt(parti(parti.Length - 1)))
+    End Sub
+
+    <Fact>
+    Public Sub Una_email_in_entrata_riceve_il_numero_di_protocollo_successivo()
+        Dim primo As New Global.fennevia.menu_mail()
+        Dim atteso As Integer = primo.prossimonumeroprotocollo()
+        Dim n1 As Integer = primo.salvaemail("Mario Rossi", "mario@esempio.it", "ufficio@esempio.it", "Richiesta preventivo", Now, "Buongiorno")
+        Dim n2 As Integer = New Global.fennevia.menu_mail().salvaemail("Anna Bianchi", "anna@esempio.it", "ufficio@esempio.it", "Conferma ordine", Now, "Confermo")
+        Assert.Equal(atteso, n1)
+        Assert.Equal(n1 + 1, n2)
+
+        Dim rs As ADODB.Recordset = apri("Select * From protocollo_email_entrata where numero_protocollo = " & n2)
+        Assert.False(rs.EOF)
+        Assert.Equal(Year(Now), CInt(rs.Fields("anno").Value))
+        Assert.Equal("Conferma ordine", rs.Fields("oggetto").Value.ToString)
+        Assert.Equal("Anna Bianchi", rs.Fields("Mittente").Value.ToString)
+        rs.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Unlock_pdf_di_un_pdf_protetto_da_una_copia_senza_restrizioni()
+        Dim protetto As String = Path.Combine(cartella, "protetto.pdf")
+        Dim sbloccato As String = Path.Combine(cartella, "sbloccato.pdf")
+        crea_pdf(protetto, 2, "proprietario")
+        Dim prima As New PdfReader(protetto)
+        Assert.True(prima.IsEncrypted())
+        Assert.False(prima.IsOpenedWithFullPermissions)
+        prima.Close()
+
+        Global.fennevia.unlock_pdf.sblocca_pdf(protetto, sbloccato)
+
+        Dim dopo As New PdfReader(sbloccato)
+        Assert.False(dopo.IsEncrypted())
+        Assert.True(dopo.IsOpenedWithFullPermissions)
+        Assert.Equal(2, dopo.NumberOfPages)
+        dopo.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ElevatedDragDrop_scatta_con_i_file_rilasciati()
+        Dim ricevuti As New List(Of String)
+        Dim gestore As Global.fennevia.Utilities.ElevatedDragDropManager.ElevatedDragDropEventHandler =
+            Sub(sender As Object, e As Global.fennevia.Utilities.ElevatedDragDropArgs) ricevuti.AddRange(e.Files)
+        Dim manager As Global.fennevia.Utilities.ElevatedDragDropManager = Global.fennevia.Utilities.ElevatedDragDropManager.Instance
+        Using finestra As New Form()
+            manager.EnableDragDrop(finestra.Handle)
+            Assert.True(finestra.AllowDrop)
+            AddHandler manager.ElevatedDragDrop, gestore
+            Try
+                Dim file() As String = {"/tmp/fattura.pdf", "/tmp/contratto.docx"}
+                Dim dati As New DataObject(DataFormats.FileDrop, file)
+                Dim rilascio As New DragEventArgs(dati, 0, 10, 10, DragDropEffects.Copy, DragDropEffects.Copy)
+                GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(finestra, New Object() {rilascio})
+                Assert.Equal(file, ricevuti.ToArray())
+            Finally
+                RemoveHandler manager.ElevatedDragDrop, gestore
+            End Try
+        End Using
+    End Sub
+End Class
