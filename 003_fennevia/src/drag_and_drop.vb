@@ -148,7 +148,7 @@ Public Class drag_and_drop
 
             ' Every file is checked for being open elsewhere before any field is touched, so one
             ' open file cancels the whole drop and leaves the form unchanged.
-            For Each Str In e.Files
+            For Each Str As String In e.Files
                 If inseriscidocumenti.ControlloFileAperto(Str) Then
                     msg_show.Dispose()
                     msg_show.titolo.Text = "Errore sul file."
@@ -162,7 +162,7 @@ Public Class drag_and_drop
 
             ' Each pass writes into the same entry fields, so every file replaces the values set
             ' by the one before it.
-            For Each Str In e.Files
+            For Each Str As String In e.Files
                 loading.Pausa(0)
                 Try
                     inseriscidocumenti.attivaconversioneinpdfperalcunifile = "no"

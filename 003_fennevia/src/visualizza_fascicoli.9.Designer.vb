@@ -131,6 +131,7 @@ Partial Class visualizza_fascicoli
         '
         Me.sopra.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.sopra.BackColor = System.Drawing.Color.FromArgb(CType(CType(44, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(68, Byte), Integer))
         Me.sopra.Controls.Add(Me.bt_ricerca_avanzata)
         Me.sopra.Controls.Add(Me.cercaper)
         Me.sopra.Controls.Add(Me.BunifuSeparator1)
@@ -146,6 +147,7 @@ Partial Class visualizza_fascicoli
         '
         'bt_ricerca_avanzata
         '
+        Me.bt_ricerca_avanzata.BackColor = System.Drawing.Color.Gainsboro
         Me.bt_ricerca_avanzata.Cursor = System.Windows.Forms.Cursors.Hand
         Me.bt_ricerca_avanzata.Location = New System.Drawing.Point(8, 7)
         Me.bt_ricerca_avanzata.Name = "bt_ricerca_avanzata"
@@ -215,6 +217,7 @@ Partial Class visualizza_fascicoli
         '
         Me.KryptonPanel8.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.KryptonPanel8.BackColor = System.Drawing.Color.FromArgb(CType(CType(44, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(68, Byte), Integer))
         Me.KryptonPanel8.Controls.Add(Me.KryptonLabel1)
         Me.KryptonPanel8.Controls.Add(Me.ordinamento)
         Me.KryptonPanel8.Controls.Add(Me.reflectionImage1)
@@ -232,6 +235,7 @@ Partial Class visualizza_fascicoli
         '
         'KryptonLabel1
         '
+        Me.KryptonLabel1.BackColor = System.Drawing.Color.Gainsboro
         Me.KryptonLabel1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.KryptonLabel1.Location = New System.Drawing.Point(8, 6)
         Me.KryptonLabel1.Name = "KryptonLabel1"
@@ -282,10 +286,10 @@ Partial Class visualizza_fascicoli
         '
         'KryptonLabel6
         '
+        Me.KryptonLabel6.ForeColor = System.Drawing.Color.White
         Me.KryptonLabel6.Location = New System.Drawing.Point(0, 1)
         Me.KryptonLabel6.Name = "KryptonLabel6"
         Me.KryptonLabel6.Size = New System.Drawing.Size(28, 16)
-        Me.KryptonLabel6.StateCommon.ShortText.Color1 = System.Drawing.Color.White
         Me.KryptonLabel6.TabIndex = 17
         Me.KryptonLabel6.Values.Text = "Da :"
         '
@@ -308,10 +312,10 @@ Partial Class visualizza_fascicoli
         '
         'KryptonLabel7
         '
+        Me.KryptonLabel7.ForeColor = System.Drawing.Color.White
         Me.KryptonLabel7.Location = New System.Drawing.Point(0, 1)
         Me.KryptonLabel7.Name = "KryptonLabel7"
         Me.KryptonLabel7.Size = New System.Drawing.Size(28, 16)
-        Me.KryptonLabel7.StateCommon.ShortText.Color1 = System.Drawing.Color.White
         Me.KryptonLabel7.TabIndex = 20
         Me.KryptonLabel7.Values.Text = "A :"
         '
@@ -325,10 +329,10 @@ Partial Class visualizza_fascicoli
         '
         'ck_rilievo
         '
+        Me.ck_rilievo.ForeColor = System.Drawing.Color.White
         Me.ck_rilievo.Location = New System.Drawing.Point(680, 6)
         Me.ck_rilievo.Name = "ck_rilievo"
         Me.ck_rilievo.Size = New System.Drawing.Size(190, 20)
-        Me.ck_rilievo.StateCommon.ShortText.Color1 = System.Drawing.Color.White
         Me.ck_rilievo.TabIndex = 22
         Me.ck_rilievo.Values.Text = "Solo documenti in rilievo"
         '
@@ -336,6 +340,7 @@ Partial Class visualizza_fascicoli
         '
         Me.PanelEx3.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.PanelEx3.BackColor = System.Drawing.Color.FromArgb(CType(CType(44, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(68, Byte), Integer))
         Me.PanelEx3.Controls.Add(Me.aggiungi)
         Me.PanelEx3.Controls.Add(Me.ButtonX2)
         Me.PanelEx3.Controls.Add(Me.ButtonX1)
@@ -347,6 +352,7 @@ Partial Class visualizza_fascicoli
         '
         'aggiungi
         '
+        Me.aggiungi.BackColor = System.Drawing.SystemColors.Control
         Me.aggiungi.Cursor = System.Windows.Forms.Cursors.Hand
         Me.aggiungi.Location = New System.Drawing.Point(8, 6)
         Me.aggiungi.Name = "aggiungi"
@@ -356,6 +362,7 @@ Partial Class visualizza_fascicoli
         '
         'ButtonX2
         '
+        Me.ButtonX2.BackColor = System.Drawing.SystemColors.Control
         Me.ButtonX2.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ButtonX2.Location = New System.Drawing.Point(169, 6)
         Me.ButtonX2.Name = "ButtonX2"
@@ -365,6 +372,7 @@ Partial Class visualizza_fascicoli
         '
         'ButtonX1
         '
+        Me.ButtonX1.BackColor = System.Drawing.SystemColors.Control
         Me.ButtonX1.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ButtonX1.Location = New System.Drawing.Point(295, 6)
         Me.ButtonX1.Name = "ButtonX1"
@@ -374,6 +382,7 @@ Partial Class visualizza_fascicoli
         '
         'ButtonX3
         '
+        Me.ButtonX3.BackColor = System.Drawing.SystemColors.Control
         Me.ButtonX3.Cursor = System.Windows.Forms.Cursors.Hand
         Me.ButtonX3.Location = New System.Drawing.Point(492, 6)
         Me.ButtonX3.Name = "ButtonX3"
@@ -410,6 +419,7 @@ Partial Class visualizza_fascicoli
         '
         Me.barra_superiore.Anchor = CType(((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.barra_superiore.BackColor = System.Drawing.Color.FromArgb(CType(CType(44, Byte), Integer), CType(CType(50, Byte), Integer), CType(CType(68, Byte), Integer))
         Me.barra_superiore.Controls.Add(Me.txt_Doc)
         Me.barra_superiore.Controls.Add(Me.txt_memo)
         Me.barra_superiore.Controls.Add(Me.txt_sottofasc)
