@@ -5,7 +5,7 @@ Imports ADODB
 Partial Public Class impostazioni
     Inherits System.Windows.Forms.Form
 
-    Private Sub impostazioni_Load(sender As Object, e As EventArgs)
+    Private Sub impostazioni_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Options are locked only when the login grants no settings permission and the user id is
         ' neither "Programmatore" nor "Partner"; those two ids, or the permission, leave
         ' everything enabled.
@@ -424,7 +424,7 @@ Partial Public Class impostazioni
         conn.Close()
     End Sub
 
-    Private Sub autosaveonedrive_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub autosaveonedrive_CheckedChanged(sender As Object, e As EventArgs) Handles autosaveonedrive.CheckedChanged
 
     End Sub
 

@@ -15,7 +15,7 @@ Partial Public Class impostazioni
         Me.Close()
     End Sub
 
-    Private Sub chiudi_FormClosed(sender As Object, e As FormClosedEventArgs)
+    Private Sub chiudi_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Try
             Me.Hide()
             MyBase.Dispose()

@@ -424,7 +424,7 @@ Partial Public Class visualizza
         End If
     End Sub
 
-    Private Sub ck_preferiti_MouseClick(sender As Object, e As MouseEventArgs)
+    Private Sub ck_preferiti_MouseClick(sender As Object, e As MouseEventArgs) Handles ck_preferiti.MouseClick
     End Sub
 
     ''' <summary>
