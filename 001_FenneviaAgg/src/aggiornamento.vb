@@ -164,8 +164,6 @@ Public Class aggiornamento
     Public Mem1 As String
     Public Mem2 As String
 
-    Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
     Private Sub PrgChngd(sender As Object, e As System.Net.DownloadProgressChangedEventArgs) Handles Scarica.DownloadProgressChanged
         ProgressBarX1.Maximum = e.TotalBytesToReceive
 

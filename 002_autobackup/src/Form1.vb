@@ -26,8 +26,6 @@ Public Class Form1
     Dim data = Now.ToString("dd-MM-yyyy H:mm:ss")
     Dim resultDate As DateTime = DateTime.Parse(data)
 
-    Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
 
     'Funtion decripta stringa criptata con KEY
     Private Function decrypt(ByVal strCipherText As String, ByVal strKey As String) As String

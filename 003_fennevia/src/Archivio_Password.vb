@@ -539,7 +539,7 @@ Public Class Archivio_Password
 			tabella.SetWidths(width)
 			' 1 is Element.ALIGN_CENTER.
 			tabella.HorizontalAlignment = 1
-			Dim fontattr As Font = iTextSharp.text.FontFactory.GetFont("Arial", 8, Font.BOLD)
+			Dim fontattr As Font = iTextSharp.text.FontFactory.GetFont("Arial", 8, iTextSharp.text.Font.BOLD)
 			' The "Descrizione" header sits over the title column (SubItems(0)), followed by note,
 			' username and password.
 			tabella.AddCell(New Phrase("Descrizione", fontattr))
@@ -547,7 +547,7 @@ Public Class Archivio_Password
 			tabella.AddCell(New Phrase("Username", fontattr))
 			tabella.AddCell(New Phrase("Password", fontattr))
 
-			Dim fontcontenuto As Font = iTextSharp.text.FontFactory.GetFont("Arial", 7, Font.NORMAL)
+			Dim fontcontenuto As Font = iTextSharp.text.FontFactory.GetFont("Arial", 7, iTextSharp.text.Font.NORMAL)
 
 			For i = 0 To ListView1.Items.Count - 1
 				stringa = Regex.Replace(Regex.Replace(ListView1.Items(i).SubItems(1).Text, "<", "").ToString, ">", "").ToString

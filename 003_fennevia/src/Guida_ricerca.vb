@@ -2,21 +2,21 @@ Public Class Guida_ricerca
 
     Dim moving As Boolean
     Dim mX As Integer
-    Dim mY As Integer
+    Dim mYcursore As Integer
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
             moving = True
             ' Cursor offset from the form's top-left in screen coordinates; MouseMove keeps it
             ' constant so the form does not jump.
             mX = System.Windows.Forms.Cursor.Position.X - Me.Left
-            mY = System.Windows.Forms.Cursor.Position.Y - Me.Top
+            mYcursore = System.Windows.Forms.Cursor.Position.Y - Me.Top
         End If
 
     End Sub
 
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
         If moving Then
-            Me.Top = System.Windows.Forms.Cursor.Position.Y - mY
+            Me.Top = System.Windows.Forms.Cursor.Position.Y - mYcursore
             Me.Left = System.Windows.Forms.Cursor.Position.X - mX
         End If
     End Sub

@@ -416,13 +416,13 @@ Public Class aggiungi_email_entrata_outlook
                                                             sOutput.AppendLine()
                                                             itms.SaveAsFile(loading.percorsodoc.Text + "\temp\" + Indirizzo + "\" + nomeallegato(itms.FileName))
                                                             stringadocallegato += nomeallegato(itms.FileName) + "&"
-                                                            System.Runtime.InteropServices.Marshal.ReleaseComObject(itms)
+                                                            If System.Runtime.InteropServices.Marshal.IsComObject(itms) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(itms)
                                                         End If
                                                     Next
                                                     If Len(stringadocallegato) > 2 Then
                                                         Lvt.SubItems.Add(stringadocallegato)
                                                         Lvt.SubItems.Add(allegatiMail.Count() & " allegato/i")
-                                                        System.Runtime.InteropServices.Marshal.ReleaseComObject(allegatiMail)
+                                                        If System.Runtime.InteropServices.Marshal.IsComObject(allegatiMail) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(allegatiMail)
                                                     Else
                                                         Lvt.SubItems.Add("")
                                                         Lvt.SubItems.Add("")
@@ -616,13 +616,13 @@ Public Class aggiungi_email_entrata_outlook
                                                         sOutput.AppendLine()
                                                         itms.SaveAsFile(loading.percorsodoc.Text + "\temp\" + Indirizzo + "\" + nomeallegato(itms.FileName))
                                                         stringadocallegato += nomeallegato(itms.FileName) + "&"
-                                                        System.Runtime.InteropServices.Marshal.ReleaseComObject(itms)
+                                                        If System.Runtime.InteropServices.Marshal.IsComObject(itms) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(itms)
                                                     End If
                                                 Next
                                                 If Len(stringadocallegato) > 2 Then
                                                     Lvt.SubItems.Add(stringadocallegato)
                                                     Lvt.SubItems.Add(allegatiMail.Count() & " allegato/i")
-                                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(allegatiMail)
+                                                    If System.Runtime.InteropServices.Marshal.IsComObject(allegatiMail) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(allegatiMail)
                                                 Else
                                                     Lvt.SubItems.Add("")
                                                     Lvt.SubItems.Add("")
@@ -1192,13 +1192,13 @@ Public Class aggiungi_email_entrata_outlook
                                     sOutput.AppendLine()
                                     itms.SaveAsFile(loading.percorsodoc.Text + "\temp\" + Indirizzo + "\" + nomeallegato(itms.FileName))
                                     stringadocallegato += nomeallegato(itms.FileName) + "&"
-                                    System.Runtime.InteropServices.Marshal.ReleaseComObject(itms)
+                                    If System.Runtime.InteropServices.Marshal.IsComObject(itms) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(itms)
                                 End If
                             Next
                             If Len(stringadocallegato) > 2 Then
                                 Lvt.SubItems.Add(stringadocallegato)
                                 Lvt.SubItems.Add(allegatiMail.Count() & " allegato/i")
-                                System.Runtime.InteropServices.Marshal.ReleaseComObject(allegatiMail)
+                                If System.Runtime.InteropServices.Marshal.IsComObject(allegatiMail) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(allegatiMail)
                             Else
                                 Lvt.SubItems.Add("")
                                 Lvt.SubItems.Add("")

@@ -228,23 +228,23 @@ Public Class anteprima_email
             img.Alignment = Element.ALIGN_CENTER
             document.Add(img)
             Dim paragrafo_mittente As New Paragraph("Mittente : " & mittente.Text)
-            paragrafo_mittente.Alignment = Paragraph.ALIGN_CENTER
+            paragrafo_mittente.Alignment = Element.ALIGN_CENTER
             paragrafo_mittente.Font.Size = 7
             document.Add(paragrafo_mittente)
             Dim paragrafo_destinatario As New Paragraph("Destinatario : " & destinatario.Text)
-            paragrafo_destinatario.Alignment = Paragraph.ALIGN_CENTER
+            paragrafo_destinatario.Alignment = Element.ALIGN_CENTER
             paragrafo_destinatario.Font.Size = 7
             document.Add(paragrafo_destinatario)
             Dim paragrafo_titolo As New Paragraph("Oggetto : " & txt_oggetto.Text)
-            paragrafo_titolo.Alignment = Paragraph.ALIGN_CENTER
+            paragrafo_titolo.Alignment = Element.ALIGN_CENTER
             paragrafo_titolo.Font.Size = 7
             document.Add(paragrafo_titolo)
             Dim paragrafo_Num_allegati As New Paragraph("Numero allegati : " & lista_allegati.Items.Count)
-            paragrafo_Num_allegati.Alignment = Paragraph.ALIGN_CENTER
+            paragrafo_Num_allegati.Alignment = Element.ALIGN_CENTER
             paragrafo_Num_allegati.Font.Size = 7
             document.Add(paragrafo_Num_allegati)
             Dim paragrafo_DataOra As New Paragraph("Data / Ora : " & data)
-            paragrafo_DataOra.Alignment = Paragraph.ALIGN_CENTER
+            paragrafo_DataOra.Alignment = Element.ALIGN_CENTER
             paragrafo_DataOra.Font.Size = 7
             document.Add(paragrafo_DataOra)
             document.Add(Chunk.NEWLINE)

@@ -273,7 +273,7 @@ Public Class gestione_backup
             ' Writing under HKLM needs write access to the key. This handler has no Try block, so
             ' an exception here reaches the caller.
             Dim rkApp As Microsoft.Win32.RegistryKey =
-        Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+        Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run")
             ' The Run value points to the shortcut, not the exe. Deleting the .lnk therefore stops
             ' the startup launch even if the registry value remains.
             rkApp.SetValue("FenneviaAutobackup", Application.StartupPath & "\serv_autobackup.lnk", Microsoft.Win32.RegistryValueKind.String)
@@ -287,7 +287,7 @@ Public Class gestione_backup
         ElseIf ck_back_avvio_windows.Checked = False Then
             loading.scrivi_ini(Application.StartupPath & "\impostazioni.ini", "Backup", "ck_back_avvio_windows", 1)
             Dim regKey As Microsoft.Win32.RegistryKey
-            regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+            regKey = Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run")
             ' Passing False means an absent value does not throw, so unchecking works even if the
             ' value was never written.
             regKey.DeleteValue("FenneviaAutobackup", False)

@@ -135,7 +135,7 @@ Partial Public Class gestione_mail
 
                 ' MailAddress throws on a malformed sender. The length check above only rejects
                 ' text shorter than 4 characters and does not check the format.
-                Dim mymail As New Mail.MailMessage With {
+                Dim mymail As New System.Net.Mail.MailMessage With {
     .From = New Mail.MailAddress(mittente.Text),
     .Subject = txt_oggetto.Text,
     .IsBodyHtml = True,

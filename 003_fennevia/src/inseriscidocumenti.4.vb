@@ -35,7 +35,7 @@ Partial Public Class inseriscidocumenti
 
         ' The timestamp is only to the second, so two reports made in the same second share a
         ' name, and FileMode.Create below overwrites the first.
-        nome_file_report = "report_inserimento_" + Format(DateTime.Now, "dd_MM_yyyy_HH_mm_ss") + ".pdf"
+        nome_file_report = "report_inserimento_" + Strings.Format(DateTime.Now, "dd_MM_yyyy_HH_mm_ss") + ".pdf"
 
         ' These lookups fill the stampalista lists that the row loop reads when it writes the
         ' container names, so they must run before the loop.

@@ -366,7 +366,7 @@ Partial Public Class inseriscidocumenti
                 applicationShortcut.Save()
                 ' Writing under HKLM needs administrator rights. A failure here reaches the
                 ' handler below after the ini value and the shortcut have already changed.
-                Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True).SetValue("Agenda", Application.StartupPath & "\Gestione Eventi.lnk", RegistryValueKind.String)
+                Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run").SetValue("Agenda", Application.StartupPath & "\Gestione Eventi.lnk", RegistryValueKind.String)
                 Microsoft.Win32.Registry.LocalMachine.Close()
 
 
@@ -379,7 +379,7 @@ Partial Public Class inseriscidocumenti
                 impostazioni.avvio_evento.Text = "Non attivo"
                 loading.scrivi_ini(principale.patch_avvioapplicazione & "\impostazioni.ini", "Generale", "avvioagenda", 1)
                 ' Passing False makes a missing "Agenda" value no error.
-                Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True).DeleteValue("Agenda", False)
+                Microsoft.Win32.Registry.LocalMachine.CreateSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run").DeleteValue("Agenda", False)
                 If System.IO.File.Exists(Application.StartupPath & "\Gestione Eventi.lnk") = True Then
                     IO.File.Delete(Application.StartupPath & "\Gestione Eventi.lnk")
                 End If

@@ -144,6 +144,4 @@ Partial Class inseriscidocumenti
     Friend WithEvents ck_timbro_protocollo As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents Panel3 As Panel
     Friend WithEvents ColumnHeader27 As ColumnHeader
-    <DllImport("shell32.dll", EntryPoint:="SHGetFileInfo", CharSet:=CharSet.Auto)> Private Shared Function SHGetFileInfo(ByVal pszPath As String, ByVal dwFileAttributes As Integer, <Out()> ByRef psfi As SHFILEINFO, ByVal cbfileInfo As UInteger, ByVal uFlags As SHGFI) As Integer
-    End Function
 End Class

@@ -42,7 +42,7 @@ Partial Public Class loading
             RijndaelCipher.Mode = CipherMode.ECB
             Dim Transform As ICryptoTransform = RijndaelCipher.CreateEncryptor()
             Dim PlainText() As Byte = System.Text.Encoding.ASCII.GetBytes(input)
-            Return (Convert.ToBase64String(Transform.TransformFinalBlock(PlainText, 0, PlainText.Length)))
+            Return (System.Convert.ToBase64String(Transform.TransformFinalBlock(PlainText, 0, PlainText.Length)))
         Catch ex As Exception
         End Try
 
@@ -61,7 +61,7 @@ Partial Public Class loading
             RijndaelCipher.Key = Key
             RijndaelCipher.Mode = CipherMode.ECB
             Dim Transform As ICryptoTransform = RijndaelCipher.CreateDecryptor()
-            Dim EncryptedText() As Byte = Convert.FromBase64String(input)
+            Dim EncryptedText() As Byte = System.Convert.FromBase64String(input)
             Return System.Text.Encoding.ASCII.GetString(Transform.TransformFinalBlock(EncryptedText, 0, EncryptedText.Length))
         Catch ex As Exception
         End Try
@@ -70,8 +70,6 @@ Partial Public Class loading
     End Function
  
 
-	Private Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As String, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-	Private Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Long
 	Public Function scrivi_ini(ByVal percorsofile As String, ByVal Section As String, ByVal Key As String, ByVal Value As String)
 
 		Dim iStat As Long
@@ -292,7 +290,7 @@ Partial Public Class loading
 		Dim serial_bios
 		Dim versione_bios
 		Try
-			For Each biosInfo In GetObject("WinMgmts:").InstancesOf("Win32_BaseBoard")
+			For Each biosInfo In New ManagementClass("Win32_BaseBoard").GetInstances()
 				serial_bios += biosInfo.product
 			Next
 		Catch ex As Exception
@@ -306,19 +304,19 @@ Partial Public Class loading
 		If Len(strTypeOfCPU) < 1 Then strTypeOfCPU = "25"
 		If Len(serial_bios) < 1 Then strTypeOfCPU = "8"
 
-		nuovoidgenerato = Convert.ToBase64String(ASCII.GetBytes(serial_bios & serialNoOS.Replace(" ", "").Trim & serialNoHDD.Replace(" ", "").Trim & id.ToString & strTypeOfCPU)).Replace("=", "")
+		nuovoidgenerato = System.Convert.ToBase64String(ASCII.GetBytes(serial_bios & serialNoOS.Replace(" ", "").Trim & serialNoHDD.Replace(" ", "").Trim & id.ToString & strTypeOfCPU)).Replace("=", "")
 		Dim id_nuovo = SHA512cri(serial_bios & serialNoOS.Replace(" ", "").Trim & serialNoHDD.Replace(" ", "").Trim & id.ToString & strTypeOfCPU)
 		nuovoidgenerato += "d"
 		If Len(nuovoidgenerato) > 100 Then nuovoidgenerato = Mid(nuovoidgenerato, 1, 100).ToString
 		principale.id_installazione = id_nuovo '* DOPO AGGIORNAMENTO FENNEVIA 2.81.22
-		principale.id_installazione_penultimo = Convert.ToBase64String(ASCII.GetBytes(serialNo.Replace(" ", "").Trim + serialNoHDD.Replace(" ", "").Trim)) '* SECONDO ID UTILIZZATO
-		principale.id_installazione_vecchio = Convert.ToBase64String(ASCII.GetBytes(My.Computer.Name + serialNo)) '* PRECEDENTE AGGIORNAAMENTO FENNEVIA 2.81.22
+		principale.id_installazione_penultimo = System.Convert.ToBase64String(ASCII.GetBytes(serialNo.Replace(" ", "").Trim + serialNoHDD.Replace(" ", "").Trim)) '* SECONDO ID UTILIZZATO
+		principale.id_installazione_vecchio = System.Convert.ToBase64String(ASCII.GetBytes(My.Computer.Name + serialNo)) '* PRECEDENTE AGGIORNAAMENTO FENNEVIA 2.81.22
 		id_installazione = principale.id_installazione
 		'* RICAVO PARAMETRI PER LA NUOVA VERSIONE DI CHIAVE SU FINGERPRINT MACHINE ID
 		Dim Directory1() As String = System.Windows.Forms.Application.StartupPath.Substring(0, 3).Split("\")
 		Dim Disco1 As IO.DriveInfo = My.Computer.FileSystem.GetDriveInfo(Directory1(0))
 		Dim DriveInfo3 As New System.IO.DriveInfo(Directory1(0))
-		principale.id_installazione_unita = Convert.ToBase64String(ASCII.GetBytes(Disco1.TotalSize & "{4582~8dks@g000254!!à#èàò" & DriveInfo3.DriveFormat.ToString)) '* SECONDO ID UTILIZZATO
+		principale.id_installazione_unita = System.Convert.ToBase64String(ASCII.GetBytes(Disco1.TotalSize & "{4582~8dks@g000254!!à#èàò" & DriveInfo3.DriveFormat.ToString)) '* SECONDO ID UTILIZZATO
 
 
 	End Sub
@@ -350,7 +348,7 @@ Partial Public Class loading
 		If e.KeyChar = Chr(Keys.Escape) Then Me.Close()
 	End Sub
 
-    Public Sub ScriviLogErroreData(ByVal NameErrore As String, ByVal ValueData As Boolean)
+    Public Sub ScriviLogErroreData(ByVal NameErrore As String, Optional ByVal ValueData As Boolean = False)
         Try
             Dim vardata As DateTime
             vardata = DateTime.Now

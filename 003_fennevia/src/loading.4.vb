@@ -1044,7 +1044,7 @@ Partial Public Class loading
                 ultimacompattazioneautomatica = leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "ultimacompattazioneautomatica").ToString
                 Dim data_compattazione_corrente As String = Date.Parse(FormatDateTime(Now, DateFormat.ShortDate)).ToString("dd-MM-yyyy")
 
-                Dim giorni_trascorsi_compattazione As Integer = DateDiff(DateInterval.Day, CDate(ultimacompattazioneautomatica), Format(CDate(FormatDateTime(Now, DateFormat.ShortDate)), "dd-MM-yyyy"))
+                Dim giorni_trascorsi_compattazione As Integer = DateDiff(DateInterval.Day, CDate(ultimacompattazioneautomatica), CDate(Format(CDate(FormatDateTime(Now, DateFormat.ShortDate)), "dd-MM-yyyy")))
 
                 giornipromemoriacompattazione = leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "giornipromemoriacompattazione").ToString
 

@@ -63,7 +63,7 @@ Public Class proteggipdf_edit
 
         'nuovo
         sopra1.BackColor = Color.FromArgb(loading.coloreuno + 35, loading.coloredue + 35, loading.coloretre + 35)
-        titolo_form.Font = New Font("Segoe UI Semibold", 12, FontStyle.Regular)
+        titolo_form.Font = New System.Drawing.Font("Segoe UI Semibold", 12, FontStyle.Regular)
         ' The title is centred in sopra1. For example, with width 363 and a label 176 wide, Left
         ' becomes 181 - 88 = 93.
         titolo_form.Left = (titolo_form.Parent.Width \ 2) - (titolo_form.Width \ 2)

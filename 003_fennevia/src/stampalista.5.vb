@@ -212,7 +212,7 @@ Partial Public Class stampalista
             pdftable.AddCell(New iTextSharp.text.Phrase("Data Ins.", fontcolonna))
             pdftable.SpacingAfter = 10
             Dim fontriga As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Arial", 7, iTextSharp.text.Font.NORMAL)
-            fontriga.Color = iTextSharp.text.BaseColor.DARK_GRAY
+            fontriga.Color = iTextSharp.text.BaseColor.DarkGray
             For i As Integer = 0 To ListView1.Items.Count - 1
                 Dim titolodoc As String = ListView1.Items(i).SubItems(1).Text
                 titolodoc = Regex.Replace(titolodoc, "<", "").ToString

@@ -241,7 +241,7 @@ Partial Public Class visualizzamemo
             Dim columnWidths() As Single = {800, 2600, 1600, 1600, 1600, 1600, 1200}
             pdftable.SetWidths(columnWidths)
             pdftable.HorizontalAlignment = 1
-            Dim fnt As Font = FontFactory.GetFont("Arial", 8, Font.BOLD)
+            Dim fnt As Font = FontFactory.GetFont("Arial", 8, iTextSharp.text.Font.BOLD)
 
             pdftable.AddCell(New Phrase("N.Doc", fnt))
             pdftable.AddCell(New Phrase("Nome Documento", fnt))
