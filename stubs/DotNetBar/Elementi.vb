@@ -333,11 +333,16 @@ Namespace DevComponents.DotNetBar
                 _pannelloMenu = NuovoPannello(True)
                 _pannelloMenu.BackColor = SystemColors.Window
                 Riempi(_pannelloMenu, SubItems)
+                Dim ospite As New ToolStripControlHost(_pannelloMenu) With {.Margin = Padding.Empty, .Padding = Padding.Empty}
+                ' Sotto Mono il finalizzatore di ToolStripControlHost distrugge il controllo fuori dal thread dell'interfaccia
+                GC.SuppressFinalize(ospite)
                 _menu = New ToolStripDropDown With {.Padding = Padding.Empty}
-                _menu.Items.Add(New ToolStripControlHost(_pannelloMenu) With {.AutoSize = False, .Margin = Padding.Empty, .Padding = Padding.Empty})
+                _menu.Items.Add(ospite)
             End If
+            _menu.Font = origine.Font
+            _pannelloMenu.Font = origine.Font
+            ' Mono non ridimensiona da solo il pannello ospitato: prende la misura che gli serve
             _pannelloMenu.Size = _pannelloMenu.GetPreferredSize(Size.Empty)
-            _menu.Items(0).Size = _pannelloMenu.Size
             _menu.Tag = origine
             _menu.Show(origine, New Point(0, origine.Height))
         End Sub

@@ -72,6 +72,12 @@ Namespace DevComponents.DotNetBar
             _striscia.SendToBack()
         End Sub
 
+        ' Sotto Mono una disposizione rimasta in sospeso (ResumeLayout(False)) non viene rifatta da sola
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            PerformLayout()
+        End Sub
+
         Private Sub ElementiCambiati()
             BaseItem.Riempi(_striscia, QuickToolbarItems.Concat(Items))
             Dim schede = Items.OfType(Of RibbonTabItem)()
