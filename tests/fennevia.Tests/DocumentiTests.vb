@@ -13,72 +13,11 @@ Imports iTextSharp.text.pdf
 Public Class DocumentiTests
     Implements IDisposable
 
-    Private ReadOnly cartella As String
-    Private ReadOnly cartella_documenti As String
-    Private ReadOnly connessione As String
-    Private ReadOnly cultura_precedente As System.Globalization.CultureInfo
-
-    Public Sub New()
-        ' Il programma scrive e legge le date come dd/MM/yyyy: gira con la cultura italiana.
-        cultura_precedente = System.Threading.Thread.CurrentThread.CurrentCulture
-        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("it-IT")
-        cartella = Path.Combine(Path.GetTempPath(), "fennevia_documenti_" & Guid.NewGuid().ToString("N"))
-        cartella_documenti = Path.Combine(cartella, "documenti")
-        Directory.CreateDirectory(Path.Combine(cartella_documenti, "temp"))
-        Dim copia_db As String = Path.Combine(cartella, "fennevia.dan")
-        File.Copy(database_spedito(), copia_db)
-        connessione = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & copia_db & ";Jet OLEDB:Database Password="
-        Dim ld As Object = form_predefinito("loading")
-        ld.stringa_connect_db = connessione
-        controllo(ld, "percorsodoc").Text = cartella_documenti
-    End Sub
+    Private ReadOnly archivio As New ArchivioDiProva()
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        System.Threading.Thread.CurrentThread.CurrentCulture = cultura_precedente
-        Try
-            Directory.Delete(cartella, True)
-        Catch
-        End Try
+        archivio.Dispose()
     End Sub
-
-    ' --- aiuti -------------------------------------------------------------------------------
-
-    ''' <summary>FENNEVIA_TEST_DB, o fennevia.dan accanto ai test, o 003_fennevia/src/database/fennevia.dan.</summary>
-    Private Shared Function database_spedito() As String
-        Dim da_ambiente As String = Environment.GetEnvironmentVariable("FENNEVIA_TEST_DB")
-        If Not String.IsNullOrEmpty(da_ambiente) Then Return da_ambiente
-        Dim base As String = AppDomain.CurrentDomain.BaseDirectory
-        If File.Exists(Path.Combine(base, "fennevia.dan")) Then Return Path.Combine(base, "fennevia.dan")
-        Dim d As New DirectoryInfo(base)
-        While d IsNot Nothing
-            Dim candidato As String = Path.Combine(d.FullName, "003_fennevia", "src", "database", "fennevia.dan")
-            If File.Exists(candidato) Then Return candidato
-            d = d.Parent
-        End While
-        Throw New FileNotFoundException("Database spedito fennevia.dan non trovato")
-    End Function
-
-    ''' <summary>Istanza predefinita di un form del programma (My.Forms.nome).</summary>
-    Private Shared Function form_predefinito(ByVal nome As String) As Object
-        Dim programma As Assembly = GetType(Global.fennevia.split_pdf).Assembly
-        Dim my_project As Type = programma.GetType("fennevia.My.MyProject", True)
-        Dim forms As Object = my_project.GetProperty("Forms", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Nothing, Nothing)
-        Return forms.GetType().GetProperty(nome).GetValue(forms, Nothing)
-    End Function
-
-    ''' <summary>Controllo Friend WithEvents di un form (i campi WithEvents sono proprietà).</summary>
-    Private Shared Function controllo(ByVal form As Object, ByVal nome As String) As Control
-        Return CType(form.GetType().GetProperty(nome, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(form, Nothing), Control)
-    End Function
-
-    Private Function apri(ByVal sql As String) As ADODB.Recordset
-        Dim cn As New ADODB.Connection
-        cn.ConnectionString = connessione
-        cn.Open()
-        Dim rs As New ADODB.Recordset
-        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
-        Return rs
-    End Function
 
     Private Shared Sub crea_pdf(ByVal percorso As String, ByVal pagine As Integer, Optional ByVal password_proprietario As String = Nothing)
         Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
@@ -100,17 +39,17 @@ Public Class DocumentiTests
 
     <Fact>
     Public Sub Split_di_un_pdf_di_due_pagine_crea_due_documenti_nella_stessa_carpetta()
-        crea_pdf(Path.Combine(cartella_documenti, "originale.pdf"), 2)
-        Dim rs As ADODB.Recordset = apri("categorie")
+        crea_pdf(Path.Combine(archivio.cartella_documenti, "originale.pdf"), 2)
+        Dim rs As ADODB.Recordset = archivio.Apri("categorie")
         rs.AddNew()
         rs.Fields("categorie").Value = "Contratti"
         rs.Fields("icona").Value = "0"
         rs.Update()
         rs.Close()
-        rs = apri("Select TOP 1 id From categorie ORDER BY id DESC")
+        rs = archivio.Apri("Select TOP 1 id From categorie ORDER BY id DESC")
         Dim id_carpetta As Integer = CInt(rs.Fields("id").Value)
         rs.Close()
-        rs = apri("doc")
+        rs = archivio.Apri("doc")
         rs.AddNew()
         rs.Fields("descrizione").Value = "Contratto"
         rs.Fields("categorie").Value = "Contratti"
@@ -119,7 +58,7 @@ Public Class DocumentiTests
         rs.Fields("data").Value = Format(Now, "dd/MM/yyyy HH:mm")
         rs.Update()
         rs.Close()
-        rs = apri("Select TOP 1 id From doc ORDER BY id DESC")
+        rs = archivio.Apri("Select TOP 1 id From doc ORDER BY id DESC")
         Dim id_originale As Integer = CInt(rs.Fields("id").Value)
         rs.Close()
 
@@ -135,7 +74,7 @@ Public Class DocumentiTests
 
         Dim protocolli As New List(Of Integer)
         For Each id As Integer In {id1, id2}
-            rs = apri("Select * From doc where id = " & id)
+            rs = archivio.Apri("Select * From doc where id = " & id)
             Assert.False(rs.EOF)
             Assert.Equal("Contratti", rs.Fields("categorie").Value.ToString)
             Assert.Equal(id_carpetta, CInt(rs.Fields("id_carpetta").Value))
@@ -143,7 +82,7 @@ Public Class DocumentiTests
             Assert.StartsWith("ID" & id & "-prot." & rs.Fields("numeroprotocollo").Value.ToString & "_" & Year(Now) & "-", nome)
             protocolli.Add(CInt(rs.Fields("numeroprotocollo").Value))
             rs.Close()
-            Dim lettore As New PdfReader(Path.Combine(cartella_documenti, nome))
+            Dim lettore As New PdfReader(Path.Combine(archivio.cartella_documenti, nome))
             Assert.Equal(1, lettore.NumberOfPages)
             lettore.Close()
         Next
@@ -157,10 +96,10 @@ Public Class DocumentiTests
         Dim id As Integer = f.salvapromemoria("Bollo auto", "Pagare il bollo dell'auto", scadenza, 7)
         Assert.True(id > 0)
 
-        Dim rs As ADODB.Recordset = apri("Select * From categorie where categorie='Eventi da ricordare'")
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From categorie where categorie='Eventi da ricordare'")
         Dim id_eventi As Integer = CInt(rs.Fields("id").Value)
         rs.Close()
-        rs = apri("Select * From doc where id = " & id)
+        rs = archivio.Apri("Select * From doc where id = " & id)
         Assert.Equal("Eventi da ricordare", rs.Fields("categorie").Value.ToString)
         Assert.Equal(id_eventi, CInt(rs.Fields("id_carpetta").Value))
         Assert.Equal("Bollo auto", rs.Fields("descrizione").Value.ToString)
@@ -171,7 +110,7 @@ Public Class DocumentiTests
         rs.Close()
 
         ' Come lo legge lista_promemoria (promemoria attivi).
-        rs = apri("Select * From doc where ( ricorda =True )  ORDER BY datascadenza Desc")
+        rs = archivio.Apri("Select * From doc where ( ricorda =True )  ORDER BY datascadenza Desc")
         Dim trovato As Boolean = False
         While Not rs.EOF
             If CInt(rs.Fields("id").Value) = id Then trovato = True
@@ -186,14 +125,14 @@ Public Class DocumentiTests
         Dim f As New Global.fennevia.inserisci_e_genera_qrcode()
         Dim id As Integer = f.salvaqrcode("Fatture fornitori", "Fatture del mese", 0, 0, 0, 0, New Date(2030, 1, 31), "Pagare le fatture", 4, True)
         Assert.True(id > 0)
-        Dim rs As ADODB.Recordset = apri("Select * From qrcode where id = " & id)
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From qrcode where id = " & id)
         Dim codice As String = rs.Fields("codice").Value.ToString
         Assert.Equal("Fatture fornitori", rs.Fields("titolo").Value.ToString)
         Assert.True(CBool(rs.Fields("autosave").Value))
         rs.Close()
 
         ' La pagina scansionata: il QR code in alto a destra di un foglio bianco, salvata in bmp.
-        Dim pagina As String = Path.Combine(cartella_documenti, "scansione.bmp")
+        Dim pagina As String = Path.Combine(archivio.cartella_documenti, "scansione.bmp")
         Using foglio As New System.Drawing.Bitmap(1240, 1754)
             Using g As System.Drawing.Graphics = System.Drawing.Graphics.FromImage(foglio)
                 g.Clear(System.Drawing.Color.White)
@@ -220,7 +159,7 @@ Public Class DocumentiTests
         Assert.Equal(atteso, n1)
         Assert.Equal(n1 + 1, n2)
 
-        Dim rs As ADODB.Recordset = apri("Select * From protocollo_email_entrata where numero_protocollo = " & n2)
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From protocollo_email_entrata where numero_protocollo = " & n2)
         Assert.False(rs.EOF)
         Assert.Equal(Year(Now), CInt(rs.Fields("anno").Value))
         Assert.Equal("Conferma ordine", rs.Fields("oggetto").Value.ToString)
@@ -230,8 +169,8 @@ Public Class DocumentiTests
 
     <Fact>
     Public Sub Unlock_pdf_di_un_pdf_protetto_da_una_copia_senza_restrizioni()
-        Dim protetto As String = Path.Combine(cartella, "protetto.pdf")
-        Dim sbloccato As String = Path.Combine(cartella, "sbloccato.pdf")
+        Dim protetto As String = Path.Combine(archivio.cartella, "protetto.pdf")
+        Dim sbloccato As String = Path.Combine(archivio.cartella, "sbloccato.pdf")
         crea_pdf(protetto, 2, "proprietario")
         Dim prima As New PdfReader(protetto)
         Assert.True(prima.IsEncrypted())

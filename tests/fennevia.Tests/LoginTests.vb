@@ -1,5 +1,3 @@
-Imports System.IO
-Imports System.Reflection
 Imports Xunit
 
 ''' <summary>
@@ -11,47 +9,11 @@ Imports Xunit
 Public Class LoginTests
     Implements IDisposable
 
-    Private ReadOnly copia_db As String
-
-    Public Sub New()
-        copia_db = Path.Combine(Path.GetTempPath(), "fennevia_login_" & Guid.NewGuid().ToString("N") & ".dan")
-        File.Copy(database_spedito(), copia_db)
-        Dim ld As Global.fennevia.loading = CType(form_predefinito("loading"), Global.fennevia.loading)
-        ld.stringa_connect_db = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & copia_db & ";Jet OLEDB:Database Password="
-    End Sub
+    Private ReadOnly archivio As New ArchivioDiProva()
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Try
-            File.Delete(copia_db)
-        Catch
-        End Try
+        archivio.Dispose()
     End Sub
-
-    ''' <summary>
-    ''' Il database spedito: FENNEVIA_TEST_DB, oppure fennevia.dan accanto ai test, oppure
-    ''' 003_fennevia/src/database/fennevia.dan cercato risalendo dalla cartella dei test.
-    ''' </summary>
-    Private Shared Function database_spedito() As String
-        Dim da_ambiente As String = Environment.GetEnvironmentVariable("FENNEVIA_TEST_DB")
-        If Not String.IsNullOrEmpty(da_ambiente) Then Return da_ambiente
-        Dim cartella As String = AppDomain.CurrentDomain.BaseDirectory
-        If File.Exists(Path.Combine(cartella, "fennevia.dan")) Then Return Path.Combine(cartella, "fennevia.dan")
-        Dim d As DirectoryInfo = New DirectoryInfo(cartella)
-        While d IsNot Nothing
-            Dim candidato As String = Path.Combine(d.FullName, "003_fennevia", "src", "database", "fennevia.dan")
-            If File.Exists(candidato) Then Return candidato
-            d = d.Parent
-        End While
-        Throw New FileNotFoundException("Database spedito fennevia.dan non trovato")
-    End Function
-
-    ''' <summary>Istanza predefinita di un form del programma (My.Forms.nome).</summary>
-    Private Shared Function form_predefinito(ByVal nome As String) As Object
-        Dim programma As Assembly = GetType(Global.fennevia.login).Assembly
-        Dim my_project As Type = programma.GetType("fennevia.My.MyProject", True)
-        Dim forms As Object = my_project.GetProperty("Forms", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Nothing, Nothing)
-        Return forms.GetType().GetProperty(nome).GetValue(forms, Nothing)
-    End Function
 
     <Fact>
     Public Sub Amministratore_con_admin_entra_con_tutti_i_diritti()

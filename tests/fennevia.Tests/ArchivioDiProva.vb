@@ -1,0 +1,74 @@
+Imports System.IO
+Imports Xunit
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Un archivio di prova per i test del programma principale: una copia fresca del database
+''' spedito (fennevia.dan, creato dalla compilazione) e una cartella documenti temporanea, su cui
+''' puntano loading.stringa_connect_db e loading.percorsodoc come dopo l'avvio. Il programma scrive
+''' e legge le date come dd/MM/yyyy, quindi i test girano con la cultura italiana.
+''' </summary>
+Public Class ArchivioDiProva
+    Implements IDisposable
+
+    Public ReadOnly cartella As String
+    Public ReadOnly cartella_documenti As String
+    Public ReadOnly connessione As String
+    Private ReadOnly cultura_precedente As Globalization.CultureInfo
+
+    Public Sub New()
+        cultura_precedente = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("it-IT")
+        cartella = Path.Combine(Path.GetTempPath(), "fennevia_prova_" & Guid.NewGuid().ToString("N"))
+        cartella_documenti = Path.Combine(cartella, "documenti")
+        Directory.CreateDirectory(Path.Combine(cartella_documenti, "temp"))
+        Dim copia_db As String = Path.Combine(cartella, "fennevia.dan")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fennevia.dan"), copia_db)
+        connessione = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & copia_db & ";Jet OLEDB:Database Password="
+        Caricamento.stringa_connect_db = connessione
+        Caricamento.percorsodoc.Text = cartella_documenti
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Threading.Thread.CurrentThread.CurrentCulture = cultura_precedente
+        Try
+            Directory.Delete(cartella, True)
+        Catch
+        End Try
+    End Sub
+
+    ''' <summary>L'istanza predefinita di loading, da cui i form leggono connessione e percorsi.</summary>
+    Public Shared ReadOnly Property Caricamento As Global.fennevia.loading
+        Get
+            Return Global.fennevia.My.MyProject.Forms.loading
+        End Get
+    End Property
+
+    ''' <summary>Apre un recordset aggiornabile sull'archivio di prova.</summary>
+    Public Function Apri(ByVal sql As String) As ADODB.Recordset
+        Dim cn As New ADODB.Connection
+        cn.ConnectionString = connessione
+        cn.Open()
+        Dim rs As New ADODB.Recordset
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+        Return rs
+    End Function
+
+    ''' <summary>Esegue un gestore d'evento privato di un form, come farebbe l'evento del suo controllo.</summary>
+    Public Shared Sub Esegui(ByVal form As Object, ByVal metodo As String, ByVal sender As Object)
+        form.GetType().GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(form, New Object() {sender, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Quante righe dà la query.</summary>
+    Public Function Conta(ByVal sql As String) As Integer
+        Dim rs As ADODB.Recordset = Apri(sql)
+        Dim n As Integer = 0
+        Do While Not rs.EOF
+            n += 1
+            rs.MoveNext()
+        Loop
+        rs.Close()
+        Return n
+    End Function
+End Class
