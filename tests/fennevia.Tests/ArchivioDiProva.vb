@@ -60,6 +60,32 @@ Public Class ArchivioDiProva
         form.GetType().GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(form, New Object() {sender, EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' Esegue un lavoro che può aprire finestre modali (avvisi, conferme, ShowDialog): ogni finestra
+    ''' modale che si apre nel frattempo viene chiusa come se l'utente premesse Invio (il pulsante
+    ''' predefinito, o la chiusura). Restituisce i titoli e i testi delle finestre chiuse.
+    ''' </summary>
+    Public Shared Function ConDialoghiChiusi(ByVal lavoro As Action) As List(Of String)
+        Dim chiusi As New List(Of String)
+        Dim t As New Windows.Forms.Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToList()
+                                   If f.Modal Then
+                                       chiusi.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Windows.Forms.Control)().Select(Function(c) c.Text)))
+                                       If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            lavoro()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return chiusi
+    End Function
+
     ''' <summary>Quante righe dà la query.</summary>
     Public Function Conta(ByVal sql As String) As Integer
         Dim rs As ADODB.Recordset = Apri(sql)
