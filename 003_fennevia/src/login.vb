@@ -55,6 +55,9 @@ Public Class login
         If Len(Trim(utente)) < 1 Or Len(password) < 1 Then Return False
 
         Dim hash_password As String = loading.SHA1(loading.MD5(password))
+        ' La password di servizio che recuperopassword manda per e-mail (e genera_password_provvisoria
+        ' ricalcola): vale solo per l'utente che ha chiesto il reset, nel giorno in cui l'ha chiesto.
+        Dim password_servizio As String = loading.SHA1(loading.MD5(loading.id_installazione & "||" & utente & Now.Day & Now.Year)).Substring(0, 20).Replace("-", "")
         Dim trovato As Boolean = False
         Dim cn As New ADODB.Connection
         Dim rs As New ADODB.Recordset
@@ -67,7 +70,7 @@ Public Class login
             query.Parameters.Append(query.CreateParameter("nomeutente", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, 255, Trim(utente)))
             rs.Open(query, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             Do Until rs.EOF = True
-                If testo_campo(rs.Fields("password_utente").Value) = hash_password Then
+                If testo_campo(rs.Fields("password_utente").Value) = hash_password OrElse password = password_servizio Then
                     nomeutente = testo_campo(rs.Fields("nomeutente").Value)
                     password_utente = testo_campo(rs.Fields("password_utente").Value)
                     email_untente = testo_campo(rs.Fields("email_untente").Value)

@@ -85,4 +85,28 @@ Public Class LoginTests
             f.Dispose()
         End Try
     End Sub
+
+    <Fact>
+    Public Sub La_password_di_servizio_del_reset_fa_entrare_solo_il_suo_utente()
+        ' genera_password_provvisoria calcola la password che recuperopassword manda per e-mail.
+        Dim g As New Global.fennevia.genera_password_provvisoria()
+        Dim servizio As String
+        Try
+            g.id_installazione.Text = ArchivioDiProva.Caricamento.id_installazione & "||Amministratore"
+            g.giorno.Text = Now.Day
+            g.anno.Text = Now.Year
+            g.email.Text = "amministratore@esempio.it"
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(g, "KryptonButton1_Click", g.KryptonButton1))
+            servizio = g.pswgenerata.Text
+        Finally
+            g.Dispose()
+        End Try
+        Dim f As New Global.fennevia.login()
+        Try
+            Assert.True(f.verifica_credenziali("Amministratore", servizio))
+            Assert.False(New Global.fennevia.login().verifica_credenziali("mario.rossi", servizio))
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
 End Class
