@@ -854,7 +854,7 @@ Public Class Form1
                 End Try
 
 
-                Process.Start(Application.StartupPath & "\fennevia.exe", myProcess.StartInfo.Arguments)
+                Process.Start(IO.Path.Combine(Application.StartupPath, "fennevia.exe"), myProcess.StartInfo.Arguments)
 
                 Pausa(9000)
                 Application.Exit()
