@@ -262,7 +262,7 @@ Public Class aggiornamento
                                 End If
                             Loop Until procsamm.Length = 0
                             Pausa(900)
-                            System.Diagnostics.Process.Start(Application.StartupPath & "\update.exe")
+                            System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "update.exe"))
                             chiudiapp.Start()
 
 

@@ -608,9 +608,10 @@ Public Class Archivio_Password
 			pdfdoc.Add(Chunk.NEWLINE)
 
 			pdfdoc.Add(tabella)
-			' Closing the document flushes the PDF and, by iTextSharp default, closes the
-			' FileStream, so the file can be printed or copied afterwards.
+			' Closing the document flushes the PDF. The PDF library leaves the FileStream open, so it
+			' is closed here before the file is printed or copied.
 			pdfdoc.Close()
+			stream.Close()
 			Do Until File.Exists(loading.percorsodoc.Text & "\temp\" & loading.rimuovicaratterinonvalidi(Environment.UserName) & "\stampa.pdf") = True
 			Loop
 

@@ -31,7 +31,7 @@ Partial Public Class loading
 
         End Try
 
-        Process.Start(Application.StartupPath & "\autobackup.exe", parametri)  'avvio il programma autobackup.exe   
+        Process.Start(IO.Path.Combine(Application.StartupPath, "autobackup.exe"), parametri)  'avvio il programma autobackup.exe   
 
         attendere.Close()
         'provvedo a chiudere il programma

@@ -258,9 +258,9 @@ Partial Public Class visualizza
             Dim fileToOpen As String = lista_documenti.Items(0).SubItems(0).Text
             If File.Exists(fileToOpen) = True Then
 
-                ' Process.Start opens the file in the program Windows associates with its
-                ' extension.
-                Process.Start(fileToOpen)
+                ' The file opens in the program associated with its extension (xdg-open on
+                ' Linux, where the path needs its own separators).
+                ApriIndirizzo(fileToOpen.Replace("\"c, IO.Path.DirectorySeparatorChar))
 
             Else
                 msg_show.Dispose()

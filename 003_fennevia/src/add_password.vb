@@ -109,9 +109,10 @@ Public Class add_password
 
         loading.Pausa(900)
         ' The item must be Selected as well as Focused, because saving reads SelectedItems(0).
-        ' HideSelection is False, so the mark stays visible without focus.
-        icona.Items(iconaappoggio).Focused = True
-        icona.Items(iconaappoggio).Selected = True
+        ' HideSelection is False, so the mark stays visible without focus. CInt makes the index a
+        ' number: unset (a new entry) it is 0, and an edit hands the stored text, such as "7".
+        icona.Items(CInt(iconaappoggio)).Focused = True
+        icona.Items(CInt(iconaappoggio)).Selected = True
 
         ' Each component is lightened by 35, for example 20,30,40 becomes 55,65,75. FromArgb
         ' throws if any result exceeds 255, so each loading colour must be 220 or less.

@@ -945,7 +945,9 @@ Public Class aggiungi_email_entrata_outlook
             Do While Not File.Exists(Application.StartupPath + "\stampa.bat")
             Loop
             Dim objProcess As New System.Diagnostics.Process()
-            objProcess.StartInfo.FileName = Application.StartupPath + "\stampa.bat"
+            ' stampa.bat only runs wkhtmltopdf.exe, which is started directly: a .bat runs on Windows alone.
+            objProcess.StartInfo.FileName = Application.StartupPath + "\wkhtmltopdf.exe"
+            objProcess.StartInfo.Arguments = Chr(34) + loading.percorsodoc.Text + "\stampa.html" + Chr(34) + " " + Chr(34) + loading.percorsodoc.Text + "\stampa.pdf" + Chr(34)
             objProcess.Start()
 
             objProcess.WaitForExit()
@@ -1066,6 +1068,8 @@ Public Class aggiungi_email_entrata_outlook
     End Sub
 
     Public Sub leggimail()
+        ' Mails and attachments are saved in temp\<user>, which only the unused outlookconfolders made.
+        My.Computer.FileSystem.CreateDirectory(loading.percorsodoc.Text + "\temp\" + Indirizzo)
         listview1.Items.Clear()
         listview_clone.Items.Clear()
         wb1.DocumentText = ""

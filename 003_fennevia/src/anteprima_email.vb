@@ -219,8 +219,7 @@ Public Class anteprima_email
         Try
             ' A4 page with 100-point left and right margins and 25-point top and bottom margins.
             Dim document As Document = New Document(PageSize.A4, 100, 100, 25, 25)
-            ' FileShare.None locks stampa.pdf until document.Close() closes the writer and its
-            ' stream.
+            ' FileShare.None locks stampa.pdf until the stream is closed after document.Close().
             Dim stream As FileStream = New FileStream(loading.percorsodoc.Text & "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             PdfWriter.GetInstance(document, stream)
             document.Open()
@@ -260,6 +259,8 @@ Public Class anteprima_email
             document.Add(paragrafo_testo)
             document.Add(Chunk.NEWLINE)
             document.Close()
+            ' The PDF library leaves the stream open on Close.
+            stream.Close()
 Ricerca_di_doc:
             If Not File.Exists(loading.percorsodoc.Text & "\stampa.pdf") Then
                 GoTo Ricerca_di_doc

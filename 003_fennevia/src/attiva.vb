@@ -503,7 +503,7 @@ Public Class attiva
                     "%20&no_note=0&currency_code=EUR&amount=" & donazione_euro & _
                       "&bn=PP%2dDonationsBF%3abtn_donateCC_LG%2egif%3aNonHostedGuest"
             End If
-            Process.Start(url)
+            ApriIndirizzo(url)
             inviaemail.Start()
         Catch ex As Exception
         End Try

@@ -194,6 +194,7 @@ Public Class contatta_programmatore
                 mailMessage.Attachments.Add(New Attachment(txt_allegato.Text))
             End If
             Try
+                smtpClient.Send(mailMessage)
                 ShowSuccessMessage("Conferma.", "Invio effettuato correttamente! Attendere una comunicazione da parte del programmatore")
                 Me.Close()
             Catch exRecipient As SmtpFailedRecipientsException

@@ -108,15 +108,15 @@ Public Class converti_sottocarpetta_in_carpetta
             lista.SubItems.Add(rs.Fields("id_associato").Value)
             lista.SubItems.Add(rs.Fields("id_fascicolo").Value)
             lista.SubItems.Add(rs.Fields("id_sottofascicolo").Value)
-            ' An icon is added only when its id is non-empty. SubItems 5 to 7 match the subfolder,
-            ' fascicolo and sottofascicolo icons only when all three ids are filled.
+            ' An icon is added only when its id is set (above 0). SubItems 5 to 7 match the
+            ' subfolder, fascicolo and sottofascicolo icons only when all three ids are set.
             If Len(rs.Fields("id_associato").Value) > 0 Then
                 lista.SubItems.Add(ricavaicona("carpette", rs.Fields("id_associato").Value))
             End If
-            If Len(rs.Fields("id_fascicolo").Value) > 0 Then
+            If rs.Fields("id_fascicolo").Value > 0 Then
                 lista.SubItems.Add(ricavaicona("fascicolo", rs.Fields("id_fascicolo").Value))
             End If
-            If Len(rs.Fields("id_sottofascicolo").Value) > 0 Then
+            If rs.Fields("id_sottofascicolo").Value > 0 Then
                 lista.SubItems.Add(ricavaicona("sottofascicolo", rs.Fields("id_sottofascicolo").Value))
             End If
             rs.MoveNext()
@@ -266,13 +266,13 @@ Public Class converti_sottocarpetta_in_carpetta
                         rs4.MoveNext()
                     Loop
                     rs4.Close()
-                    rs4.Open("Select * From fascicolo where CInt(id_associato) = " & CInt(lista_iniziale.Items(i).SubItems(3).Text), cn, 1, 3)
+                    rs4.Open("Select * From fascicolo where CInt(id_associato) = " & CInt(lista_iniziale.Items(i).SubItems(2).Text), cn, 1, 3)
                     Do While rs4.EOF = False
                         rs4.Delete(AffectEnum.adAffectCurrent)
                         rs4.MoveNext()
                     Loop
                     rs4.Close()
-                    rs4.Open("Select * From sottofascicolo where CInt(id_fascicolo) = " & CInt(lista_iniziale.Items(i).SubItems(4).Text), cn, 1, 3)
+                    rs4.Open("Select * From sottofascicolo where CInt(id_fascicolo) = " & CInt(lista_iniziale.Items(i).SubItems(3).Text), cn, 1, 3)
                     Do While rs4.EOF = False
                         rs4.Delete(AffectEnum.adAffectCurrent)
                         rs4.MoveNext()

@@ -37,7 +37,8 @@ Public Class frmAlert
 
     Private Sub timer_chiusura_Tick(sender As Object, e As EventArgs) Handles timer_chiusura.Tick
         timer_chiusura.Stop()
-        Me.Close()
+        ' Dispose e non Close: mentre una finestra modale è aperta l'avviso è disabilitato e Close non lo chiude.
+        Me.Dispose()
     End Sub
 
     Private Sub frmAlert_Click(sender As Object, e As EventArgs) Handles MyBase.Click, lbl_titolo.Click, lbl_messaggio.Click, barra.Click

@@ -460,7 +460,7 @@ Partial Public Class inseriscidocumenti
 
     Private Sub ck_qrcode_CheckedChanged(sender As Object, e As EventArgs) Handles ck_qrcode.CheckedChanged
         disabilatasti()
-        loading.scrivi_ini(Windows.Forms.Application.StartupPath + "\impostazioni.ini", "Inserisci_Documenti", "ck_ultimamodifica", ck_qrcode.Checked)
+        loading.scrivi_ini(Windows.Forms.Application.StartupPath + "\impostazioni.ini", "Inserisci_Documenti", "ck_qrcode", ck_qrcode.Checked)
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs)

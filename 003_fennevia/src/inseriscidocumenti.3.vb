@@ -296,7 +296,7 @@ Partial Public Class inseriscidocumenti
 
                 ' Keyed by row index, with values like "7/" & Year(Now) & "|description", for the
                 ' summary window.
-                listafilesalvati.Add(conta, principale.ritornaultimonumeroprograssivoprotocollo(Year(Now)) & "/" & Year(Now) & "|" & leggi.Fields("descrizione").Value.ToString)
+                listafilesalvati.Add(conta, leggi.Fields("numeroprotocollo").Value.ToString & "/" & Year(Now) & "|" & leggi.Fields("descrizione").Value.ToString)
                 listafilesalvatiicona.Add(conta, Path.GetExtension(loading.percorsodoc.Text & "\" & x).ToLower)
 
                 leggi.Close()

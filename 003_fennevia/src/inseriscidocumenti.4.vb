@@ -111,8 +111,8 @@ Partial Public Class inseriscidocumenti
                 ' Each container level has its own Try, so a zero, non-numeric or missing entry
                 ' only leaves that line out of the cell.
                 Try
-                    If CInt(lista_documenti_da_salvare.Items(i).SubItems(8).Text) <> 0 Then
-                        contenitore = "Carpetta : " & stampalista.listacarpette(CInt(lista_documenti_da_salvare.Items(i).SubItems(8).Text))
+                    If CInt(lista_documenti_da_salvare.Items(i).SubItems(12).Text) <> 0 Then
+                        contenitore = "Carpetta : " & stampalista.listacarpette(CInt(lista_documenti_da_salvare.Items(i).SubItems(12).Text))
                     End If
                 Catch ex As Exception
 
@@ -135,8 +135,8 @@ Partial Public Class inseriscidocumenti
 
 
                 Try
-                    If CInt(lista_documenti_da_salvare.Items(i).SubItems(12).Text) <> 0 Then
-                        contenitore = contenitore & vbLf & vbLf & "Sottofascicolo : " & stampalista.listasottofascicolo(CInt(lista_documenti_da_salvare.Items(i).SubItems(12).Text))
+                    If CInt(lista_documenti_da_salvare.Items(i).SubItems(13).Text) <> 0 Then
+                        contenitore = contenitore & vbLf & vbLf & "Sottofascicolo : " & stampalista.listasottofascicolo(CInt(lista_documenti_da_salvare.Items(i).SubItems(13).Text))
                     End If
                 Catch ex As Exception
 
@@ -185,11 +185,13 @@ Partial Public Class inseriscidocumenti
             PDFDOC.Add(tabella)
 
             PDFDOC.Close()
+            ' The LGPL iTextSharp leaves the stream open (locked by FileShare.None) when the document closes.
+            output.Close()
 
             ' Waits until the file is visible on disk before handing it to the default PDF viewer.
             Do
             Loop Until File.Exists(loading.percorsodoc.Text + "\temp\" + nome_file_report)
-            Diagnostics.Process.Start(loading.percorsodoc.Text + "\temp\" + nome_file_report)
+            Diagnostics.Process.Start((loading.percorsodoc.Text + "\temp\" + nome_file_report).Replace("\"c, IO.Path.DirectorySeparatorChar))
 
             loading.Pausa(9000)
             Me.Close()

@@ -112,7 +112,8 @@ Partial Public Class inseriscidocumenti
         ' This key is read from the ini under principale.patch_avvioapplicazione, while the other
         ' options below come from the ini in Application.StartupPath.
         If CInt(loading.leggi_ini(principale.patch_avvioapplicazione & "\impostazioni.ini", "generale", "guida_inserisci")) = 0 Then
-            guida_inserisci.Show()
+            ' Shown once the dialog's modal loop runs: Mono disables every window open when the loop starts.
+            Me.BeginInvoke(New MethodInvoker(Sub() guida_inserisci.Show()))
         End If
 
         If CInt(loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "pdf", "numero_protocollo")) = 0 Then

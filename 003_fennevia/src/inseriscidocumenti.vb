@@ -40,6 +40,12 @@ Partial Public Class inseriscidocumenti
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' Mono: a dialog disposed while its modal loop runs leaves the loop waiting forever, so it is
+        ' only hidden then; the next Dispose of the default instance releases it.
+        If disposing AndAlso Me.Modal Then
+            Me.Hide()
+            Exit Sub
+        End If
         Try
             ' Components are released only on an explicit Dispose; when called from the finalizer,
             ' disposing is False and they may already be finalized. The field stays Nothing when

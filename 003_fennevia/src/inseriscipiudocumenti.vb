@@ -1061,7 +1061,7 @@ Public Class inseriscipiudocumenti
             End If
 
             principale.urlanteprimapdf = loading.percorsodoc.Text + "\" + nome_corto + ".pdf"
-            Process.Start(principale.urlanteprimapdf)
+            ApriIndirizzo(principale.urlanteprimapdf.Replace("\"c, IO.Path.DirectorySeparatorChar))
             loading.Pausa(9000)
 
             attendere.Close()

@@ -105,9 +105,11 @@ Public Class lista_promemoria
 
             conn = New ADODB.Connection
             rs = New ADODB.Recordset
-            ' Only the first pass clears the panel, so the "scadenza" pass appends to it.
+            ' Only the first pass clears the panel and the print list, so the "scadenza" pass
+            ' appends to them.
             If scadenza = "" Then
                 pn_list.Controls.Clear()
+                lista_per_la_stampa.Items.Clear()
             End If
 
             Try
@@ -604,6 +606,8 @@ Public Class lista_promemoria
 
             ' The PDF is complete on disk only after Close has written it out.
             doc.Close()
+            ' The iTextSharp in use leaves the file open after Close; the copy needs it closed.
+            fs.Close()
             Do
             Loop Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf") = True
 

@@ -84,6 +84,8 @@ Partial Public Class loading
                 'creo la scorciatoia del senti to
                 'Creo scorciatoia nel programma
                 Try
+                    ' Senza cartella "Invia a" (Mono la dà vuota) il collegamento finirebbe nella radice del disco.
+                    If Environment.GetFolderPath(Environment.SpecialFolder.SendTo) = "" Then Exit Try
                     Dim wsh As New IWshRuntimeLibrary.WshShell
                     Dim Percorso_Scorciatoie As String
                     Percorso_Scorciatoie = System.Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)

@@ -378,7 +378,7 @@ Public Class mergefile
 
             principale.urlanteprimapdf = ListView1.SelectedItems(0).SubItems(1).Text
 
-            System.Diagnostics.Process.Start(principale.urlanteprimapdf)
+            ApriIndirizzo(principale.urlanteprimapdf.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Catch ex As Exception
 
         End Try
@@ -390,7 +390,7 @@ Public Class mergefile
 
             principale.urlanteprimapdf = ListView2.SelectedItems(0).SubItems(1).Text
 
-            System.Diagnostics.Process.Start(principale.urlanteprimapdf)
+            ApriIndirizzo(principale.urlanteprimapdf.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Catch ex As Exception
 
         End Try

@@ -359,9 +359,11 @@ Public Class msg_show
         MsgBox("Se si lavora in Multiutenza tutte le istanze verranno chiuse.", vbInformation + vbOKOnly)
 
         ' If the executable is missing, Process.Start throws and the main window is not closed.
-        Process.Start(Application.StartupPath & "\autobackup.exe", "nonavviare")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "autobackup.exe"), "nonavviare")
 
         loading.Pausa(9000)
         principale.Close()
+        ' Mono ignora la chiusura di principale finché questo dialogo modale lo tiene disabilitato.
+        Me.Close()
     End Sub
 End Class

@@ -288,23 +288,24 @@ Partial Public Class principale
                         com1.Close()
                         ListView1.Enabled = True
 
-                        ' Child records go first: subfolders, then fascicoli, then sottofascicoli.
-                        ' The category row itself is removed last. Each name is logged before
-                        ' Delete, while the field can still be read.
+                        ' Child records go first: fascicoli (found through the subfolders, since
+                        ' fascicolo.id_associato is a subfolder id), then subfolders, then
+                        ' sottofascicoli. The category row itself is removed last. Each name is
+                        ' logged before Delete, while the field can still be read.
+                        com1.Open("Select * From fascicolo where id_associato in (Select id From carpette where id_categoria=" & CInt(idcarpetta) & ")", conn, 1, 3)
+                        Do While (Not com1.EOF)
+                            loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Elimato Fascicolo " & "'" & com1.Fields("nomefascicolo").Value & "' ", True)
+                            com1.Delete()
+                            com1.MoveNext()
+                        Loop
+                        com1.Close()
+
                         com1.Open("Select * From carpette where id_categoria= " & CInt(idcarpetta), conn, 1, 3)
 
 
                         Do While (Not com1.EOF)
 
                             loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Elimata la Sottocarpetta " & "'" & com1.Fields("nomecarpetta").Value & "' ", True)
-                            com1.Delete()
-                            com1.MoveNext()
-                        Loop
-                        com1.Close()
-
-                        com1.Open("Select * From fascicolo where id_associato=" & CInt(idcarpetta), conn, 1, 3)
-                        Do While (Not com1.EOF)
-                            loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Elimato Fascicolo " & "'" & com1.Fields("nomefascicolo").Value & "' ", True)
                             com1.Delete()
                             com1.MoveNext()
                         Loop
@@ -383,7 +384,7 @@ Partial Public Class principale
         Try
             ' Opens the file with whatever program Windows associates with its extension. Sub-item
             ' 1 holds the path relative to the document folder.
-            System.Diagnostics.Process.Start(loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text)
+            ApriIndirizzo((loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text).Replace("\"c, IO.Path.DirectorySeparatorChar))
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
 

@@ -270,9 +270,9 @@ Partial Public Class principale
                     Loop
                     rs.Close()
 
-                    ' Sottofascicolo rows are matched on id_fascicolo against the same folder id
-                    ' used for the other tables.
-                    rs.Open("Select * From sottofascicolo where CInt(id_fascicolo) = " & CInt(ListView1.SelectedItems(0).SubItems(1).Text), Connection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+                    ' Sottofascicolo rows are matched on id_sottocarpetta against the same folder
+                    ' id used for the other tables.
+                    rs.Open("Select * From sottofascicolo where CInt(id_sottocarpetta) = " & CInt(ListView1.SelectedItems(0).SubItems(1).Text), Connection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
                     Do While rs.EOF = False
                         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Sottofascicolo eliminato '" & rs.Fields("nomesottofascicolo").Value & "' ", True)
                         rs.Delete(1)
@@ -382,7 +382,7 @@ Partial Public Class principale
     End Sub
 
     Private Sub ButtonItem1_Click(sender As Object, e As EventArgs) Handles ButtonItem1.Click
-        Process.Start("https://social.example/pagina-ufficiale/")
+        ApriIndirizzo("https://social.example/pagina-ufficiale/")
     End Sub
 
     Private Sub ButtonItem57_Click(sender As Object, e As EventArgs)

@@ -203,7 +203,7 @@ Partial Public Class principale
         If e.KeyValue = 113 Then
             e.Handled = True
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  App aggiornamento avviato ", True)
-            Process.Start(Application.StartupPath & "\aggiorna.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "aggiorna.exe"))
         End If
         If e.KeyValue = 114 Then
             e.Handled = True
@@ -495,7 +495,7 @@ Partial Public Class principale
         Try
             ' urldonazione has no type and may be unset. Any failure to open it is swallowed
             ' without a message.
-            System.Diagnostics.Process.Start(urldonazione)
+            ApriIndirizzo(urldonazione)
         Catch ex As Exception
         End Try
 
@@ -508,9 +508,9 @@ Partial Public Class principale
 
     Private Sub bt_sito_web_Click(sender As Object, e As EventArgs) Handles bt_sito_web.Click
         If loading.attivapartner Then
-            Process.Start(loading.partner_sitoweb)
+            ApriIndirizzo(loading.partner_sitoweb)
         Else
-            Process.Start("www.sito-prodotto.example")
+            ApriIndirizzo("https://www.sito-prodotto.example")
         End If
     End Sub
 

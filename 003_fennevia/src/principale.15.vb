@@ -157,10 +157,10 @@ Partial Public Class principale
         ' A partner installation opens the partner's own site; every other installation opens the
         ' default site.
         If loading.attivapartner = True Then
-            Process.Start(loading.partner_sitoweb)
+            ApriIndirizzo(loading.partner_sitoweb)
 
         Else
-            Process.Start("https://www.software-documenti.example")
+            ApriIndirizzo("https://www.software-documenti.example")
         End If
 
     End Sub
@@ -403,7 +403,7 @@ Partial Public Class principale
     Private Sub backdoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_backdoc.Click
         loading.ScriviLogErroreData("  - Utente:   " & label_txt_user.Text & "  Avviato Backup Manuale ", True)
        
-        Process.Start(Application.StartupPath & "\autobackup.exe", "manuale")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "autobackup.exe"), "manuale")
 
     End Sub
 
@@ -551,12 +551,12 @@ Partial Public Class principale
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  App aggiornamento avviata ", True)
         ' ButtonItem68 and ButtonItem10 both start the same updater program and write the same log
         ' line.
-        Process.Start(Application.StartupPath & "\aggiorna.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "aggiorna.exe"))
 
     End Sub
     Private Sub ButtonItem63_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonItem10.Click
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  App aggiornamento avviata ", True)
-        Process.Start(Application.StartupPath & "\aggiorna.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "aggiorna.exe"))
 
     End Sub
 

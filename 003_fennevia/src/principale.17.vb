@@ -124,7 +124,7 @@ Partial Public Class principale
                         ' "u1_1234.png".
                         Dim percorso_file_completo As String = login.txt_idutente.Text & "_" & numero_random.Next(1000, 5020) & ".png"
 
-                        croppedImage.Save(Application.StartupPath + "\icon\user_icone\" & percorso_file_completo, ImageFormat.Png)
+                        croppedImage.Save(Path.Combine(Application.StartupPath, "icon", "user_icone", percorso_file_completo), ImageFormat.Png)
                         g.Dispose()
                         sourceImage.Dispose()
                         croppedImage.Dispose()

@@ -39,7 +39,7 @@ Partial Public Class principale
     Public urldonazione = ""
     Public controllopassword = ""
     Public controllochiusura = ""
-    Public appoggio_idcarpetta = ""
+    Public appoggio_idcarpetta = 0
     Private LargeImageList As New ImageList
     Private SmallImageList As New ImageList
     Public listagruppi As New Dictionary(Of Integer, String)

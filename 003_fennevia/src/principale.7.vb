@@ -9,7 +9,8 @@ Partial Public Class principale
 
             ' A nonzero "menurecente" value turns the recent menu off. The exit comes before the
             ' clear, so the current items stay as they are.
-            If CInt(loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "menurecente")) <> 0 Then
+            ' Nessuno scrive la chiave: assente vale 0 (menu attivo), come dice il commento sopra.
+            If Val(loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "menurecente")) <> 0 Then
                 Exit Sub
             End If
             ' Clearing first keeps repeated calls from adding duplicate entries.

@@ -251,7 +251,7 @@ Partial Public Class principale
 
                             ' Both sides are lower-cased, so the search ignores case. A result of
                             ' -1 skips the record.
-                            If ricercastringa(BunifuTextBox1.Text.ToLower, rs.Fields("numero_protocollo").Value.ToLower.ToString) = -1 Then
+                            If ricercastringa(BunifuTextBox1.Text.ToLower, rs.Fields("numero_protocollo").Value.ToString.ToLower) = -1 Then
                                 rs.MoveNext()
 
                             Else
@@ -277,7 +277,7 @@ Partial Public Class principale
                         While Not rs.EOF
 
 
-                            If ricercastringa(BunifuTextBox1.Text.ToLower, rs.Fields("numero_protocollo").Value.ToLower.ToString) = -1 Then
+                            If ricercastringa(BunifuTextBox1.Text.ToLower, rs.Fields("numero_protocollo").Value.ToString.ToLower) = -1 Then
                                 rs.MoveNext()
 
                             Else

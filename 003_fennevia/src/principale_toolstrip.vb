@@ -122,7 +122,7 @@ Partial Public Class principale
 
                     ' Opening the program folder lets the user start Update.exe by hand, as the
                     ' message explains.
-                    System.Diagnostics.Process.Start(Application.StartupPath)
+                    ApriIndirizzo(Application.StartupPath)
                 End If
                 Try
 
@@ -160,7 +160,7 @@ Partial Public Class principale
                 msg_show.bt_ok.Visible = True
                 msg_show.ShowDialog()
 
-                System.Diagnostics.Process.Start(Application.StartupPath)
+                ApriIndirizzo(Application.StartupPath)
             End If
 
             loading.Pausa(9000)

@@ -587,9 +587,10 @@ prosegui_apertura:
 
             document.Add(Chunk.NEWLINE)
             document.Add(table)
-            ' Closing the document also closes the FileStream. The file has to be closed before it
-            ' is copied or printed.
+            ' The PDF library leaves the FileStream open on Close, so it is closed here: the file
+            ' has to be closed before it is copied or printed.
             document.Close()
+            fs.Close()
 
             '### PAUSA
 

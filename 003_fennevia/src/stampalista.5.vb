@@ -240,9 +240,9 @@ Partial Public Class stampalista
             doc.Open()
 
             Dim img As iTextSharp.text.Image
-            ' The logo is fetched from a remote address. If it cannot be loaded, the exception
-            ' goes to the error dialog and the export stops.
-            img = iTextSharp.text.Image.GetInstance("http://www.archive-vendor.example/images/report_logo.png")
+            ' The logo is the program's own, as in the other list exports: the remote one of the
+            ' vendor's site can't be reached, and the export stopped on it.
+            img = iTextSharp.text.Image.GetInstance(Application.StartupPath & "\icon\icone_grandi\icon_fennevia.png")
             img.Alignment = 1
             ' 50 percent halves the logo on both axes.
             img.ScalePercent(50)
@@ -272,6 +272,9 @@ Partial Public Class stampalista
             doc.Add(iTextSharp.text.Chunk.NEWLINE)
             doc.Add(pdftable)
             doc.Close()
+            ' The PDF library leaves the file stream open on Close, so the copy, the mail or the
+            ' next export would find stampa.pdf locked.
+            fstream.Close()
             Do Until File.Exists(loading.percorsodoc.Text & "\stampa.pdf")
             Loop
             loading.Pausa(9000)

@@ -270,6 +270,8 @@ Public Class verifica_mancanza_documenti
             pagina.Add(Chunk.NEWLINE)
             pagina.Add(tabella)
             pagina.Close()
+            ' The PDF library leaves the file stream open on Close, and stampa.pdf stayed locked.
+            stream.Close()
 
             'attende lo stato di esistenza del file fino a validazione
             Do Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf")

@@ -119,9 +119,9 @@ Partial Public Class visualizza
                 If Not String.IsNullOrEmpty(s) AndAlso System.IO.File.Exists(s) Then
                     If System.IO.Path.GetExtension(s) = ".pdf" Then
                         principale.urlanteprimapdf = s
-                        Process.Start(principale.urlanteprimapdf)
+                        ApriIndirizzo(principale.urlanteprimapdf.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
                     Else
-                        Process.Start(s)
+                        ApriIndirizzo(s.Replace("\"c, System.IO.Path.DirectorySeparatorChar))
                     End If
 
                 Else

@@ -422,7 +422,7 @@ Partial Public Class visualizza
             If AxWindowsMediaPlayer1.Visible = True Then
                 AxWindowsMediaPlayer1.Ctlcontrols.stop()
             End If
-            Process.Start(lista_documenti.Items(0).SubItems(0).Text)
+            ApriIndirizzo(lista_documenti.Items(0).SubItems(0).Text.Replace("\"c, IO.Path.DirectorySeparatorChar))
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -496,7 +496,7 @@ Partial Public Class visualizza
         If e.Button = MouseButtons.Left Then
             Try
                 If String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text) = False AndAlso System.IO.File.Exists(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text) = True Then
-                    Process.Start(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text)
+                    ApriIndirizzo((loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text).Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End If
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)

@@ -302,7 +302,7 @@ Partial Public Class visualizzamemo
         Me.note_file.ShortcutsEnabled = True
         loading.Pausa(0)
         ' This value shows only if load fails before it reads datascadenza.
-        Me.txt_data.Text = Date.Now
+        Me.txt_data.Value = Date.Now
         Me.txt_data.Format = DateTimePickerFormat.Custom
         Me.txt_data.CustomFormat = "dd/MM/yyyy HH:mm"
 

@@ -390,6 +390,9 @@ Partial Public Class visualizzamemo
             documento.Add(Chunk.NEWLINE)
 
             documento.Close()
+            ' The iTextSharp in use leaves the file open after Close; the copy, move or mail of
+            ' the PDF needs it closed.
+            fileotto.Close()
 
             Do While IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf") = False
             Loop

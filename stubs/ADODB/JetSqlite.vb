@@ -608,6 +608,8 @@ Namespace ADODB
                 End If
                 If t.Tipo = "d"c Then sb.Append("'" & DataJet(t.Testo) & "'") Else sb.Append(t.Testo)
                 If suf IsNot Nothing Then sb.Append(suf(i))
+                ' Jet legge un numero attaccato alla parola che segue ("id=3or ..."), SQLite no
+                If t.Tipo = "n"c AndAlso i < b AndAlso l(i + 1).Tipo = "w"c Then sb.Append(" ")
                 i += 1
             End While
             Return sb.ToString()

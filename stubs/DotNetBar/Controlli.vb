@@ -306,6 +306,11 @@ Namespace DevComponents.DotNetBar.Controls
     Public Class Slider
         Inherits TrackBar
 
+        ' Come lo Slider di DotNetBar va da 0 a 100 (la TrackBar di Windows Forms da 0 a 10)
+        Public Sub New()
+            Maximum = 100
+        End Sub
+
         Public ReadOnly Property BackgroundStyle As New ElementStyle
         Public Property LabelWidth As Integer
         Public Property Style As eDotNetBarStyle

@@ -92,6 +92,16 @@ Namespace ComponentFactory.Krypton.Toolkit
         Public ReadOnly Property StateCommon As New StileTriplo
         Public ReadOnly Property StateActive As New StileTriplo
 
+        ' Come in Windows il testo assegnato si legge con le regole della cultura corrente (Mono vuole il formato esatto).
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                If String.IsNullOrEmpty(value) Then MyBase.Text = value Else Me.Value = Date.Parse(value)
+            End Set
+        End Property
+
         Protected Overrides Sub OnCloseUp(e As EventArgs)
             MyBase.OnCloseUp(e)
             RaiseEvent CloseUpMonthCalendarChanged(Me, e)

@@ -27,7 +27,11 @@ Public Class ArchivioDiProva
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fennevia.dan"), copia_db)
         connessione = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & copia_db & ";Jet OLEDB:Database Password="
         Caricamento.stringa_connect_db = connessione
+        Caricamento.percorsodatabase.Text = copia_db
         Caricamento.percorsodoc.Text = cartella_documenti
+        ' Come li legge l'avvio (loading.4.vb) dalle impostazioni predefinite.
+        Caricamento.vis_categorie.Text = "0"
+        Caricamento.vis_categorie_carpette.Text = "0"
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -63,12 +67,16 @@ Public Class ArchivioDiProva
     ''' <summary>
     ''' Esegue un lavoro che può aprire finestre modali (avvisi, conferme, ShowDialog): ogni finestra
     ''' modale che si apre nel frattempo viene chiusa come se l'utente premesse Invio (il pulsante
-    ''' predefinito, o la chiusura). Restituisce i titoli e i testi delle finestre chiuse.
+    ''' predefinito, o la chiusura), ma non mentre il suo Load è ancora in corso (un Load che chiama
+    ''' DoEvents fa scattare il timer dentro di sé). Restituisce i titoli e i testi delle finestre chiuse.
     ''' </summary>
     Public Shared Function ConDialoghiChiusi(ByVal lavoro As Action) As List(Of String)
         Dim chiusi As New List(Of String)
         Dim t As New Windows.Forms.Timer With {.Interval = 150}
         AddHandler t.Tick, Sub()
+                               Dim chiamate As List(Of String) = New Diagnostics.StackTrace().GetFrames().Select(Function(r) r.GetMethod().Name).ToList()
+                               Dim nel_load As Integer = chiamate.IndexOf("OnLoad")
+                               If nel_load >= 0 AndAlso (chiamate.IndexOf("ShowDialog") < 0 OrElse nel_load < chiamate.IndexOf("ShowDialog")) Then Exit Sub
                                For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToList()
                                    If f.Modal Then
                                        chiusi.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Windows.Forms.Control)().Select(Function(c) c.Text)))
