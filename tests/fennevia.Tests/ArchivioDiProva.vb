@@ -35,6 +35,18 @@ Public Class ArchivioDiProva
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Le istanze predefinite dei form (My.Forms) usate dal test si chiudono: il prossimo test le
+        ' ritrova nuove, come dopo un riavvio, e non eredita carpette aperte o scelte fatte qui.
+        Dim forms As Object = Global.fennevia.My.MyProject.Forms
+        For Each p As Reflection.PropertyInfo In forms.GetType().GetProperties()
+            Dim campo As Reflection.FieldInfo = forms.GetType().GetField("m_" & p.Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public)
+            If campo IsNot Nothing AndAlso campo.GetValue(forms) IsNot Nothing Then
+                Try
+                    p.SetValue(forms, Nothing, Nothing)
+                Catch
+                End Try
+            End If
+        Next
         Threading.Thread.CurrentThread.CurrentCulture = cultura_precedente
         Try
             Directory.Delete(cartella, True)
