@@ -191,7 +191,7 @@ Partial Public Class inseriscidocumenti
             ' Waits until the file is visible on disk before handing it to the default PDF viewer.
             Do
             Loop Until File.Exists(loading.percorsodoc.Text + "\temp\" + nome_file_report)
-            Diagnostics.Process.Start((loading.percorsodoc.Text + "\temp\" + nome_file_report).Replace("\"c, IO.Path.DirectorySeparatorChar))
+            ApriIndirizzo((loading.percorsodoc.Text + "\temp\" + nome_file_report).Replace("\"c, IO.Path.DirectorySeparatorChar))
 
             loading.Pausa(9000)
             Me.Close()
