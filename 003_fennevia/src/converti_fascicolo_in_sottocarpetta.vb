@@ -222,16 +222,16 @@ Public Class converti_fascicolo_in_sottocarpetta
             MyItem.SubItems.Add(recordset.Fields("id_associato").Value)
             MyItem.SubItems.Add(recordset.Fields("id_fascicolo").Value)
             MyItem.SubItems.Add(recordset.Fields("id_sottofascicolo").Value)
-            ' Icon columns are added only for non-empty ids. The loop below reads SubItems(6) and
-            ' (7) as the fascicolo and sottofascicolo icons, which holds only when all three ids
-            ' were present.
+            ' Icon columns are added only for ids that are set (above 0). The loop below reads
+            ' SubItems(6) and (7) as the fascicolo and sottofascicolo icons, which holds only when
+            ' all three ids were present.
             If Len(recordset.Fields("id_associato").Value) > 0 Then
                 MyItem.SubItems.Add(ricavaicona("carpette", recordset.Fields("id_associato").Value))
             End If
-            If Len(recordset.Fields("id_fascicolo").Value) > 0 Then
+            If recordset.Fields("id_fascicolo").Value > 0 Then
                 MyItem.SubItems.Add(ricavaicona("fascicolo", recordset.Fields("id_fascicolo").Value))
             End If
-            If Len(recordset.Fields("id_sottofascicolo").Value) > 0 Then
+            If recordset.Fields("id_sottofascicolo").Value > 0 Then
                 MyItem.SubItems.Add(ricavaicona("sottofascicolo", recordset.Fields("id_sottofascicolo").Value))
             End If
             recordset.MoveNext()
