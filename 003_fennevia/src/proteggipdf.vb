@@ -120,7 +120,8 @@ Public Class proteggipdf
             ' The document starts with the size of page 1. Each page then sets its own size before
             ' NewPage, so mixed sizes and rotations are kept.
             doc = New Document(ReadDocument.GetPageSizeWithRotation(1))
-            copy = New PdfCopy(doc, New FileStream(outputPdfPath, FileMode.OpenOrCreate, FileAccess.Write))
+            Dim uscita As New FileStream(outputPdfPath, FileMode.OpenOrCreate, FileAccess.Write)
+            copy = New PdfCopy(doc, uscita)
             ' True selects the 128-bit key. User and owner password are the same text, so anyone
             ' who can open the file also has owner rights.
             copy.SetEncryption(True, txt_password.Text, txt_password.Text, 16)
@@ -135,6 +136,9 @@ Public Class proteggipdf
                 copy.AddPage(page)
             End While
             doc.Close()
+            ' iTextSharp.LGPLv2.Core leaves the output stream open after Close, and the file then
+            ' cannot be reopened with the password below.
+            uscita.Close()
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)

@@ -108,7 +108,8 @@ Public Class proteggipdf_edit
             ' The first page's size sets the initial document size. Each later page sets its own
             ' size before NewPage, so mixed page sizes and rotations are kept.
             doc = New iTextSharp.text.Document(sourcePdf.GetPageSizeWithRotation(1))
-            writer = New iTextSharp.text.pdf.PdfCopy(doc, New IO.FileStream(outputPdfPath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write))
+            Dim uscita As New IO.FileStream(outputPdfPath, IO.FileMode.OpenOrCreate, IO.FileAccess.Write)
+            writer = New iTextSharp.text.pdf.PdfCopy(doc, uscita)
             ' The new password is both the user and the owner password, and copying is the only
             ' permission granted.
             writer.SetEncryption(True, PasswordNew, PasswordNew, PdfWriter.ALLOW_COPY)
@@ -124,6 +125,9 @@ Public Class proteggipdf_edit
                 writer.AddPage(page)
             End While
             doc.Close()
+            ' iTextSharp.LGPLv2.Core leaves the output stream open after Close, which keeps the
+            ' file locked for the readers that open it with the password.
+            uscita.Close()
         Catch ex As Exception
             gestione_errore.Dispose()
             gestione_errore.testo.Text = ex.Message.ToString

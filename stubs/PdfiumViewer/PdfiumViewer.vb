@@ -28,14 +28,16 @@ Namespace PdfiumViewer
         Implements IDisposable
 
         Private ReadOnly _bytes() As Byte
+        Private ReadOnly _password As String
         Private ReadOnly _dimensioni As New List(Of SizeF)
         Friend ReadOnly Disegnabile As Boolean
 
-        Private Sub New(ByVal percorso As String)
+        Private Sub New(ByVal percorso As String, ByVal password As String)
             _bytes = File.ReadAllBytes(If(File.Exists(percorso), percorso, percorso.Replace("\"c, "/"c)))
+            _password = password
             Try
                 ' A scala 1 pdfium dà le misure in punti (1/72 di pollice).
-                Using lettore = DocLib.Instance.GetDocReader(_bytes, New PageDimensions(1.0))
+                Using lettore = DocLib.Instance.GetDocReader(_bytes, _password, New PageDimensions(1.0))
                     For i As Integer = 0 To lettore.GetPageCount() - 1
                         Using pagina = lettore.GetPageReader(i)
                             _dimensioni.Add(New SizeF(pagina.GetPageWidth(), pagina.GetPageHeight()))
@@ -53,8 +55,29 @@ Namespace PdfiumViewer
             End Try
         End Sub
 
+        ''' <summary>Come PdfiumViewer: per un PDF protetto chiede la password finché è giusta o si annulla.</summary>
         Public Shared Function Load(ByVal owner As IWin32Window, ByVal path As String) As PdfDocument
-            Return New PdfDocument(path)
+            Dim password As String = Nothing
+            Do
+                Try
+                    Return New PdfDocument(path, password)
+                Catch ex As Docnet.Core.Exceptions.DocnetException When ex.Message.Contains("password")
+                    password = ChiediPassword(owner)
+                    If password Is Nothing Then Throw
+                End Try
+            Loop
+        End Function
+
+        Private Shared Function ChiediPassword(ByVal owner As IWin32Window) As String
+            Using f As New Form With {.Text = "Password", .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterParent, .ClientSize = New Size(300, 90), .MinimizeBox = False, .MaximizeBox = False}
+                Dim testo As New TextBox With {.UseSystemPasswordChar = True, .Bounds = New Rectangle(10, 28, 280, 22)}
+                Dim ok As New Button With {.Text = "OK", .DialogResult = DialogResult.OK, .Bounds = New Rectangle(130, 58, 75, 25)}
+                Dim annulla As New Button With {.Text = "Annulla", .DialogResult = DialogResult.Cancel, .Bounds = New Rectangle(215, 58, 75, 25)}
+                f.Controls.AddRange(New Control() {New Label With {.Text = "Il documento è protetto: inserisci la password.", .Bounds = New Rectangle(10, 6, 280, 18)}, testo, ok, annulla})
+                f.AcceptButton = ok
+                f.CancelButton = annulla
+                Return If(f.ShowDialog(owner) = DialogResult.OK, testo.Text, Nothing)
+            End Using
         End Function
 
         Public ReadOnly Property PageCount As Integer
@@ -73,7 +96,7 @@ Namespace PdfiumViewer
         Friend Function Testo() As String
             If Not Disegnabile Then Return ""
             Dim sb As New System.Text.StringBuilder
-            Using lettore = DocLib.Instance.GetDocReader(_bytes, New PageDimensions(1.0))
+            Using lettore = DocLib.Instance.GetDocReader(_bytes, _password, New PageDimensions(1.0))
                 For i As Integer = 0 To lettore.GetPageCount() - 1
                     Using pagina = lettore.GetPageReader(i)
                         sb.AppendLine(pagina.GetText())
@@ -94,7 +117,7 @@ Namespace PdfiumViewer
                 End Using
                 Return foglio
             End If
-            Using lettore = DocLib.Instance.GetDocReader(_bytes, New PageDimensions(scala)), p = lettore.GetPageReader(pagina)
+            Using lettore = DocLib.Instance.GetDocReader(_bytes, _password, New PageDimensions(scala)), p = lettore.GetPageReader(pagina)
                 Dim larghezza As Integer = p.GetPageWidth(), altezza As Integer = p.GetPageHeight()
                 Dim bgra() As Byte = p.GetImage(New Docnet.Core.Converters.NaiveTransparencyRemover(255, 255, 255), RenderFlags.RenderAnnotations)
                 Dim bmp As New Bitmap(larghezza, altezza, PixelFormat.Format32bppArgb)

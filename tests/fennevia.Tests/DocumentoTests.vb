@@ -1,0 +1,834 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+Imports iTextSharp.text.pdf
+
+''' <summary>
+''' Lavori su un documento dell'archivio (M25-M41): il visualizzatore visualizza e il menu
+''' men_documenti di principale, sulla copia fresca dell'archivio spedito. I documenti si creano
+''' come li lascia l'inserimento: una riga di doc e il suo file nella cartella documenti.
+''' </summary>
+<Collection("database")>
+Public Class DocumentoTests
+    Implements IDisposable
+
+    Private ReadOnly archivio As New ArchivioDiProva()
+    Private ReadOnly principale As Global.fennevia.principale = Global.fennevia.My.MyProject.Forms.principale
+    Private ReadOnly login As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
+    Private ReadOnly file_ini As String = Path.Combine(Application.StartupPath, "impostazioni.ini")
+    ' Chiavi dell'ini che l'avvio scrive se mancano, con il valore di prima ("" = chiave assente)
+    Private ReadOnly chiavi_originali As New List(Of String())
+    Private ReadOnly browser_originale As String = Environment.GetEnvironmentVariable("BROWSER")
+    Private ReadOnly aperti As String
+    Private ReadOnly id_carpetta As Integer
+
+    ''' <summary>
+    ''' Come dopo l'avvio con l'Amministratore (i valori che loading.4.vb legge o scrive se mancano)
+    ''' e con la carpetta Contratti aperta in principale.
+    ''' </summary>
+    Public Sub New()
+        Dim l As Global.fennevia.loading = ArchivioDiProva.Caricamento
+        l.vis_categorie.Text = "0"
+        l.vis_categorie_carpette.Text = "1"
+        l.visulizzatitolodeidocumenti = "7"
+        For Each chiave As String() In {New String() {"pdf", "impostazioniimprimi", "8|nero|helvetica"}, New String() {"generale", "guida_merge", "0"}}
+            Dim prima As String = CStr(l.leggi_ini(file_ini, chiave(0), chiave(1)))
+            chiavi_originali.Add(New String() {chiave(0), chiave(1), prima})
+            If Len(prima) = 0 Then l.scrivi_ini(file_ini, chiave(0), chiave(1), chiave(2))
+        Next
+        Assert.True(login.verifica_credenziali("Amministratore", "admin"))
+        principale.label_txt_user.Text = "Amministratore"
+        principale.trasfermento_file_windows = 0
+        principale.dimensionimassimeunionefile = 60
+        Dim rs As ADODB.Recordset = archivio.Apri("categorie")
+        rs.AddNew()
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("icona").Value = "0"
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select * From categorie where categorie='Contratti'")
+        id_carpetta = CInt(rs.Fields("id").Value)
+        rs.Close()
+        principale.ordinaper = "descrizione"
+        principale.ordinaper1 = "Asc"
+        principale.BunifuTextBox1.Text = ""
+        principale.ordina_data_da.Value = New Date(2000, 1, 1)
+        principale.ordina_data_a.Value = New Date(2030, 12, 31)
+        principale.controllocarpettabloccata = 0
+        principale.flag = 1
+        principale.appoggiocategoria = "Contratti"
+        principale.appoggio_idcarpetta = id_carpetta
+        ' Il programma predefinito per xdg-open (BROWSER senza ambiente desktop): uno script che
+        ' annota i file che riceve
+        aperti = Path.Combine(archivio.cartella, "aperti.txt")
+        Dim script As String = Path.Combine(archivio.cartella, "apri.sh")
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & aperti & """" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", script)
+        Environment.SetEnvironmentVariable("XDG_CURRENT_DESKTOP", Nothing)
+    End Sub
+
+    ''' <summary>Le istanze predefinite le chiude l'archivio di prova; qui i visualizzatori aperti, l'ini e BROWSER.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.OfType(Of Global.fennevia.visualizza)().ToList()
+            f.Close()
+        Next
+        For Each c As String() In chiavi_originali
+            ArchivioDiProva.Caricamento.scrivi_ini(file_ini, c(0), c(1), If(c(2) = "", Nothing, c(2)))
+        Next
+        Environment.SetEnvironmentVariable("BROWSER", browser_originale)
+        archivio.Dispose()
+    End Sub
+
+    ' --- preparazione ------------------------------------------------------------------------
+
+    Private Shared Sub crea_pdf(ByVal percorso As String, ByVal pagine As Integer)
+        Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+        Using uscita As New FileStream(percorso, FileMode.Create)
+            PdfWriter.GetInstance(documento, uscita)
+            documento.Open()
+            For n As Integer = 1 To pagine
+                If n > 1 Then documento.NewPage()
+                documento.Add(New iTextSharp.text.Paragraph("Pagina " & n))
+            Next
+            documento.Close()
+        End Using
+    End Sub
+
+    Private Shared Function pagine_pdf(ByVal percorso As String, Optional ByVal password As String = Nothing) As Integer
+        Dim lettore As PdfReader = If(password Is Nothing, New PdfReader(percorso), New PdfReader(percorso, System.Text.Encoding.ASCII.GetBytes(password)))
+        Dim n As Integer = lettore.NumberOfPages
+        lettore.Close()
+        Return n
+    End Function
+
+    ''' <summary>Il testo del campo "Protocollo" che il timbro aggiunge alla prima pagina.</summary>
+    Private Shared Function timbro_pdf(ByVal percorso As String) As String
+        Dim lettore As New PdfReader(percorso)
+        Dim testo As String = lettore.AcroFields.GetField("Protocollo")
+        lettore.Close()
+        Return testo
+    End Function
+
+    ''' <summary>Una riga di doc nella carpetta Contratti con il suo file, come dopo l'inserimento.</summary>
+    Private Function nuovo_documento(ByVal titolo As String, ByVal nomefile As String, Optional ByVal pagine As Integer = 2) As Integer
+        If Path.GetExtension(nomefile) = ".pdf" Then
+            crea_pdf(Path.Combine(archivio.cartella_documenti, nomefile), pagine)
+        Else
+            File.WriteAllBytes(Path.Combine(archivio.cartella_documenti, nomefile), New Byte() {1, 2, 3})
+        End If
+        Dim rs As ADODB.Recordset = archivio.Apri("doc")
+        rs.AddNew()
+        rs.Fields("descrizione").Value = titolo
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("id_carpetta").Value = id_carpetta
+        rs.Fields("documento").Value = nomefile
+        rs.Fields("data").Value = New Date(2025, 3, 1, 10, 0, 0)
+        rs.Fields("datascadenza").Value = New Date(2026, 3, 1, 10, 0, 0)
+        rs.Fields("data_inserimento").Value = New Date(2025, 3, 1, 10, 0, 0)
+        rs.Fields("numeroprotocollo").Value = 7
+        rs.Fields("annoprotocollo").Value = 2025
+        rs.Fields("giorni_promemoria").Value = 0
+        rs.Fields("autore").Value = "Amministratore"
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select TOP 1 id From doc ORDER BY id DESC")
+        Dim id As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        Return id
+    End Function
+
+    Private Function campo(ByVal id As Integer, ByVal nome As String) As Object
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc where id=" & id)
+        Dim valore As Object = If(rs.EOF, Nothing, rs.Fields(nome).Value)
+        rs.Close()
+        Return valore
+    End Function
+
+    ''' <summary>La carpetta ricaricata in principale e il documento selezionato nella lista.</summary>
+    Private Sub seleziona(ByVal id As Integer)
+        principale.visualizzadocumenti()
+        ' Senza handle la ListView di Mono non ha elementi selezionati
+        Dim maniglia As IntPtr = principale.ListView1.Handle
+        principale.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems.Count > 3 AndAlso i.SubItems(3).Text = CStr(id)).Selected = True
+    End Sub
+
+    ''' <summary>Il clic sul documento nella lista di principale apre visualizza; attende che sia caricato.</summary>
+    Private Function apri(ByVal id As Integer) As Global.fennevia.visualizza
+        seleziona(id)
+        principale.ListView1a_MouseClick(principale.ListView1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+        Dim v As Global.fennevia.visualizza = Application.OpenForms.OfType(Of Global.fennevia.visualizza)().Last()
+        attendi(Function() v.lista_documenti.Items.Count > 0)
+        Return v
+    End Function
+
+    ''' <summary>I file passati al programma predefinito (xdg-open), attesi fino a n.</summary>
+    Private Function file_aperti(ByVal n As Integer) As String()
+        attendi(Function() File.Exists(aperti) AndAlso File.ReadAllLines(aperti).Length >= n)
+        Return If(File.Exists(aperti), File.ReadAllLines(aperti), New String() {})
+    End Function
+
+    Private Shared Sub attendi(ByVal condizione As Func(Of Boolean))
+        Dim limite As Date = Now.AddSeconds(20)
+        Do While Not condizione() AndAlso Now < limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    ''' <summary>Un gestore d'evento del mouse privato, come il clic dell'utente.</summary>
+    Private Shared Sub clic(ByVal form As Object, ByVal metodo As String, ByVal sender As Object, ByVal e As EventArgs)
+        form.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(form, New Object() {sender, e})
+    End Sub
+
+    ''' <summary>Un pulsante privato del form (WithEvents), come lo preme l'utente.</summary>
+    Private Shared Function pulsante(ByVal form As Object, ByVal nome As String) As Button
+        Return CType(form.GetType().GetProperty(nome, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(form), Button)
+    End Function
+
+    Private Shared Function doppio_clic() As MouseEventArgs
+        Return New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)
+    End Function
+
+    ''' <summary>Una risposta a una finestra modale: la riconosce e ci lavora (False = non ancora pronta, si riprova).</summary>
+    Private Class Passo
+        Public Riconosci As Func(Of Form, Boolean)
+        Public Fai As Func(Of Form, Boolean)
+    End Class
+
+    Private Shared Function risposta(Of T As Form)(ByVal fai As Func(Of T, Boolean)) As Passo
+        Return New Passo With {.Riconosci = Function(f) TypeOf f Is T, .Fai = Function(f) fai(CType(f, T))}
+    End Function
+
+    ''' <summary>
+    ''' Esegue un lavoro che apre finestre modali. La finestra modale in primo piano che il passo
+    ''' successivo riconosce riceve quel passo (in ordine); le altre si chiudono come farebbe Invio.
+    ''' Restituisce i tipi, i titoli e i testi delle finestre chiuse.
+    ''' </summary>
+    Private Shared Function ConPassi(ByVal lavoro As Action, ParamArray passi() As Passo) As List(Of String)
+        Dim chiusi As New List(Of String)
+        Dim prossimo As Integer = 0
+        Dim fatti As Integer = 0
+        ' Le finestre su cui un passo sta lavorando (può aprirne altre e restare in attesa)
+        Dim in_lavoro As New HashSet(Of Form)
+        ' Solo dopo il Load: chiusa mentre il Load gira ancora (Pausa fa DoEvents), ShowDialog di Mono fallisce
+        Dim caricata As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim t As New Timer With {.Interval = 60}
+        AddHandler t.Tick, Sub()
+                               Dim modali As List(Of Form) = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso CBool(caricata.GetValue(x))).ToList()
+                               If modali.Count = 0 Then Return
+                               Dim f As Form = modali.Last()
+                               If in_lavoro.Contains(f) Then Return
+                               If prossimo < passi.Length AndAlso passi(prossimo).Riconosci(f) Then
+                                   Dim n As Integer = prossimo
+                                   prossimo += 1
+                                   in_lavoro.Add(f)
+                                   ' Fuori dal Tick: il passo può aprire altre finestre modali
+                                   f.BeginInvoke(New MethodInvoker(Sub()
+                                                                        Dim fatto As Boolean = False
+                                                                        Try
+                                                                            fatto = passi(n).Fai(f)
+                                                                        Finally
+                                                                            If fatto Then fatti += 1 Else prossimo = n
+                                                                            in_lavoro.Remove(f)
+                                                                        End Try
+                                                                    End Sub))
+                                   Return
+                               End If
+                               chiusi.Add(f.GetType().Name & " " & f.Text & ": " & testi(f))
+                               If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                           End Sub
+        t.Start()
+        Try
+            lavoro()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Assert.Equal(passi.Length, fatti)
+        Return chiusi
+    End Function
+
+    Private Shared Function discendenti(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(figlio) {figlio}.Concat(discendenti(figlio)))
+    End Function
+
+    Private Shared Function testi(ByVal c As Control) As String
+        Return String.Join(" ", c.Controls.Cast(Of Control)().Select(Function(figlio) figlio.Text & " " & testi(figlio)))
+    End Function
+
+    ''' <summary>Il passo della finestra Apri/Salva di Mono: il percorso nel campo "File name" e conferma.</summary>
+    Private Shared Function scegli_file(ByVal percorso As String) As Passo
+        Return New Passo With {
+            .Riconosci = Function(f) TypeOf f.AcceptButton Is Button AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm",
+            .Fai = Function(f)
+                       f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
+                       f.AcceptButton.PerformClick()
+                       Return True
+                   End Function}
+    End Function
+
+    ' --- lavori ------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Visualizza_mostra_le_pagine_del_pdf_e_i_dati_del_documento()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "ID1-prot.7_2025-contratto.pdf", 3)
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            Assert.Equal(3, v.lettorepdf.Document.PageCount)
+            Assert.Equal("Pagine ( 0003 )", v.txt_tot_page_pdf.Text)
+            Assert.Equal("Contratto affitto", v.titolo.Text)
+            Assert.Equal("Contratti", v.combo_carpette.Text)
+            Assert.Equal("ID1-prot.7_2025-contratto.pdf", v.lista_documenti.Items(0).SubItems(1).Text)
+        Finally
+            v.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Un_audio_va_nel_lettore_multimediale_e_un_file_mancante_avvisa()
+        Dim id As Integer = nuovo_documento("Registrazione riunione", "riunione.mp3")
+        Dim v As Global.fennevia.visualizza = Nothing
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() v = apri(id))
+        Try
+            Assert.Empty(dialoghi)
+            Assert.True(v.AxWindowsMediaPlayer1.Visible)
+            Assert.EndsWith("riunione.mp3", v.AxWindowsMediaPlayer1.URL)
+        Finally
+            v.Dispose()
+        End Try
+
+        File.Delete(Path.Combine(archivio.cartella_documenti, "riunione.mp3"))
+        dialoghi = ArchivioDiProva.ConDialoghiChiusi(Sub() v = apri(id))
+        Try
+            Assert.Contains(dialoghi, Function(d) d.Contains("Errore nel percorso."))
+            Assert.Equal("Registrazione riunione", v.titolo.Text)
+        Finally
+            v.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Modifica_e_salva_aggiorna_il_documento_e_ne_tiene_la_cronologia()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
+                Sub()
+                    ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                    Assert.Equal("Salva", pulsante(v, "edit").Text)
+                    v.titolo.Text = "Contratto affitto 2025"
+                    v.note_file.Text = "Rinnovo annuale"
+                    v.ck_rilievo.Checked = True
+                    ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                End Sub)
+            Assert.Empty(dialoghi)
+            Assert.Equal("Modifica", pulsante(v, "edit").Text)
+        Finally
+            v.Dispose()
+        End Try
+        Assert.Equal("Contratto affitto 2025", campo(id, "descrizione"))
+        Assert.Equal("Rinnovo annuale", campo(id, "nota_file"))
+        Assert.True(CBool(campo(id, "in_rilievo")))
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc_logmodifiche where id=" & id)
+        Assert.False(rs.EOF)
+        Assert.Equal("Contratto affitto", rs.Fields("descrizione").Value.ToString)
+        Assert.StartsWith("Amministratore", rs.Fields("autore_modifica").Value.ToString)
+        Assert.False(CBool(rs.Fields("elemento_eliminato").Value))
+        rs.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Un_titolo_troppo_corto_non_si_salva()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
+                Sub()
+                    ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                    v.titolo.Text = "Ok"
+                    ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                End Sub)
+            Assert.Contains(dialoghi, Function(d) d.Contains("Verificare che tutti i campi siano compilati correttamente."))
+        Finally
+            v.Dispose()
+        End Try
+        Assert.Equal("Contratto affitto", campo(id, "descrizione"))
+        Assert.Equal(0, archivio.Conta("Select * From doc_logmodifiche"))
+    End Sub
+
+    <Fact>
+    Public Sub Senza_permessi_modifica_ed_eliminazione_sono_rifiutate()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        login.documenti_modifica = False
+        login.documenti_elimina = False
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit")))
+            Assert.Contains(dialoghi, Function(d) d.Contains("L'utente non ha i permessi per accedere a questa funzione."))
+            Assert.Equal("Modifica", pulsante(v, "edit").Text)
+        Finally
+            v.Dispose()
+        End Try
+        seleziona(id)
+        Dim rifiuti As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "ToolStripMenuItem1_Click", principale.ToolStripMenuItem1))
+        Assert.Contains(rifiuti, Function(d) d.Contains("L'utente non ha i permessi per accedere a questa funzione."))
+        Assert.Equal(1, archivio.Conta("Select * From doc where id=" & id))
+        Assert.True(File.Exists(Path.Combine(archivio.cartella_documenti, "contratto.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub Il_timbro_del_protocollo_si_imprime_al_salvataggio()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            ArchivioDiProva.ConDialoghiChiusi(
+                Sub()
+                    ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                    ArchivioDiProva.Esegui(v, "ImprimiProtocolloSulFileToolStripMenuItem_Click", v.timbroProtocolloSulFileToolStripMenuItem)
+                    ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                End Sub)
+        Finally
+            v.Dispose()
+        End Try
+        Assert.Equal("contrattotimbro.pdf", campo(id, "documento"))
+        Dim timbrato As String = Path.Combine(archivio.cartella_documenti, "contrattotimbro.pdf")
+        Assert.Equal(2, pagine_pdf(timbrato))
+        Assert.Equal("Doc.Num." & id & " -N.Prot. 7 - 2025 - Contratti", timbro_pdf(timbrato))
+    End Sub
+
+    <Fact>
+    Public Sub Un_allegato_si_aggiunge_si_esporta_e_si_elimina()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim sorgente As String = Path.Combine(archivio.cartella, "planimetria.pdf")
+        crea_pdf(sorgente, 1)
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            ' In modifica: Allegati > "Aggiungi file", il nome del file come titolo (Invio = Si), poi Salva
+            ConPassi(Sub()
+                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                         ArchivioDiProva.Esegui(v, "agg_file_Click", v.fileallegato1)
+                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                     End Sub, scegli_file(sorgente))
+        Finally
+            v.Dispose()
+        End Try
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From allegati where id_documento=" & id)
+        Assert.False(rs.EOF)
+        Dim nome As String = rs.Fields("percorso_allegato").Value.ToString
+        Assert.StartsWith("ID" & id & "-prot.7_2025-allegato_", nome)
+        Assert.Equal("planimetria", rs.Fields("titoloallegato").Value.ToString)
+        rs.Close()
+        Assert.Equal(1, pagine_pdf(Path.Combine(archivio.cartella_documenti, nome)))
+
+        v = apri(id)
+        Try
+            Assert.Equal("Allegati ( 0001 )", v.bt_allegati_men.Text)
+            Dim copia As String = Path.Combine(archivio.cartella, "copia_planimetria.pdf")
+            v.lista_allegati.Items(0).Selected = True
+            ConPassi(Sub() ArchivioDiProva.Esegui(v, "SalvaAllegatoToolStripMenuItem_Click", v.SalvaAllegatoToolStripMenuItem), scegli_file(copia))
+            Assert.Equal(1, pagine_pdf(copia))
+
+            ArchivioDiProva.ConDialoghiChiusi(
+                Sub()
+                    ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                    v.lista_allegati.Items(0).Selected = True
+                    ArchivioDiProva.Esegui(v, "ToolStripMenuItem11_Click", v.bt_del_allegato)
+                End Sub)
+            Assert.Equal(0, v.lista_allegati.Items.Count)
+        Finally
+            v.Dispose()
+        End Try
+        Assert.Equal(0, archivio.Conta("Select * From allegati where id_documento=" & id))
+    End Sub
+
+    <Fact>
+    Public Sub Esporta_il_documento_dal_menu_ne_salva_una_copia()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf", 3)
+        seleziona(id)
+        Dim copia As String = Path.Combine(archivio.cartella, "Contratto affitto.pdf")
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "EsportaDocumentoToolStripMenu_Click", principale.EsportaDocumentoToolStripMenu), scegli_file(copia))
+        Assert.Equal(3, pagine_pdf(copia))
+    End Sub
+
+    <Fact>
+    Public Sub Il_documento_si_apre_con_il_programma_predefinito()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim percorso As String = Path.Combine(archivio.cartella_documenti, "contratto.pdf")
+        seleziona(id)
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem_Click", principale.VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem))
+        Assert.Empty(dialoghi)
+        Assert.Equal({percorso}, file_aperti(1))
+
+        ' "Apri file" del visualizzatore
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(v, "bt_full_screen_Click", v.bt_apri_file))
+        Finally
+            v.Dispose()
+        End Try
+        Assert.Equal({percorso, percorso}, file_aperti(2))
+    End Sub
+
+    <Fact>
+    Public Sub Sposta_di_categoria_mette_il_documento_nella_sottocarpetta_scelta()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim rs As ADODB.Recordset = archivio.Apri("carpette")
+        rs.AddNew()
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("nomecarpetta").Value = "Fornitori"
+        rs.Fields("icona").Value = "0"
+        rs.Fields("id_categoria").Value = id_carpetta
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select * From carpette where nomecarpetta='Fornitori'")
+        Dim id_sottocarpetta As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        seleziona(id)
+
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SpostaDiCategoriaToolStripMenuItem_Click", principale.SpostaDiCategoriaToolStripMenuItem),
+                 risposta(Of Global.fennevia.sposta_documento_categoria)(
+                 Function(s)
+                     If s.nome_documento.Text = "" Then Return False
+                     s.combo_sottocarpetta.SelectedIndex = 0
+                     s.Button1.PerformClick()
+                     Return True
+                 End Function))
+        Assert.Equal(id_carpetta, CInt(campo(id, "id_carpetta")))
+        Assert.Equal(id_sottocarpetta, CInt(campo(id, "id_associato")))
+        Assert.Equal("si", Global.fennevia.My.MyProject.Forms.sposta_documento_categoria.aggionaform)
+    End Sub
+
+    <Fact>
+    Public Sub Elimina_documento_toglie_riga_file_allegati_e_preferiti()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        File.WriteAllText(Path.Combine(archivio.cartella_documenti, "allegato.txt"), "nota")
+        Dim rs As ADODB.Recordset = archivio.Apri("allegati")
+        rs.AddNew()
+        rs.Fields("id_documento").Value = id
+        rs.Fields("titoloallegato").Value = "Nota"
+        rs.Fields("percorso_allegato").Value = "allegato.txt"
+        rs.Update()
+        rs.Close()
+        principale.aggiungiapreferiti(id)
+        Assert.Equal(1, archivio.Conta("Select * From preferiti where id_documento=" & id))
+        seleziona(id)
+
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "ToolStripMenuItem1_Click", principale.ToolStripMenuItem1))
+        Assert.Contains(dialoghi, Function(d) d.Contains("Sei sicuro di voler eliminare 'Contratto affitto' ?!?"))
+        Assert.Equal(0, archivio.Conta("Select * From doc where id=" & id))
+        Assert.Equal(0, archivio.Conta("Select * From allegati where id_documento=" & id))
+        Assert.Equal(0, archivio.Conta("Select * From preferiti where id_documento=" & id))
+        Assert.False(File.Exists(Path.Combine(archivio.cartella_documenti, "contratto.pdf")))
+        Assert.False(File.Exists(Path.Combine(archivio.cartella_documenti, "allegato.txt")))
+        Assert.DoesNotContain(principale.ListView1.Items.Cast(Of ListViewItem)(), Function(i) i.SubItems.Count > 3 AndAlso i.SubItems(3).Text = CStr(id))
+        rs = archivio.Apri("Select * From doc_logmodifiche where id=" & id)
+        Assert.True(CBool(rs.Fields("elemento_eliminato").Value))
+        rs.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Aggiungi_a_preferiti_dal_menu_aggiunge_e_toglie()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        seleziona(id)
+        ArchivioDiProva.Esegui(principale, "AggiungiAPreferitiToolStripMenuItem_Click", principale.AggiungiAPreferitiToolStripMenuItem)
+        Assert.Equal(1, archivio.Conta("Select * From preferiti where id_documento=" & id))
+        ArchivioDiProva.Esegui(principale, "AggiungiAPreferitiToolStripMenuItem_Click", principale.AggiungiAPreferitiToolStripMenuItem)
+        Assert.Equal(0, archivio.Conta("Select * From preferiti where id_documento=" & id))
+    End Sub
+    <Fact>
+    Public Sub Importa_un_file_lo_sostituisce_e_una_pagina_aggiunta_si_unisce_al_salvataggio()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf", 1)
+        Dim nuovo As String = Path.Combine(archivio.cartella, "contratto firmato.pdf")
+        crea_pdf(nuovo, 2)
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            ConPassi(Sub()
+                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                         v.lista_documenti.Items(0).Selected = True
+                         ArchivioDiProva.Esegui(v, "ImportaQualsiasiFileSenzaCambiareIlFormatoOriginaleToolStripMenuItem_Click", v.ImportaQualsiasiFileSenzaCambiareIlFormatoOriginaleToolStripMenuItem)
+                         Assert.Equal(1, v.lista_documenti.Items.Count)
+                         Assert.StartsWith("ID" & id & "-prot.7_2025-", v.lista_documenti.Items(0).SubItems(1).Text)
+                         ArchivioDiProva.Esegui(v, "AggiungiUnaPaginaAlDocumentoToolStripMenuItem_Click", v.AggiungiUnaPaginaAlDocumentoToolStripMenuItem)
+                         Assert.Equal(2, v.lista_documenti.Items.Count)
+                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                     End Sub,
+                     scegli_file(nuovo),
+                     risposta(Of Global.fennevia.inseriscipiudocumenti)(
+                         Function(piu)
+                             ' La pagina convertita che "Aggiungi da File" mette nella lista, poi Salva
+                             Dim pagina As String = Path.Combine(archivio.cartella_documenti, "temp", "pagina.pdf")
+                             crea_pdf(pagina, 1)
+                             piu.ListView1.Items.Add(pagina, 0).SubItems.Add("pagina.pdf")
+                             ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva)
+                             Return True
+                         End Function))
+        Finally
+            v.Dispose()
+        End Try
+        Dim documento As String = campo(id, "documento").ToString
+        Assert.StartsWith("ID" & id & "-ID" & id & "-prot.7_2025-", documento)
+        Assert.Equal(3, pagine_pdf(Path.Combine(archivio.cartella_documenti, documento)))
+    End Sub
+
+    <Fact>
+    Public Sub Stampa_apre_la_scelta_della_stampante_con_tutte_le_pagine()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf", 3)
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Dim intervallo As String = ""
+        Try
+            ' "Stampa" del lettore PDF: il PrintDocument di tutte le pagine, fino alla scelta della stampante
+            ConPassi(Sub() ArchivioDiProva.Esegui(v, "Button4_Click", v.lettorepdf),
+                     New Passo With {.Riconosci = Function(f) TypeOf f.CancelButton Is Button,
+                                     .Fai = Function(f)
+                                                intervallo = String.Join("-", discendenti(f).Where(Function(c) TypeOf c Is TextBoxBase AndAlso c.Enabled).Select(Function(c) c.Text))
+                                                f.CancelButton.PerformClick()
+                                                Return True
+                                            End Function})
+            ' "Stampa" della barra: la riga nel log, poi la scelta della stampante (annullata: nessuna stampante)
+            ConPassi(Sub() ArchivioDiProva.Esegui(v, "ToolStripButton6_Click", pulsante(v, "stampa")),
+                     New Passo With {.Riconosci = Function(f) TypeOf f.CancelButton Is Button,
+                                     .Fai = Function(f)
+                                                f.CancelButton.PerformClick()
+                                                Return True
+                                            End Function})
+        Finally
+            v.Dispose()
+        End Try
+        Assert.StartsWith("1-3-", intervallo)
+        Assert.Contains(File.ReadAllLines(Path.Combine(Application.StartupPath, "error.log")), Function(r) r.Contains("Documento 'contratto.pdf' stampato"))
+    End Sub
+
+    <Fact>
+    Public Sub Invia_per_email_apre_la_posta_con_il_documento_allegato()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        seleziona(id)
+        Dim allegati As String = ""
+        Dim oggetto As String = ""
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "InviaFilePerEmailToolStripMenuItem_Click", principale.InviaFilePerEmailToolStripMenuItem),
+                 risposta(Of Global.fennevia.gestione_mail)(
+                     Function(m)
+                         oggetto = m.txt_oggetto.Text
+                         allegati = String.Join("|", m.lista_allegati.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                         m.Close()
+                         Return True
+                     End Function))
+        Assert.Equal("Contratto affitto", oggetto)
+        Assert.Equal("contratto.pdf", allegati)
+    End Sub
+
+    <Fact>
+    Public Sub Scorciatoia_sul_desktop_punta_al_documento()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        seleziona(id)
+        Dim collegamento As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "Contratto affitto.lnk")
+        Try
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "ToolStripMenuItem9_Click_1", principale.ToolStripMenuItem9))
+            Assert.True(File.Exists(collegamento))
+            Dim letto As IWshRuntimeLibrary.IWshShortcut = CType(New IWshRuntimeLibrary.WshShellClass().CreateShortcut(collegamento), IWshRuntimeLibrary.IWshShortcut)
+            Assert.Equal("-scorciatoia_documento:|" & id, letto.Arguments)
+            Assert.EndsWith("fennevia.exe", letto.TargetPath)
+        Finally
+            File.Delete(collegamento)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Condividi_su_cloud_copia_il_file_nella_cartella_della_carpetta()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        seleziona(id)
+        Dim l As Global.fennevia.loading = ArchivioDiProva.Caricamento
+        Dim dropbox_originale As String = l.percorsodropbox.Text
+        Try
+            ' Un percorso del cloud che non c'è: solo l'avviso
+            l.percorsodropbox.Text = Path.Combine(archivio.cartella, "manca")
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "condividisuDropBoxToolStripMenuItem_Click", principale.condividisuDropBoxToolStripMenuItem))
+            Assert.Contains(dialoghi, Function(d) d.Contains("Percorso del cloud non valido"))
+
+            l.percorsodropbox.Text = Path.Combine(archivio.cartella, "Dropbox")
+            Directory.CreateDirectory(l.percorsodropbox.Text)
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "condividisuDropBoxToolStripMenuItem_Click", principale.condividisuDropBoxToolStripMenuItem))
+            Assert.Equal(2, pagine_pdf(Path.Combine(l.percorsodropbox.Text, "Contratti", "ID" & id & "-Contratto_affitto.pdf")))
+        Finally
+            l.percorsodropbox.Text = dropbox_originale
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Proteggi_cambia_e_togli_la_password_del_pdf()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim percorso As String = Path.Combine(archivio.cartella_documenti, "contratto.pdf")
+        seleziona(id)
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
+                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                            p.txt_password.Text = "segreta1"
+                                                            p.pulsante.PerformClick()
+                                                            Return True
+                                                        End Function))
+        Assert.True(CBool(campo(id, "crypt")))
+        Assert.Throws(Of BadPasswordException)(Function() pagine_pdf(percorso))
+        Assert.Equal(2, pagine_pdf(percorso, "segreta1"))
+
+        ' Il visualizzatore chiede la password del PDF protetto
+        Dim v As Global.fennevia.visualizza = Nothing
+        ConPassi(Sub() v = apri(id),
+                 New Passo With {.Riconosci = Function(f) f.Controls.OfType(Of TextBox)().Any(),
+                                 .Fai = Function(f)
+                                            f.Controls.OfType(Of TextBox)().First().Text = "segreta1"
+                                            f.AcceptButton.PerformClick()
+                                            Return True
+                                        End Function})
+        Try
+            Assert.Equal(2, v.lettorepdf.Document.PageCount)
+        Finally
+            v.Dispose()
+        End Try
+
+        ' Un PDF già protetto non si protegge una seconda volta
+        seleziona(id)
+        Dim dialoghi As List(Of String) = ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
+                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                            p.txt_password.Text = "altra123"
+                                                            p.pulsante.PerformClick()
+                                                            Return True
+                                                        End Function))
+        Assert.Contains(dialoghi, Function(d) d.Contains("Documento già protetto con password."))
+        Assert.Equal(2, pagine_pdf(percorso, "segreta1"))
+
+        seleziona(id)
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "ModificaPasswordToolStripMenuItem_Click", principale.ModificaPasswordToolStripMenuItem),
+                 risposta(Of Global.fennevia.proteggipdf_edit)(Function(p)
+                                                                 p.txt_vecchiapassword.Text = "segreta1"
+                                                                 p.txt_passwordnuova.Text = "nuova123"
+                                                                 p.pulsante.PerformClick()
+                                                                 Return True
+                                                             End Function))
+        Dim cambiato As String = Path.Combine(archivio.cartella_documenti, campo(id, "documento").ToString)
+        Assert.StartsWith("contratto.pdf", Path.GetFileName(cambiato))
+        Assert.Equal(2, pagine_pdf(cambiato, "nuova123"))
+
+        ' Una password sbagliata non toglie la protezione
+        seleziona(id)
+        dialoghi = ConPassi(Sub() ArchivioDiProva.Esegui(principale, "EliminaPasswordToolStripMenuItem_Click", principale.EliminaPasswordToolStripMenuItem),
+                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                            p.txt_password.Text = "segreta1"
+                                                            p.pulsante.PerformClick()
+                                                            Return True
+                                                        End Function))
+        Assert.Contains(dialoghi, Function(d) d.Contains("La Password inserita non è corretta"))
+        Assert.True(CBool(campo(id, "crypt")))
+
+        seleziona(id)
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "EliminaPasswordToolStripMenuItem_Click", principale.EliminaPasswordToolStripMenuItem),
+                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                            p.txt_password.Text = "nuova123"
+                                                            p.pulsante.PerformClick()
+                                                            Return True
+                                                        End Function))
+        Assert.False(CBool(campo(id, "crypt")))
+        Assert.Equal(2, pagine_pdf(cambiato))
+    End Sub
+
+    <Fact>
+    Public Sub Sproteggi_admin_toglie_la_password_salvata()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        seleziona(id)
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
+                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                            p.txt_password.Text = "segreta1"
+                                                            p.pulsante.PerformClick()
+                                                            Return True
+                                                        End Function))
+        Assert.True(CBool(campo(id, "crypt")))
+
+        ' La voce (Admin) con la password ripresa dall'archivio: basta confermare
+        seleziona(id)
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SbloccaIlDocumentoToolStripMenuItem_Click", principale.sproteggi_doc),
+                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                            p.pulsante.PerformClick()
+                                                            Return True
+                                                        End Function))
+        Assert.False(CBool(campo(id, "crypt")))
+        Assert.Equal(2, pagine_pdf(Path.Combine(archivio.cartella_documenti, "contratto.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub Unisci_documenti_crea_un_solo_pdf_e_toglie_i_vecchi()
+        Dim id1 As Integer = nuovo_documento("Contratto parte prima", "parte1.pdf", 2)
+        Dim id2 As Integer = nuovo_documento("Contratto parte seconda", "parte2.pdf", 1)
+        principale.visualizzadocumenti()
+        Dim maniglia As IntPtr = principale.ListView1.Handle
+        principale.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "UNISCI DOCUMENTI").Selected = True
+
+        ConPassi(Sub() principale.ListView1a_MouseClick(principale.ListView1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)),
+                 risposta(Of Global.fennevia.mergefile)(
+                     Function(m)
+                         ' Doppio clic sui due documenti, nell'ordine, e "Elimina il vecchio documento"
+                         For Each titolo As String In {"Contratto parte prima", "Contratto parte seconda"}
+                             m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith(titolo)).Selected = True
+                             clic(m, "ListView1_MouseDoubleClick", m.ListView1, doppio_clic())
+                         Next
+                         m.cancellafile.Checked = True
+                         m.Button1.PerformClick()
+                         Return True
+                     End Function),
+                 New Passo With {.Riconosci = Function(f) f.Controls.OfType(Of TextBox)().Any(),
+                                 .Fai = Function(f)
+                                            f.Controls.OfType(Of TextBox)().First().Text = "Contratto completo"
+                                            f.AcceptButton.PerformClick()
+                                            Return True
+                                        End Function})
+
+        Assert.Equal(0, archivio.Conta("Select * From doc where id=" & id1 & " or id=" & id2))
+        Assert.False(File.Exists(Path.Combine(archivio.cartella_documenti, "parte1.pdf")))
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc where descrizione='Contratto completo'")
+        Assert.False(rs.EOF)
+        Assert.Equal(id_carpetta, CInt(rs.Fields("id_carpetta").Value))
+        Dim unito As String = Path.Combine(archivio.cartella_documenti, rs.Fields("documento").Value.ToString)
+        rs.Close()
+        Assert.Equal(3, pagine_pdf(unito))
+    End Sub
+
+    <Fact>
+    Public Sub La_cronologia_mostra_il_documento_com_era_prima_della_modifica()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        ' Come il salvataggio di una modifica: la copia nella cronologia, poi il documento cambiato
+        principale.salvalogmodifica(id, "")
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc where id=" & id)
+        rs.Fields("descrizione").Value = "Contratto affitto 2025"
+        rs.Update()
+        rs.Close()
+
+        Dim righe As Integer = 0
+        Dim titolo_storico As String = ""
+        Dim dati_bloccati As Boolean = False
+        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "ButtonItem67_Click_1", Nothing),
+                 risposta(Of Global.fennevia.cronologia_modifiche_doc)(
+                     Function(c)
+                         righe = c.ListView1.Items.Count
+                         c.ListView1.Items(0).Selected = True
+                         clic(c, "ListView1_MouseDoubleClick", c.ListView1, doppio_clic())
+                         c.Close()
+                         Return True
+                     End Function),
+                 risposta(Of Global.fennevia.visualizza_cronologia)(
+                     Function(c)
+                         c.lista_cronologia.Items(0).Selected = True
+                         clic(c, "lista_cronologia_MouseDoubleClick", c.lista_cronologia, doppio_clic())
+                         c.Close()
+                         Return True
+                     End Function),
+                 risposta(Of Global.fennevia.visualizza)(
+                     Function(v)
+                         If v.lista_documenti.Items.Count = 0 Then Return False
+                         titolo_storico = v.titolo.Text
+                         dati_bloccati = Not v.PanelEx1.Enabled
+                         v.Close()
+                         Return True
+                     End Function))
+        Assert.Equal(1, righe)
+        Assert.Equal("Contratto affitto", titolo_storico)
+        Assert.True(dati_bloccati)
+    End Sub
+End Class
