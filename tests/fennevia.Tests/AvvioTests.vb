@@ -1,0 +1,687 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports Xunit
+
+''' <summary>
+''' L'avvio (loading), la sessione e la finestra principale, le impostazioni e gli utenti, la
+''' licenza, l'assistenza e i collegamenti esterni, fatti con i form e i gestori del programma su
+''' una copia fresca del database spedito.
+''' </summary>
+<Collection("database")>
+Public Class AvvioTests
+    Implements IDisposable
+
+    Private ReadOnly archivio As New ArchivioDiProva()
+    Private ReadOnly file_ini As String = Path.Combine(Application.StartupPath, "impostazioni.ini")
+    ' File della cartella del programma che un test riscrive o crea, con il contenuto di prima (Nothing = non c'era)
+    Private ReadOnly file_originali As New Dictionary(Of String, Byte())
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As KeyValuePair(Of String, Byte()) In file_originali
+            If f.Value Is Nothing Then File.Delete(f.Key) Else File.WriteAllBytes(f.Key, f.Value)
+        Next
+        archivio.Dispose()
+    End Sub
+
+    Private Sub conserva(ByVal percorso As String)
+        If Not Path.IsPathRooted(percorso) Then percorso = Path.Combine(Application.StartupPath, percorso)
+        If Not file_originali.ContainsKey(percorso) Then file_originali.Add(percorso, If(File.Exists(percorso), File.ReadAllBytes(percorso), Nothing))
+    End Sub
+
+    Private Function leggi(ByVal sezione As String, ByVal chiave As String) As String
+        Return CStr(ArchivioDiProva.Caricamento.leggi_ini(file_ini, sezione, chiave))
+    End Function
+
+    Private Shared Function righe_log() As String()
+        Dim log As String = Path.Combine(Application.StartupPath, "error.log")
+        If Not File.Exists(log) Then Return New String() {}
+        Return File.ReadAllLines(log)
+    End Function
+
+    ''' <summary>Un gestore d'evento del form con gli argomenti dati (tasti, mouse, chiusura).</summary>
+    Private Shared Sub esegui(ByVal form As Object, ByVal metodo As String, ByVal sender As Object, ByVal e As EventArgs)
+        form.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(form, New Object() {sender, e})
+    End Sub
+
+    ''' <summary>Un controllo privato del form (Private WithEvents del Designer).</summary>
+    Private Shared Function controllo(ByVal form As Object, ByVal nome As String) As Object
+        Return form.GetType().GetProperty(nome, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(form, Nothing)
+    End Function
+
+    Private Shared Function testi(ByVal c As Control) As String
+        Return c.Text & " " & String.Join(" ", c.Controls.Cast(Of Control)().Select(Function(figlio) testi(figlio)))
+    End Function
+
+    ''' <summary>
+    ''' Come ArchivioDiProva.ConDialoghiChiusi, ma la finestra modale con il nome dato riceve la
+    ''' risposta indicata (una casella riempita, un pulsante premuto) invece di Invio; le altre si
+    ''' chiudono come Invio. Restituisce i testi (anche dei controlli interni) delle finestre.
+    ''' </summary>
+    Private Shared Function con_risposte(ByVal risposte As Dictionary(Of String, Action(Of Form)), ByVal lavoro As Action) As List(Of String)
+        Dim viste As New List(Of String)
+        Dim gestite As New HashSet(Of Form)
+        Dim caricata As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   ' Solo dopo il Load: chiusa mentre il Load gira ancora (Pausa fa DoEvents), ShowDialog di Mono fallisce
+                                   If f.Modal AndAlso f.Visible AndAlso CBool(caricata.GetValue(f)) AndAlso gestite.Add(f) Then
+                                       Dim testo As String = f.Name & ": "
+                                       Try
+                                           testo &= testi(f)
+                                       Catch ex As Exception
+                                           testo &= ex.Message
+                                       End Try
+                                       viste.Add(testo)
+                                       Dim risposta As Action(Of Form) = Nothing
+                                       If Not risposte.TryGetValue(f.Name, risposta) Then
+                                           risposta = Sub(d As Form) If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick() Else d.Close()
+                                       End If
+                                       f.BeginInvoke(risposta, f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            lavoro()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+        Return viste
+    End Function
+
+    Private Shared Function chiusi(ByVal lavoro As Action) As List(Of String)
+        Return con_risposte(New Dictionary(Of String, Action(Of Form)), lavoro)
+    End Function
+
+    Private Shared Function risposta(ByVal nome As String, ByVal azione As Action(Of Form)) As Dictionary(Of String, Action(Of Form))
+        Return New Dictionary(Of String, Action(Of Form)) From {{nome, azione}}
+    End Function
+
+    ''' <summary>
+    ''' L'avvio del programma (loading: il Load e i passi di Timer1) da una cartella del programma
+    ''' nuova, con i percorsi dell'archivio di prova, fino al login. Restituisce le finestre modali
+    ''' apparse (chiuse come Invio).
+    ''' </summary>
+    Private Function avvia(<Runtime.CompilerServices.CallerFilePath> Optional ByVal questo_file As String = "") As List(Of String)
+        ' La cartella dei test come una cartella del programma nuova: i file delle impostazioni del modello
+        ' (003_fennevia/src/programma), con i percorsi (non standard) dell'archivio di prova
+        Dim modello As String = Path.Combine(Path.GetDirectoryName(questo_file), "..", "..", "003_fennevia", "src", "programma")
+        For Each nome As String In {"impostazioni.ini", "update.dll"}
+            conserva(nome)
+            File.Copy(Path.Combine(modello, nome), Path.Combine(Application.StartupPath, nome), True)
+        Next
+        Dim cartella_backup As String = Path.Combine(archivio.cartella, "backup")
+        Directory.CreateDirectory(cartella_backup)
+        Dim ld As Global.fennevia.loading = ArchivioDiProva.Caricamento
+        ld.scrivi_ini(file_ini, "Percorsi", "Percorso_Standard", 0)
+        ld.scrivi_ini(file_ini, "Percorsi", "Percorso_Database", archivio.cartella)
+        ld.scrivi_ini(file_ini, "Percorsi", "Percorso_Documenti", archivio.cartella_documenti)
+        ld.scrivi_ini(file_ini, "Percorsi", "Percorso_Backup", cartella_backup)
+        ' Le finestre di una sessione precedente: l'avvio crea le sue
+        Global.fennevia.My.MyProject.Forms.principale = Nothing
+        Global.fennevia.My.MyProject.Forms.login = Nothing
+        Return chiusi(
+            Sub()
+                ArchivioDiProva.Esegui(ld, "login_Load", ld)
+                Global.fennevia.My.MyProject.Forms.principale.Timer_Aggiornamenti.Stop()
+                For passo As Integer = 1 To 40
+                    ArchivioDiProva.Esegui(ld, "Timer1_Tick", ld.Timer1)
+                    If Global.fennevia.My.MyProject.Forms.login.Visible Then Exit For
+                Next
+                ld.Timer1.Stop()
+                ld.prima_installazione.Stop()
+                ld.inviastatistiche.Stop()
+            End Sub)
+    End Function
+
+    ''' <summary>L'avvio e l'accesso dell'Amministratore: la finestra principale aperta.</summary>
+    Private Function principale_aperto() As Global.fennevia.principale
+        avvia()
+        Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
+        accesso.txt_idutente.Text = "Amministratore"
+        accesso.txt_psw.Text = "admin"
+        chiusi(Sub() ArchivioDiProva.Esegui(accesso, "bt_login_Click", accesso.bt_login))
+        Return Global.fennevia.My.MyProject.Forms.principale
+    End Function
+
+    ''' <summary>
+    ''' Un server SMTP minimo su 127.0.0.1, al posto di quello vero: accetta i messaggi e ne tiene
+    ''' destinatari e testo. Con posta_locale() System.invio.dll (letto all'avvio) porta a lui.
+    ''' </summary>
+    Private Class PostaDiProva
+        Implements IDisposable
+        Private ReadOnly ascolto As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        Private ReadOnly ricevuti As New List(Of String)
+
+        Public Sub New()
+            ascolto.Start()
+            Dim t As New Threading.Thread(AddressOf servi) With {.IsBackground = True}
+            t.Start()
+        End Sub
+
+        Public ReadOnly Property Porta As Integer
+            Get
+                Return CType(ascolto.LocalEndpoint, Net.IPEndPoint).Port
+            End Get
+        End Property
+
+        Public Function Messaggi() As List(Of String)
+            SyncLock ricevuti
+                Return ricevuti.ToList()
+            End SyncLock
+        End Function
+
+        Private Sub servi()
+            Try
+                Do
+                    Using client As Net.Sockets.TcpClient = ascolto.AcceptTcpClient()
+                        Dim flusso As Net.Sockets.NetworkStream = client.GetStream()
+                        Dim lettore As New StreamReader(flusso)
+                        Dim scrittore As New StreamWriter(flusso) With {.AutoFlush = True, .NewLine = vbCrLf}
+                        Dim messaggio As New Text.StringBuilder
+                        scrittore.WriteLine("220 prova")
+                        Do
+                            Dim riga As String = lettore.ReadLine()
+                            If riga Is Nothing Then Exit Do
+                            If riga.StartsWith("DATA", StringComparison.OrdinalIgnoreCase) Then
+                                scrittore.WriteLine("354 avanti")
+                                Do
+                                    riga = lettore.ReadLine()
+                                    If riga Is Nothing OrElse riga = "." Then Exit Do
+                                    messaggio.AppendLine(riga)
+                                Loop
+                            ElseIf riga.StartsWith("RCPT", StringComparison.OrdinalIgnoreCase) Then
+                                messaggio.AppendLine(riga)
+                            ElseIf riga.StartsWith("QUIT", StringComparison.OrdinalIgnoreCase) Then
+                                scrittore.WriteLine("221 ciao")
+                                Exit Do
+                            End If
+                            scrittore.WriteLine("250 ok")
+                        Loop
+                        SyncLock ricevuti
+                            ricevuti.Add(messaggio.ToString())
+                        End SyncLock
+                    End Using
+                Loop
+            Catch
+            End Try
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            ascolto.Stop()
+        End Sub
+    End Class
+
+    ''' <summary>System.invio.dll con le credenziali (cifrate come le legge il programma) del server di prova.</summary>
+    Private Sub posta_locale(ByVal posta As PostaDiProva)
+        conserva("System.invio.dll")
+        Dim ld As Global.fennevia.loading = ArchivioDiProva.Caricamento
+        Dim invio As String = Path.Combine(Application.StartupPath, "System.invio.dll")
+        ld.scrivi_ini(invio, "Credenziali", "smtp", ld.Crypt("127.0.0.1"))
+        ld.scrivi_ini(invio, "Credenziali", "User", ld.Crypt("prova"))
+        ld.scrivi_ini(invio, "Credenziali", "Psw", ld.Crypt("prova"))
+        ld.scrivi_ini(invio, "Credenziali", "porta", posta.Porta)
+        ld.scrivi_ini(invio, "Credenziali", "EnableSsl", "False")
+        ld.scrivi_ini(invio, "Credenziali", "UseDefaultCredentials", "False")
+    End Sub
+
+    ''' <summary>Aspetta (con i messaggi di Windows in corso) che la condizione sia vera, al più qualche secondo.</summary>
+    Private Shared Function aspetta(ByVal condizione As Func(Of Boolean)) As Boolean
+        Dim limite As Date = Now.AddSeconds(8)
+        Do Until condizione() OrElse Now > limite
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+        Return condizione()
+    End Function
+
+    ''' <summary>
+    ''' Il browser predefinito per xdg-open (variabile BROWSER): uno script che annota l'indirizzo
+    ''' ricevuto, al posto di un browser che andrebbe su Internet. Restituisce il file delle note.
+    ''' </summary>
+    Private Function browser_di_prova() As String
+        Dim note As String = Path.Combine(archivio.cartella, "indirizzi.txt")
+        Dim script As String = Path.Combine(archivio.cartella, "browser.sh")
+        File.WriteAllText(script, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & note & """" & vbLf)
+        Process.Start("chmod", "+x """ & script & """").WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", script)
+        Environment.SetEnvironmentVariable("XDG_CURRENT_DESKTOP", Nothing)
+        Return note
+    End Function
+
+    Private Function nuova_carpetta(ByVal nome As String) As Integer
+        Dim rs As ADODB.Recordset = archivio.Apri("categorie")
+        rs.AddNew()
+        rs.Fields("categorie").Value = nome
+        rs.Fields("icona").Value = "0"
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select TOP 1 id From categorie ORDER BY id DESC")
+        Dim id As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        Return id
+    End Function
+
+    Private Function nuovo_documento(ByVal titolo As String, ByVal carpetta As String, ByVal id_carpetta As Integer) As Integer
+        Dim pdf As New iTextSharp.text.Document()
+        Using uscita As New FileStream(Path.Combine(archivio.cartella_documenti, titolo & ".pdf"), FileMode.Create)
+            iTextSharp.text.pdf.PdfWriter.GetInstance(pdf, uscita)
+            pdf.Open()
+            pdf.Add(New iTextSharp.text.Paragraph(titolo))
+            pdf.Close()
+        End Using
+        Dim rs As ADODB.Recordset = archivio.Apri("doc")
+        rs.AddNew()
+        rs.Fields("descrizione").Value = titolo
+        rs.Fields("categorie").Value = carpetta
+        rs.Fields("id_carpetta").Value = id_carpetta
+        rs.Fields("documento").Value = titolo & ".pdf"
+        rs.Fields("data").Value = Format(Now, "dd/MM/yyyy HH:mm")
+        rs.Fields("numeroprotocollo").Value = 1
+        rs.Fields("annoprotocollo").Value = Year(Now)
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select TOP 1 id From doc ORDER BY id DESC")
+        Dim id As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        Return id
+    End Function
+
+    ''' <summary>Le voci della lista, ognuna con la sua prima riga (sotto il titolo di un documento c'è il protocollo).</summary>
+    Private Shared Function voci(ByVal lista As ListView) As List(Of String)
+        Return lista.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(ChrW(10))(0)).ToList()
+    End Function
+
+    ' --- M1 avvio ------------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub L_avvio_da_una_cartella_nuova_arriva_al_login_con_l_archivio_aperto()
+        Dim log_prima As Integer = righe_log().Length
+        Dim dialoghi As List(Of String) = avvia()
+        Dim ld As Global.fennevia.loading = ArchivioDiProva.Caricamento
+        Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
+        Assert.True(accesso.Visible, String.Join(" | ", dialoghi) & " " & ld.loadingtxt.Text)
+        Assert.True(accesso.txt_primoavvio.Visible)
+        ' Solo il messaggio del primo avvio, nessuna finestra d'errore
+        Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
+        Assert.Contains("Benvenuti", dialoghi(0))
+        Assert.Contains(archivio.cartella & "\fennevia.dan", ld.stringa_connect_db)
+        Assert.Equal(archivio.cartella_documenti, ld.percorsodoc.Text)
+
+        ' Le chiavi che l'avvio scrive da sé
+        Assert.Equal("62", leggi("ColoreForm", "coloreuno"))
+        Assert.NotEqual("", leggi("Generale", "Verifica_Installazione"))
+        Assert.Equal("1", leggi("Generale", "ricordopasswordstandard"))
+        Assert.Equal("7", leggi("Backup", "giornodibackup"))
+        Assert.Equal("120", leggi("Generale", "giornipromemoriacompattazione"))
+        Assert.NotEqual("", leggi("Generale", "ultimacompattazioneautomatica"))
+        ' L'esito del controllo della licenza e l'installazione registrati nell'archivio
+        Assert.Equal(1, archivio.Conta("Select * From attivazione_esito"))
+        Assert.Equal(1, archivio.Conta("Select * From aggiornamento"))
+        ' Senza licenza: versione con banner (il controllo della licenza resta com'è)
+        Assert.Equal("no", CStr(Global.fennevia.My.MyProject.Forms.principale.verificaattivazione))
+        ' Nessun errore nel log
+        Assert.DoesNotContain(righe_log().Skip(log_prima), Function(r) r.Contains("Errore"))
+    End Sub
+
+    ' --- M3 accesso e cambio utente -------------------------------------------------------------
+
+    <Fact>
+    Public Sub L_accesso_apre_la_principale_con_l_utente_e_la_barra_di_attivazione()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Assert.True(p.Visible)
+        Assert.False(Global.fennevia.My.MyProject.Forms.login.Visible)
+        Assert.Equal("Amministratore", p.label_txt_user.Text)
+        Assert.Equal("Amministratore", leggi("Generale", "ultimoutenteloggato"))
+        ' Senza licenza la barra di attivazione resta in vista
+        Assert.True(CType(controllo(p, "barra_attivazione"), Control).Visible)
+
+        ' Cambio utente: "No" lascia la sessione com'è
+        Dim dialoghi As List(Of String) = con_risposte(risposta("msg_show", Sub(d) CType(d, Global.fennevia.msg_show).bt_no.PerformClick()),
+                                                       Sub() ArchivioDiProva.Esegui(p, "PictureBox5_Click", Nothing))
+        Assert.Single(dialoghi)
+        Assert.Contains("cambiare utente", dialoghi(0))
+        Assert.True(p.Visible)
+    End Sub
+
+    ' --- M4 immagine del profilo ----------------------------------------------------------------
+
+    <Fact>
+    Public Sub La_nuova_immagine_del_profilo_e_salvata_e_registrata_per_l_utente()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim cartella_icone As String = Path.Combine(Application.StartupPath, "icon", "user_icone")
+        Dim prima As String() = Directory.GetFiles(cartella_icone)
+        Dim immagine As String = Path.Combine(archivio.cartella, "io.png")
+        Using b As New System.Drawing.Bitmap(400, 200)
+            b.Save(immagine, System.Drawing.Imaging.ImageFormat.Png)
+        End Using
+        CType(controllo(p, "dlgapri"), OpenFileDialog).FileName = immagine
+        Try
+            ' "Si" al messaggio, poi la scelta del file (Invio nella finestra dei file)
+            chiusi(Sub() esegui(p, "user_logo_MouseClick", p.user_logo, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+            Dim nuove As String() = Directory.GetFiles(cartella_icone).Except(prima).ToArray()
+            Assert.Single(nuove)
+            Dim nome As String = Path.GetFileName(nuove(0))
+            Assert.StartsWith("Amministratore_", nome)
+            Using salvata As System.Drawing.Image = System.Drawing.Image.FromFile(nuove(0))
+                Assert.Equal(100, salvata.Width)
+            End Using
+            Dim rs As ADODB.Recordset = archivio.Apri("Select * From utenti Where nomeutente='Amministratore'")
+            Assert.Equal(nome, rs.Fields("icona").Value.ToString)
+            rs.Close()
+        Finally
+            For Each f As String In Directory.GetFiles(cartella_icone).Except(prima)
+                file_originali(f) = Nothing
+            Next
+        End Try
+    End Sub
+
+    ' --- M5, M6 esplorare l'archivio e filtrare -------------------------------------------------
+
+    <Fact>
+    Public Sub Un_clic_sulla_carpetta_ne_mostra_i_documenti_e_lista_carpette_torna_indietro()
+        Dim id_carpetta As Integer = nuova_carpetta("Contratti")
+        nuovo_documento("Contratto di affitto", "Contratti", id_carpetta)
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Assert.Contains("Contratti", voci(p.ListView1))
+        Assert.DoesNotContain("Memo", voci(p.ListView1))
+
+        Dim clic As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
+        p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Contratti").Selected = True
+        chiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
+        Assert.Equal("Contratti", p.appoggiocategoria)
+        Assert.Contains("Contratto di affitto", voci(p.ListView1))
+
+        p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "LISTA CARPETTE").Selected = True
+        chiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
+        Assert.Equal("", p.appoggiocategoria)
+        Assert.Contains("Contratti", voci(p.ListView1))
+    End Sub
+
+    <Fact>
+    Public Sub Il_filtro_rapido_lascia_solo_le_carpette_che_contengono_il_testo()
+        nuova_carpetta("Contratti")
+        nuova_carpetta("Fatture")
+        Dim p As Global.fennevia.principale = principale_aperto()
+        p.BunifuTextBox1.Text = "FATT"
+        chiusi(Sub() esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(Chr(13))))
+        Assert.Contains("Fatture", voci(p.ListView1))
+        Assert.DoesNotContain("Contratti", voci(p.ListView1))
+    End Sub
+
+    ' --- M7 aspetto della lista ------------------------------------------------------------------
+
+    <Fact>
+    Public Sub La_visuale_scelta_per_la_lista_resta_nelle_impostazioni()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        p.visuale_list.SelectedIndex = 2
+        ArchivioDiProva.Esegui(p, "Visuale_list_Click", p.visuale_list)
+        Assert.Equal(View.Details, p.ListView1.View)
+        Assert.Equal("3", leggi("generale", "visualizzalist"))
+
+        p.combo_visu_categorie_carpette.SelectedIndex = 1
+        chiusi(Sub() ArchivioDiProva.Esegui(p, "Combo_visu_categorie_carpette_Click", p.combo_visu_categorie_carpette))
+        Assert.Equal("1", leggi("generale", "visualizzacat_carpette"))
+
+        ArchivioDiProva.Esegui(p, "ck_titolo3_Click", p.ck_titolo3)
+        Assert.Equal("3", leggi("generale", "visulizzatitolodeidocumenti"))
+        Assert.False(p.ck_titolo7.Checked)
+    End Sub
+
+    ' --- M8 documenti recenti -------------------------------------------------------------------
+
+    <Fact>
+    Public Sub I_documenti_recenti_sono_nel_menu_con_cio_che_serve_ad_aprirli()
+        Dim id_carpetta As Integer = nuova_carpetta("Contratti")
+        Dim id As Integer = nuovo_documento("Contratto di affitto", "Contratti", id_carpetta)
+        Dim p As Global.fennevia.principale = principale_aperto()
+        ' recenti() gira in principale_Load: [Generale] menurecente non c'è in una cartella nuova
+        Dim voce As DevComponents.DotNetBar.BaseItem = p.recente_contenitore.SubItems.Cast(Of DevComponents.DotNetBar.BaseItem)().FirstOrDefault(Function(i) i.Text.StartsWith("Contratto di affitto"))
+        Assert.NotNull(voce)
+        ' Il clic (buttonrecenti_Click) apre visualizza con il documento indicato da questa etichetta
+        Assert.Equal(id & "|Contratti|" & id_carpetta & "|Contratto di affitto.pdf", CStr(voce.Tag))
+    End Sub
+
+    ' --- M9 scorciatoia sul desktop -------------------------------------------------------------
+
+    <Fact>
+    Public Sub La_scorciatoia_di_una_carpetta_apre_la_carpetta_all_avvio()
+        Dim id_carpetta As Integer = nuova_carpetta("Contratti")
+        nuovo_documento("Contratto di affitto", "Contratti", id_carpetta)
+        Dim p As Global.fennevia.principale = principale_aperto()
+        ' L'argomento scritto da "Crea scorciatoia sul desktop", letto al passo 1 dell'avvio
+        ArchivioDiProva.Caricamento.argomentostring = "-scorciatoia:|" & id_carpetta & "|0|0|0|"
+        Try
+            chiusi(Sub() ArchivioDiProva.Esegui(p, "Timer1_Tick_1", p.apri_scorciatoia))
+            Assert.Equal("Contratti", p.appoggiocategoria)
+            Assert.Contains("Contratto di affitto", voci(p.ListView1))
+        Finally
+            ArchivioDiProva.Caricamento.argomentostring = ""
+        End Try
+    End Sub
+
+    ' --- M10 uscita ----------------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Alla_chiusura_No_lascia_il_programma_aperto()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim chiusura As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        Dim dialoghi As List(Of String) = con_risposte(risposta("msg_show", Sub(d) CType(d, Global.fennevia.msg_show).bt_no.PerformClick()),
+                                                       Sub() esegui(p, "principale_FormClosing", p, chiusura))
+        Assert.True(chiusura.Cancel)
+        Assert.Single(dialoghi)
+        Assert.Contains("chiudere il programma", dialoghi(0))
+        Assert.Contains("Backup e Chiudi", dialoghi(0))
+    End Sub
+
+    ' --- M86, M87 impostazioni e utenti ---------------------------------------------------------
+
+    <Fact>
+    Public Sub Le_impostazioni_si_aprono_dalla_principale_con_F1()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim dialoghi As List(Of String) = chiusi(Sub() esegui(p, "principale_KeyDown", p, New KeyEventArgs(Keys.F1)))
+        Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
+        Assert.StartsWith("impostazioni:", dialoghi(0))
+    End Sub
+
+    <Fact>
+    Public Sub Un_utente_aggiunto_da_gestione_utenti_aperta_con_F10_e_nell_archivio()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim dialoghi As List(Of String) = con_risposte(
+            risposta("gestione_utenti", Sub(d)
+                                            Dim g As Global.fennevia.gestione_utenti = CType(d, Global.fennevia.gestione_utenti)
+                                            g.txt_nomeutente.Text = "anna.bianchi"
+                                            g.txt_password.Text = "segreta1"
+                                            g.txt_ripeti_password.Text = "segreta1"
+                                            g.ck_documenti_inserisci.Checked = True
+                                            ArchivioDiProva.Esegui(g, "bt_salva_Click", g.bt_salva)
+                                            g.Close()
+                                        End Sub),
+            Sub() esegui(p, "ListView1_KeyDown", p.ListView1, New KeyEventArgs(Keys.F10)))
+        Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From utenti Where nomeutente='anna.bianchi'")
+        Assert.False(rs.EOF)
+        Assert.Equal("True", rs.Fields("documenti_inserisci").Value.ToString)
+        Assert.Equal("False", rs.Fields("documenti_elimina").Value.ToString)
+        rs.Close()
+    End Sub
+
+    ' --- M88, M90, M96 licenza e informazioni ---------------------------------------------------
+
+    <Fact>
+    Public Sub Un_codice_di_attivazione_sbagliato_e_rifiutato_senza_registrare_la_licenza()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim righe As Integer = archivio.Conta("Select * From attivazione")
+        Dim id_mostrato As String = ""
+        Dim dialoghi As List(Of String) = con_risposte(
+            risposta("attiva", Sub(d)
+                                   Dim a As Global.fennevia.attiva = CType(d, Global.fennevia.attiva)
+                                   id_mostrato = a.id_inst.Text
+                                   a.licenza_vita.Checked = True
+                                   a.codice_attivazione.Text = "codice-inventato"
+                                   Try
+                                       ArchivioDiProva.Esegui(a, "bt_attiva_Click", a.bt_attiva)
+                                   Catch ex As TargetInvocationException
+                                       ' Il riavvio finale passa da chiusura_programma.exe, che qui non c'è
+                                   End Try
+                                   a.Close()
+                               End Sub),
+            Sub() ArchivioDiProva.Esegui(p, "ButtonItem4_Click", Nothing))
+        Assert.Equal(p.id_installazione, id_mostrato)
+        Assert.NotEqual("", id_mostrato)
+        Assert.Contains(dialoghi, Function(d) d.Contains("non è valido"))
+        Assert.Equal(righe, archivio.Conta("Select * From attivazione"))
+    End Sub
+
+    <Fact>
+    Public Sub La_lista_delle_licenze_dalle_impostazioni_elimina_la_licenza_scelta()
+        ' "Lista Licenze" è nel pannello Partner delle impostazioni (in vista solo a Partner e Programmatore)
+        Dim rs As ADODB.Recordset = archivio.Apri("attivazione")
+        rs.AddNew()
+        rs.Fields("codiceattivazione").Value = "licenza-da-eliminare"
+        rs.Update()
+        rs.Close()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim elencate As New List(Of String)
+        con_risposte(New Dictionary(Of String, Action(Of Form)) From {
+                         {"impostazioni", Sub(d)
+                                              ArchivioDiProva.Esegui(d, "Button19_Click", Nothing)
+                                              d.Close()
+                                          End Sub},
+                         {"lista_licenze", Sub(d)
+                                               Dim l As Global.fennevia.lista_licenze = CType(d, Global.fennevia.lista_licenze)
+                                               elencate.AddRange(voci(l.ListView1))
+                                               l.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "licenza-da-eliminare").Selected = True
+                                               ArchivioDiProva.Esegui(l, "EliminaCarpettaToolStripMenuItem_Click", Nothing)
+                                               l.Close()
+                                           End Sub}},
+                     Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing))
+        Assert.Contains("licenza-da-eliminare", elencate)
+        Assert.Equal(0, archivio.Conta("Select * From attivazione where codiceattivazione='licenza-da-eliminare'"))
+    End Sub
+
+    <Fact>
+    Public Sub Info_mostra_versione_e_id_di_installazione()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "ButtonItem69_Click", Nothing))
+        Assert.Single(dialoghi)
+        Assert.Contains("Versione " & FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, dialoghi(0))
+        Assert.Contains(CStr(ArchivioDiProva.Caricamento.id_installazione), dialoghi(0))
+    End Sub
+
+    ' --- M89, M95 donazione e sito web ----------------------------------------------------------
+
+    <Fact>
+    Public Sub Il_sito_web_e_facebook_si_aprono_nel_browser()
+        Dim note As String = browser_di_prova()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        ArchivioDiProva.Esegui(p, "ButtonItem58_Click", Nothing)
+        ArchivioDiProva.Esegui(p, "bt_sito_web_Click", Nothing)
+        ArchivioDiProva.Esegui(p, "ButtonItem1_Click", Nothing)
+        Assert.True(aspetta(Function() File.Exists(note) AndAlso File.ReadAllLines(note).Length = 3))
+        Assert.Equal({"https://social.example/pagina-ufficiale/", "https://www.sito-prodotto.example", "https://www.software-documenti.example"},
+                     File.ReadAllLines(note).OrderBy(Function(r) r).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub La_donazione_apre_paypal_con_l_id_di_installazione_e_avvisa_per_email()
+        Dim note As String = browser_di_prova()
+        Using posta As New PostaDiProva()
+            posta_locale(posta)
+            Dim p As Global.fennevia.principale = principale_aperto()
+            con_risposte(risposta("attiva", Sub(d)
+                                                Dim a As Global.fennevia.attiva = CType(d, Global.fennevia.attiva)
+                                                a.donazione.SelectedIndex = 5
+                                                ArchivioDiProva.Esegui(a, "PictureBox1_Click", a.bt_donazione)
+                                                aspetta(Function() posta.Messaggi().Count > 0)
+                                                a.Close()
+                                            End Sub),
+                         Sub() ArchivioDiProva.Esegui(p, "bt_attiva1_Click", Nothing))
+            Assert.True(aspetta(Function() File.Exists(note)))
+            Dim indirizzo As String = File.ReadAllText(note)
+            Assert.StartsWith("https://www.paypal.com/cgi-bin/webscr?cmd=_donations", indirizzo)
+            Assert.Contains("item_number=" & CStr(ArchivioDiProva.Caricamento.id_installazione), indirizzo)
+            Assert.Contains("amount=79.50", indirizzo)
+            Assert.Single(posta.Messaggi())
+            Assert.Contains("contattami@archivio.example", posta.Messaggi()(0))
+        End Using
+    End Sub
+
+    ' --- M91, M92, M93 assistenza, segnalazione d'errore, recupero password ---------------------
+
+    <Fact>
+    Public Sub Il_modulo_per_l_assistenza_arriva_al_server_di_posta()
+        Using posta As New PostaDiProva()
+            posta_locale(posta)
+            Dim p As Global.fennevia.principale = principale_aperto()
+            Dim dialoghi As List(Of String) = con_risposte(
+                risposta("contatta_programmatore", Sub(d)
+                                                       Dim c As Global.fennevia.contatta_programmatore = CType(d, Global.fennevia.contatta_programmatore)
+                                                       c.nome_cognome.Text = "Mario Rossi"
+                                                       c.mittente.Text = "mario.rossi@esempio.it"
+                                                       c.testo.Text = "Non trovo il pulsante per stampare."
+                                                       ArchivioDiProva.Esegui(c, "bt_invio_Click", c.bt_invio)
+                                                   End Sub),
+                Sub() ArchivioDiProva.Esegui(p, "button4_Click", Nothing))
+            Assert.Contains(dialoghi, Function(d) d.Contains("Invio effettuato correttamente"))
+            Assert.Single(posta.Messaggi())
+            Dim mail As String = posta.Messaggi()(0)
+            Assert.Contains("supporto@helpdesk.example", mail)
+            Assert.Contains("mario.rossi@esempio.it", mail)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub La_segnalazione_di_un_errore_arriva_al_server_di_posta()
+        Using posta As New PostaDiProva()
+            posta_locale(posta)
+            principale_aperto()
+            Dim dialoghi As List(Of String) = con_risposte(
+                risposta("gestione_errore", Sub(d)
+                                                Dim g As Global.fennevia.gestione_errore = CType(d, Global.fennevia.gestione_errore)
+                                                g.mittente.Text = "mario.rossi@esempio.it"
+                                                g.erroresi.Checked = True
+                                                g.testo_utente.Text = "Stavo salvando un documento."
+                                                ArchivioDiProva.Esegui(g, "KryptonButton1_Click", g.KryptonButton1)
+                                            End Sub),
+                Sub()
+                    ' Come la mostrano i blocchi Catch del programma
+                    Global.fennevia.My.MyProject.Forms.gestione_errore = Nothing
+                    Dim g As Global.fennevia.gestione_errore = Global.fennevia.My.MyProject.Forms.gestione_errore
+                    g.testo.Text = "Errore di prova"
+                    g.testo1.Text = "in principale.vb"
+                    g.ShowDialog()
+                End Sub)
+            Assert.Contains(dialoghi, Function(d) d.Contains("Invio errore effettuato correttamente"))
+            Assert.Single(posta.Messaggi())
+            Assert.Contains("supporto@helpdesk.example", posta.Messaggi()(0))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Il_recupero_password_manda_la_password_di_servizio_all_email_dell_utente()
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From utenti Where nomeutente='Amministratore'")
+        rs.Fields("email_untente").Value = "amministratore@esempio.it"
+        rs.Update()
+        rs.Close()
+        Using posta As New PostaDiProva()
+            posta_locale(posta)
+            avvia()
+            Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
+            accesso.txt_idutente.Text = "Amministratore"
+            Dim dialoghi As List(Of String) = con_risposte(
+                risposta("recuperopassword", Sub(d)
+                                                 ArchivioDiProva.Esegui(d, "ButtonX1_Click", Nothing)
+                                                 If Not d.IsDisposed Then d.Close()
+                                             End Sub),
+                Sub() esegui(accesso, "bt_recupero_LinkClicked", accesso.bt_recupero, New LinkLabelLinkClickedEventArgs(Nothing)))
+            ' La conferma dell'invio (Sì) e l'avviso finale (OK) sono MsgBox
+            Assert.Equal(3, dialoghi.Count)
+            Assert.Single(posta.Messaggi())
+            Assert.Contains("amministratore@esempio.it", posta.Messaggi()(0))
+        End Using
+    End Sub
+End Class
