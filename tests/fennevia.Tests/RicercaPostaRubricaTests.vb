@@ -353,47 +353,6 @@ Public Class RicercaPostaRubricaTests
 
     ' --- posta in uscita (gestione_mail) e protocollo della posta in entrata -------------------------
 
-    ''' <summary>
-    ''' Un server SMTP di prova su 127.0.0.1: risponde 250 a tutto e tiene il messaggio ricevuto.
-    ''' </summary>
-    Private Shared Function server_smtp(ByVal ricevuto As System.Text.StringBuilder, ByRef porta As Integer) As Threading.Thread
-        Dim ascolto As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
-        ascolto.Start()
-        porta = CType(ascolto.LocalEndpoint, Net.IPEndPoint).Port
-        Dim t As New Threading.Thread(
-            Sub()
-                Using client As Net.Sockets.TcpClient = ascolto.AcceptTcpClient(), flusso As Net.Sockets.NetworkStream = client.GetStream()
-                    Dim lettore As New StreamReader(flusso)
-                    Dim scrittore As New StreamWriter(flusso) With {.AutoFlush = True, .NewLine = vbCrLf}
-                    scrittore.WriteLine("220 prova")
-                    Dim dati As Boolean = False
-                    Do
-                        Dim riga As String = lettore.ReadLine()
-                        If riga Is Nothing Then Exit Do
-                        If dati Then
-                            If riga = "." Then
-                                dati = False
-                                scrittore.WriteLine("250 ok")
-                            Else
-                                ricevuto.AppendLine(riga)
-                            End If
-                        ElseIf riga.StartsWith("DATA") Then
-                            dati = True
-                            scrittore.WriteLine("354 avanti")
-                        ElseIf riga.StartsWith("QUIT") Then
-                            scrittore.WriteLine("221 ciao")
-                            Exit Do
-                        Else
-                            scrittore.WriteLine("250 ok")
-                        End If
-                    Loop
-                End Using
-                ascolto.Stop()
-            End Sub) With {.IsBackground = True}
-        t.Start()
-        Return t
-    End Function
-
     <Fact>
     Public Sub Email_con_il_documento_e_i_suoi_allegati_inviata_e_registrata()
         Dim id_carpetta As Integer = carpetta("Clienti")
@@ -406,13 +365,11 @@ Public Class RicercaPostaRubricaTests
         rs.Fields("percorso_allegato").Value = "listino.txt"
         rs.Update()
         rs.Close()
-        Dim ricevuto As New System.Text.StringBuilder
-        Dim porta As Integer
-        Dim server As Threading.Thread = server_smtp(ricevuto, porta)
+        Dim posta As New PostaDiProva()
         ' Le impostazioni di posta come le salva la finestra delle impostazioni.
         Dim caricamento As Global.fennevia.loading = ArchivioDiProva.Caricamento
         caricamento.smtp.Text = "127.0.0.1"
-        caricamento.smtp_porta.Text = porta.ToString
+        caricamento.smtp_porta.Text = posta.Porta.ToString
         caricamento.smtp_EnableSsl.Text = "False"
         caricamento.smtp_user.Text = "ufficio"
         caricamento.smtp_psw.Text = "segreta"
@@ -435,8 +392,8 @@ Public Class RicercaPostaRubricaTests
         f.txt_oggetto.Text = "Offerta richiesta"
         f.testo.Text = "In allegato l'offerta."
         Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "Button1_Click", f.invio_bt)))
-        Assert.True(server.Join(10000))
-        Dim mail As String = ricevuto.ToString
+        Dim mail As String = posta.PrimoMessaggio()
+        posta.Dispose()
         Assert.Contains("To: cliente@esempio.it", mail)
         Assert.Contains("Subject: Offerta richiesta", mail)
         Assert.Contains("offerta.pdf", mail)
