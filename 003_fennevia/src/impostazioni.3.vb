@@ -17,16 +17,6 @@ Partial Public Class impostazioni
         End Get
     End Property
 
-    Private Sub segnala_errore(ByVal ex As Exception)
-        loading.ScriviLogErroreData("  ***  ", False)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-        loading.ScriviLogErroreData("  ***  ", False)
-        gestione_errore.Dispose()
-        gestione_errore.testo.Text = ex.Message.ToString
-        gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-        gestione_errore.ShowDialog()
-    End Sub
 
     ''' <summary>
     ''' La password del programma sta nella riga id=2 di attivazione, la tabella che

@@ -54,7 +54,7 @@ Public Class inserisci_e_genera_qrcode
             End If
         Catch ex As Exception
             caricamento = False
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
         bt_stampa.Enabled = idappoggio > 0
         titolo_form.Left = (titolo_form.Parent.Width \ 2) - (titolo_form.Width \ 2)
@@ -213,7 +213,7 @@ Public Class inserisci_e_genera_qrcode
                 principale.operazioneconclusa()
             End If
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -306,7 +306,7 @@ Public Class inserisci_e_genera_qrcode
             loading.Alert("QRcode salvato.", id & " - " & titolo.Text, frmAlert.alertTypeEnum.Success)
             If loading.VerificaFormAperto("gestione_qrcode") Then gestione_qrcode.caricaqrcorde()
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -339,7 +339,7 @@ Public Class inserisci_e_genera_qrcode
                 svuotalivello(figlio)
             End If
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -419,16 +419,6 @@ Public Class inserisci_e_genera_qrcode
         Return CInt(valore)
     End Function
 
-    Private Sub registraerrore(ex As Exception)
-        loading.ScriviLogErroreData("  ***  ", False)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-        loading.ScriviLogErroreData("  ***  ", False)
-        gestione_errore.Dispose()
-        gestione_errore.testo.Text = ex.Message.ToString
-        gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-        gestione_errore.ShowDialog()
-    End Sub
 
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then

@@ -28,7 +28,7 @@ Public Class menu_mail
                 lb_protocollo.Text = "Protocollo N. " & prossimonumeroprotocollo() & " / " & Year(Now)
             End If
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
         titolo_form.Left = (titolo_form.Parent.Width \ 2) - (titolo_form.Width \ 2)
         titolo_form.Top = (titolo_form.Parent.Height \ 2) - (titolo_form.Height \ 2)
@@ -143,7 +143,7 @@ Public Class menu_mail
             principale.operazioneconclusa()
             Me.Close()
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -155,16 +155,6 @@ Public Class menu_mail
         Return cmd
     End Function
 
-    Private Sub registraerrore(ex As Exception)
-        loading.ScriviLogErroreData("  ***  ", False)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-        loading.ScriviLogErroreData("  ***  ", False)
-        gestione_errore.Dispose()
-        gestione_errore.testo.Text = ex.Message.ToString
-        gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-        gestione_errore.ShowDialog()
-    End Sub
 
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then

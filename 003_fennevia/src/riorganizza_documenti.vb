@@ -50,7 +50,7 @@ Public Class riorganizza_documenti
             If combo_carpetta.Items.Count > 0 Then combo_carpetta.SelectedIndex = 0
         Catch ex As Exception
             caricamento = False
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -59,7 +59,7 @@ Public Class riorganizza_documenti
         Try
             caricadocumenti(valorescelto(combo_origine))
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -171,7 +171,7 @@ Public Class riorganizza_documenti
             principale.aggiorna_recenti.Start()
             principale.operazioneconclusa()
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -199,7 +199,7 @@ Public Class riorganizza_documenti
                 svuotalivello(figlio)
             End If
         Catch ex As Exception
-            registraerrore(ex)
+            segnala_errore(ex)
         End Try
     End Sub
 
@@ -257,16 +257,6 @@ Public Class riorganizza_documenti
         Return voce.Value
     End Function
 
-    Private Sub registraerrore(ex As Exception)
-        loading.ScriviLogErroreData("  ***  ", False)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-        loading.ScriviLogErroreData("  ***  ", False)
-        gestione_errore.Dispose()
-        gestione_errore.testo.Text = ex.Message.ToString
-        gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-        gestione_errore.ShowDialog()
-    End Sub
 
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then
