@@ -71,9 +71,9 @@ Public Class ArchivioDiProva
         Return rs
     End Function
 
-    ''' <summary>Esegue un gestore d'evento privato di un form, come farebbe l'evento del suo controllo.</summary>
-    Public Shared Sub Esegui(ByVal form As Object, ByVal metodo As String, ByVal sender As Object)
-        form.GetType().GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(form, New Object() {sender, EventArgs.Empty})
+    ''' <summary>Esegue un gestore d'evento privato di un form, come farebbe l'evento del suo controllo (con i suoi argomenti, se servono).</summary>
+    Public Shared Sub Esegui(ByVal form As Object, ByVal metodo As String, ByVal sender As Object, Optional ByVal e As EventArgs = Nothing)
+        form.GetType().GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(form, New Object() {sender, If(e, EventArgs.Empty)})
     End Sub
 
     ''' <summary>

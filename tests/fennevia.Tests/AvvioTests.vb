@@ -39,11 +39,6 @@ Public Class AvvioTests
         Return File.ReadAllLines(log)
     End Function
 
-    ''' <summary>Un gestore d'evento del form con gli argomenti dati (tasti, mouse, chiusura).</summary>
-    Private Shared Sub esegui(ByVal form As Object, ByVal metodo As String, ByVal sender As Object, ByVal e As EventArgs)
-        form.GetType().GetMethod(metodo, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(form, New Object() {sender, e})
-    End Sub
-
     ''' <summary>Un controllo privato del form (Private WithEvents del Designer).</summary>
     Private Shared Function controllo(ByVal form As Object, ByVal nome As String) As Object
         Return form.GetType().GetProperty(nome, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(form, Nothing)
@@ -293,7 +288,7 @@ Public Class AvvioTests
         CType(controllo(p, "dlgapri"), OpenFileDialog).FileName = immagine
         Try
             ' "Si" al messaggio, poi la scelta del file (Invio nella finestra dei file)
-            chiusi(Sub() esegui(p, "user_logo_MouseClick", p.user_logo, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+            chiusi(Sub() ArchivioDiProva.Esegui(p, "user_logo_MouseClick", p.user_logo, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
             Dim nuove As String() = Directory.GetFiles(cartella_icone).Except(prima).ToArray()
             Assert.Single(nuove)
             Dim nome As String = Path.GetFileName(nuove(0))
@@ -339,7 +334,7 @@ Public Class AvvioTests
         nuova_carpetta("Fatture")
         Dim p As Global.fennevia.principale = principale_aperto()
         p.BunifuTextBox1.Text = "FATT"
-        chiusi(Sub() esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(Chr(13))))
+        chiusi(Sub() ArchivioDiProva.Esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(Chr(13))))
         Assert.Contains("Fatture", voci(p.ListView1))
         Assert.DoesNotContain("Contratti", voci(p.ListView1))
     End Sub
@@ -402,7 +397,7 @@ Public Class AvvioTests
         Dim p As Global.fennevia.principale = principale_aperto()
         Dim chiusura As New FormClosingEventArgs(CloseReason.UserClosing, False)
         Dim dialoghi As List(Of String) = con_risposte(risposta("msg_show", Sub(d) CType(d, Global.fennevia.msg_show).bt_no.PerformClick()),
-                                                       Sub() esegui(p, "principale_FormClosing", p, chiusura))
+                                                       Sub() ArchivioDiProva.Esegui(p, "principale_FormClosing", p, chiusura))
         Assert.True(chiusura.Cancel)
         Assert.Single(dialoghi)
         Assert.Contains("chiudere il programma", dialoghi(0))
@@ -414,7 +409,7 @@ Public Class AvvioTests
     <Fact>
     Public Sub Le_impostazioni_si_aprono_dalla_principale_con_F1()
         Dim p As Global.fennevia.principale = principale_aperto()
-        Dim dialoghi As List(Of String) = chiusi(Sub() esegui(p, "principale_KeyDown", p, New KeyEventArgs(Keys.F1)))
+        Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "principale_KeyDown", p, New KeyEventArgs(Keys.F1)))
         Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
         Assert.StartsWith("impostazioni:", dialoghi(0))
     End Sub
@@ -432,7 +427,7 @@ Public Class AvvioTests
                                             ArchivioDiProva.Esegui(g, "bt_salva_Click", g.bt_salva)
                                             g.Close()
                                         End Sub),
-            Sub() esegui(p, "ListView1_KeyDown", p.ListView1, New KeyEventArgs(Keys.F10)))
+            Sub() ArchivioDiProva.Esegui(p, "ListView1_KeyDown", p.ListView1, New KeyEventArgs(Keys.F10)))
         Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
         Dim rs As ADODB.Recordset = archivio.Apri("Select * From utenti Where nomeutente='anna.bianchi'")
         Assert.False(rs.EOF)
@@ -609,7 +604,7 @@ Public Class AvvioTests
                                                  ArchivioDiProva.Esegui(d, "ButtonX1_Click", Nothing)
                                                  If Not d.IsDisposed Then d.Close()
                                              End Sub),
-                Sub() esegui(accesso, "bt_recupero_LinkClicked", accesso.bt_recupero, New LinkLabelLinkClickedEventArgs(Nothing)))
+                Sub() ArchivioDiProva.Esegui(accesso, "bt_recupero_LinkClicked", accesso.bt_recupero, New LinkLabelLinkClickedEventArgs(Nothing)))
             ' La conferma dell'invio (Sì) e l'avviso finale (OK) sono MsgBox
             Assert.Equal(3, dialoghi.Count)
             Assert.Single(posta.Messaggi())
