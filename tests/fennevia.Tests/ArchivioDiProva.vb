@@ -76,25 +76,89 @@ Public Class ArchivioDiProva
         form.GetType().GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(form, New Object() {sender, If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Una risposta a una finestra modale: la riconosce e ci lavora (False = non ancora pronta, si riprova).</summary>
+    Public Class Passo
+        Public Riconosci As Func(Of Form, Boolean)
+        Public Fai As Func(Of Form, Boolean)
+    End Class
+
+    ''' <summary>Il passo per la finestra modale di tipo T.</summary>
+    Public Shared Function Risposta(Of T As Form)(ByVal fai As Func(Of T, Boolean)) As Passo
+        Return New Passo With {.Riconosci = Function(f) TypeOf f Is T, .Fai = Function(f) fai(CType(f, T))}
+    End Function
+
     ''' <summary>
-    ''' Esegue un lavoro che può aprire finestre modali (avvisi, conferme, ShowDialog): ogni finestra
-    ''' modale che si apre nel frattempo viene chiusa come se l'utente premesse Invio (il pulsante
-    ''' predefinito, o la chiusura), ma non mentre il suo Load è ancora in corso (un Load che chiama
-    ''' DoEvents fa scattare il timer dentro di sé). Restituisce i titoli e i testi delle finestre chiuse.
+    ''' Esegue un lavoro che può aprire finestre modali (avvisi, conferme, ShowDialog). La finestra
+    ''' modale in primo piano (l'unica abilitata: ShowDialog di Mono disabilita le altre) che il passo
+    ''' successivo riconosce riceve quel passo, in ordine; le altre si chiudono come farebbe Invio (il
+    ''' pulsante predefinito, o la chiusura), e con la chiusura se restano aperte dopo Invio o dopo il
+    ''' loro passo. Si agisce solo mentre il programma aspetta nella finestra, non durante un Load né
+    ''' dentro un DoEvents del programma: una finestra chiusa lì lascia lo ShowDialog di Mono in attesa
+    ''' per sempre. Passato il tempo massimo ogni finestra modale si chiude e il test fallisce, come se
+    ''' un passo non si compie o dà errore. Restituisce i titoli e i testi delle finestre viste.
     ''' </summary>
-    Public Shared Function ConDialoghiChiusi(ByVal lavoro As Action) As List(Of String)
-        Dim chiusi As New List(Of String)
-        Dim t As New Windows.Forms.Timer With {.Interval = 150}
+    Public Shared Function ConDialoghiChiusi(ByVal lavoro As Action, ParamArray passi() As Passo) As List(Of String)
+        Dim viste As New List(Of String)
+        ' Le finestre aperte viste, e quante volte sono state chiuse (Invio, poi la chiusura) o hanno avuto il loro passo
+        Dim tentativi As New Dictionary(Of Form, Integer)
+        Dim in_lavoro As New HashSet(Of Form)
+        Dim prossimo As Integer = 0
+        Dim fatti As Integer = 0
+        Dim errore As Exception = Nothing
+        Dim scadute As New List(Of String)
+        Dim scadenza As Date = Now.AddSeconds(90)
+        ' La finestra a cui è stata inviata un'azione non ancora arrivata (se si chiude prima, l'azione si perde)
+        Dim inviata As Form = Nothing
+        Dim caricata As Reflection.FieldInfo = GetType(Form).GetField("shown_raised", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        Dim t As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim chiamate As List(Of String) = New Diagnostics.StackTrace().GetFrames().Select(Function(r) r.GetMethod().Name).ToList()
-                               Dim nel_load As Integer = chiamate.IndexOf("OnLoad")
-                               If nel_load >= 0 AndAlso (chiamate.IndexOf("ShowDialog") < 0 OrElse nel_load < chiamate.IndexOf("ShowDialog")) Then Exit Sub
-                               For Each f As Windows.Forms.Form In Windows.Forms.Application.OpenForms.Cast(Of Windows.Forms.Form)().ToList()
-                                   If f.Modal Then
-                                       chiusi.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Windows.Forms.Control)().Select(Function(c) c.Text)))
-                                       If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
-                                   End If
+                               If inviata IsNot Nothing AndAlso Not inviata.IsDisposed AndAlso inviata.Visible Then Exit Sub
+                               inviata = Nothing
+                               If Not in_attesa(scadenza) Then Exit Sub
+                               For Each chiusa As Form In tentativi.Keys.Where(Function(x) x.IsDisposed OrElse Not x.Visible).ToList()
+                                   tentativi.Remove(chiusa)
                                Next
+                               Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal AndAlso x.Visible AndAlso x.Enabled AndAlso CBool(caricata.GetValue(x)) AndAlso Not in_lavoro.Contains(x))
+                               If f Is Nothing Then Exit Sub
+                               If Not tentativi.ContainsKey(f) Then
+                                   tentativi(f) = 0
+                                   viste.Add(descrizione(f))
+                               End If
+                               ' Fuori dal Tick: il timer di Mono non riparte finché un suo Tick è fermo in una finestra modale
+                               inviata = f
+                               f.BeginInvoke(New MethodInvoker(
+                                   Sub()
+                                       inviata = Nothing
+                                       ' Arrivata dentro un DoEvents, o finestra già chiusa: si riprova al prossimo Tick
+                                       If f.IsDisposed OrElse Not f.Visible OrElse Not in_attesa(scadenza) Then Exit Sub
+                                       Dim n As Integer = prossimo
+                                       If Now < scadenza AndAlso n < passi.Length AndAlso passi(n).Riconosci(f) Then
+                                           prossimo = n + 1
+                                           in_lavoro.Add(f)
+                                           Dim fatto As Boolean = False
+                                           Try
+                                               fatto = passi(n).Fai(f)
+                                           Catch ex As Exception
+                                               ' Il passo non si compie: le finestre rimaste si chiudono e il test fallisce con il suo errore
+                                               If errore Is Nothing Then errore = ex
+                                               prossimo = passi.Length
+                                           Finally
+                                               in_lavoro.Remove(f)
+                                           End Try
+                                           If fatto Then
+                                               fatti += 1
+                                               tentativi(f) = 1
+                                           ElseIf errore Is Nothing Then
+                                               prossimo = n
+                                           End If
+                                           Exit Sub
+                                       End If
+                                       Dim volte As Integer = 0
+                                       tentativi.TryGetValue(f, volte)
+                                       tentativi(f) = volte + 1
+                                       If Now >= scadenza Then scadute.Add(descrizione(f))
+                                       If volte = 0 AndAlso Now < scadenza AndAlso f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                                   End Sub))
                            End Sub
         t.Start()
         Try
@@ -103,7 +167,38 @@ Public Class ArchivioDiProva
             t.Stop()
             t.Dispose()
         End Try
-        Return chiusi
+        If errore IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(errore).Throw()
+        Assert.True(scadute.Count = 0, "Finestre modali ancora aperte allo scadere del tempo: " & String.Join(" | ", scadute))
+        Assert.True(fatti = passi.Length, "Passi compiuti " & fatti & " su " & passi.Length & "; finestre viste: " & String.Join(" | ", viste))
+        Return viste
+    End Function
+
+    ''' <summary>
+    ''' Il programma aspetta in una finestra modale: il ciclo più interno è quello di uno ShowDialog,
+    ''' non un DoEvents o il Load di un form. Passato il tempo massimo si agisce comunque.
+    ''' </summary>
+    Private Shared Function in_attesa(ByVal scadenza As Date) As Boolean
+        If Now >= scadenza Then Return True
+        For Each r As Diagnostics.StackFrame In New Diagnostics.StackTrace().GetFrames()
+            Select Case r.GetMethod().Name
+                Case "ShowDialog" : Return True
+                Case "DoEvents", "OnLoad" : Return False
+            End Select
+        Next
+        Return False
+    End Function
+
+    ''' <summary>Il titolo della finestra e i testi dei suoi controlli, anche di quelli interni.</summary>
+    Private Shared Function descrizione(ByVal f As Form) As String
+        Try
+            Return f.Text & ": " & testi(f)
+        Catch ex As Exception
+            Return f.Text & ": " & ex.Message
+        End Try
+    End Function
+
+    Private Shared Function testi(ByVal c As Control) As String
+        Return String.Join(" ", c.Controls.Cast(Of Control)().Select(Function(figlio) figlio.Text & " " & testi(figlio)))
     End Function
 
     ''' <summary>Quante righe dà la query.</summary>

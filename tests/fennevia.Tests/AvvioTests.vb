@@ -44,55 +44,16 @@ Public Class AvvioTests
         Return form.GetType().GetProperty(nome, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(form, Nothing)
     End Function
 
-    Private Shared Function testi(ByVal c As Control) As String
-        Return c.Text & " " & String.Join(" ", c.Controls.Cast(Of Control)().Select(Function(figlio) testi(figlio)))
-    End Function
-
     ''' <summary>
-    ''' Come ArchivioDiProva.ConDialoghiChiusi, ma la finestra modale con il nome dato riceve la
-    ''' risposta indicata (una casella riempita, un pulsante premuto) invece di Invio; le altre si
-    ''' chiudono come Invio. Restituisce i testi (anche dei controlli interni) delle finestre.
+    ''' Il passo di ArchivioDiProva.ConDialoghiChiusi per la finestra modale con il nome dato: la
+    ''' risposta indicata (una casella riempita, un pulsante premuto) invece di Invio.
     ''' </summary>
-    Private Shared Function con_risposte(ByVal risposte As Dictionary(Of String, Action(Of Form)), ByVal lavoro As Action) As List(Of String)
-        Dim viste As New List(Of String)
-        Dim gestite As New HashSet(Of Form)
-        Dim caricata As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
-        Dim t As New Timer With {.Interval = 100}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   ' Solo dopo il Load: chiusa mentre il Load gira ancora (Pausa fa DoEvents), ShowDialog di Mono fallisce
-                                   If f.Modal AndAlso f.Visible AndAlso CBool(caricata.GetValue(f)) AndAlso gestite.Add(f) Then
-                                       Dim testo As String = f.Name & ": "
-                                       Try
-                                           testo &= testi(f)
-                                       Catch ex As Exception
-                                           testo &= ex.Message
-                                       End Try
-                                       viste.Add(testo)
-                                       Dim risposta As Action(Of Form) = Nothing
-                                       If Not risposte.TryGetValue(f.Name, risposta) Then
-                                           risposta = Sub(d As Form) If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick() Else d.Close()
-                                       End If
-                                       f.BeginInvoke(risposta, f)
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            lavoro()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return viste
-    End Function
-
-    Private Shared Function chiusi(ByVal lavoro As Action) As List(Of String)
-        Return con_risposte(New Dictionary(Of String, Action(Of Form)), lavoro)
-    End Function
-
-    Private Shared Function risposta(ByVal nome As String, ByVal azione As Action(Of Form)) As Dictionary(Of String, Action(Of Form))
-        Return New Dictionary(Of String, Action(Of Form)) From {{nome, azione}}
+    Private Shared Function risposta(ByVal nome As String, ByVal azione As Action(Of Form)) As ArchivioDiProva.Passo
+        Return New ArchivioDiProva.Passo With {.Riconosci = Function(f) f.Name = nome,
+                                               .Fai = Function(f)
+                                                          azione(f)
+                                                          Return True
+                                                      End Function}
     End Function
 
     ''' <summary>
@@ -118,7 +79,7 @@ Public Class AvvioTests
         ' Le finestre di una sessione precedente: l'avvio crea le sue
         Global.fennevia.My.MyProject.Forms.principale = Nothing
         Global.fennevia.My.MyProject.Forms.login = Nothing
-        Return chiusi(
+        Return ArchivioDiProva.ConDialoghiChiusi(
             Sub()
                 ArchivioDiProva.Esegui(ld, "login_Load", ld)
                 Global.fennevia.My.MyProject.Forms.principale.Timer_Aggiornamenti.Stop()
@@ -138,7 +99,7 @@ Public Class AvvioTests
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
         accesso.txt_idutente.Text = "Amministratore"
         accesso.txt_psw.Text = "admin"
-        chiusi(Sub() ArchivioDiProva.Esegui(accesso, "bt_login_Click", accesso.bt_login))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(accesso, "bt_login_Click", accesso.bt_login))
         Return Global.fennevia.My.MyProject.Forms.principale
     End Function
 
@@ -267,8 +228,8 @@ Public Class AvvioTests
         Assert.True(CType(controllo(p, "barra_attivazione"), Control).Visible)
 
         ' Cambio utente: "No" lascia la sessione com'è
-        Dim dialoghi As List(Of String) = con_risposte(risposta("msg_show", Sub(d) CType(d, Global.fennevia.msg_show).bt_no.PerformClick()),
-                                                       Sub() ArchivioDiProva.Esegui(p, "PictureBox5_Click", Nothing))
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "PictureBox5_Click", Nothing),
+                                                                            risposta("msg_show", Sub(d) CType(d, Global.fennevia.msg_show).bt_no.PerformClick()))
         Assert.Single(dialoghi)
         Assert.Contains("cambiare utente", dialoghi(0))
         Assert.True(p.Visible)
@@ -288,7 +249,7 @@ Public Class AvvioTests
         CType(controllo(p, "dlgapri"), OpenFileDialog).FileName = immagine
         Try
             ' "Si" al messaggio, poi la scelta del file (Invio nella finestra dei file)
-            chiusi(Sub() ArchivioDiProva.Esegui(p, "user_logo_MouseClick", p.user_logo, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "user_logo_MouseClick", p.user_logo, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
             Dim nuove As String() = Directory.GetFiles(cartella_icone).Except(prima).ToArray()
             Assert.Single(nuove)
             Dim nome As String = Path.GetFileName(nuove(0))
@@ -318,12 +279,12 @@ Public Class AvvioTests
 
         Dim clic As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
         p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Contratti").Selected = True
-        chiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
         Assert.Equal("Contratti", p.appoggiocategoria)
         Assert.Contains("Contratto di affitto", voci(p.ListView1))
 
         p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "LISTA CARPETTE").Selected = True
-        chiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
         Assert.Equal("", p.appoggiocategoria)
         Assert.Contains("Contratti", voci(p.ListView1))
     End Sub
@@ -334,7 +295,7 @@ Public Class AvvioTests
         nuova_carpetta("Fatture")
         Dim p As Global.fennevia.principale = principale_aperto()
         p.BunifuTextBox1.Text = "FATT"
-        chiusi(Sub() ArchivioDiProva.Esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(Chr(13))))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(Chr(13))))
         Assert.Contains("Fatture", voci(p.ListView1))
         Assert.DoesNotContain("Contratti", voci(p.ListView1))
     End Sub
@@ -350,7 +311,7 @@ Public Class AvvioTests
         Assert.Equal("3", leggi("generale", "visualizzalist"))
 
         p.combo_visu_categorie_carpette.SelectedIndex = 1
-        chiusi(Sub() ArchivioDiProva.Esegui(p, "Combo_visu_categorie_carpette_Click", p.combo_visu_categorie_carpette))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "Combo_visu_categorie_carpette_Click", p.combo_visu_categorie_carpette))
         Assert.Equal("1", leggi("generale", "visualizzacat_carpette"))
 
         ArchivioDiProva.Esegui(p, "ck_titolo3_Click", p.ck_titolo3)
@@ -382,7 +343,7 @@ Public Class AvvioTests
         ' L'argomento scritto da "Crea scorciatoia sul desktop", letto al passo 1 dell'avvio
         ArchivioDiProva.Caricamento.argomentostring = "-scorciatoia:|" & id_carpetta & "|0|0|0|"
         Try
-            chiusi(Sub() ArchivioDiProva.Esegui(p, "Timer1_Tick_1", p.apri_scorciatoia))
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "Timer1_Tick_1", p.apri_scorciatoia))
             Assert.Equal("Contratti", p.appoggiocategoria)
             Assert.Contains("Contratto di affitto", voci(p.ListView1))
         Finally
@@ -396,8 +357,8 @@ Public Class AvvioTests
     Public Sub Alla_chiusura_No_lascia_il_programma_aperto()
         Dim p As Global.fennevia.principale = principale_aperto()
         Dim chiusura As New FormClosingEventArgs(CloseReason.UserClosing, False)
-        Dim dialoghi As List(Of String) = con_risposte(risposta("msg_show", Sub(d) CType(d, Global.fennevia.msg_show).bt_no.PerformClick()),
-                                                       Sub() ArchivioDiProva.Esegui(p, "principale_FormClosing", p, chiusura))
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "principale_FormClosing", p, chiusura),
+                                                                            risposta("msg_show", Sub(d) CType(d, Global.fennevia.msg_show).bt_no.PerformClick()))
         Assert.True(chiusura.Cancel)
         Assert.Single(dialoghi)
         Assert.Contains("chiudere il programma", dialoghi(0))
@@ -409,15 +370,16 @@ Public Class AvvioTests
     <Fact>
     Public Sub Le_impostazioni_si_aprono_dalla_principale_con_F1()
         Dim p As Global.fennevia.principale = principale_aperto()
-        Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "principale_KeyDown", p, New KeyEventArgs(Keys.F1)))
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "principale_KeyDown", p, New KeyEventArgs(Keys.F1)))
         Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
-        Assert.StartsWith("impostazioni:", dialoghi(0))
+        Assert.StartsWith("Impostazioni:", dialoghi(0))
     End Sub
 
     <Fact>
     Public Sub Un_utente_aggiunto_da_gestione_utenti_aperta_con_F10_e_nell_archivio()
         Dim p As Global.fennevia.principale = principale_aperto()
-        Dim dialoghi As List(Of String) = con_risposte(
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
+            Sub() ArchivioDiProva.Esegui(p, "ListView1_KeyDown", p.ListView1, New KeyEventArgs(Keys.F10)),
             risposta("gestione_utenti", Sub(d)
                                             Dim g As Global.fennevia.gestione_utenti = CType(d, Global.fennevia.gestione_utenti)
                                             g.txt_nomeutente.Text = "anna.bianchi"
@@ -426,8 +388,7 @@ Public Class AvvioTests
                                             g.ck_documenti_inserisci.Checked = True
                                             ArchivioDiProva.Esegui(g, "bt_salva_Click", g.bt_salva)
                                             g.Close()
-                                        End Sub),
-            Sub() ArchivioDiProva.Esegui(p, "ListView1_KeyDown", p.ListView1, New KeyEventArgs(Keys.F10)))
+                                        End Sub))
         Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
         Dim rs As ADODB.Recordset = archivio.Apri("Select * From utenti Where nomeutente='anna.bianchi'")
         Assert.False(rs.EOF)
@@ -443,7 +404,8 @@ Public Class AvvioTests
         Dim p As Global.fennevia.principale = principale_aperto()
         Dim righe As Integer = archivio.Conta("Select * From attivazione")
         Dim id_mostrato As String = ""
-        Dim dialoghi As List(Of String) = con_risposte(
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
+            Sub() ArchivioDiProva.Esegui(p, "ButtonItem4_Click", Nothing),
             risposta("attiva", Sub(d)
                                    Dim a As Global.fennevia.attiva = CType(d, Global.fennevia.attiva)
                                    id_mostrato = a.id_inst.Text
@@ -455,8 +417,7 @@ Public Class AvvioTests
                                        ' Il riavvio finale passa da chiusura_programma.exe, che qui non c'è
                                    End Try
                                    a.Close()
-                               End Sub),
-            Sub() ArchivioDiProva.Esegui(p, "ButtonItem4_Click", Nothing))
+                               End Sub))
         Assert.Equal(p.id_installazione, id_mostrato)
         Assert.NotEqual("", id_mostrato)
         Assert.Contains(dialoghi, Function(d) d.Contains("non è valido"))
@@ -473,19 +434,18 @@ Public Class AvvioTests
         rs.Close()
         Dim p As Global.fennevia.principale = principale_aperto()
         Dim elencate As New List(Of String)
-        con_risposte(New Dictionary(Of String, Action(Of Form)) From {
-                         {"impostazioni", Sub(d)
-                                              ArchivioDiProva.Esegui(d, "Button19_Click", Nothing)
-                                              d.Close()
-                                          End Sub},
-                         {"lista_licenze", Sub(d)
-                                               Dim l As Global.fennevia.lista_licenze = CType(d, Global.fennevia.lista_licenze)
-                                               elencate.AddRange(voci(l.ListView1))
-                                               l.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "licenza-da-eliminare").Selected = True
-                                               ArchivioDiProva.Esegui(l, "EliminaCarpettaToolStripMenuItem_Click", Nothing)
-                                               l.Close()
-                                           End Sub}},
-                     Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing),
+                                          risposta("impostazioni", Sub(d)
+                                                                       ArchivioDiProva.Esegui(d, "Button19_Click", Nothing)
+                                                                       d.Close()
+                                                                   End Sub),
+                                          risposta("lista_licenze", Sub(d)
+                                                                        Dim l As Global.fennevia.lista_licenze = CType(d, Global.fennevia.lista_licenze)
+                                                                        elencate.AddRange(voci(l.ListView1))
+                                                                        l.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "licenza-da-eliminare").Selected = True
+                                                                        ArchivioDiProva.Esegui(l, "EliminaCarpettaToolStripMenuItem_Click", Nothing)
+                                                                        l.Close()
+                                                                    End Sub))
         Assert.Contains("licenza-da-eliminare", elencate)
         Assert.Equal(0, archivio.Conta("Select * From attivazione where codiceattivazione='licenza-da-eliminare'"))
     End Sub
@@ -493,7 +453,7 @@ Public Class AvvioTests
     <Fact>
     Public Sub Info_mostra_versione_e_id_di_installazione()
         Dim p As Global.fennevia.principale = principale_aperto()
-        Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "ButtonItem69_Click", Nothing))
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "ButtonItem69_Click", Nothing))
         Assert.Single(dialoghi)
         Assert.Contains("Versione " & FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, dialoghi(0))
         Assert.Contains(CStr(ArchivioDiProva.Caricamento.id_installazione), dialoghi(0))
@@ -519,14 +479,14 @@ Public Class AvvioTests
         Using posta As New PostaDiProva()
             posta_locale(posta)
             Dim p As Global.fennevia.principale = principale_aperto()
-            con_risposte(risposta("attiva", Sub(d)
-                                                Dim a As Global.fennevia.attiva = CType(d, Global.fennevia.attiva)
-                                                a.donazione.SelectedIndex = 5
-                                                ArchivioDiProva.Esegui(a, "PictureBox1_Click", a.bt_donazione)
-                                                aspetta(Function() posta.Messaggi().Count > 0)
-                                                a.Close()
-                                            End Sub),
-                         Sub() ArchivioDiProva.Esegui(p, "bt_attiva1_Click", Nothing))
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "bt_attiva1_Click", Nothing),
+                                              risposta("attiva", Sub(d)
+                                                                     Dim a As Global.fennevia.attiva = CType(d, Global.fennevia.attiva)
+                                                                     a.donazione.SelectedIndex = 5
+                                                                     ArchivioDiProva.Esegui(a, "PictureBox1_Click", a.bt_donazione)
+                                                                     aspetta(Function() posta.Messaggi().Count > 0)
+                                                                     a.Close()
+                                                                 End Sub))
             Assert.True(aspetta(Function() File.Exists(note)))
             Dim indirizzo As String = File.ReadAllText(note)
             Assert.StartsWith("https://www.paypal.com/cgi-bin/webscr?cmd=_donations", indirizzo)
@@ -544,15 +504,15 @@ Public Class AvvioTests
         Using posta As New PostaDiProva()
             posta_locale(posta)
             Dim p As Global.fennevia.principale = principale_aperto()
-            Dim dialoghi As List(Of String) = con_risposte(
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
+                Sub() ArchivioDiProva.Esegui(p, "button4_Click", Nothing),
                 risposta("contatta_programmatore", Sub(d)
                                                        Dim c As Global.fennevia.contatta_programmatore = CType(d, Global.fennevia.contatta_programmatore)
                                                        c.nome_cognome.Text = "Mario Rossi"
                                                        c.mittente.Text = "mario.rossi@esempio.it"
                                                        c.testo.Text = "Non trovo il pulsante per stampare."
                                                        ArchivioDiProva.Esegui(c, "bt_invio_Click", c.bt_invio)
-                                                   End Sub),
-                Sub() ArchivioDiProva.Esegui(p, "button4_Click", Nothing))
+                                                   End Sub))
             Assert.Contains(dialoghi, Function(d) d.Contains("Invio effettuato correttamente"))
             Assert.Single(posta.Messaggi())
             Dim mail As String = posta.Messaggi()(0)
@@ -566,14 +526,7 @@ Public Class AvvioTests
         Using posta As New PostaDiProva()
             posta_locale(posta)
             principale_aperto()
-            Dim dialoghi As List(Of String) = con_risposte(
-                risposta("gestione_errore", Sub(d)
-                                                Dim g As Global.fennevia.gestione_errore = CType(d, Global.fennevia.gestione_errore)
-                                                g.mittente.Text = "mario.rossi@esempio.it"
-                                                g.erroresi.Checked = True
-                                                g.testo_utente.Text = "Stavo salvando un documento."
-                                                ArchivioDiProva.Esegui(g, "KryptonButton1_Click", g.KryptonButton1)
-                                            End Sub),
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
                 Sub()
                     ' Come la mostrano i blocchi Catch del programma
                     Global.fennevia.My.MyProject.Forms.gestione_errore = Nothing
@@ -581,7 +534,14 @@ Public Class AvvioTests
                     g.testo.Text = "Errore di prova"
                     g.testo1.Text = "in principale.vb"
                     g.ShowDialog()
-                End Sub)
+                End Sub,
+                risposta("gestione_errore", Sub(d)
+                                                Dim g As Global.fennevia.gestione_errore = CType(d, Global.fennevia.gestione_errore)
+                                                g.mittente.Text = "mario.rossi@esempio.it"
+                                                g.erroresi.Checked = True
+                                                g.testo_utente.Text = "Stavo salvando un documento."
+                                                ArchivioDiProva.Esegui(g, "KryptonButton1_Click", g.KryptonButton1)
+                                            End Sub))
             Assert.Contains(dialoghi, Function(d) d.Contains("Invio errore effettuato correttamente"))
             Assert.Single(posta.Messaggi())
             Assert.Contains("supporto@helpdesk.example", posta.Messaggi()(0))
@@ -599,12 +559,12 @@ Public Class AvvioTests
             avvia()
             Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
             accesso.txt_idutente.Text = "Amministratore"
-            Dim dialoghi As List(Of String) = con_risposte(
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
+                Sub() ArchivioDiProva.Esegui(accesso, "bt_recupero_LinkClicked", accesso.bt_recupero, New LinkLabelLinkClickedEventArgs(Nothing)),
                 risposta("recuperopassword", Sub(d)
                                                  ArchivioDiProva.Esegui(d, "ButtonX1_Click", Nothing)
                                                  If Not d.IsDisposed Then d.Close()
-                                             End Sub),
-                Sub() ArchivioDiProva.Esegui(accesso, "bt_recupero_LinkClicked", accesso.bt_recupero, New LinkLabelLinkClickedEventArgs(Nothing)))
+                                             End Sub))
             ' La conferma dell'invio (Sì) e l'avviso finale (OK) sono MsgBox
             Assert.Equal(3, dialoghi.Count)
             Assert.Single(posta.Messaggi())

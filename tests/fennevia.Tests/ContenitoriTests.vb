@@ -111,49 +111,16 @@ Public Class ContenitoriTests
 
     ''' <summary>Esegue il lavoro chiudendo con Invio i dialoghi che apre: nessuno può essere la finestra d'errore.</summary>
     Private Shared Function senza_errori(ByVal lavoro As Action) As List(Of String)
-        Return nei_dialoghi(lavoro, Function(f) False)
+        Return nei_dialoghi(lavoro)
     End Function
 
     ''' <summary>
-    ''' Come senza_errori, ma i dialoghi modali che il lavoro apre passano prima da compila: se
-    ''' compila li riconosce li riempie e ne preme il pulsante (True), altrimenti si chiudono come
-    ''' con Invio. Un dialogo compilato e rimasto aperto (dati rifiutati) si chiude alla fine.
+    ''' Come senza_errori, ma i dialoghi modali che il lavoro apre ricevono prima, in ordine, i passi
+    ''' di ArchivioDiProva.ConDialoghiChiusi, che li riempiono e ne premono il pulsante; un dialogo
+    ''' compilato e rimasto aperto (dati rifiutati) si chiude.
     ''' </summary>
-    Private Shared Function nei_dialoghi(ByVal lavoro As Action, ByVal compila As Func(Of Form, Boolean)) As List(Of String)
-        Dim chiusi As New List(Of String)
-        Dim visti As New List(Of Form)
-        Dim t As New Timer With {.Interval = 150}
-        ' Il dialogo si compila fuori dal Tick (BeginInvoke): il timer di Mono non riparte mentre
-        ' un suo Tick è fermo in un dialogo modale aperto da compila. Un Tick che arriva mentre un
-        ' form esegue Load (loading.Pausa chiama DoEvents), e non dentro un dialogo aperto da quel
-        ' Load, aspetta il successivo.
-        AddHandler t.Tick, Sub()
-                               Dim ultimo = New Diagnostics.StackTrace().GetFrames().Select(Function(r) r.GetMethod().Name).FirstOrDefault(Function(n) n = "OnLoad" OrElse n = "ShowDialog")
-                               If ultimo = "OnLoad" Then Exit Sub
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If Not f.Modal OrElse visti.Contains(f) Then Continue For
-                                   visti.Add(f)
-                                   chiusi.Add(f.Text & ": " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)))
-                                   Dim dialogo As Form = f
-                                   dialogo.BeginInvoke(New MethodInvoker(
-                                       Sub()
-                                           If compila(dialogo) Then
-                                               If dialogo.Visible Then dialogo.Close()
-                                           ElseIf dialogo.AcceptButton IsNot Nothing Then
-                                               dialogo.AcceptButton.PerformClick()
-                                           Else
-                                               dialogo.Close()
-                                           End If
-                                       End Sub))
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            lavoro()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
+    Private Shared Function nei_dialoghi(ByVal lavoro As Action, ParamArray passi() As ArchivioDiProva.Passo) As List(Of String)
+        Dim chiusi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(lavoro, passi)
         Assert.DoesNotContain(chiusi, Function(d) d.StartsWith("Errore riscontrato"))
         Return chiusi
     End Function
@@ -209,14 +176,13 @@ Public Class ContenitoriTests
                 principale.caricacat()
                 ArchivioDiProva.Esegui(principale, "ButtonItem56_Click_2", Nothing)
             End Sub,
-            Function(f)
-                Dim c As Global.fennevia.crea_carpette = TryCast(f, Global.fennevia.crea_carpette)
-                If c Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.crea_carpette)(
+            Function(c)
                 c.txt_nome.Text = "Contratti"
                 scegli_icona(c.list_icone, "10")
                 ArchivioDiProva.Esegui(c, "Button1_Click", c.bt_crea)
                 Return True
-            End Function)
+            End Function))
         Dim id As String = valore("Select * From categorie where categorie='Contratti'", "id")
         Assert.Equal("10", valore("Select * From categorie where id=" & id, "icona"))
         seleziona(principale.ListView1, "Contratti")
@@ -232,14 +198,13 @@ Public Class ContenitoriTests
                 apri_carpetta("Contratti")
                 clic_tessera("CREA SOTTO CARPETTA")
             End Sub,
-            Function(f)
-                Dim c As Global.fennevia.crea_sottocarpetta = TryCast(f, Global.fennevia.crea_sottocarpetta)
-                If c Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.crea_sottocarpetta)(
+            Function(c)
                 c.titolo_sottocarpetta.Text = "Anno 2024"
                 scegli_icona(c.list_icone, "0")
                 ArchivioDiProva.Esegui(c, "salva_Click", c.salva)
                 Return True
-            End Function)
+            End Function))
         Dim id As Integer = ultimo_id("carpette")
         Assert.Equal(CStr(id_carpetta), valore("Select * From carpette where id=" & id, "id_categoria"))
         Assert.Equal("Contratti", valore("Select * From carpette where id=" & id, "categorie"))
@@ -266,14 +231,13 @@ Public Class ContenitoriTests
                 v = Forms.visualizza_sottocarpette
                 ArchivioDiProva.Esegui(v, "ButtonX1_Click", v.ButtonX1)
             End Sub,
-            Function(f)
-                Dim c As Global.fennevia.crea_fascicolo = TryCast(f, Global.fennevia.crea_fascicolo)
-                If c Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.crea_fascicolo)(
+            Function(c)
                 c.nomefascicolo.Text = "Fornitore Rossi"
                 scegli_icona(c.list_icone, "0")
                 ArchivioDiProva.Esegui(c, "bt_ok_Click", c.bt_crea)
                 Return True
-            End Function)
+            End Function))
         Dim id As Integer = ultimo_id("fascicolo")
         Assert.Equal(CStr(id_sotto), valore("Select * From fascicolo where id=" & id, "id_associato"))
         Assert.Contains("Fornitore Rossi", testi(v.ListView1))
@@ -305,14 +269,13 @@ Public Class ContenitoriTests
                 vf = Forms.visualizza_fascicoli
                 ArchivioDiProva.Esegui(vf, "ButtonX1_Click", vf.ButtonX1)
             End Sub,
-            Function(f)
-                Dim c As Global.fennevia.crea_sottofascicolo = TryCast(f, Global.fennevia.crea_sottofascicolo)
-                If c Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.crea_sottofascicolo)(
+            Function(c)
                 c.nomesottofascicolo.Text = "Fatture 2024"
                 scegli_icona(c.list_icone, "0")
                 ArchivioDiProva.Esegui(c, "bt_ok_Click", c.bt_crea)
                 Return True
-            End Function)
+            End Function))
         Dim id As Integer = ultimo_id("sottofascicolo")
         Assert.Equal({CStr(id_carpetta), CStr(id_sotto), CStr(id_fasc)},
                      {valore("Select * From sottofascicolo where id=" & id, "id_carpetta"), valore("Select * From sottofascicolo where id=" & id, "id_sottocarpetta"), valore("Select * From sottofascicolo where id=" & id, "id_fascicolo")})
@@ -342,14 +305,13 @@ Public Class ContenitoriTests
                 seleziona(principale.ListView1, "Contratti")
                 ArchivioDiProva.Esegui(principale, "ModificaCategoriaToolStripMenuItem_Click", Nothing)
             End Sub,
-            Function(f)
-                Dim m As Global.fennevia.Modifica_Carpetta = TryCast(f, Global.fennevia.Modifica_Carpetta)
-                If m Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.Modifica_Carpetta)(
+            Function(m)
                 m.txt_nome.Text = "Contratti 2025"
                 scegli_icona(m.list_icone, "27")
                 ArchivioDiProva.Esegui(m, "ButtonX1_Click", m.bt_crea)
                 Return True
-            End Function)
+            End Function))
         Assert.Equal("Contratti 2025", valore("Select * From categorie where id=" & id, "categorie"))
         Assert.Equal("27", valore("Select * From categorie where id=" & id, "icona"))
         Assert.Equal("Contratti 2025", valore("Select * From carpette where id=" & id_sotto, "categorie"))
@@ -407,13 +369,12 @@ Public Class ContenitoriTests
                 seleziona(principale.ListView1, "Contratti")
                 ArchivioDiProva.Esegui(principale, "ConvertiInSottocarpettaToolStripMenuItem_Click", Nothing)
             End Sub,
-            Function(f)
-                Dim c As Global.fennevia.converti_carpetta_in_sottocarpetta = TryCast(f, Global.fennevia.converti_carpetta_in_sottocarpetta)
-                If c Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.converti_carpetta_in_sottocarpetta)(
+            Function(c)
                 c.carpetta_destinazione.Text = "Archivio"
                 ArchivioDiProva.Esegui(c, "bt_ok_Click", c.bt_ok)
                 Return True
-            End Function)
+            End Function))
         Assert.Equal(0, archivio.Conta("Select * From categorie where id=" & id))
         Dim id_sotto As Integer = ultimo_id("carpette")
         Assert.Equal("Contratti", valore("Select * From carpette where id=" & id_sotto, "nomecarpetta"))
@@ -436,13 +397,12 @@ Public Class ContenitoriTests
                 seleziona(principale.ListView1, "Anno 2024")
                 ArchivioDiProva.Esegui(principale, "SpostaInUnaltraCarpettaToolStripMenuItem_Click", Nothing)
             End Sub,
-            Function(f)
-                Dim s As Global.fennevia.sposta_sotto_carpetta = TryCast(f, Global.fennevia.sposta_sotto_carpetta)
-                If s Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.sposta_sotto_carpetta)(
+            Function(s)
                 s.carpette.Text = "Archivio"
                 ArchivioDiProva.Esegui(s, "ButtonX1_Click", s.ButtonX1)
                 Return True
-            End Function)
+            End Function))
         Assert.Equal(CStr(id_dest), valore("Select * From carpette where id=" & id_sotto, "id_categoria"))
         Assert.Equal("Archivio", valore("Select * From carpette where id=" & id_sotto, "categorie"))
         Assert.Equal(CStr(id_dest), valore("Select * From doc where id=" & id_doc, "id_carpetta"))
@@ -461,14 +421,13 @@ Public Class ContenitoriTests
                 seleziona(principale.ListView1, "Riservata")
                 ArchivioDiProva.Esegui(principale, "AggiungiPasswordToolStripMenuItem_Click", Nothing)
             End Sub,
-            Function(f)
-                Dim p As Global.fennevia.password_carpetta = TryCast(f, Global.fennevia.password_carpetta)
-                If p Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.password_carpetta)(
+            Function(p)
                 p.psw.Text = "segreta"
                 p.ripetipsw.Text = "segreta"
                 ArchivioDiProva.Esegui(p, "Button1_Click", p.Button1)
                 Return True
-            End Function)
+            End Function))
         Dim cifrata As String = valore("Select * From categorie where id=" & id, "psw")
         Assert.Equal(ArchivioDiProva.Caricamento.Crypt("segreta"), cifrata)
         Assert.NotEqual("segreta", cifrata)
@@ -479,13 +438,12 @@ Public Class ContenitoriTests
                     principale.caricacat()
                     clic_tessera("Riservata")
                 End Sub,
-                Function(f)
-                    Dim p As Global.fennevia.password_carpetta = TryCast(f, Global.fennevia.password_carpetta)
-                    If p Is Nothing Then Return False
+                ArchivioDiProva.Risposta(Of Global.fennevia.password_carpetta)(
+                Function(p)
                     p.psw.Text = prova
                     ArchivioDiProva.Esegui(p, "Button1_Click", p.Button1)
                     Return True
-                End Function)
+                End Function))
             Assert.Equal(prova = "segreta", CInt(principale.flag) = 1)
             Assert.Equal(prova <> "segreta", dialoghi.Any(Function(d) d.Contains("non è corretta")))
         Next
@@ -501,19 +459,18 @@ Public Class ContenitoriTests
                 principale.caricacat()
                 ArchivioDiProva.Esegui(principale, "ButtonItem58_Click_1", Nothing)
             End Sub,
-            Function(f)
-                Dim g As Global.fennevia.gestione_gruppi = TryCast(f, Global.fennevia.gestione_gruppi)
-                If g IsNot Nothing Then
-                    ArchivioDiProva.Esegui(g, "Bt_crea_Click", g.bt_crea)
-                    gruppi_mostrati = testi(g.ListView1)
-                    Return True
-                End If
-                Dim a As Global.fennevia.gestione_gruppi_add_edit = TryCast(f, Global.fennevia.gestione_gruppi_add_edit)
-                If a Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.gestione_gruppi)(
+            Function(g)
+                ArchivioDiProva.Esegui(g, "Bt_crea_Click", g.bt_crea)
+                gruppi_mostrati = testi(g.ListView1)
+                Return True
+            End Function),
+            ArchivioDiProva.Risposta(Of Global.fennevia.gestione_gruppi_add_edit)(
+            Function(a)
                 a.nomegruppo.Text = "Lavoro"
                 ArchivioDiProva.Esegui(a, "Bt_crea_Click", a.bt_crea)
                 Return True
-            End Function)
+            End Function))
         Assert.Equal({"Lavoro"}, gruppi_mostrati)
         Dim id_gruppo As String = valore("Select * From gruppo_contenitori where nomegruppo='Lavoro'", "id")
         Assert.Equal("Schermata Iniziale", valore("Select * From gruppo_contenitori where id=" & id_gruppo, "legame_gruppo"))
@@ -524,14 +481,13 @@ Public Class ContenitoriTests
                 seleziona(principale.ListView1, "Contratti")
                 ArchivioDiProva.Esegui(principale, "ModificaCategoriaToolStripMenuItem_Click", Nothing)
             End Sub,
-            Function(f)
-                Dim m As Global.fennevia.Modifica_Carpetta = TryCast(f, Global.fennevia.Modifica_Carpetta)
-                If m Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.Modifica_Carpetta)(
+            Function(m)
                 m.combo_gruppo.Text = "Lavoro"
                 scegli_icona(m.list_icone, "0")
                 ArchivioDiProva.Esegui(m, "ButtonX1_Click", m.bt_crea)
                 Return True
-            End Function)
+            End Function))
         Assert.Equal(id_gruppo, valore("Select * From categorie where id=" & id, "id_gruppo"))
         seleziona(principale.ListView1, "Contratti")
         Assert.Equal("Lavoro", principale.ListView1.SelectedItems(0).Group.Header)
@@ -571,14 +527,13 @@ Public Class ContenitoriTests
         For Each nome As String In {"Memo", "ab"}
             Dim dialoghi As List(Of String) = nei_dialoghi(
                 Sub() ArchivioDiProva.Esegui(principale, "ButtonItem56_Click_2", Nothing),
-                Function(f)
-                    Dim c As Global.fennevia.crea_carpette = TryCast(f, Global.fennevia.crea_carpette)
-                    If c Is Nothing Then Return False
+                ArchivioDiProva.Risposta(Of Global.fennevia.crea_carpette)(
+                Function(c)
                     c.txt_nome.Text = nome
                     scegli_icona(c.list_icone, "0")
                     ArchivioDiProva.Esegui(c, "Button1_Click", c.bt_crea)
                     Return True
-                End Function)
+                End Function))
             Assert.Contains(dialoghi, Function(d) d.Contains("Errore sul"))
         Next
         login.raccoglitori_inserisci = False
@@ -647,12 +602,11 @@ Public Class ContenitoriTests
                 seleziona(principale.ListView1, "Fornitori")
                 ArchivioDiProva.Esegui(principale, "ToolStripMenuItem4_Click", Nothing)
             End Sub,
-            Function(f)
-                Dim c As Global.fennevia.converti_sottocarpetta_in_carpetta = TryCast(f, Global.fennevia.converti_sottocarpetta_in_carpetta)
-                If c Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.converti_sottocarpetta_in_carpetta)(
+            Function(c)
                 ArchivioDiProva.Esegui(c, "bt_ok_Click", c.bt_ok)
                 Return True
-            End Function)
+            End Function))
         Dim id_nuova As String = valore("Select * From categorie where categorie='Fornitori'", "id")
         Dim id_nuova_sotto As String = valore("Select * From carpette where nomecarpetta='Rossi'", "id")
         Dim id_nuovo_fasc As String = valore("Select * From fascicolo where nomefascicolo='Fatture'", "id")
@@ -681,13 +635,12 @@ Public Class ContenitoriTests
                 seleziona(v.ListView1, "Rossi")
                 ArchivioDiProva.Esegui(v, "ToolStripMenuItem7_Click", Nothing)
             End Sub,
-            Function(f)
-                Dim c As Global.fennevia.converti_fascicolo_in_sottocarpetta = TryCast(f, Global.fennevia.converti_fascicolo_in_sottocarpetta)
-                If c Is Nothing Then Return False
+            ArchivioDiProva.Risposta(Of Global.fennevia.converti_fascicolo_in_sottocarpetta)(
+            Function(c)
                 c.carpette.Text = "Archivio"
                 ArchivioDiProva.Esegui(c, "bt_ok_Click", c.bt_ok)
                 Return True
-            End Function)
+            End Function))
         Dim id_nuova_sotto As String = valore("Select * From carpette where nomecarpetta='Rossi'", "id")
         Dim id_nuovo_fasc As String = valore("Select * From fascicolo where nomefascicolo='Fatture'", "id")
         Assert.Equal(CStr(id_dest), valore("Select * From carpette where id=" & id_nuova_sotto, "id_categoria"))

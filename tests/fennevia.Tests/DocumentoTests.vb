@@ -191,78 +191,24 @@ Public Class DocumentoTests
         Return New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)
     End Function
 
-    ''' <summary>Una risposta a una finestra modale: la riconosce e ci lavora (False = non ancora pronta, si riprova).</summary>
-    Private Class Passo
-        Public Riconosci As Func(Of Form, Boolean)
-        Public Fai As Func(Of Form, Boolean)
-    End Class
-
-    Private Shared Function risposta(Of T As Form)(ByVal fai As Func(Of T, Boolean)) As Passo
-        Return New Passo With {.Riconosci = Function(f) TypeOf f Is T, .Fai = Function(f) fai(CType(f, T))}
-    End Function
-
-    ''' <summary>
-    ''' Esegue un lavoro che apre finestre modali. La finestra modale in primo piano che il passo
-    ''' successivo riconosce riceve quel passo (in ordine); le altre si chiudono come farebbe Invio.
-    ''' Restituisce i tipi, i titoli e i testi delle finestre chiuse.
-    ''' </summary>
-    Private Shared Function ConPassi(ByVal lavoro As Action, ParamArray passi() As Passo) As List(Of String)
-        Dim chiusi As New List(Of String)
-        Dim prossimo As Integer = 0
-        Dim fatti As Integer = 0
-        ' Le finestre su cui un passo sta lavorando (può aprirne altre e restare in attesa)
-        Dim in_lavoro As New HashSet(Of Form)
-        ' Solo dopo il Load: chiusa mentre il Load gira ancora (Pausa fa DoEvents), ShowDialog di Mono fallisce
-        Dim caricata As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
-        Dim t As New Timer With {.Interval = 60}
-        AddHandler t.Tick, Sub()
-                               Dim modali As List(Of Form) = Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso x.Visible AndAlso CBool(caricata.GetValue(x))).ToList()
-                               If modali.Count = 0 Then Return
-                               Dim f As Form = modali.Last()
-                               If in_lavoro.Contains(f) Then Return
-                               If prossimo < passi.Length AndAlso passi(prossimo).Riconosci(f) Then
-                                   Dim n As Integer = prossimo
-                                   prossimo += 1
-                                   in_lavoro.Add(f)
-                                   ' Fuori dal Tick: il passo può aprire altre finestre modali
-                                   f.BeginInvoke(New MethodInvoker(Sub()
-                                                                        Dim fatto As Boolean = False
-                                                                        Try
-                                                                            fatto = passi(n).Fai(f)
-                                                                        Finally
-                                                                            If fatto Then fatti += 1 Else prossimo = n
-                                                                            in_lavoro.Remove(f)
-                                                                        End Try
-                                                                    End Sub))
-                                   Return
-                               End If
-                               chiusi.Add(f.GetType().Name & " " & f.Text & ": " & testi(f))
-                               If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
-                           End Sub
-        t.Start()
-        Try
-            lavoro()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Assert.Equal(passi.Length, fatti)
-        Return chiusi
-    End Function
-
     Private Shared Function discendenti(ByVal c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(figlio) {figlio}.Concat(discendenti(figlio)))
     End Function
 
-    Private Shared Function testi(ByVal c As Control) As String
-        Return String.Join(" ", c.Controls.Cast(Of Control)().Select(Function(figlio) figlio.Text & " " & testi(figlio)))
-    End Function
-
-    ''' <summary>Il passo della finestra Apri/Salva di Mono: il percorso nel campo "File name" e conferma.</summary>
-    Private Shared Function scegli_file(ByVal percorso As String) As Passo
-        Return New Passo With {
+    ''' <summary>
+    ''' Il passo della finestra Apri/Salva di Mono: la cartella del file, poi il percorso nel campo
+    ''' "File name" e conferma. Mono rifiuta ogni nome (un avviso, e la finestra resta aperta) se non
+    ''' esiste la cartella che la finestra mostra: l'ultima usata (~/.mono/mwf_config) o, se quella non
+    ''' c'è più (la cartella di un test già finito), la Scrivania, che una macchina nuova non ha.
+    ''' </summary>
+    Private Shared Function scegli_file(ByVal percorso As String) As ArchivioDiProva.Passo
+        Return New ArchivioDiProva.Passo With {
             .Riconosci = Function(f) TypeOf f.AcceptButton Is Button AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm",
             .Fai = Function(f)
+                       ' La cartella nella vista dei file della finestra, come la sceglie "Look in"
+                       Dim finestra As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                       Dim vista As Object = GetType(FileDialog).GetField("mwfFileView", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(finestra)
+                       vista.GetType().GetMethod("ChangeDirectory", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(vista, {Nothing, Path.GetDirectoryName(percorso)})
                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
                        f.AcceptButton.PerformClick()
                        Return True
@@ -406,11 +352,11 @@ Public Class DocumentoTests
         Dim v As Global.fennevia.visualizza = apri(id)
         Try
             ' In modifica: Allegati > "Aggiungi file", il nome del file come titolo (Invio = Si), poi Salva
-            ConPassi(Sub()
-                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
-                         ArchivioDiProva.Esegui(v, "agg_file_Click", v.fileallegato1)
-                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
-                     End Sub, scegli_file(sorgente))
+            ArchivioDiProva.ConDialoghiChiusi(Sub()
+                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                                  ArchivioDiProva.Esegui(v, "agg_file_Click", v.fileallegato1)
+                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                              End Sub, scegli_file(sorgente))
         Finally
             v.Dispose()
         End Try
@@ -427,7 +373,7 @@ Public Class DocumentoTests
             Assert.Equal("Allegati ( 0001 )", v.bt_allegati_men.Text)
             Dim copia As String = Path.Combine(archivio.cartella, "copia_planimetria.pdf")
             v.lista_allegati.Items(0).Selected = True
-            ConPassi(Sub() ArchivioDiProva.Esegui(v, "SalvaAllegatoToolStripMenuItem_Click", v.SalvaAllegatoToolStripMenuItem), scegli_file(copia))
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(v, "SalvaAllegatoToolStripMenuItem_Click", v.SalvaAllegatoToolStripMenuItem), scegli_file(copia))
             Assert.Equal(1, pagine_pdf(copia))
 
             ArchivioDiProva.ConDialoghiChiusi(
@@ -448,7 +394,7 @@ Public Class DocumentoTests
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf", 3)
         seleziona(id)
         Dim copia As String = Path.Combine(archivio.cartella, "Contratto affitto.pdf")
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "EsportaDocumentoToolStripMenu_Click", principale.EsportaDocumentoToolStripMenu), scegli_file(copia))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "EsportaDocumentoToolStripMenu_Click", principale.EsportaDocumentoToolStripMenu), scegli_file(copia))
         Assert.Equal(3, pagine_pdf(copia))
     End Sub
 
@@ -487,14 +433,14 @@ Public Class DocumentoTests
         rs.Close()
         seleziona(id)
 
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SpostaDiCategoriaToolStripMenuItem_Click", principale.SpostaDiCategoriaToolStripMenuItem),
-                 risposta(Of Global.fennevia.sposta_documento_categoria)(
-                 Function(s)
-                     If s.nome_documento.Text = "" Then Return False
-                     s.combo_sottocarpetta.SelectedIndex = 0
-                     s.Button1.PerformClick()
-                     Return True
-                 End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "SpostaDiCategoriaToolStripMenuItem_Click", principale.SpostaDiCategoriaToolStripMenuItem),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.sposta_documento_categoria)(
+                                          Function(s)
+                                              If s.nome_documento.Text = "" Then Return False
+                                              s.combo_sottocarpetta.SelectedIndex = 0
+                                              s.Button1.PerformClick()
+                                              Return True
+                                          End Function))
         Assert.Equal(id_carpetta, CInt(campo(id, "id_carpetta")))
         Assert.Equal(id_sottocarpetta, CInt(campo(id, "id_associato")))
         Assert.Equal("si", Global.fennevia.My.MyProject.Forms.sposta_documento_categoria.aggionaform)
@@ -544,26 +490,26 @@ Public Class DocumentoTests
         crea_pdf(nuovo, 2)
         Dim v As Global.fennevia.visualizza = apri(id)
         Try
-            ConPassi(Sub()
-                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
-                         v.lista_documenti.Items(0).Selected = True
-                         ArchivioDiProva.Esegui(v, "ImportaQualsiasiFileSenzaCambiareIlFormatoOriginaleToolStripMenuItem_Click", v.ImportaQualsiasiFileSenzaCambiareIlFormatoOriginaleToolStripMenuItem)
-                         Assert.Equal(1, v.lista_documenti.Items.Count)
-                         Assert.StartsWith("ID" & id & "-prot.7_2025-", v.lista_documenti.Items(0).SubItems(1).Text)
-                         ArchivioDiProva.Esegui(v, "AggiungiUnaPaginaAlDocumentoToolStripMenuItem_Click", v.AggiungiUnaPaginaAlDocumentoToolStripMenuItem)
-                         Assert.Equal(2, v.lista_documenti.Items.Count)
-                         ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
-                     End Sub,
-                     scegli_file(nuovo),
-                     risposta(Of Global.fennevia.inseriscipiudocumenti)(
-                         Function(piu)
-                             ' La pagina convertita che "Aggiungi da File" mette nella lista, poi Salva
-                             Dim pagina As String = Path.Combine(archivio.cartella_documenti, "temp", "pagina.pdf")
-                             crea_pdf(pagina, 1)
-                             piu.ListView1.Items.Add(pagina, 0).SubItems.Add("pagina.pdf")
-                             ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva)
-                             Return True
-                         End Function))
+            ArchivioDiProva.ConDialoghiChiusi(Sub()
+                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                                  v.lista_documenti.Items(0).Selected = True
+                                                  ArchivioDiProva.Esegui(v, "ImportaQualsiasiFileSenzaCambiareIlFormatoOriginaleToolStripMenuItem_Click", v.ImportaQualsiasiFileSenzaCambiareIlFormatoOriginaleToolStripMenuItem)
+                                                  Assert.Equal(1, v.lista_documenti.Items.Count)
+                                                  Assert.StartsWith("ID" & id & "-prot.7_2025-", v.lista_documenti.Items(0).SubItems(1).Text)
+                                                  ArchivioDiProva.Esegui(v, "AggiungiUnaPaginaAlDocumentoToolStripMenuItem_Click", v.AggiungiUnaPaginaAlDocumentoToolStripMenuItem)
+                                                  Assert.Equal(2, v.lista_documenti.Items.Count)
+                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                              End Sub,
+                                              scegli_file(nuovo),
+                                              ArchivioDiProva.Risposta(Of Global.fennevia.inseriscipiudocumenti)(
+                                                  Function(piu)
+                                                      ' La pagina convertita che "Aggiungi da File" mette nella lista, poi Salva
+                                                      Dim pagina As String = Path.Combine(archivio.cartella_documenti, "temp", "pagina.pdf")
+                                                      crea_pdf(pagina, 1)
+                                                      piu.ListView1.Items.Add(pagina, 0).SubItems.Add("pagina.pdf")
+                                                      ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva)
+                                                      Return True
+                                                  End Function))
         Finally
             v.Dispose()
         End Try
@@ -579,20 +525,20 @@ Public Class DocumentoTests
         Dim intervallo As String = ""
         Try
             ' "Stampa" del lettore PDF: il PrintDocument di tutte le pagine, fino alla scelta della stampante
-            ConPassi(Sub() ArchivioDiProva.Esegui(v, "Button4_Click", v.lettorepdf),
-                     New Passo With {.Riconosci = Function(f) TypeOf f.CancelButton Is Button,
-                                     .Fai = Function(f)
-                                                intervallo = String.Join("-", discendenti(f).Where(Function(c) TypeOf c Is TextBoxBase AndAlso c.Enabled).Select(Function(c) c.Text))
-                                                f.CancelButton.PerformClick()
-                                                Return True
-                                            End Function})
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(v, "Button4_Click", v.lettorepdf),
+                                              New ArchivioDiProva.Passo With {.Riconosci = Function(f) TypeOf f.CancelButton Is Button,
+                                                                              .Fai = Function(f)
+                                                                                         intervallo = String.Join("-", discendenti(f).Where(Function(c) TypeOf c Is TextBoxBase AndAlso c.Enabled).Select(Function(c) c.Text))
+                                                                                         f.CancelButton.PerformClick()
+                                                                                         Return True
+                                                                                     End Function})
             ' "Stampa" della barra: la riga nel log, poi la scelta della stampante (annullata: nessuna stampante)
-            ConPassi(Sub() ArchivioDiProva.Esegui(v, "ToolStripButton6_Click", pulsante(v, "stampa")),
-                     New Passo With {.Riconosci = Function(f) TypeOf f.CancelButton Is Button,
-                                     .Fai = Function(f)
-                                                f.CancelButton.PerformClick()
-                                                Return True
-                                            End Function})
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(v, "ToolStripButton6_Click", pulsante(v, "stampa")),
+                                              New ArchivioDiProva.Passo With {.Riconosci = Function(f) TypeOf f.CancelButton Is Button,
+                                                                              .Fai = Function(f)
+                                                                                         f.CancelButton.PerformClick()
+                                                                                         Return True
+                                                                                     End Function})
         Finally
             v.Dispose()
         End Try
@@ -606,14 +552,14 @@ Public Class DocumentoTests
         seleziona(id)
         Dim allegati As String = ""
         Dim oggetto As String = ""
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "InviaFilePerEmailToolStripMenuItem_Click", principale.InviaFilePerEmailToolStripMenuItem),
-                 risposta(Of Global.fennevia.gestione_mail)(
-                     Function(m)
-                         oggetto = m.txt_oggetto.Text
-                         allegati = String.Join("|", m.lista_allegati.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
-                         m.Close()
-                         Return True
-                     End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "InviaFilePerEmailToolStripMenuItem_Click", principale.InviaFilePerEmailToolStripMenuItem),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.gestione_mail)(
+                                              Function(m)
+                                                  oggetto = m.txt_oggetto.Text
+                                                  allegati = String.Join("|", m.lista_allegati.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text))
+                                                  m.Close()
+                                                  Return True
+                                              End Function))
         Assert.Equal("Contratto affitto", oggetto)
         Assert.Equal("contratto.pdf", allegati)
     End Sub
@@ -660,25 +606,25 @@ Public Class DocumentoTests
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
         Dim percorso As String = Path.Combine(archivio.cartella_documenti, "contratto.pdf")
         seleziona(id)
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
-                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
-                                                            p.txt_password.Text = "segreta1"
-                                                            p.pulsante.PerformClick()
-                                                            Return True
-                                                        End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                                                                     p.txt_password.Text = "segreta1"
+                                                                                                     p.pulsante.PerformClick()
+                                                                                                     Return True
+                                                                                                 End Function))
         Assert.True(CBool(campo(id, "crypt")))
         Assert.Throws(Of BadPasswordException)(Function() pagine_pdf(percorso))
         Assert.Equal(2, pagine_pdf(percorso, "segreta1"))
 
         ' Il visualizzatore chiede la password del PDF protetto
         Dim v As Global.fennevia.visualizza = Nothing
-        ConPassi(Sub() v = apri(id),
-                 New Passo With {.Riconosci = Function(f) f.Controls.OfType(Of TextBox)().Any(),
-                                 .Fai = Function(f)
-                                            f.Controls.OfType(Of TextBox)().First().Text = "segreta1"
-                                            f.AcceptButton.PerformClick()
-                                            Return True
-                                        End Function})
+        ArchivioDiProva.ConDialoghiChiusi(Sub() v = apri(id),
+                                          New ArchivioDiProva.Passo With {.Riconosci = Function(f) f.Controls.OfType(Of TextBox)().Any(),
+                                                                          .Fai = Function(f)
+                                                                                     f.Controls.OfType(Of TextBox)().First().Text = "segreta1"
+                                                                                     f.AcceptButton.PerformClick()
+                                                                                     Return True
+                                                                                 End Function})
         Try
             Assert.Equal(2, v.lettorepdf.Document.PageCount)
         Finally
@@ -687,45 +633,45 @@ Public Class DocumentoTests
 
         ' Un PDF già protetto non si protegge una seconda volta
         seleziona(id)
-        Dim dialoghi As List(Of String) = ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
-                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
-                                                            p.txt_password.Text = "altra123"
-                                                            p.pulsante.PerformClick()
-                                                            Return True
-                                                        End Function))
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
+                 ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                                            p.txt_password.Text = "altra123"
+                                                                            p.pulsante.PerformClick()
+                                                                            Return True
+                                                                        End Function))
         Assert.Contains(dialoghi, Function(d) d.Contains("Documento già protetto con password."))
         Assert.Equal(2, pagine_pdf(percorso, "segreta1"))
 
         seleziona(id)
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "ModificaPasswordToolStripMenuItem_Click", principale.ModificaPasswordToolStripMenuItem),
-                 risposta(Of Global.fennevia.proteggipdf_edit)(Function(p)
-                                                                 p.txt_vecchiapassword.Text = "segreta1"
-                                                                 p.txt_passwordnuova.Text = "nuova123"
-                                                                 p.pulsante.PerformClick()
-                                                                 Return True
-                                                             End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "ModificaPasswordToolStripMenuItem_Click", principale.ModificaPasswordToolStripMenuItem),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf_edit)(Function(p)
+                                                                                                          p.txt_vecchiapassword.Text = "segreta1"
+                                                                                                          p.txt_passwordnuova.Text = "nuova123"
+                                                                                                          p.pulsante.PerformClick()
+                                                                                                          Return True
+                                                                                                      End Function))
         Dim cambiato As String = Path.Combine(archivio.cartella_documenti, campo(id, "documento").ToString)
         Assert.StartsWith("contratto.pdf", Path.GetFileName(cambiato))
         Assert.Equal(2, pagine_pdf(cambiato, "nuova123"))
 
         ' Una password sbagliata non toglie la protezione
         seleziona(id)
-        dialoghi = ConPassi(Sub() ArchivioDiProva.Esegui(principale, "EliminaPasswordToolStripMenuItem_Click", principale.EliminaPasswordToolStripMenuItem),
-                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
-                                                            p.txt_password.Text = "segreta1"
-                                                            p.pulsante.PerformClick()
-                                                            Return True
-                                                        End Function))
+        dialoghi = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "EliminaPasswordToolStripMenuItem_Click", principale.EliminaPasswordToolStripMenuItem),
+                 ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                                            p.txt_password.Text = "segreta1"
+                                                                            p.pulsante.PerformClick()
+                                                                            Return True
+                                                                        End Function))
         Assert.Contains(dialoghi, Function(d) d.Contains("La Password inserita non è corretta"))
         Assert.True(CBool(campo(id, "crypt")))
 
         seleziona(id)
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "EliminaPasswordToolStripMenuItem_Click", principale.EliminaPasswordToolStripMenuItem),
-                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
-                                                            p.txt_password.Text = "nuova123"
-                                                            p.pulsante.PerformClick()
-                                                            Return True
-                                                        End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "EliminaPasswordToolStripMenuItem_Click", principale.EliminaPasswordToolStripMenuItem),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                                                                     p.txt_password.Text = "nuova123"
+                                                                                                     p.pulsante.PerformClick()
+                                                                                                     Return True
+                                                                                                 End Function))
         Assert.False(CBool(campo(id, "crypt")))
         Assert.Equal(2, pagine_pdf(cambiato))
     End Sub
@@ -734,21 +680,21 @@ Public Class DocumentoTests
     Public Sub Sproteggi_admin_toglie_la_password_salvata()
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
         seleziona(id)
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
-                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
-                                                            p.txt_password.Text = "segreta1"
-                                                            p.pulsante.PerformClick()
-                                                            Return True
-                                                        End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "SsssToolStripMenuItem_Click", principale.SsssToolStripMenuItem),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                                                                     p.txt_password.Text = "segreta1"
+                                                                                                     p.pulsante.PerformClick()
+                                                                                                     Return True
+                                                                                                 End Function))
         Assert.True(CBool(campo(id, "crypt")))
 
         ' La voce (Admin) con la password ripresa dall'archivio: basta confermare
         seleziona(id)
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "SbloccaIlDocumentoToolStripMenuItem_Click", principale.sproteggi_doc),
-                 risposta(Of Global.fennevia.proteggipdf)(Function(p)
-                                                            p.pulsante.PerformClick()
-                                                            Return True
-                                                        End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "SbloccaIlDocumentoToolStripMenuItem_Click", principale.sproteggi_doc),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                                                                     p.pulsante.PerformClick()
+                                                                                                     Return True
+                                                                                                 End Function))
         Assert.False(CBool(campo(id, "crypt")))
         Assert.Equal(2, pagine_pdf(Path.Combine(archivio.cartella_documenti, "contratto.pdf")))
     End Sub
@@ -761,24 +707,24 @@ Public Class DocumentoTests
         Dim maniglia As IntPtr = principale.ListView1.Handle
         principale.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "UNISCI DOCUMENTI").Selected = True
 
-        ConPassi(Sub() principale.ListView1a_MouseClick(principale.ListView1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)),
-                 risposta(Of Global.fennevia.mergefile)(
-                     Function(m)
-                         ' Doppio clic sui due documenti, nell'ordine, e "Elimina il vecchio documento"
-                         For Each titolo As String In {"Contratto parte prima", "Contratto parte seconda"}
-                             m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith(titolo)).Selected = True
-                             clic(m, "ListView1_MouseDoubleClick", m.ListView1, doppio_clic())
-                         Next
-                         m.cancellafile.Checked = True
-                         m.Button1.PerformClick()
-                         Return True
-                     End Function),
-                 New Passo With {.Riconosci = Function(f) f.Controls.OfType(Of TextBox)().Any(),
-                                 .Fai = Function(f)
-                                            f.Controls.OfType(Of TextBox)().First().Text = "Contratto completo"
-                                            f.AcceptButton.PerformClick()
-                                            Return True
-                                        End Function})
+        ArchivioDiProva.ConDialoghiChiusi(Sub() principale.ListView1a_MouseClick(principale.ListView1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.mergefile)(
+                                              Function(m)
+                                                  ' Doppio clic sui due documenti, nell'ordine, e "Elimina il vecchio documento"
+                                                  For Each titolo As String In {"Contratto parte prima", "Contratto parte seconda"}
+                                                      m.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith(titolo)).Selected = True
+                                                      clic(m, "ListView1_MouseDoubleClick", m.ListView1, doppio_clic())
+                                                  Next
+                                                  m.cancellafile.Checked = True
+                                                  m.Button1.PerformClick()
+                                                  Return True
+                                              End Function),
+                                          New ArchivioDiProva.Passo With {.Riconosci = Function(f) f.Controls.OfType(Of TextBox)().Any(),
+                                                                          .Fai = Function(f)
+                                                                                     f.Controls.OfType(Of TextBox)().First().Text = "Contratto completo"
+                                                                                     f.AcceptButton.PerformClick()
+                                                                                     Return True
+                                                                                 End Function})
 
         Assert.Equal(0, archivio.Conta("Select * From doc where id=" & id1 & " or id=" & id2))
         Assert.False(File.Exists(Path.Combine(archivio.cartella_documenti, "parte1.pdf")))
@@ -803,30 +749,30 @@ Public Class DocumentoTests
         Dim righe As Integer = 0
         Dim titolo_storico As String = ""
         Dim dati_bloccati As Boolean = False
-        ConPassi(Sub() ArchivioDiProva.Esegui(principale, "ButtonItem67_Click_1", Nothing),
-                 risposta(Of Global.fennevia.cronologia_modifiche_doc)(
-                     Function(c)
-                         righe = c.ListView1.Items.Count
-                         c.ListView1.Items(0).Selected = True
-                         clic(c, "ListView1_MouseDoubleClick", c.ListView1, doppio_clic())
-                         c.Close()
-                         Return True
-                     End Function),
-                 risposta(Of Global.fennevia.visualizza_cronologia)(
-                     Function(c)
-                         c.lista_cronologia.Items(0).Selected = True
-                         clic(c, "lista_cronologia_MouseDoubleClick", c.lista_cronologia, doppio_clic())
-                         c.Close()
-                         Return True
-                     End Function),
-                 risposta(Of Global.fennevia.visualizza)(
-                     Function(v)
-                         If v.lista_documenti.Items.Count = 0 Then Return False
-                         titolo_storico = v.titolo.Text
-                         dati_bloccati = Not v.PanelEx1.Enabled
-                         v.Close()
-                         Return True
-                     End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "ButtonItem67_Click_1", Nothing),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.cronologia_modifiche_doc)(
+                                              Function(c)
+                                                  righe = c.ListView1.Items.Count
+                                                  c.ListView1.Items(0).Selected = True
+                                                  clic(c, "ListView1_MouseDoubleClick", c.ListView1, doppio_clic())
+                                                  c.Close()
+                                                  Return True
+                                              End Function),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.visualizza_cronologia)(
+                                              Function(c)
+                                                  c.lista_cronologia.Items(0).Selected = True
+                                                  clic(c, "lista_cronologia_MouseDoubleClick", c.lista_cronologia, doppio_clic())
+                                                  c.Close()
+                                                  Return True
+                                              End Function),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.visualizza)(
+                                              Function(v)
+                                                  If v.lista_documenti.Items.Count = 0 Then Return False
+                                                  titolo_storico = v.titolo.Text
+                                                  dati_bloccati = Not v.PanelEx1.Enabled
+                                                  v.Close()
+                                                  Return True
+                                              End Function))
         Assert.Equal(1, righe)
         Assert.Equal("Contratto affitto", titolo_storico)
         Assert.True(dati_bloccati)
