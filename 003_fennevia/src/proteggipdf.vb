@@ -174,7 +174,8 @@ Public Class proteggipdf
             Dim ReadDocument As New PdfReader(sourcePdfPath, System.Text.ASCIIEncoding.ASCII.GetBytes(password))
 
             doc = New Document(ReadDocument.GetPageSizeWithRotation(1))
-            copy = New PdfCopy(doc, New FileStream(outputPdfPath, FileMode.OpenOrCreate, FileAccess.Write))
+            Dim uscita As New FileStream(outputPdfPath, FileMode.OpenOrCreate, FileAccess.Write)
+            copy = New PdfCopy(doc, uscita)
             pageNumber = ReadDocument.NumberOfPages
             doc.Open()
             While currentPage < pageNumber
@@ -185,6 +186,9 @@ Public Class proteggipdf
                 copy.AddPage(page)
             End While
             doc.Close()
+            ' As in CreatePDFPassword, the output stream stays open after Close: the unprotected file
+            ' moved in place of the original would stay locked.
+            uscita.Close()
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
