@@ -131,33 +131,40 @@ Public Class ArchivioDiProva
                                        inviata = Nothing
                                        ' Arrivata dentro un DoEvents, o finestra già chiusa: si riprova al prossimo Tick
                                        If f.IsDisposed OrElse Not f.Visible OrElse Not in_attesa(scadenza) Then Exit Sub
-                                       Dim n As Integer = prossimo
-                                       If Now < scadenza AndAlso n < passi.Length AndAlso passi(n).Riconosci(f) Then
-                                           prossimo = n + 1
-                                           in_lavoro.Add(f)
-                                           Dim fatto As Boolean = False
-                                           Try
-                                               fatto = passi(n).Fai(f)
-                                           Catch ex As Exception
-                                               ' Il passo non si compie: le finestre rimaste si chiudono e il test fallisce con il suo errore
-                                               If errore Is Nothing Then errore = ex
-                                               prossimo = passi.Length
-                                           Finally
-                                               in_lavoro.Remove(f)
-                                           End Try
-                                           If fatto Then
-                                               fatti += 1
-                                               tentativi(f) = 1
-                                           ElseIf errore Is Nothing Then
-                                               prossimo = n
+                                       ' La finestra dei file di Mono non si tocca mentre il thread delle miniature la aspetta: si riprova
+                                       Dim miniature As Object = lucchetto_miniature(f)
+                                       If miniature IsNot Nothing AndAlso Not Threading.Monitor.TryEnter(miniature) Then Exit Sub
+                                       Try
+                                           Dim n As Integer = prossimo
+                                           If Now < scadenza AndAlso n < passi.Length AndAlso passi(n).Riconosci(f) Then
+                                               prossimo = n + 1
+                                               in_lavoro.Add(f)
+                                               Dim fatto As Boolean = False
+                                               Try
+                                                   fatto = passi(n).Fai(f)
+                                               Catch ex As Exception
+                                                   ' Il passo non si compie: le finestre rimaste si chiudono e il test fallisce con il suo errore
+                                                   If errore Is Nothing Then errore = ex
+                                                   prossimo = passi.Length
+                                               Finally
+                                                   in_lavoro.Remove(f)
+                                               End Try
+                                               If fatto Then
+                                                   fatti += 1
+                                                   tentativi(f) = 1
+                                               ElseIf errore Is Nothing Then
+                                                   prossimo = n
+                                               End If
+                                               Exit Sub
                                            End If
-                                           Exit Sub
-                                       End If
-                                       Dim volte As Integer = 0
-                                       tentativi.TryGetValue(f, volte)
-                                       tentativi(f) = volte + 1
-                                       If Now >= scadenza Then scadute.Add(descrizione(f))
-                                       If volte = 0 AndAlso Now < scadenza AndAlso f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                                           Dim volte As Integer = 0
+                                           tentativi.TryGetValue(f, volte)
+                                           tentativi(f) = volte + 1
+                                           If Now >= scadenza Then scadute.Add(descrizione(f))
+                                           If volte = 0 AndAlso Now < scadenza AndAlso f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.Close()
+                                       Finally
+                                           If miniature IsNot Nothing Then Threading.Monitor.Exit(miniature)
+                                       End Try
                                    End Sub))
                            End Sub
         t.Start()
@@ -171,6 +178,21 @@ Public Class ArchivioDiProva
         Assert.True(scadute.Count = 0, "Finestre modali ancora aperte allo scadere del tempo: " & String.Join(" | ", scadute))
         Assert.True(fatti = passi.Length, "Passi compiuti " & fatti & " su " & passi.Length & "; finestre viste: " & String.Join(" | ", viste))
         Return viste
+    End Function
+
+    ''' <summary>
+    ''' Il lucchetto del thread che fa le miniature delle immagini nella finestra Apri/Salva di Mono, se
+    ''' f è quella finestra e il thread c'è. Il thread lo tiene mentre aspetta la finestra (Invoke), e
+    ''' chiudere la finestra (Stop) lo chiede: chiusa in quel momento, tutto resta fermo per sempre.
+    ''' </summary>
+    Private Shared Function lucchetto_miniature(ByVal f As Form) As Object
+        If f.GetType().FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return Nothing
+        Dim privato As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim finestra As FileDialog = TryCast(f.GetType().GetField("owner", privato).GetValue(f), FileDialog)
+        If finestra Is Nothing Then Return Nothing
+        Dim vista As Object = GetType(FileDialog).GetField("mwfFileView", privato).GetValue(finestra)
+        Dim miniature As Object = vista.GetType().GetField("thumbCreator", privato).GetValue(vista)
+        Return If(miniature Is Nothing, Nothing, miniature.GetType().GetField("lockobject", privato).GetValue(miniature))
     End Function
 
     ''' <summary>
