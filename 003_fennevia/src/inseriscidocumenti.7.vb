@@ -373,7 +373,7 @@ Partial Public Class inseriscidocumenti
                 ' The program is started only if the executable is present. The Run entry is
                 ' written either way.
                 If System.IO.File.Exists(Application.StartupPath & "\evento.exe") = True Then
-                    System.Diagnostics.Process.Start(Application.StartupPath & "\evento.exe")
+                    System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "evento.exe"))
                 End If
             ElseIf msg_show.no = 1 Then
                 impostazioni.avvio_evento.Text = "Non attivo"

@@ -2570,7 +2570,7 @@ Partial Public Class loading
                     ScriviLogErroreData("  - Avvio Applicazione Eventi ", True)
 
                     If (Process.GetProcessesByName("evento", My.Computer.Name).Length < 1) Then
-                        Process.Start(Application.StartupPath & "\evento.exe")
+                        Process.Start(IO.Path.Combine(Application.StartupPath, "evento.exe"))
                         Pausa(1 * 9000)
                     End If
                 End If

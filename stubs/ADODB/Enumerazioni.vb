@@ -27,6 +27,7 @@ Namespace ADODB
         adEmpty = 0
         adInteger = 3
         adDouble = 5
+        adBoolean = 11
         adVarWChar = 202
     End Enum
 

@@ -115,6 +115,38 @@ Public Class ImpostazioniTests
     End Sub
 
     <Fact>
+    Public Sub M48_Il_servizio_promemoria_attivato_avvia_l_agenda_accanto_al_programma()
+        ricorda("Generale", "avvioagenda")
+        Dim collegamento As String = IO.Path.Combine(Application.StartupPath, "Gestione Eventi.lnk")
+        Dim gia_avviati As Integer() = ProcessiPerNome("evento").Select(Function(p) p.Id).ToArray()
+        Dim agenda As Func(Of Process()) = Function() ProcessiPerNome("evento").Where(Function(p) Not gia_avviati.Contains(p.Id)).ToArray()
+        ' Come dopo l'avvio: principale sa la cartella del programma.
+        Global.fennevia.My.MyProject.Forms.principale.patch_avvioapplicazione = Application.StartupPath
+        Dim f As New Global.fennevia.impostazioni()
+        Try
+            ' Clic sull'interruttore "Servizio Promemoria", Si alla domanda.
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "avvio_evento_MouseClick", f.avvio_evento, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+            Assert.True(f.avvio_evento.Value)
+            Assert.Equal("0", leggi("Generale", "avvioagenda"))
+            Assert.True(IO.File.Exists(collegamento))
+            ' evento.exe gira accanto al programma, e non si chiude aprendo l'archivio.
+            Dim limite As Date = Now.AddSeconds(10)
+            Do Until agenda().Length > 0 OrElse Now > limite
+                Threading.Thread.Sleep(100)
+            Loop
+            Threading.Thread.Sleep(4000)
+            Assert.NotEmpty(agenda())
+        Finally
+            f.Dispose()
+            For Each p As Process In agenda()
+                p.Kill()
+            Next
+            IO.File.Delete(collegamento)
+            Microsoft.Win32.Registry.LocalMachine.CreateSubKey("Software\Microsoft\Windows\CurrentVersion\Run").DeleteValue("Agenda", False)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub La_casella_preferiti_aggiunge_e_toglie_il_documento()
         Dim p As Global.fennevia.principale = Global.fennevia.My.MyProject.Forms.principale
         Const id_documento As Integer = 987654
