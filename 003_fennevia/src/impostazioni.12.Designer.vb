@@ -31,7 +31,6 @@ Partial Class impostazioni
         Me.Button13.Name = "Button13"
         Me.Button13.Size = New System.Drawing.Size(130, 23)
         Me.Button13.TabIndex = 3002
-        Me.Button13.Text = "Comando 5"
         Me.Button13.UseVisualStyleBackColor = True
         '
         'Button10
@@ -40,16 +39,15 @@ Partial Class impostazioni
         Me.Button10.Name = "Button10"
         Me.Button10.Size = New System.Drawing.Size(130, 23)
         Me.Button10.TabIndex = 3003
-        Me.Button10.Text = "Comando 4"
         Me.Button10.UseVisualStyleBackColor = True
         '
         'Button9
         '
         Me.Button9.Location = New System.Drawing.Point(330, 8)
         Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(130, 23)
+        Me.Button9.Size = New System.Drawing.Size(130, 55)
         Me.Button9.TabIndex = 3004
-        Me.Button9.Text = "Comando 3"
+        Me.Button9.Text = "Genera Password Provvisoria"
         Me.Button9.UseVisualStyleBackColor = True
         '
         'Button8
@@ -58,7 +56,7 @@ Partial Class impostazioni
         Me.Button8.Name = "Button8"
         Me.Button8.Size = New System.Drawing.Size(130, 23)
         Me.Button8.TabIndex = 3005
-        Me.Button8.Text = "Comando 2"
+        Me.Button8.Text = "Attiva la tua multilicenza"
         Me.Button8.UseVisualStyleBackColor = True
         '
         'ReflectionImage10
@@ -75,7 +73,7 @@ Partial Class impostazioni
         Me.Button7.Name = "Button7"
         Me.Button7.Size = New System.Drawing.Size(130, 23)
         Me.Button7.TabIndex = 3007
-        Me.Button7.Text = "Comando 1"
+        Me.Button7.Text = "Menù Manutenzione"
         Me.Button7.UseVisualStyleBackColor = True
         '
         'KryptonGroupBox9

@@ -119,6 +119,23 @@ Partial Public Class impostazioni
         lista_licenze.ShowDialog()
     End Sub
 
+    ' Strumenti della scheda Admin (solo per "Programmatore"): i form che nessun altro pulsante apre.
+    Private Sub Button7_Click(sender As Object, e As EventArgs) Handles Button7.Click
+        manutenzione.Dispose()
+        manutenzione.ShowDialog()
+    End Sub
+
+    Private Sub Button8_Click(sender As Object, e As EventArgs) Handles Button8.Click
+        multilicenza.Dispose()
+        multilicenza.ShowDialog()
+    End Sub
+
+    ' Calcola la password di servizio dall'"ID Reset Password" che manutenzione manda al programmatore.
+    Private Sub Button9_Click(sender As Object, e As EventArgs) Handles Button9.Click
+        genera_password_provvisoria.Dispose()
+        genera_password_provvisoria.ShowDialog()
+    End Sub
+
     ' "Modulo Reset Password": aperto come lo apre manutenzione (ButtonX3).
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
         psw_provvisoria.Dispose()

@@ -491,6 +491,42 @@ Public Class AvvioTests
     End Sub
 
     <Fact>
+    Public Sub Gli_strumenti_della_scheda_Admin_si_aprono_e_la_multilicenza_rifiuta_un_codice_inventato()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        ' Il ruolo come lo imposta il login per l'utente "Programmatore"
+        p.amministratore = "Programmatore"
+        Dim righe As Integer = archivio.Conta("Select * From attivazione")
+        Dim admin_in_vista As Boolean
+        Dim dialoghi As List(Of String) = con_risposte(New Dictionary(Of String, Action(Of Form)) From {
+                         {"impostazioni", Sub(d)
+                                              Try
+                                                  admin_in_vista = CType(d, Global.fennevia.impostazioni).Bt_admin.Visible
+                                                  For Each pulsante As String In {"Button7_Click", "Button8_Click", "Button9_Click"}
+                                                      ArchivioDiProva.Esegui(d, pulsante, Nothing)
+                                                  Next
+                                              Finally
+                                                  d.Close()
+                                              End Try
+                                          End Sub},
+                         {"multilicenza", Sub(d)
+                                              Try
+                                                  Dim m As Global.fennevia.multilicenza = CType(d, Global.fennevia.multilicenza)
+                                                  m.id_inst.Text = "postazione-inventata"
+                                                  m.codice_attivazione.Text = "codice-inventato"
+                                                  ArchivioDiProva.Esegui(m, "bt_ok_Click", m.bt_ok)
+                                              Finally
+                                                  d.Close()
+                                              End Try
+                                          End Sub}},
+                     Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing))
+        Assert.True(admin_in_vista)
+        Assert.Contains(dialoghi, Function(d) d.StartsWith("manutenzione:"))
+        Assert.Contains(dialoghi, Function(d) d.StartsWith("genera_password_provvisoria:"))
+        Assert.Contains(dialoghi, Function(d) d.Contains("non è valido"))
+        Assert.Equal(righe, archivio.Conta("Select * From attivazione"))
+    End Sub
+
+    <Fact>
     Public Sub Info_mostra_versione_e_id_di_installazione()
         Dim p As Global.fennevia.principale = principale_aperto()
         Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "ButtonItem69_Click", Nothing))
