@@ -162,6 +162,8 @@ Public Class login
                 loading.scrivi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "ultimoutenteloggato", nomeutente)
                 loading.ScriviLogErroreData("  - Utente: " & nomeutente & "  Accesso al programma ", True)
                 accesso_eseguito = True
+                ' Il ruolo ("Programmatore", "Partner") è il nome dell'utente: attiva_admin lo legge.
+                principale.amministratore = nomeutente
 
                 ' Come l'avvio senza login (loading.4.vb, passo 35): apre principale e nasconde
                 ' questa finestra, che resta in memoria perché gli altri form ne leggono i campi.

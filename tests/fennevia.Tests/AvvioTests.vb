@@ -263,6 +263,8 @@ Public Class AvvioTests
         Assert.False(Global.fennevia.My.MyProject.Forms.login.Visible)
         Assert.Equal("Amministratore", p.label_txt_user.Text)
         Assert.Equal("Amministratore", leggi("Generale", "ultimoutenteloggato"))
+        ' Il ruolo che attiva_admin legge è il nome dell'utente entrato
+        Assert.Equal("Amministratore", p.amministratore)
         ' Senza licenza la barra di attivazione resta in vista
         Assert.True(CType(controllo(p, "barra_attivazione"), Control).Visible)
 
@@ -472,9 +474,14 @@ Public Class AvvioTests
         rs.Update()
         rs.Close()
         Dim p As Global.fennevia.principale = principale_aperto()
+        ' Il ruolo come lo imposta il login per l'utente "Partner"
+        p.amministratore = "Partner"
+        Dim schede As String = ""
         Dim elencate As New List(Of String)
         con_risposte(New Dictionary(Of String, Action(Of Form)) From {
                          {"impostazioni", Sub(d)
+                                              Dim i As Global.fennevia.impostazioni = CType(d, Global.fennevia.impostazioni)
+                                              schede = i.bt_partner.Visible & " " & i.Bt_admin.Visible
                                               ArchivioDiProva.Esegui(d, "Button19_Click", Nothing)
                                               d.Close()
                                           End Sub},
@@ -486,6 +493,8 @@ Public Class AvvioTests
                                                l.Close()
                                            End Sub}},
                      Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing))
+        ' Scheda Partner in vista, scheda Admin no
+        Assert.Equal("True False", schede)
         Assert.Contains("licenza-da-eliminare", elencate)
         Assert.Equal(0, archivio.Conta("Select * From attivazione where codiceattivazione='licenza-da-eliminare'"))
     End Sub
