@@ -2618,6 +2618,7 @@ Partial Public Class loading
                         partner_pivacliente = Decrypt(rs.Fields("pivacliente").Value.ToString)
                         partner_sitoweb = Decrypt(rs.Fields("sitoweb").Value.ToString)
                         attivapartner = rs.Fields("attiva").Value
+                        principale.partner = "si"
                         emailperricevereassistenza = partner_emailassistenza
                     End If
                 Catch ex As Exception

@@ -536,6 +536,19 @@ Public Class AvvioTests
     End Sub
 
     <Fact>
+    Public Sub Un_installazione_partner_apre_la_licenza_partner()
+        ' Partner attivo nella tabella partner, che l'avvio legge al passo 30
+        Dim rs As ADODB.Recordset = archivio.Apri("partner where id=1")
+        rs.Fields("attiva").Value = True
+        rs.Update()
+        rs.Close()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "bt_attivazione_Click", Nothing))
+        Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
+        Assert.StartsWith("attiva_Partner:", dialoghi(0))
+    End Sub
+
+    <Fact>
     Public Sub Info_mostra_versione_e_id_di_installazione()
         Dim p As Global.fennevia.principale = principale_aperto()
         Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "ButtonItem69_Click", Nothing))
