@@ -123,6 +123,9 @@ Public Class drag_and_drop
         bt_chiudi.Left = bt_chiudi.Parent.Width - 8 - bt_chiudi.Width
         bt_chiudi.Top = bt_chiudi.Height - 3
 
+        If CInt(loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "generale", "guida_drag")) = 0 Then
+            guida_drag.Show()
+        End If
     End Sub
 
     Public Sub Form1_ElevatedDragDrop(sender As Object, e As Utilities.ElevatedDragDropArgs)

@@ -321,6 +321,29 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
+    Public Sub M18_La_guida_del_drag_and_drop_si_apre_finche_non_si_chiede_di_non_rivederla()
+        Dim ini As String = Application.StartupPath & "\impostazioni.ini"
+        ArchivioDiProva.Caricamento.scrivi_ini(ini, "generale", "guida_drag", 0)
+        Dim f As New Global.fennevia.drag_and_drop()
+        Try
+            f.Show()
+            Dim guida As Global.fennevia.guida_drag = Application.OpenForms.OfType(Of Global.fennevia.guida_drag)().Single()
+            ' "Non visualizzare più questa pagina"
+            guida.visualizza.Checked = True
+            Assert.Equal("1", CStr(ArchivioDiProva.Caricamento.leggi_ini(ini, "generale", "guida_drag")))
+        Finally
+            f.Dispose()
+        End Try
+        f = New Global.fennevia.drag_and_drop()
+        Try
+            f.Show()
+            Assert.Empty(Application.OpenForms.OfType(Of Global.fennevia.guida_drag)())
+        Finally
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub M19_Gli_allegati_del_documento_diventano_righe_di_allegati_coi_file_rinominati()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
