@@ -263,6 +263,8 @@ Public Class AvvioTests
         Assert.False(Global.fennevia.My.MyProject.Forms.login.Visible)
         Assert.Equal("Amministratore", p.label_txt_user.Text)
         Assert.Equal("Amministratore", leggi("Generale", "ultimoutenteloggato"))
+        ' Il ruolo che attiva_admin legge è il nome dell'utente entrato
+        Assert.Equal("Amministratore", p.amministratore)
         ' Senza licenza la barra di attivazione resta in vista
         Assert.True(CType(controllo(p, "barra_attivazione"), Control).Visible)
 
@@ -472,9 +474,14 @@ Public Class AvvioTests
         rs.Update()
         rs.Close()
         Dim p As Global.fennevia.principale = principale_aperto()
+        ' Il ruolo come lo imposta il login per l'utente "Partner"
+        p.amministratore = "Partner"
+        Dim schede As String = ""
         Dim elencate As New List(Of String)
         con_risposte(New Dictionary(Of String, Action(Of Form)) From {
                          {"impostazioni", Sub(d)
+                                              Dim i As Global.fennevia.impostazioni = CType(d, Global.fennevia.impostazioni)
+                                              schede = i.bt_partner.Visible & " " & i.Bt_admin.Visible
                                               ArchivioDiProva.Esegui(d, "Button19_Click", Nothing)
                                               d.Close()
                                           End Sub},
@@ -486,8 +493,59 @@ Public Class AvvioTests
                                                l.Close()
                                            End Sub}},
                      Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing))
+        ' Scheda Partner in vista, scheda Admin no
+        Assert.Equal("True False", schede)
         Assert.Contains("licenza-da-eliminare", elencate)
         Assert.Equal(0, archivio.Conta("Select * From attivazione where codiceattivazione='licenza-da-eliminare'"))
+    End Sub
+
+    <Fact>
+    Public Sub Gli_strumenti_della_scheda_Admin_si_aprono_e_la_multilicenza_rifiuta_un_codice_inventato()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        ' Il ruolo come lo imposta il login per l'utente "Programmatore"
+        p.amministratore = "Programmatore"
+        Dim righe As Integer = archivio.Conta("Select * From attivazione")
+        Dim admin_in_vista As Boolean
+        Dim dialoghi As List(Of String) = con_risposte(New Dictionary(Of String, Action(Of Form)) From {
+                         {"impostazioni", Sub(d)
+                                              Try
+                                                  admin_in_vista = CType(d, Global.fennevia.impostazioni).Bt_admin.Visible
+                                                  For Each pulsante As String In {"Button7_Click", "Button8_Click", "Button9_Click"}
+                                                      ArchivioDiProva.Esegui(d, pulsante, Nothing)
+                                                  Next
+                                              Finally
+                                                  d.Close()
+                                              End Try
+                                          End Sub},
+                         {"multilicenza", Sub(d)
+                                              Try
+                                                  Dim m As Global.fennevia.multilicenza = CType(d, Global.fennevia.multilicenza)
+                                                  m.id_inst.Text = "postazione-inventata"
+                                                  m.codice_attivazione.Text = "codice-inventato"
+                                                  ArchivioDiProva.Esegui(m, "bt_ok_Click", m.bt_ok)
+                                              Finally
+                                                  d.Close()
+                                              End Try
+                                          End Sub}},
+                     Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing))
+        Assert.True(admin_in_vista)
+        Assert.Contains(dialoghi, Function(d) d.StartsWith("manutenzione:"))
+        Assert.Contains(dialoghi, Function(d) d.StartsWith("genera_password_provvisoria:"))
+        Assert.Contains(dialoghi, Function(d) d.Contains("non è valido"))
+        Assert.Equal(righe, archivio.Conta("Select * From attivazione"))
+    End Sub
+
+    <Fact>
+    Public Sub Un_installazione_partner_apre_la_licenza_partner()
+        ' Partner attivo nella tabella partner, che l'avvio legge al passo 30
+        Dim rs As ADODB.Recordset = archivio.Apri("partner where id=1")
+        rs.Fields("attiva").Value = True
+        rs.Update()
+        rs.Close()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim dialoghi As List(Of String) = chiusi(Sub() ArchivioDiProva.Esegui(p, "bt_attivazione_Click", Nothing))
+        Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
+        Assert.StartsWith("attiva_Partner:", dialoghi(0))
     End Sub
 
     <Fact>
