@@ -271,6 +271,43 @@ Public Class BackupAggiornamentoTests
     End Sub
 
     <Fact>
+    Public Sub La_compattazione_verifica_e_compatta_l_archivio_poi_riavvia_il_programma()
+        imposta("Percorsi", "Percorso_Standard", "0")
+        imposta("Percorsi", "Percorso_Database", archivio.cartella)
+        Dim db As String = Path.Combine(archivio.cartella, "fennevia.dan")
+        ' Spazio lasciato libero nell'archivio da una riga grande scritta e tolta
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc_logmodifiche")
+        rs.AddNew()
+        rs.Fields("descrizione").Value = New String("x"c, 1000000)
+        rs.Update()
+        rs.Delete()
+        rs.Close()
+        Dim prima As Long = New FileInfo(db).Length
+        Dim log As String = Path.Combine(Application.StartupPath, "error.log")
+        Dim righe_log As Integer = If(File.Exists(log), File.ReadAllLines(log).Length, 0)
+
+        ' M80 dalla scheda Manutenzione. Qui il programma principale non gira (e chiusura_programma.exe non è
+        ' accanto ai test): compatta.exe compatta subito e riavvia fennevia.exe, che il test chiude.
+        Dim p As Global.fennevia.principale = Global.fennevia.My.MyProject.Forms.principale
+        Dim riavviato As Boolean = False
+        Try
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "ButtonItem6_Click", Nothing))
+            Attendi(Function() ProcessiPerNome("fennevia").Length = 0)
+            riavviato = ProcessiPerNome("fennevia").Length > 0
+        Finally
+            For Each programma As Process In ProcessiPerNome("fennevia").Concat(ProcessiPerNome("compatta"))
+                Try
+                    programma.Kill()
+                Catch ex As InvalidOperationException
+                End Try
+            Next
+        End Try
+        Assert.True(riavviato)
+        Assert.InRange(New FileInfo(db).Length, 0, prima - 900000)
+        Assert.Contains(File.ReadAllLines(log).Skip(righe_log), Function(r) r.EndsWith("Database compattato, verifica integrità: ok"))
+    End Sub
+
+    <Fact>
     Public Sub Modifica_percorsi_salva_solo_cartelle_che_esistono()
         Dim cartella_backup As String = Path.Combine(archivio.cartella, "backup")
         Directory.CreateDirectory(cartella_backup)
