@@ -50,27 +50,22 @@ Public Class BackupAggiornamentoTests
         Loop
     End Sub
 
-    <Fact>
-    Public Sub Il_backup_copia_archivio_e_documenti_registra_la_riga_e_toglie_i_vecchi_oltre_il_limite()
-        ' Cartelle dell'archivio di prova, come le scrive percorsi_software ([Percorsi] non standard)
+    ''' <summary>Le cartelle dell'archivio di prova in [Percorsi] (non standard), come le scrive percorsi_software. Restituisce quella dei backup.</summary>
+    Private Function cartelle_di_prova() As String
         Dim cartella_backup As String = Path.Combine(archivio.cartella, "backup")
         Directory.CreateDirectory(cartella_backup)
-        File.WriteAllText(Path.Combine(archivio.cartella_documenti, "contratto.txt"), "documento da salvare")
         imposta("Percorsi", "Percorso_Standard", "0")
         imposta("Percorsi", "Percorso_Database", archivio.cartella)
         imposta("Percorsi", "Percorso_Documenti", archivio.cartella_documenti)
         imposta("Percorsi", "Percorso_Backup", cartella_backup)
-        imposta("Backup", "backupdb", "0")
-        imposta("Backup", "backupdocumenti", "0")
-        imposta("Backup", "backup_da_salvare", "2")
-        imposta("Backup", "backFTP", "0")
-        imposta("Upload_File", "traferimento_file_windows", "0")
-        imposta_colori()
+        Return cartella_backup
+    End Function
 
-        ' Tre backup di giorni passati, il più vecchio per primo
+    ''' <summary>Backup vecchi (file .bak e .bk e riga della tabella) dei giorni dati, il primo per primo.</summary>
+    Private Function backup_vecchi(ByVal cartella_backup As String, ByVal giorni As Integer) As List(Of String)
         Dim vecchi As New List(Of String)
         Dim rs As ADODB.Recordset = archivio.Apri("Select * From backup")
-        For i As Integer = 1 To 3
+        For i As Integer = 1 To giorni
             Dim nome As String = Path.Combine(cartella_backup, "0" & i & "-01-2020-10-00-00-Backup-database-automatico")
             File.WriteAllText(nome & ".bak", "vecchio")
             File.WriteAllText(nome & ".bk", "vecchio")
@@ -82,8 +77,17 @@ Public Class BackupAggiornamentoTests
             rs.Update()
         Next
         rs.Close()
+        Return vecchi
+    End Function
 
-        ' I passi del timer fino a 85 (FTP); al 100 il programma riavvierebbe fennevia.exe.
+    ''' <summary>Il backup di autobackup (archivio e documenti, ne tiene 2), con i passi del timer fino a 85 (FTP); al 100 riavvierebbe fennevia.exe.</summary>
+    Private Sub esegui_autobackup()
+        imposta("Backup", "backupdb", "0")
+        imposta("Backup", "backupdocumenti", "0")
+        imposta("Backup", "backup_da_salvare", "2")
+        imposta("Backup", "backFTP", "0")
+        imposta("Upload_File", "traferimento_file_windows", "0")
+        imposta_colori()
         Dim f As New Global.autobackup.Form1()
         Try
             f.Show()
@@ -94,6 +98,24 @@ Public Class BackupAggiornamentoTests
             f.Close()
             f.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>Una carpetta in più nell'archivio di prova: dopo un ripristino non c'è più.</summary>
+    Private Sub aggiungi_carpetta(ByVal nome As String)
+        Dim rs As ADODB.Recordset = archivio.Apri("categorie")
+        rs.AddNew()
+        rs.Fields("categorie").Value = nome
+        rs.Update()
+        rs.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Il_backup_copia_archivio_e_documenti_registra_la_riga_e_toglie_i_vecchi_oltre_il_limite()
+        Dim cartella_backup As String = cartelle_di_prova()
+        File.WriteAllText(Path.Combine(archivio.cartella_documenti, "contratto.txt"), "documento da salvare")
+        ' Tre backup di giorni passati, il più vecchio per primo
+        Dim vecchi As List(Of String) = backup_vecchi(cartella_backup, 3)
+        esegui_autobackup()
 
         Dim bak As String() = Directory.GetFiles(cartella_backup, Now.ToString("dd-MM-yyyy") & "-*-Backup-database-automatico.bak")
         Dim bk As String() = Directory.GetFiles(cartella_backup, Now.ToString("dd-MM-yyyy") & "-*-Backup-documenti-automatico.bk")
@@ -111,6 +133,75 @@ Public Class BackupAggiornamentoTests
         For i As Integer = 0 To 1
             Assert.False(File.Exists(vecchi(i) & ".bak") Or File.Exists(vecchi(i) & ".bk"))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub Ripristina_o_cancella_backup_rimette_archivio_e_documenti_del_backup_e_cancella_quello_scelto()
+        Dim cartella_backup As String = cartelle_di_prova()
+        Dim contratto As String = Path.Combine(archivio.cartella_documenti, "contratto.txt")
+        File.WriteAllText(contratto, "prima del backup")
+        Dim vecchio As String = backup_vecchi(cartella_backup, 1)(0)
+        esegui_autobackup()
+        File.WriteAllText(contratto, "dopo il backup")
+        aggiungi_carpetta("Dopo il backup")
+
+        Dim f As New Global.RipristinaBackup()
+        Try
+            f.Show()
+            ' La riga di oggi per prima, poi quella vecchia: "Cancella" toglie file e riga
+            Assert.Equal(2, f.lista.Items.Count)
+            f.lista.Items(1).Selected = True
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_cancella_Click", f.bt_cancella))
+            Assert.False(File.Exists(vecchio & ".bak") Or File.Exists(vecchio & ".bk"))
+            Assert.Equal(1, archivio.Conta("Select * From backup"))
+            ' "Ripristina" rimette l'archivio (.bak) e i documenti (.bk, con la password di autobackup)
+            f.lista.Items(0).Selected = True
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_ripristina_Click", f.bt_ripristina))
+        Finally
+            f.Dispose()
+        End Try
+        Assert.Equal("prima del backup", File.ReadAllText(contratto))
+        Assert.Equal(0, archivio.Conta("Select * From categorie WHERE categorie = 'Dopo il backup'"))
+    End Sub
+
+    <Fact>
+    Public Sub Esporta_e_importa_archivi_riporta_archivio_e_documenti_dal_file_cifrato()
+        cartelle_di_prova()
+        Dim contratto As String = Path.Combine(archivio.cartella_documenti, "contratto.txt")
+        File.WriteAllText(contratto, "prima dell'esportazione")
+        Dim esportazione As String = Path.Combine(archivio.cartella, "esportazione.zip")
+        Dim f As New Global.Esporta("PASSWORD_ESPORTA")
+        Try
+            f.Show()
+            ArchivioDiProva.ConDialoghiChiusi(Sub() f.Esportazione(esportazione))
+            Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(esportazione)
+                Assert.Throws(Of Ionic.Zip.BadPasswordException)(Sub() zip("documenti/contratto.txt").Extract(Stream.Null))
+            End Using
+            File.WriteAllText(contratto, "dopo l'esportazione")
+            aggiungi_carpetta("Dopo esportazione")
+            ArchivioDiProva.ConDialoghiChiusi(Sub() f.Importazione(esportazione))
+        Finally
+            f.Dispose()
+        End Try
+        Assert.Equal("prima dell'esportazione", File.ReadAllText(contratto))
+        Assert.Equal(0, archivio.Conta("Select * From categorie WHERE categorie = 'Dopo esportazione'"))
+    End Sub
+
+    <Fact>
+    Public Sub La_pulizia_cancella_i_file_temporanei_e_mai_un_documento()
+        cartelle_di_prova()
+        Directory.CreateDirectory(Path.Combine(archivio.cartella_documenti, "temp", Environment.UserName))
+        Dim temporanei As String() = {Path.Combine(archivio.cartella_documenti, "temp", "memo.pdf"),
+                                      Path.Combine(archivio.cartella_documenti, "temp", Environment.UserName, "allegato.txt"),
+                                      Path.Combine(archivio.cartella_documenti, "stampa.pdf")}
+        Dim documento As String = Path.Combine(archivio.cartella_documenti, "contratto.pdf")
+        For Each file_prova As String In temporanei.Concat({documento})
+            File.WriteAllText(file_prova, "x")
+        Next
+        ArchivioDiProva.Esegui(Global.fennevia.My.MyProject.Forms.principale, "cancella_cache_Click", Nothing)
+        Attendi(Function() temporanei.Any(Function(t) File.Exists(t)))
+        Assert.False(temporanei.Any(Function(t) File.Exists(t)))
+        Assert.True(File.Exists(documento))
     End Sub
 
     <Fact>
@@ -234,15 +325,20 @@ Public Class BackupAggiornamentoTests
     End Sub
 
     <Fact>
-    Public Sub Il_log_delle_operazioni_mostra_error_log()
+    Public Sub Il_log_delle_operazioni_mostra_error_log_e_cancella_log_lo_svuota()
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
         Dim permesso_precedente = accesso.visualizza_log
         accesso.visualizza_log = True
         ArchivioDiProva.Caricamento.ScriviLogErroreData("  - Prova del log di backup", True)
+        Dim log As String = Path.Combine(Application.StartupPath, "error.log")
         Dim f As New Global.fennevia.gestione_log()
         Try
             f.Show()
             Assert.Contains("Prova del log di backup", f.testo.Text)
+            ' "Cancella log": del_log.exe svuota error.log
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "KryptonButton2_Click", f.bt_cancella))
+            Attendi(Function() New FileInfo(log).Length > 0)
+            Assert.Equal(0L, New FileInfo(log).Length)
         Finally
             f.Close()
             accesso.visualizza_log = permesso_precedente
