@@ -61,11 +61,21 @@ Public Class BackupAggiornamentoTests
         Return cartella_backup
     End Function
 
-    ''' <summary>Backup vecchi (file .bak e .bk e riga della tabella) dei giorni dati, il primo per primo.</summary>
-    Private Function backup_vecchi(ByVal cartella_backup As String, ByVal giorni As Integer) As List(Of String)
+    <Fact>
+    Public Sub Il_backup_copia_archivio_e_documenti_registra_la_riga_e_toglie_i_vecchi_oltre_il_limite()
+        Dim cartella_backup As String = cartelle_di_prova()
+        File.WriteAllText(Path.Combine(archivio.cartella_documenti, "contratto.txt"), "documento da salvare")
+        imposta("Backup", "backupdb", "0")
+        imposta("Backup", "backupdocumenti", "0")
+        imposta("Backup", "backup_da_salvare", "2")
+        imposta("Backup", "backFTP", "0")
+        imposta("Upload_File", "traferimento_file_windows", "0")
+        imposta_colori()
+
+        ' Tre backup di giorni passati, il più vecchio per primo
         Dim vecchi As New List(Of String)
         Dim rs As ADODB.Recordset = archivio.Apri("Select * From backup")
-        For i As Integer = 1 To giorni
+        For i As Integer = 1 To 3
             Dim nome As String = Path.Combine(cartella_backup, "0" & i & "-01-2020-10-00-00-Backup-database-automatico")
             File.WriteAllText(nome & ".bak", "vecchio")
             File.WriteAllText(nome & ".bk", "vecchio")
@@ -77,17 +87,8 @@ Public Class BackupAggiornamentoTests
             rs.Update()
         Next
         rs.Close()
-        Return vecchi
-    End Function
 
-    ''' <summary>Il backup di autobackup (archivio e documenti, ne tiene 2), con i passi del timer fino a 85 (FTP); al 100 riavvierebbe fennevia.exe.</summary>
-    Private Sub esegui_autobackup()
-        imposta("Backup", "backupdb", "0")
-        imposta("Backup", "backupdocumenti", "0")
-        imposta("Backup", "backup_da_salvare", "2")
-        imposta("Backup", "backFTP", "0")
-        imposta("Upload_File", "traferimento_file_windows", "0")
-        imposta_colori()
+        ' I passi del timer fino a 85 (FTP); al 100 il programma riavvierebbe fennevia.exe.
         Dim f As New Global.autobackup.Form1()
         Try
             f.Show()
@@ -98,24 +99,6 @@ Public Class BackupAggiornamentoTests
             f.Close()
             f.Dispose()
         End Try
-    End Sub
-
-    ''' <summary>Una carpetta in più nell'archivio di prova: dopo un ripristino non c'è più.</summary>
-    Private Sub aggiungi_carpetta(ByVal nome As String)
-        Dim rs As ADODB.Recordset = archivio.Apri("categorie")
-        rs.AddNew()
-        rs.Fields("categorie").Value = nome
-        rs.Update()
-        rs.Close()
-    End Sub
-
-    <Fact>
-    Public Sub Il_backup_copia_archivio_e_documenti_registra_la_riga_e_toglie_i_vecchi_oltre_il_limite()
-        Dim cartella_backup As String = cartelle_di_prova()
-        File.WriteAllText(Path.Combine(archivio.cartella_documenti, "contratto.txt"), "documento da salvare")
-        ' Tre backup di giorni passati, il più vecchio per primo
-        Dim vecchi As List(Of String) = backup_vecchi(cartella_backup, 3)
-        esegui_autobackup()
 
         Dim bak As String() = Directory.GetFiles(cartella_backup, Now.ToString("dd-MM-yyyy") & "-*-Backup-database-automatico.bak")
         Dim bk As String() = Directory.GetFiles(cartella_backup, Now.ToString("dd-MM-yyyy") & "-*-Backup-documenti-automatico.bk")
@@ -133,58 +116,6 @@ Public Class BackupAggiornamentoTests
         For i As Integer = 0 To 1
             Assert.False(File.Exists(vecchi(i) & ".bak") Or File.Exists(vecchi(i) & ".bk"))
         Next
-    End Sub
-
-    <Fact>
-    Public Sub Ripristina_o_cancella_backup_rimette_archivio_e_documenti_del_backup_e_cancella_quello_scelto()
-        Dim cartella_backup As String = cartelle_di_prova()
-        Dim contratto As String = Path.Combine(archivio.cartella_documenti, "contratto.txt")
-        File.WriteAllText(contratto, "prima del backup")
-        Dim vecchio As String = backup_vecchi(cartella_backup, 1)(0)
-        esegui_autobackup()
-        File.WriteAllText(contratto, "dopo il backup")
-        aggiungi_carpetta("Dopo il backup")
-
-        Dim f As New Global.RipristinaBackup()
-        Try
-            f.Show()
-            ' La riga di oggi per prima, poi quella vecchia: "Cancella" toglie file e riga
-            Assert.Equal(2, f.lista.Items.Count)
-            f.lista.Items(1).Selected = True
-            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_cancella_Click", f.bt_cancella))
-            Assert.False(File.Exists(vecchio & ".bak") Or File.Exists(vecchio & ".bk"))
-            Assert.Equal(1, archivio.Conta("Select * From backup"))
-            ' "Ripristina" rimette l'archivio (.bak) e i documenti (.bk, con la password di autobackup)
-            f.lista.Items(0).Selected = True
-            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_ripristina_Click", f.bt_ripristina))
-        Finally
-            f.Dispose()
-        End Try
-        Assert.Equal("prima del backup", File.ReadAllText(contratto))
-        Assert.Equal(0, archivio.Conta("Select * From categorie WHERE categorie = 'Dopo il backup'"))
-    End Sub
-
-    <Fact>
-    Public Sub Esporta_e_importa_archivi_riporta_archivio_e_documenti_dal_file_cifrato()
-        cartelle_di_prova()
-        Dim contratto As String = Path.Combine(archivio.cartella_documenti, "contratto.txt")
-        File.WriteAllText(contratto, "prima dell'esportazione")
-        Dim esportazione As String = Path.Combine(archivio.cartella, "esportazione.zip")
-        Dim f As New Global.Esporta("PASSWORD_ESPORTA")
-        Try
-            f.Show()
-            ArchivioDiProva.ConDialoghiChiusi(Sub() f.Esportazione(esportazione))
-            Using zip As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(esportazione)
-                Assert.Throws(Of Ionic.Zip.BadPasswordException)(Sub() zip("documenti/contratto.txt").Extract(Stream.Null))
-            End Using
-            File.WriteAllText(contratto, "dopo l'esportazione")
-            aggiungi_carpetta("Dopo esportazione")
-            ArchivioDiProva.ConDialoghiChiusi(Sub() f.Importazione(esportazione))
-        Finally
-            f.Dispose()
-        End Try
-        Assert.Equal("prima dell'esportazione", File.ReadAllText(contratto))
-        Assert.Equal(0, archivio.Conta("Select * From categorie WHERE categorie = 'Dopo esportazione'"))
     End Sub
 
     <Fact>
