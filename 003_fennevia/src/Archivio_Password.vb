@@ -706,7 +706,7 @@ Public Class Archivio_Password
 		If Strings.Left(ListView1.SelectedItems(0).SubItems(0).Text, 9).ToLower().Contains("http://") Or ListView1.SelectedItems(0).SubItems(0).Text.ToLower().Contains("https://") Then
 			ApriSulBrowserToolStripMenuItem.Enabled = True
 			Try
-				Process.Start(ListView1.SelectedItems(0).SubItems(0).Text)
+				ApriIndirizzo(ListView1.SelectedItems(0).SubItems(0).Text)
 			Catch ex As Exception
 				loading.ScriviLogErroreData("  ***  ", False)
 				loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)

@@ -231,7 +231,7 @@ Public Class add_password
 
         If titolo.Text.Substring(0, 9).ToLower.Contains("http://") Or titolo.Text.ToLower.Contains("https://") Then
             Try
-                Process.Start(titolo.Text)
+                ApriIndirizzo(titolo.Text)
 
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)

@@ -155,7 +155,7 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Try
                 If File.Exists(lista_allegati.SelectedItems(0).SubItems(1).Text) Then
-                    Process.Start(lista_allegati.SelectedItems(0).SubItems(1).Text)
+                    ApriIndirizzo(lista_allegati.SelectedItems(0).SubItems(1).Text)
                 End If
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)

@@ -305,7 +305,7 @@ Attesa_doc:
                 msg_show.ShowDialog()
             Else
                 Try
-                    Process.Start(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).Text)
+                    ApriIndirizzo(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).Text)
                 Catch ex As Exception
                     loading.ScriviLogErroreData("  ***  ", False)
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -336,7 +336,7 @@ Attesa_doc:
         If Uri.TryCreate(e.LinkText, UriKind.Absolute, link) AndAlso
             (link.Scheme = Uri.UriSchemeHttp OrElse link.Scheme = Uri.UriSchemeHttps OrElse
              link.Scheme = Uri.UriSchemeMailto OrElse link.Scheme = Uri.UriSchemeFtp) Then
-            Process.Start(link.AbsoluteUri)
+            ApriIndirizzo(link.AbsoluteUri)
         End If
     End Sub
     Private Sub ShowPlaceholderText()

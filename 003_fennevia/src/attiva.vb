@@ -516,7 +516,7 @@ Public Class attiva
 
     Private Sub ButtonX1_Click_2(sender As Object, e As EventArgs)
         Try
-            Process.Start(principale.urldonazione)
+            ApriIndirizzo(principale.urldonazione)
         Catch ex As Exception
         End Try
     End Sub

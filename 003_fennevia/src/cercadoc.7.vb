@@ -44,7 +44,7 @@ Partial Public Class cercadoc
 
             ' Opens the file in the document folder with the program Windows associates with its
             ' extension.
-            System.Diagnostics.Process.Start(loading.percorsodoc.Text + "\" + ListView1.SelectedItems(0).SubItems(1).Text)
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + ListView1.SelectedItems(0).SubItems(1).Text)
 
         End If
     End Sub

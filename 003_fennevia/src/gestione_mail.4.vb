@@ -373,7 +373,7 @@ Partial Public Class gestione_mail
         Try
             ' Opens the attachment from percorsodoc with the application Windows associates with
             ' its type.
-            System.Diagnostics.Process.Start(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems.Item(0).SubItems(0).Text)
+            ApriIndirizzo(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems.Item(0).SubItems(0).Text)
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -532,7 +532,7 @@ Partial Public Class gestione_mail
 
     Private Sub RichTextBox1_LinkClicked(sender As Object, e As LinkClickedEventArgs) Handles testo.LinkClicked
         ' Opens the clicked link with the system's default handler.
-        Process.Start(e.LinkText)
+        ApriIndirizzo(e.LinkText)
     End Sub
 
     Private Sub ShowPlaceholderText()

@@ -78,6 +78,6 @@ Public Class impostazioni_avanzate_timbro
 
         inseriscidocumenti.scrivisupdf(loading.percorsodoc.Text & "\" & "vuota.pdf", loading.percorsodoc.Text & "\temp\" & nome1, "Doc.Num.00 - N.Prot. 01 - TEST")
         loading.Pausa(90)
-        Process.Start(loading.percorsodoc.Text & "\temp\" & nome1)
+        ApriIndirizzo(loading.percorsodoc.Text & "\temp\" & nome1)
     End Sub
 End Class

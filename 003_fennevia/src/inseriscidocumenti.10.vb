@@ -25,7 +25,7 @@ Partial Public Class inseriscidocumenti
 
             End If
 
-            Process.Start(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(14).Text) 'apre il doc
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(14).Text) 'apre il doc
         Catch ex As Exception
 
 
@@ -242,7 +242,7 @@ Partial Public Class inseriscidocumenti
 
             End If
 
-            Process.Start(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(15).Text) 'apre il doc
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(15).Text) 'apre il doc
 
         Catch ex As Exception
 
@@ -316,7 +316,7 @@ Partial Public Class inseriscidocumenti
 
             End If
 
-            Process.Start(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(16).Text) 'apre il doc
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(16).Text) 'apre il doc
 
         Catch ex As Exception
 
@@ -478,7 +478,7 @@ Partial Public Class inseriscidocumenti
 
 
                 ' Errors here are only logged; no dialog is shown.
-                Process.Start(loading.percorsodoc.Text + "\" + lista_allegati.SelectedItems(0).SubItems(1).Text) 'apre il doc
+                ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_allegati.SelectedItems(0).SubItems(1).Text) 'apre il doc
 
             Catch ex As Exception
 

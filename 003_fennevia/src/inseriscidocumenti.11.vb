@@ -418,7 +418,7 @@ Partial Public Class inseriscidocumenti
             Try
                 ' An empty or missing path throws here, and the error is logged and shown instead
                 ' of opening a file.
-                Process.Start(FileName.Text)
+                ApriIndirizzo(FileName.Text)
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)

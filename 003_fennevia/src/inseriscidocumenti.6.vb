@@ -366,10 +366,10 @@ Partial Public Class inseriscidocumenti
 
 
                     principale.urlanteprimapdf = lista_documenti_da_salvare.SelectedItems(0).SubItems(0).Text
-                    Process.Start(principale.urlanteprimapdf)
+                    ApriIndirizzo(principale.urlanteprimapdf)
 
                 Else
-                    Process.Start(lista_documenti_da_salvare.SelectedItems(0).SubItems(0).Text)
+                    ApriIndirizzo(lista_documenti_da_salvare.SelectedItems(0).SubItems(0).Text)
                 End If
 
             Catch ex As Exception

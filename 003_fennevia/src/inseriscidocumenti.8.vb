@@ -239,9 +239,9 @@ Partial Public Class inseriscidocumenti
 
 
     Private Sub VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem.Click
-        ' Column 1 is the file name relative to percorsodoc. Process.Start opens it with the
+        ' Column 1 is the file name relative to percorsodoc. ApriIndirizzo opens it with the
         ' program Windows associates with its extension.
-        Process.Start(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(1).Text)
+        ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(1).Text)
     End Sub
     Private Sub KryptonRibbonGroupButton2_Click(sender As Object, e As EventArgs)
         attivaevento()

@@ -849,10 +849,10 @@ Public Class inseriscimemo
     End Sub
 
     ''' <summary>
-    ''' Process.Start hands the link text to the shell, which opens it with its default program.
+    ''' ApriIndirizzo hands the link text to the shell, which opens it with its default program.
     ''' </summary>
     Private Sub RichTextBox1_LinkClicked(sender As Object, e As LinkClickedEventArgs) Handles note_file.LinkClicked
-        System.Diagnostics.Process.Start(e.LinkText)
+        ApriIndirizzo(e.LinkText)
     End Sub
 
     ''' <summary>

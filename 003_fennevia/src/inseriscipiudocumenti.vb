@@ -458,7 +458,7 @@ Public Class inseriscipiudocumenti
                     item_image_view.SubItems.Add(oggetto_agg)
                     principale.urlanteprimapdf = percorso_dir + "\" + nome_corto + ".pdf"
 
-                    Process.Start(principale.urlanteprimapdf)
+                    ApriIndirizzo(principale.urlanteprimapdf)
                     loading.Pausa(9000)
 
                     disattivatasti()
@@ -1091,7 +1091,7 @@ Public Class inseriscipiudocumenti
             Try
                 'CARICAMENTO IN Visualizzazione PDF
                 principale.urlanteprimapdf = ListView1.SelectedItems(0).SubItems(0).Text
-                Process.Start(principale.urlanteprimapdf)
+                ApriIndirizzo(principale.urlanteprimapdf)
             Catch ex As Exception
 
                 gestione_errore.Dispose()
@@ -1133,7 +1133,7 @@ Public Class inseriscipiudocumenti
 
             principale.urlanteprimapdf = temp + "\" + risultato + ".pdf"
 
-            Process.Start(principale.urlanteprimapdf)
+            ApriIndirizzo(principale.urlanteprimapdf)
 
             visualizza.lettorepdf.Document = visualizza.OpenDocument(loading.percorsodoc.Text + "\vuota.pdf")
             loading.Pausa(9000)

@@ -386,7 +386,7 @@ Partial Public Class principale
     End Sub
 
     Private Sub ButtonItem57_Click(sender As Object, e As EventArgs)
-        Process.Start(urldonazione)
+        ApriIndirizzo(urldonazione)
     End Sub
 
     Private Sub ButtonItem4_Click(sender As Object, e As EventArgs) Handles b_attiva.Click

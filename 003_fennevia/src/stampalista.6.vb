@@ -64,7 +64,7 @@ Partial Public Class stampalista
     Private Sub KryptonButton4_Click(sender As Object, e As EventArgs) Handles vis.Click
         creadocumento()
         Try
-            Dim autoOpen As Process = Process.Start(loading.percorsodoc.Text & "\stampa.pdf")
+            ApriIndirizzo(loading.percorsodoc.Text & "\stampa.pdf")
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)

@@ -168,7 +168,7 @@ Partial Public Class statistiche
 
 
             ' Starting a file path opens the PDF in whatever program Windows associates with it.
-            Process.Start(loading.percorsodoc.Text & "\temp\" & nome_html & ".pdf")
+            ApriIndirizzo(loading.percorsodoc.Text & "\temp\" & nome_html & ".pdf")
 
             ' Reached only when every step above succeeded.
             principale.operazioneconclusa()

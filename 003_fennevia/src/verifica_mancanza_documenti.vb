@@ -371,7 +371,7 @@ Public Class verifica_mancanza_documenti
         Try
             ' This runs even when creadocumento failed; a missing file throws here and gets
             ' logged.
-            Process.Start(loading.percorsodoc.Text & "\stampa.pdf")
+            ApriIndirizzo(loading.percorsodoc.Text & "\stampa.pdf")
         Catch ex As Exception
             attendere.Close()
             MsgBox(ex.Message, 48)

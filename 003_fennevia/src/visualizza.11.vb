@@ -224,7 +224,7 @@ Partial Public Class visualizza
 
     Private Sub Button1_Click_2(sender As Object, e As EventArgs)
         Try
-            Process.Start(lista_documenti.Items(0).SubItems(0).Text)
+            ApriIndirizzo(lista_documenti.Items(0).SubItems(0).Text)
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)

@@ -540,9 +540,9 @@ Partial Public Class visualizza
         Dim link As String = e.LinkText
 
         If link.Contains("@") Then
-            System.Diagnostics.Process.Start("mailto:" & link)
+            ApriIndirizzo("mailto:" & link)
         Else
-            System.Diagnostics.Process.Start(link)
+            ApriIndirizzo(link)
         End If
     End Sub
 

@@ -284,7 +284,7 @@ Partial Public Class visualizza
                     lista_allegati.Items(n).Focused = True
                     loading.Pausa(900)
                     If File.Exists(organigramma.percorsofile) Then
-                        System.Diagnostics.Process.Start(organigramma.percorsofile)
+                        ApriIndirizzo(organigramma.percorsofile)
                     End If
                     Exit For
                 End If

@@ -22,7 +22,7 @@ Public Class visualizza_espandi
 
     Private Sub RichTextBox1_LinkClicked(sender As Object, e As System.Windows.Forms.LinkClickedEventArgs) Handles note_file.LinkClicked
         ' The link text is handed to the shell, which opens it with its default handler.
-        System.Diagnostics.Process.Start(e.LinkText)
+        ApriIndirizzo(e.LinkText)
     End Sub
 
     ' Metodo per mostrare il testo placeholder se il campo è vuoto

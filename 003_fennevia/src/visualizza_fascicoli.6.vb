@@ -129,7 +129,7 @@ Partial Public Class visualizza_fascicoli
 
 
         ' The full path is the documents folder joined to the stored file name from column 1.
-        Process.Start(loading.percorsodoc.Text + "\" + ListView1.SelectedItems(0).SubItems(1).Text)
+        ApriIndirizzo(loading.percorsodoc.Text + "\" + ListView1.SelectedItems(0).SubItems(1).Text)
 
     End Sub
 

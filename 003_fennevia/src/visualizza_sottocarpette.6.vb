@@ -350,7 +350,7 @@ Partial Public Class visualizza_sottocarpette
         End Try
     End Sub
     Private Sub VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem.Click
-        Process.Start(loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text)
+        ApriIndirizzo(loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text)
     End Sub
     Private Sub CloudPersonalizzatoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloudPersonalizzatoToolStripMenuItem.Click
         principale.condivididocumentosucloud(ListView1.SelectedItems(0).SubItems(5).Text, loading.percorso_personalizzato.Text, "si")

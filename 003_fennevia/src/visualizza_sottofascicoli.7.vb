@@ -115,7 +115,7 @@ Partial Public Class visualizza_sottofascicoli
 
     Private Sub VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem.Click
         ' Files live flat under percorsodoc, and the file name from column 1 is appended to it.
-        System.Diagnostics.Process.Start(loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text)
+        ApriIndirizzo(loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text)
     End Sub
 
     Private Sub StampaImmediataToolStripMenuItem_Click(sender As Object, e As EventArgs)

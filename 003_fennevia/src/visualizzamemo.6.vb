@@ -121,10 +121,10 @@ Partial Public Class visualizzamemo
         ' Verifica se il link contiene un indirizzo email
         If link.Contains("@") Then
             ' Se è un indirizzo email, apri il client di posta con l'indirizzo
-            System.Diagnostics.Process.Start("mailto:" & link)
+            ApriIndirizzo("mailto:" & link)
         Else
             ' Altrimenti, apri il link nel browser predefinito
-            System.Diagnostics.Process.Start(link)
+            ApriIndirizzo(link)
         End If
 
     End Sub
