@@ -655,7 +655,7 @@ Public Class Archivio_Password
 				avvio.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
 				avvio.StartInfo.UseShellExecute = True
 				avvio.StartInfo.CreateNoWindow = True
-				avvio.Start()
+				StampaFile(avvio)
 				principale.operazioneconclusa()
 			End If
 		Catch ex As Exception

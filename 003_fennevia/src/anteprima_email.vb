@@ -191,7 +191,7 @@ Public Class anteprima_email
                 }
                 Dim p As Process = New Process
                 p.StartInfo = info
-                p.Start()
+                StampaFile(p)
                 principale.operazioneconclusa()
             End If
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Stampanto file con la lista di stampa ", True)

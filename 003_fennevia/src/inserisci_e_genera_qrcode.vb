@@ -208,7 +208,7 @@ Public Class inserisci_e_genera_qrcode
                 stampa.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 stampa.StartInfo.UseShellExecute = True
                 stampa.StartInfo.CreateNoWindow = True
-                stampa.Start()
+                StampaFile(stampa)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Stampato il QRcode " & idappoggio & " (" & quantitastampa & " copie)", True)
                 principale.operazioneconclusa()
             End If

@@ -686,7 +686,7 @@ Public Class lista_promemoria
                     .StartInfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden
                     .StartInfo.UseShellExecute = True
                     .StartInfo.CreateNoWindow = True
-                    .Start()
+                    StampaFile(pProcess)
                 End With
                 principale.operazioneconclusa()
             End If

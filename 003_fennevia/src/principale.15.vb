@@ -236,7 +236,7 @@ Partial Public Class principale
                 ps.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 ps.StartInfo.UseShellExecute = True
                 ps.StartInfo.CreateNoWindow = True
-                ps.Start()
+                StampaFile(ps)
             End If
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Documento '" & ListView1.SelectedItems(0).SubItems(1).Text & "' stampato ", True)
 

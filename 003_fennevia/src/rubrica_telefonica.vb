@@ -671,7 +671,7 @@ prosegui_apertura:
                 ' Shell verbs only work with UseShellExecute set to True.
                 nullProcess.StartInfo.UseShellExecute = True
                 nullProcess.StartInfo.CreateNoWindow = True
-                nullProcess.Start()
+                StampaFile(nullProcess)
 
                 principale.operazioneconclusa()
             End If

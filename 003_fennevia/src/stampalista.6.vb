@@ -42,7 +42,7 @@ Partial Public Class stampalista
                 prc.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 prc.StartInfo.UseShellExecute = True
                 prc.StartInfo.CreateNoWindow = True
-                prc.Start()
+                StampaFile(prc)
                 principale.operazioneconclusa()
             End If
 

@@ -318,7 +318,7 @@ Partial Public Class visualizza
                 psi.UseShellExecute = True
                 psi.CreateNoWindow = True
                 proc.StartInfo = psi
-                proc.Start()
+                StampaFile(proc)
                 principale.operazioneconclusa()
             End If
         Catch ex As Exception

@@ -153,7 +153,7 @@ Partial Public Class visualizza_fascicoli
                 ' Shell execute must be on for the "PrintTo" verb to be used.
                 myprocess.StartInfo.UseShellExecute = True
                 myprocess.StartInfo.CreateNoWindow = True
-                myprocess.Start()
+                StampaFile(myprocess)
 
 
             End If

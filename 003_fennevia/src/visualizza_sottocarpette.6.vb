@@ -333,7 +333,7 @@ Partial Public Class visualizza_sottocarpette
                 stampareporcesso.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 stampareporcesso.StartInfo.UseShellExecute = True
                 stampareporcesso.StartInfo.CreateNoWindow = True
-                stampareporcesso.Start()
+                StampaFile(stampareporcesso)
             End If
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Documento '" & ListView1.SelectedItems(0).SubItems(1).Text & "' stampato ", True)
             principale.operazioneconclusa()

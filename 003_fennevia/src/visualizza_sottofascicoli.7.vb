@@ -137,7 +137,7 @@ Partial Public Class visualizza_sottofascicoli
                 myProcess.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 myProcess.StartInfo.UseShellExecute = True
                 myProcess.StartInfo.CreateNoWindow = True
-                myProcess.Start()
+                StampaFile(myProcess)
             End If
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Documento '" & ListView1.SelectedItems(0).SubItems(1).Text & "' stampato ", True)
             principale.operazioneconclusa()

@@ -450,7 +450,7 @@ Partial Public Class visualizzamemo
                 p.StartInfo.UseShellExecute = True
                 p.StartInfo.CreateNoWindow = True
 
-                p.Start()
+                StampaFile(p)
                 p.WaitForExit()
 
                 principale.operazioneconclusa()

@@ -238,6 +238,41 @@ Public Class RicercaPostaRubricaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Lista_documenti_in_anteprima_col_programma_predefinito_e_in_stampa_con_lp()
+        ' Il programma predefinito (xdg-open) e il comando di stampa (lp): script che annotano che cosa ricevono.
+        Dim note As String = Path.Combine(archivio.cartella, "comandi.txt")
+        For Each comando As String In {"xdg-open", "lp"}
+            File.WriteAllText(Path.Combine(archivio.cartella, comando), "#!/bin/sh" & vbLf & "echo """ & comando & " $*"" >> """ & note & """" & vbLf)
+            Process.Start("chmod", "+x """ & Path.Combine(archivio.cartella, comando) & """").WaitForExit()
+        Next
+        Dim percorsi As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", archivio.cartella & ":" & percorsi)
+        Dim f As New Global.fennevia.stampalista()
+        Try
+            f.Show()
+            Dim stampa As String = Path.Combine(archivio.cartella_documenti, "stampa.pdf")
+            ' "Anteprima in PDF"
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "KryptonButton4_Click", Nothing)))
+            ' "Stampa immediata": la finestra di stampa (OK, nessuna stampante configurata), poi lp
+            Assert.Single(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "KryptonButton1_Click", Nothing)))
+            Dim limite As Date = Now.AddSeconds(10)
+            Do Until (File.Exists(note) AndAlso File.ReadAllLines(note).Length >= 2) OrElse Now > limite
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.Equal({"lp " & stampa, "xdg-open " & stampa}, File.ReadAllLines(note).OrderBy(Function(r) r).ToArray())
+
+            ' Se lp non stampa, il suo messaggio è l'errore della stampa
+            File.WriteAllText(Path.Combine(archivio.cartella, "lp"), "#!/bin/sh" & vbLf & "echo 'lp: Error - No default destination.' >&2" & vbLf & "exit 1" & vbLf)
+            Dim errori As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "KryptonButton1_Click", Nothing))
+            Assert.Equal(2, errori.Count)
+            Assert.Contains("lp: Error - No default destination.", errori(1))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", percorsi)
+            f.Close()
+        End Try
+    End Sub
+
     ' --- statistiche, verifiche e preferiti -------------------------------------------------------
 
     <Fact>
