@@ -220,7 +220,7 @@ Public Class aggiornamento
                             Dim procsevent() As Process
                             Do
                                 'CHIUDI EVENTO
-                                procsevent = System.Diagnostics.Process.GetProcessesByName("evento")
+                                procsevent = ProcessiPerNome("evento")
 
                                 If procsevent.Length > 0 Then
                                     procsevent(0).Kill()
@@ -231,7 +231,7 @@ Public Class aggiornamento
                             Dim procs As Process()
                             Do
                                 'CHIUDI fennevia
-                                procs = System.Diagnostics.Process.GetProcessesByName("fennevia", My.Computer.Name)
+                                procs = ProcessiPerNome("fennevia", My.Computer.Name)
 
                                 If procs.Length > 0 Then
                                     procs(0).Kill()
@@ -244,7 +244,7 @@ Public Class aggiornamento
                             Do
 
                                 'CHIUDI admin
-                                procsamm = System.Diagnostics.Process.GetProcessesByName("admin", My.Computer.Name)
+                                procsamm = ProcessiPerNome("admin", My.Computer.Name)
 
                                 If procsamm.Length > 0 Then
                                     procsamm(0).Kill()
@@ -254,7 +254,7 @@ Public Class aggiornamento
                             Do
 
                                 'CHIUDI fennevia_serv_autobackup
-                                procsamm = System.Diagnostics.Process.GetProcessesByName("fennevia_serv_autobackup", My.Computer.Name)
+                                procsamm = ProcessiPerNome("fennevia_serv_autobackup", My.Computer.Name)
 
                                 If procsamm.Length > 0 Then
                                     procsamm(0).Kill()
@@ -598,12 +598,12 @@ Public Class aggiornamento
         ProgressBarX1.ProgressMinColor = Color.FromArgb(CInt(ReadIniData("ColoreForm", "coloreuno").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloredue").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloretre").ToString) + 55)
 
 
-        If System.Diagnostics.Process.GetProcessesByName("FenneviaAgg", My.Computer.Name).Length > 1 Then
+        If ProcessiPerNome("FenneviaAgg", My.Computer.Name).Length > 1 Then
 
             Application.Exit()
             Exit Sub
         End If
-        If System.Diagnostics.Process.GetProcessesByName("aggiorna", My.Computer.Name).Length > 1 Then
+        If ProcessiPerNome("aggiorna", My.Computer.Name).Length > 1 Then
 
             attendere.Close()
             Application.Exit()

@@ -59,7 +59,7 @@ Public Class Form1
         Try
             Dim ps1() As Process
             Do
-                ps1 = Process.GetProcessesByName("attendere", My.Computer.Name)
+                ps1 = ProcessiPerNome("attendere", My.Computer.Name)
                 If ps1.Length > 0 Then
                     ps1(0).Kill()
                     Thread.Sleep(300)
@@ -100,7 +100,7 @@ Public Class Form1
         End Try
 
         'Controlla se si sta già eseguendo un'ecea di backup automatico.
-        If Process.GetProcessesByName("autobackup", My.Computer.Name).Length > 1 Then
+        If ProcessiPerNome("autobackup", My.Computer.Name).Length > 1 Then
             Application.Exit()
         End If
 
@@ -389,7 +389,7 @@ Public Class Form1
                         ' Each loop kills one instance and queries again, so every copy of the
                         ' program is gone before moving on. This frees the database and documents
                         ' for the lock check at step 25.
-                        ps1 = Process.GetProcessesByName("evento")
+                        ps1 = ProcessiPerNome("evento")
                         If ps1.Length > 0 Then
                             ps1(0).Kill()
                             Thread.Sleep(300)
@@ -398,7 +398,7 @@ Public Class Form1
                     Pausa(9000)
 
                     Do
-                        ps1 = Process.GetProcessesByName("fennevia", My.Computer.Name)
+                        ps1 = ProcessiPerNome("fennevia", My.Computer.Name)
                         If ps1.Length > 0 Then
                             ps1(0).Kill()
                             Thread.Sleep(300)
@@ -407,7 +407,7 @@ Public Class Form1
                     Pausa(9000)
 
                     Do
-                        ps1 = Process.GetProcessesByName("admin", My.Computer.Name)
+                        ps1 = ProcessiPerNome("admin", My.Computer.Name)
                         If ps1.Length > 0 Then
                             ps1(0).Kill()
                             Thread.Sleep(300)
@@ -479,7 +479,7 @@ Public Class Form1
                     Dim NumeroVolte As Integer
                     Dim ps1() As Process
                     Do
-                        ps1 = Process.GetProcessesByName("Pulizie")
+                        ps1 = ProcessiPerNome("Pulizie")
                         NumeroVolte += 1
                         Pausa(9000)
                         If ps1.Length <= 0 Then
@@ -532,7 +532,7 @@ Public Class Form1
                     ' running. Any instance left is killed so it cannot touch files during the
                     ' copy.
                     Do
-                        ps1 = Process.GetProcessesByName("Pulizie")
+                        ps1 = ProcessiPerNome("Pulizie")
                         If ps1.Length > 0 Then
                             ps1(0).Kill()
                             Thread.Sleep(300)

@@ -34,14 +34,14 @@ Public Class aggiungi_email_entrata_outlook
             loading.Pausa(9000)
             Dim processi() As Process
             Do
-                processi = Process.GetProcessesByName("Microsoft Outlook", My.Computer.Name)
+                processi = ProcessiPerNome("Microsoft Outlook", My.Computer.Name)
                 If processi.Length > 0 Then
                     processi(0).Kill()
                     System.Threading.Thread.Sleep(300)
                 End If
             Loop While processi.Length > 0
             Do
-                processi = Process.GetProcessesByName("Outlook", My.Computer.Name)
+                processi = ProcessiPerNome("Outlook", My.Computer.Name)
                 If processi.Length > 0 Then
                     processi(0).Kill()
                     System.Threading.Thread.Sleep(300)
@@ -262,14 +262,14 @@ Public Class aggiungi_email_entrata_outlook
             If msg_show.si = 1 Then
                 Dim processi() As Process
                 Do
-                    processi = Process.GetProcessesByName("Microsoft Outlook", My.Computer.Name)
+                    processi = ProcessiPerNome("Microsoft Outlook", My.Computer.Name)
                     If processi.Length > 0 Then
                         processi(0).Kill()
                         System.Threading.Thread.Sleep(300)
                     End If
                 Loop While processi.Length > 0
                 Do
-                    processi = Process.GetProcessesByName("Outlook", My.Computer.Name)
+                    processi = ProcessiPerNome("Outlook", My.Computer.Name)
                     If processi.Length > 0 Then
                         processi(0).Kill()
                         System.Threading.Thread.Sleep(300)
@@ -763,14 +763,14 @@ Public Class aggiungi_email_entrata_outlook
             If msg_show.si = 1 Then
                 Dim processi() As Process
                 Do
-                    processi = Process.GetProcessesByName("Microsoft Outlook", My.Computer.Name)
+                    processi = ProcessiPerNome("Microsoft Outlook", My.Computer.Name)
                     If processi.Length > 0 Then
                         processi(0).Kill()
                         System.Threading.Thread.Sleep(300)
                     End If
                 Loop While processi.Length > 0
                 Do
-                    processi = Process.GetProcessesByName("Outlook", My.Computer.Name)
+                    processi = ProcessiPerNome("Outlook", My.Computer.Name)
                     If processi.Length > 0 Then
                         processi(0).Kill()
                         System.Threading.Thread.Sleep(300)

@@ -298,7 +298,7 @@ Public Class gestione_backup
             ' The process list is re-read on every pass, so each running instance is killed in
             ' turn. The loop ends only when no process with this name remains.
             Do
-                procList = Process.GetProcessesByName("fennevia_serv_autobackup")
+                procList = ProcessiPerNome("fennevia_serv_autobackup")
                 If procList.Length > 0 Then
                     procList(0).Kill()
                     ' Kill returns before the process has exited. The pause lets it disappear so

@@ -387,7 +387,7 @@ Partial Public Class inseriscidocumenti
                 ' Kills one matching process per pass and waits 300 ms before checking again,
                 ' until no process named evento is left.
                 Do
-                    processi = System.Diagnostics.Process.GetProcessesByName("evento")
+                    processi = ProcessiPerNome("evento")
                     If processi.Length > 0 Then
                         processi(0).Kill()
                         System.Threading.Thread.Sleep(300)

@@ -93,7 +93,7 @@ Public Class lista_promemoria
         Try
             Try
                 loading.Pausa(9000)
-                If System.Diagnostics.Process.GetProcessesByName("attendere", My.Computer.Name).Length > 0 Then
+                If ProcessiPerNome("attendere", My.Computer.Name).Length > 0 Then
                 Else
                     System.Diagnostics.Process.Start(Application.StartupPath & "\attendere.exe")
                 End If

@@ -380,7 +380,7 @@ Partial Public Class loading
                 Dim utenteloggato As String = System.Environment.UserName.ToLower
                 Dim numero As Integer = 0
 
-                For Each singololproc As Process In Process.GetProcessesByName("FenneVia")
+                For Each singololproc As Process In ProcessiPerNome("FenneVia")
                     If GetProcessOwner(singololproc.Id).ToLower = utenteloggato Then
                         numero = numero + 1
                     End If
@@ -2569,7 +2569,7 @@ Partial Public Class loading
                 If CInt(leggi_ini(Application.StartupPath & "\impostazioni.ini", "generale", "avvioagenda")) = 0 Then
                     ScriviLogErroreData("  - Avvio Applicazione Eventi ", True)
 
-                    If (Process.GetProcessesByName("evento", My.Computer.Name).Length < 1) Then
+                    If (ProcessiPerNome("evento", My.Computer.Name).Length < 1) Then
                         Process.Start(Application.StartupPath & "\evento.exe")
                         Pausa(1 * 9000)
                     End If

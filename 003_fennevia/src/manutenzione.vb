@@ -180,7 +180,7 @@ Public Class manutenzione
             ' process with that name is left, so every instance is gone before the database copy.
             ' The two loops below follow the same rule on the local machine.
             Do Until uscita = True
-                Dim procs() As Process = Process.GetProcessesByName("evento")
+                Dim procs() As Process = ProcessiPerNome("evento")
                 If procs.Length > 0 Then
                     procs(0).Kill()
                     Threading.Thread.Sleep(300)
@@ -191,7 +191,7 @@ Public Class manutenzione
             Loop
             uscita = False
             Do Until uscita = True
-                Dim procs() As Process = Process.GetProcessesByName("admin", My.Computer.Name)
+                Dim procs() As Process = ProcessiPerNome("admin", My.Computer.Name)
                 If procs.Length > 0 Then
                     procs(0).Kill()
                     Threading.Thread.Sleep(300)
@@ -202,7 +202,7 @@ Public Class manutenzione
             Loop
             uscita = False
             Do Until uscita = True
-                Dim procs() As Process = Process.GetProcessesByName("fennevia_serv_autobackup", My.Computer.Name)
+                Dim procs() As Process = ProcessiPerNome("fennevia_serv_autobackup", My.Computer.Name)
                 If procs.Length > 0 Then
                     procs(0).Kill()
                     Threading.Thread.Sleep(300)

@@ -285,7 +285,7 @@ Partial Public Class principale
             Do
                 ' Each pass kills one process named attendere on this computer and checks again
                 ' until none is left; the 300 ms wait gives the killed process time to exit.
-                arrProcessi = System.Diagnostics.Process.GetProcessesByName("attendere", My.Computer.Name)
+                arrProcessi = ProcessiPerNome("attendere", My.Computer.Name)
                 If arrProcessi.Length > 0 Then
                     arrProcessi(0).Kill()
                     Threading.Thread.Sleep(300)

@@ -139,7 +139,7 @@ Partial Public Class principale
             ' Four hours is 14,400,000 ms.
             Timer_Aggiornamenti.Interval = TimeSpan.FromHours(4.0F).TotalMilliseconds
             Dim VarProcess2() As Process
-            VarProcess2 = Process.GetProcessesByName("verifica_aggiornamento", My.Computer.Name)
+            VarProcess2 = ProcessiPerNome("verifica_aggiornamento", My.Computer.Name)
             ' This only runs when more than one checker is running. Those are all killed before a
             ' fresh one starts. A single running instance is left alone and a second one is
             ' started beside it.
@@ -150,7 +150,7 @@ Partial Public Class principale
                         VarProcess2(0).WaitForExit()
                     End If
                     Call loading.Pausa(0)
-                    VarProcess2 = Process.GetProcessesByName("verifica_aggiornamento", My.Computer.Name)
+                    VarProcess2 = ProcessiPerNome("verifica_aggiornamento", My.Computer.Name)
                 Loop Until VarProcess2.Length = 0
             End If
 

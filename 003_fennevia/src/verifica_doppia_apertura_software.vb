@@ -96,12 +96,12 @@ Public Class verifica_doppia_apertura_software
 
         Dim currentUserName As String = Environment.UserName.ToLower
 
-        ' GetProcessesByName matches names without the .exe extension.
+        ' ProcessiPerNome matches names without the .exe extension.
         Dim processNames() As String = {"fennevia", "FenneVia - Document Manager"}
 
         Try
             For Each p In processNames
-                For Each item As Process In System.Diagnostics.Process.GetProcessesByName(p)
+                For Each item As Process In ProcessiPerNome(p)
                     ' Only processes owned by the current account are killed; both names are
                     ' lowered, so the comparison ignores case.
                     If loading.GetProcessOwner(item.Id).ToLower = currentUserName Then

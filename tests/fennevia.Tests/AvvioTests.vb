@@ -98,9 +98,9 @@ Public Class AvvioTests
     ''' <summary>
     ''' L'avvio del programma (loading: il Load e i passi di Timer1) da una cartella del programma
     ''' nuova, con i percorsi dell'archivio di prova, fino al login. Restituisce le finestre modali
-    ''' apparse (chiuse come Invio).
+    ''' apparse (chiuse come Invio, o con le risposte date).
     ''' </summary>
-    Private Function avvia(<Runtime.CompilerServices.CallerFilePath> Optional ByVal questo_file As String = "") As List(Of String)
+    Private Function avvia(Optional ByVal risposte As Dictionary(Of String, Action(Of Form)) = Nothing, <Runtime.CompilerServices.CallerFilePath> Optional ByVal questo_file As String = "") As List(Of String)
         ' La cartella dei test come una cartella del programma nuova: i file delle impostazioni del modello
         ' (003_fennevia/src/programma), con i percorsi (non standard) dell'archivio di prova
         Dim modello As String = Path.Combine(Path.GetDirectoryName(questo_file), "..", "..", "003_fennevia", "src", "programma")
@@ -118,7 +118,7 @@ Public Class AvvioTests
         ' Le finestre di una sessione precedente: l'avvio crea le sue
         Global.fennevia.My.MyProject.Forms.principale = Nothing
         Global.fennevia.My.MyProject.Forms.login = Nothing
-        Return chiusi(
+        Return con_risposte(If(risposte, New Dictionary(Of String, Action(Of Form))),
             Sub()
                 ArchivioDiProva.Esegui(ld, "login_Load", ld)
                 Global.fennevia.My.MyProject.Forms.principale.Timer_Aggiornamenti.Stop()
@@ -252,6 +252,27 @@ Public Class AvvioTests
         Assert.Equal("no", CStr(Global.fennevia.My.MyProject.Forms.principale.verificaattivazione))
         ' Nessun errore nel log
         Assert.DoesNotContain(righe_log().Skip(log_prima), Function(r) r.Contains("Errore"))
+    End Sub
+
+    ' --- M2 doppia apertura --------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Con_il_programma_gia_aperto_l_avvio_lo_dice_e_Chiudi_il_programma_ne_termina_le_istanze()
+        ' Due programmi fennevia.exe dello stesso utente (il test non è uno di loro: sul computer
+        ' dell'utente l'avvio conta anche sé stesso)
+        Dim istanze() As Process = {Process.Start("sh", "-c ""sleep 60; true"" fennevia.exe"), Process.Start("sh", "-c ""sleep 60; true"" fennevia.exe")}
+        Try
+            Dim dialoghi As List(Of String) = avvia(risposta("verifica_doppia_apertura_software", Sub(d)
+                                                                                                       ArchivioDiProva.Esegui(d, "riavvia_Click", Nothing)
+                                                                                                       d.Close()
+                                                                                                   End Sub))
+            Assert.Contains(dialoghi, Function(d) d.Contains("Software già avviato sul tuo computer"))
+            Assert.All(istanze, Sub(p) Assert.True(p.WaitForExit(5000)))
+        Finally
+            For Each p As Process In istanze.Where(Function(i) Not i.HasExited)
+                p.Kill()
+            Next
+        End Try
     End Sub
 
     ' --- M3 accesso e cambio utente -------------------------------------------------------------
