@@ -363,7 +363,7 @@ Public Class msg_show
 
         loading.Pausa(9000)
         principale.Close()
-        ' Mono ignora la chiusura di principale finché questo dialogo modale lo tiene disabilitato.
+        ' Sotto Mono principale.Close() qui non fa nulla (la sua FormClosing è in corso): la chiusura prosegue lì appena questo dialogo si chiude.
         Me.Close()
     End Sub
 End Class

@@ -103,7 +103,8 @@ Partial Public Class principale
             If msg_show.no = 1 Then
                 e.Cancel = True
             End If
-            If msg_show.si = 1 Then
+            ' "Backup e Chiudi" chiude principale dal dialogo: Mono non rilancia questa FormClosing già in corso, la chiusura segue qui.
+            If msg_show.si = 1 Or (controllochiusura = "saltacontrollo" And Not IsDisposed) Then
                 loading.Pausa(9000)
                 If File.Exists(filechiusura) Then
                     ' This program is launched only when the user confirmed the exit.
