@@ -431,7 +431,7 @@ Public Class Form1
                     'dopo aver chiuso i programmi apro l'avvisatore che mi fa capire che deve aspettare perchè sto lavorando.
                     chiudiattendere()
                     Pausa(9000)
-                    Process.Start(Application.StartupPath & "\attendere.exe")
+                    Process.Start(IO.Path.Combine(Application.StartupPath, "attendere.exe"))
 
                 Catch ex As Exception
                 End Try
@@ -815,7 +815,7 @@ Public Class Form1
                     Timer1.Stop()
                         scritta.Text = "Verifica se attivo il servizio FTP."
                         If CInt(ReadIniData("Backup", "backFTP")) = 1 Then
-                            Process.Start(Application.StartupPath & "\lancia_ftp.exe")
+                            Process.Start(IO.Path.Combine(Application.StartupPath, "lancia_ftp.exe"))
                         End If
                 Catch ex As Exception
                     ScriviLogErroreData("  *** Autobackup  ", False)

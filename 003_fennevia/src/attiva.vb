@@ -668,7 +668,7 @@ Public Class attiva
         End If
         loading.Pausa(9000)
         principale.controllochiusura = "saltacontrollo"
-        Process.Start(System.Windows.Forms.Application.StartupPath & "\chiusura_programma.exe")
+        Process.Start(IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "chiusura_programma.exe"))
         Try
             loading.Pausa(90000)
             Dispose()

@@ -209,7 +209,7 @@ Public Class attiva_Partner
         End Try
         Call loading.Pausa(9000)
         principale.controllochiusura = "saltacontrollo"
-        Process.Start(Application.StartupPath & "\chiusura_programma.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "chiusura_programma.exe"))
         Try
             Call loading.Pausa(90000)
             Me.Dispose()

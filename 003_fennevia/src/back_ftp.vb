@@ -399,7 +399,7 @@ Public Class back_ftp
 
     Private Sub ButtonX3_Click(sender As Object, e As EventArgs) Handles ButtonX3.Click
         attendere.Show()
-        Process.Start(Application.StartupPath & "\Visualizza_backup_ftp.exe", loading.id_installazione)
+        Process.Start(IO.Path.Combine(Application.StartupPath, "Visualizza_backup_ftp.exe"), loading.id_installazione)
         loading.Pausa(9000)
         attendere.Close()
 
@@ -413,7 +413,7 @@ Public Class back_ftp
         Dim newProcessStartInfo As New ProcessStartInfo
         newProcessStartInfo.UseShellExecute = False
         newProcessStartInfo.CreateNoWindow = True
-        newProcessStartInfo.FileName = Application.StartupPath & "\lancia_ftp.exe"
+        newProcessStartInfo.FileName = IO.Path.Combine(Application.StartupPath, "lancia_ftp.exe")
 
         newProcess.StartInfo = newProcessStartInfo
         newProcess.Start()

@@ -40,7 +40,7 @@ Partial Public Class cercadoc
 
                 loading.Pausa(9000)
 
-                Process.Start(Application.StartupPath & "\attendere.exe")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "attendere.exe"))
             Catch ex As Exception
 
             End Try

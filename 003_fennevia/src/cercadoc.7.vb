@@ -119,7 +119,7 @@ Partial Public Class cercadoc
             ' search still runs.
             principale.chiudiattendere()
             loading.Pausa(9000)
-            System.Diagnostics.Process.Start(System.Windows.Forms.Application.StartupPath & "\attendere.exe")
+            System.Diagnostics.Process.Start(IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "attendere.exe"))
         Catch ex As Exception
 
         End Try

@@ -77,7 +77,7 @@ Public Class cronologia_modifiche_doc
             Try
                 principale.chiudiattendere()
                 loading.Pausa(9000)
-                Diagnostics.Process.Start(Application.StartupPath & "\attendere.exe")
+                Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "attendere.exe"))
             Catch ex As Exception
 
             End Try

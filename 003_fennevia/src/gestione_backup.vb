@@ -281,7 +281,7 @@ Public Class gestione_backup
             ' The service starts only if the exe is present, but the shortcut and the Run value
             ' are written either way.
             If File.Exists(Application.StartupPath & "\fennevia_serv_autobackup.exe") Then
-                Process.Start(Application.StartupPath & "\fennevia_serv_autobackup.exe")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "fennevia_serv_autobackup.exe"))
             End If
 
         ElseIf ck_back_avvio_windows.Checked = False Then

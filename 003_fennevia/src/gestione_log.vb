@@ -89,7 +89,7 @@ Public Class gestione_log
         MessageBoxButtons.YesNo,
         MessageBoxIcon.Question) = DialogResult.Yes Then
 
-            Process.Start(Application.StartupPath & "\del_log.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "del_log.exe"))
 
             principale.operazioneconclusa()
 

@@ -34,7 +34,7 @@ Partial Public Class inseriscidocumenti
 
                 ' The wait window runs as a separate process, and failures to start it are
                 ' ignored.
-                Process.Start(Application.StartupPath & "\attendere.exe")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "attendere.exe"))
             Catch ex As Exception
 
             End Try

@@ -95,7 +95,7 @@ Public Class lista_promemoria
                 loading.Pausa(9000)
                 If ProcessiPerNome("attendere", My.Computer.Name).Length > 0 Then
                 Else
-                    System.Diagnostics.Process.Start(Application.StartupPath & "\attendere.exe")
+                    System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "attendere.exe"))
                 End If
                 loading.Pausa(9000)
             Catch ex As Exception

@@ -867,7 +867,7 @@ Partial Public Class loading
 
                 Try
                     If DateDiff("d", Now, Format(CDate(ultimapulizia.Text), "dd/MM/yyyy")) > 90 Then
-                        Process.Start(Application.StartupPath & "\pulizie.exe", "auto") 'avvio pulizia automatica
+                        Process.Start(IO.Path.Combine(Application.StartupPath, "pulizie.exe"), "auto") 'avvio pulizia automatica
                         Pausa(1 * 9000)
 
                         scrivi_ini(Application.StartupPath & "\pulizia.ini", "Generale", "ultimapulizia", Now)
@@ -1490,7 +1490,7 @@ Partial Public Class loading
             If controllo_replica = "0" Or controllo_utenti = "0" Or controllo_notafile = "0" Or controllo_legame_memo = "0" Or controllo_colonna_icona_carpetta = "0" Or controllo_colonna_id_fascicolo = "0" Or controllo_colonna_rubrica_tel = "0" Or controllo_colonna_rubrica_cel = "0" Or controllo_colonna_carpette_psw = "0" Or controllo_colonna_utenti_password = "0" Or controllo_colonna_documenti_id_carpetta = "0" Or controllo_colonna_documenti_id_sottofascicolo = "0" Or controllo_colonna_utenti_mem_password = "0" Or controllo_colonna_doc_legame_email_doc = "0" Or controllo_colonna_doc_id_gruppo = "0" Or controllo_colonna_doc_data_inserimento = "0" Or controllo_colonna_doc_documento_criptato = "0" Or controllo_colonna_send_mail_oggetto = "0" Or controllo_colonna_utenti_icona = "0" Or controllo_colonna_doc_numeroprotocollo = "0" Or controllo_colonna_send_mail_id_documento = "0" Or controllo_colonna_doc_documento_md5 = "0" Or controllo_colonna_aggiornamenti_data = "0" Or controllo_colonna_doc_modfiche_elemento_eliminato = "0" Or controllo_colonna_gruppo_pc_legame_gruppo = "0" Or controllo_colonna_attivazione_esito_nomepc = "0" Or controllo_colonna_doc_modfiche_doc_entrata = "0" Then
 
                 ScriviLogErroreData("  - Creazione colonna Mancanti ", True)
-                System.Diagnostics.Process.Start(Application.StartupPath & "\manipoladb.exe")
+                System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "manipoladb.exe"))
 
                 Try
                     principale.controllochiusura = "saltacontrollo"

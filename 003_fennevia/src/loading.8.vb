@@ -321,12 +321,12 @@ Partial Public Class loading
         inviastatistiche.Stop()
         ' The argument is "aggiornamento|" plus the previous version. If that field is Nothing,
         ' the text after "|" is empty.
-        System.Diagnostics.Process.Start(Application.StartupPath & "\statistiche.exe", " aggiornamento|" & versioneprecedenteprimadellaggiornamento)
+        System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "statistiche.exe"), " aggiornamento|" & versioneprecedenteprimadellaggiornamento)
     End Sub
     Private Sub prima_installazione_Tick(sender As Object, e As EventArgs) Handles prima_installazione.Tick
         prima_installazione.Stop()
         ' This is the same one-shot launch, with the "nuovainstallazione|" prefix.
-        System.Diagnostics.Process.Start(Application.StartupPath & "\statistiche.exe", " nuovainstallazione|" & versioneprecedenteprimadellaggiornamento)
+        System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "statistiche.exe"), " nuovainstallazione|" & versioneprecedenteprimadellaggiornamento)
         Pausa(9000)
     End Sub
 
@@ -367,7 +367,7 @@ Partial Public Class loading
         Pausa(9000)
         ' Process.Start does not wait, so compatta.exe runs in its own process while this one
         ' exits.
-        System.Diagnostics.Process.Start(Application.StartupPath & "\compatta.exe")
+        System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "compatta.exe"))
         attendere.Close()
 
         Try

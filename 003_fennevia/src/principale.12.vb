@@ -364,13 +364,13 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Compattazione Database ", True)
             ' Process.Start does not wait, so compatta.exe runs alongside this process. Only the
             ' later start of chiusura_programma.exe is inside the Try.
-            Process.Start(Application.StartupPath & "\compatta.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "compatta.exe"))
             Try
                 ' Set before the pause, so the value is already in place when
                 ' chiusura_programma.exe is started.
                 controllochiusura = "saltacontrollo"
                 loading.Pausa(9000)
-                Process.Start(Application.StartupPath & "\chiusura_programma.exe")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "chiusura_programma.exe"))
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -418,7 +418,7 @@ Partial Public Class principale
 
     Private Sub ButtonItem6_Click_1(sender As Object, e As EventArgs)
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Avviato Backup Manuale ", True)
-        System.Diagnostics.Process.Start(Application.StartupPath & "\backup_manuale.exe")
+        System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "backup_manuale.exe"))
     End Sub
 
 

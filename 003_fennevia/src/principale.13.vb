@@ -17,7 +17,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Avviato modulo ripristino backup ", True)
             ' The restore tool receives the installation id as its only argument. A missing exe
             ' makes Process.Start throw, and that error is logged below.
-            Process.Start(Application.StartupPath & "\ripristinabackup.exe", loading.id_installazione)
+            Process.Start(IO.Path.Combine(Application.StartupPath, "ripristinabackup.exe"), loading.id_installazione)
             loading.Pausa(9000)
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
@@ -187,7 +187,7 @@ Partial Public Class principale
     Private Sub cancella_cache_Click(sender As Object, e As EventArgs) Handles bt_cancella_cache.Click
 
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Pulizia documenti temporanei avviata ", True)
-        Process.Start(Application.StartupPath & "\pulizie.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "pulizie.exe"))
     End Sub
 
 
@@ -482,7 +482,7 @@ Partial Public Class principale
 
     Private Sub Label1_Click_1(sender As Object, e As EventArgs)
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Apertura Chat ", True)
-        Process.Start(Application.StartupPath & "\chat.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "chat.exe"))
     End Sub
 
     Private Sub button4_Click(sender As Object, e As EventArgs) Handles bt_contatta_programmatore.Click
@@ -503,7 +503,7 @@ Partial Public Class principale
 
     Private Sub bt_assistenza_chat_Click(sender As Object, e As EventArgs) Handles bt_assistenza_chat.Click
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Apertura Chat ", True)
-        Process.Start(Application.StartupPath & "\chat.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "chat.exe"))
     End Sub
 
     Private Sub bt_sito_web_Click(sender As Object, e As EventArgs) Handles bt_sito_web.Click
@@ -550,7 +550,7 @@ Partial Public Class principale
 
     Private Sub VerificaECancellaTemporaneiToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerificaECancellaTemporaneiToolStripMenuItem.Click
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Pulizia documenti temporanei avviata ", True)
-        Process.Start(Application.StartupPath & "\pulizie.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "pulizie.exe"))
     End Sub
 
 

@@ -26,12 +26,12 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Compattazione Database ", True)
             ' compatta.exe is started without waiting for it. The pause below runs before
             ' chiusura_programma.exe is launched.
-            Process.Start(Application.StartupPath & "\compatta.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "compatta.exe"))
             Try
                 ' Set before chiusura_programma.exe is started.
                 controllochiusura = "saltacontrollo"
                 loading.Pausa(9000)
-                Process.Start(Application.StartupPath & "\chiusura_programma.exe")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "chiusura_programma.exe"))
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)

@@ -125,7 +125,7 @@ Partial Public Class principale
         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Avviato Backup Manuale ", True)
         ' Starts the backup program and returns at once; the backup runs in its own process and
         ' this form does not wait for it.
-        Process.Start(Application.StartupPath & "\backup_manuale.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "backup_manuale.exe"))
 
     End Sub
 
@@ -135,7 +135,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Avviato modulo ripristino backup ", True)
             ' The installation id is passed as the only command-line argument of the restore
             ' program.
-            Process.Start(Application.StartupPath & "\ripristinabackup.exe", loading.id_installazione)
+            Process.Start(IO.Path.Combine(Application.StartupPath, "ripristinabackup.exe"), loading.id_installazione)
             loading.Pausa(9000)
 
         Catch ex As Exception
@@ -416,7 +416,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Avviato esporta archivi e documenti ", True)
             ' The export program runs in its own process; failures caught here come only from
             ' starting it, not from the export itself.
-            Process.Start(Application.StartupPath & "\esporta.exe", "PASSWORD_ESPORTA")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "esporta.exe"), "PASSWORD_ESPORTA")
             loading.Pausa(9000)
 
         Catch ex As Exception

@@ -45,7 +45,7 @@ Partial Public Class principale
     Public listagruppi As New Dictionary(Of Integer, String)
     Public flagdocumentoeliminato As String = False
     Public appoggionomegruppo As String = ""
-    Public filechiusura As String = Application.StartupPath & "\chiusura_programma.exe"
+    Public filechiusura As String = IO.Path.Combine(Application.StartupPath, "chiusura_programma.exe")
     Public partner As String = "no"
 
     Public Sub New()

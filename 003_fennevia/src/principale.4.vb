@@ -405,7 +405,7 @@ Partial Public Class principale
 
         ' This assignment sits after the Try block, so it is reached only if the Finally block
         ' finishes without throwing.
-        filechiusura = Application.StartupPath & "\chiusura_programma.exe"
+        filechiusura = IO.Path.Combine(Application.StartupPath, "chiusura_programma.exe")
 
 
     End Sub

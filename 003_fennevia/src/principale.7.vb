@@ -156,7 +156,7 @@ Partial Public Class principale
 
             loading.ScriviLogErroreData("  - Utente:  " & label_txt_user.Text & "  Verifica aggiornamenti avviata ", True)
 
-            Process.Start(Application.StartupPath & "\verifica_aggiornamento.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "verifica_aggiornamento.exe"))
 
         Catch ex As Exception
 

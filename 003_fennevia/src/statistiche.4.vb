@@ -159,7 +159,7 @@ Partial Public Class statistiche
             ' Paths are quoted so spaces in percorsodoc survive. The converter has to sit in the
             ' application's startup folder. Process.Start returns at once, without waiting for the
             ' conversion.
-            Process.Start(Application.StartupPath & "\wkhtmltopdf.exe", " -l --dpi 600 " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".html" & Chr(34) & " " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".pdf" & Chr(34))
+            Process.Start(IO.Path.Combine(Application.StartupPath, "wkhtmltopdf.exe"), " -l --dpi 600 " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".html" & Chr(34) & " " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".pdf" & Chr(34))
             loading.Pausa(9000)
             ' Leaves the loop only once the PDF file exists.
             Do
