@@ -7,31 +7,22 @@
 '   spedito che gli mancano, poi riavvia il programma.
 ' - backup_manuale.exe: passa il lavoro ad autobackup.exe con "manuale".
 ' - attendere.exe: la finestra di attesa del programma principale, finché non viene terminato.
+' - pulizie.exe, del_log.exe, ripristinabackup.exe, esporta.exe, evento.exe: vedi i loro file.
 ' - chat.exe, lancia_ftp.exe, Visualizza_backup_ftp.exe, fennevia_serv_autobackup.exe: la chat
 '   dell'assistenza, il backup via FTP e il servizio di backup all'avvio del sistema, servizi del
 '   produttore che qui non si possono avere: terminano subito senza collegarsi a nulla.
-Imports System.IO
+' Qui anche la parte comune a tutti: le cartelle dell'archivio che impostazioni.ini accanto al programma
+' indica in [Percorsi], lette come le legge l'avvio del programma principale (loading.4.vb), la riga di
+' log come la scrive il programma, la chiusura e il riavvio del programma principale.
 Imports System.Threading
 Imports Mono.Data.Sqlite
 
 Module ProgrammiDiServizio
 
-    ' Questo file e la cartella del programma (fennevia.exe, autobackup.exe, impostazioni.ini, error.log).
-    ' Avviato con un percorso a barre rovesciate, Mono prende come cartella dell'applicazione quella sopra.
-    ReadOnly programma As String = Reflection.Assembly.GetExecutingAssembly().Location.Replace("\"c, "/"c)
-    ReadOnly cartella As String = Path.GetDirectoryName(programma)
-
     Sub Main(args As String())
-        Select Case Path.GetFileNameWithoutExtension(programma).ToLowerInvariant()
+        Select Case Path.GetFileNameWithoutExtension(Application.ExecutablePath).ToLowerInvariant()
             Case "chiusura_programma"
-                For Each p As Process In ProcessiPerNome("fennevia")
-                    Try
-                        p.Kill()
-                    Catch ex As Exception
-                        ' già terminato
-                    End Try
-                Next
-                AttendiChiusura()
+                ChiudiProgramma()
                 If args.Contains("riavvia") Then AvviaProgramma()
             Case "compatta"
                 AttendiChiusura()
@@ -42,41 +33,94 @@ Module ProgrammiDiServizio
                 AggiungiColonne()
                 AvviaProgramma()
             Case "backup_manuale"
-                Process.Start(Path.Combine(cartella, "autobackup.exe"), "manuale")
+                Process.Start(Path.Combine(Application.StartupPath, "autobackup.exe"), "manuale")
             Case "attendere"
                 Application.Run(New attendere())
+            Case "pulizie"
+                Pulizie.Main()
+            Case "del_log"
+                DelLog.Main()
+            Case "ripristinabackup"
+                RipristinaBackup.Main()
+            Case "esporta"
+                Esporta.Main(args)
+            Case "evento"
+                Evento.Main()
         End Select
     End Sub
 
-    ''' <summary>Aspetta che il programma principale non sia più in corso.</summary>
-    Sub AttendiChiusura()
-        Do While ProcessiPerNome("fennevia").Length > 0
-            Thread.Sleep(300)
-        Loop
-    End Sub
+    Function LeggiIni(ByVal sezione As String, ByVal chiave As String) As String
+        Dim valore As String = Space(1024)
+        GetPrivateProfileString(sezione, chiave, "", valore, valore.Length, Path.Combine(Application.StartupPath, "impostazioni.ini"))
+        Return Trim(valore)
+    End Function
 
-    ''' <summary>Riavvia il programma principale, come autobackup alla fine del backup.</summary>
-    Sub AvviaProgramma()
-        Process.Start(Path.Combine(cartella, "fennevia.exe"))
-    End Sub
+    ''' <summary>"Database", "Documenti" o "Backup": con Percorso_Standard=0 la cartella scritta in [Percorsi], altrimenti quella accanto al programma.</summary>
+    Function Percorso(ByVal cartella As String) As String
+        If LeggiIni("Percorsi", "Percorso_Standard") = "0" Then Return PercorsoReale(LeggiIni("Percorsi", "Percorso_" & cartella))
+        If cartella = "Database" Then Return Application.StartupPath
+        Return Path.Combine(Application.StartupPath, cartella.ToLower())
+    End Function
+
+    ''' <summary>Il file dell'archivio, fennevia.dan nella cartella del database.</summary>
+    Function FileArchivio() As String
+        Return Path.Combine(Percorso("Database"), "fennevia.dan")
+    End Function
 
     ''' <summary>Una riga nel log del programma (error.log), con data e ora come le scrive il programma.</summary>
     Sub ScriviLog(testo As String)
-        File.AppendAllText(Path.Combine(cartella, "error.log"), Now & testo & Environment.NewLine)
+        File.AppendAllText(Path.Combine(Application.StartupPath, "error.log"), Now & testo & Environment.NewLine)
     End Sub
 
-    ''' <summary>
-    ''' L'archivio (SQLite, sotto i sostituti di ADODB e OleDb) che impostazioni.ini indica, come lo
-    ''' apre l'avvio del programma (loading.4.vb): fennevia.dan nella cartella del programma con
-    ''' Percorso_Standard=1, altrimenti in Percorso_Database.
-    ''' </summary>
+    ''' <summary>Aspetta (al più 30 secondi) che il programma principale non sia più in corso.</summary>
+    Sub AttendiChiusura()
+        Dim orologio As Stopwatch = Stopwatch.StartNew()
+        Do While ProcessiPerNome("fennevia").Length > 0 AndAlso orologio.Elapsed.TotalSeconds < 30
+            Thread.Sleep(200)
+        Loop
+    End Sub
+
+    ''' <summary>Termina il programma principale, se è aperto, e ne attende la chiusura. True se era aperto.</summary>
+    Function ChiudiProgramma() As Boolean
+        Dim aperti As Process() = ProcessiPerNome("fennevia")
+        For Each p As Process In aperti
+            Try
+                p.Kill()
+            Catch ex As Exception
+                ' già terminato
+            End Try
+        Next
+        AttendiChiusura()
+        Return aperti.Length > 0
+    End Function
+
+    ''' <summary>Riavvia il programma principale, come autobackup alla fine del backup.</summary>
+    Sub AvviaProgramma()
+        Process.Start(Path.Combine(Application.StartupPath, "fennevia.exe"))
+    End Sub
+
+    ''' <summary>Se era aperto, il programma principale riparte e la finestra si chiude. True se riparte.</summary>
+    Function Riavvia(ByVal finestra As Form, ByVal era_aperto As Boolean) As Boolean
+        If era_aperto Then
+            AvviaProgramma()
+            finestra.Close()
+        End If
+        Return era_aperto
+    End Function
+
+    ''' <summary>A lavoro fatto, la riga nel log e il messaggio all'utente.</summary>
+    Sub Fatto(ByVal finestra As Form, ByVal riga_log As String, ByVal messaggio As String)
+        ScriviLog(riga_log)
+        MessageBox.Show(messaggio, finestra.Text, MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Sub Errore(ByVal ex As Exception)
+        MessageBox.Show("Errore : " & ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+    End Sub
+
+    ''' <summary>L'archivio SQLite (sotto i sostituti di ADODB e OleDb) che impostazioni.ini indica.</summary>
     Function ApriArchivio() As SqliteConnection
-        Dim ini As String = Path.Combine(cartella, "impostazioni.ini")
-        Dim standard As String = "", cartella_db As String = ""
-        GetPrivateProfileString("Percorsi", "Percorso_Standard", "", standard, 1024, ini)
-        GetPrivateProfileString("Percorsi", "Percorso_Database", "", cartella_db, 1024, ini)
-        If standard = "1" Then cartella_db = cartella
-        Dim cn As New SqliteConnection("Data Source=" & Path.Combine(cartella_db, "fennevia.dan").Replace("\"c, "/"c) & ";Version=3;FailIfMissing=True;Default Timeout=30")
+        Dim cn As New SqliteConnection("Data Source=" & FileArchivio() & ";Version=3;FailIfMissing=True;Default Timeout=30")
         cn.Open()
         Return cn
     End Function

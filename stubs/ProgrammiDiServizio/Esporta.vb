@@ -12,7 +12,6 @@ Public Class Esporta
     Friend WithEvents bt_chiudi As New Button With {.Text = "C&hiudi", .Location = New Point(192, 96), .Size = New Size(80, 26)}
 
     Shared Sub Main(ByVal args() As String)
-        LibrerieAccanto()
         Application.EnableVisualStyles()
         Application.Run(New Esporta(If(args.Length > 0, args(0), "")))
     End Sub

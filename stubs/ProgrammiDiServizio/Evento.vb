@@ -104,18 +104,10 @@ Public Class Agenda
 
     ''' <summary>La stringa di connessione che loading.4.vb costruisce dalle impostazioni (la password di SQL Server resta cifrata: il sostituto di ADODB non la usa).</summary>
     Private Shared Function connessione() As String
-        If impostazione("Percorsi", "db_sql") = "1" Then
-            Return "Provider=sqloledb; Data Source=" & impostazione("DatabaseSql", "NomeIstanza") & "; Initial Catalog=" & impostazione("DatabaseSql", "NomeDb") & "; User Id=" & impostazione("DatabaseSql", "username") & ";"
+        If LeggiIni("Percorsi", "db_sql") = "1" Then
+            Return "Provider=sqloledb; Data Source=" & LeggiIni("DatabaseSql", "NomeIstanza") & "; Initial Catalog=" & LeggiIni("DatabaseSql", "NomeDb") & "; User Id=" & LeggiIni("DatabaseSql", "username") & ";"
         End If
-        Dim archivio As String = Path.Combine(Application.StartupPath, "fennevia.dan")
-        If impostazione("Percorsi", "Percorso_Standard") = "0" Then archivio = Path.Combine(impostazione("Percorsi", "Percorso_Database"), "fennevia.dan")
-        Return "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & archivio & ";Jet OLEDB:Database Password="
-    End Function
-
-    Private Shared Function impostazione(ByVal sezione As String, ByVal chiave As String) As String
-        Dim valore As String = Space(1024)
-        GetPrivateProfileString(sezione, chiave, "", valore, valore.Length, Path.Combine(Application.StartupPath, "impostazioni.ini"))
-        Return Trim(valore)
+        Return "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & FileArchivio() & ";Jet OLEDB:Database Password="
     End Function
 
     ''' <summary>

@@ -16,7 +16,6 @@ Public Class RipristinaBackup
     Friend WithEvents bt_chiudi As New Button With {.Text = "C&hiudi", .Location = New Point(612, 284), .Size = New Size(80, 26)}
 
     Shared Sub Main()
-        LibrerieAccanto()
         Application.EnableVisualStyles()
         Application.Run(New RipristinaBackup())
     End Sub

@@ -7,7 +7,6 @@
 Module Pulizie
 
     Sub Main()
-        LibrerieAccanto()
         Dim documenti As String = Percorso("Documenti")
         If Not Directory.Exists(documenti) Then Exit Sub
         Dim temporanei As New List(Of String) From {
