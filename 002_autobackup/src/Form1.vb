@@ -475,7 +475,7 @@ Public Class Form1
                 Try
                     ' Step 30 starts pulizie.exe with "auto" and polls until no "Pulizie" process
                     ' remains. The timer is restarted only when a poll finds none, or on an error.
-                    System.Diagnostics.Process.Start(Application.StartupPath + "\pulizie.exe", "auto")
+                    System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "pulizie.exe"), "auto")
                     Dim NumeroVolte As Integer
                     Dim ps1() As Process
                     Do

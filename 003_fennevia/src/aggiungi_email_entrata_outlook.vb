@@ -946,7 +946,7 @@ Public Class aggiungi_email_entrata_outlook
             Loop
             Dim objProcess As New System.Diagnostics.Process()
             ' stampa.bat only runs wkhtmltopdf.exe, which is started directly: a .bat runs on Windows alone.
-            objProcess.StartInfo.FileName = Application.StartupPath + "\wkhtmltopdf.exe"
+            objProcess.StartInfo.FileName = IO.Path.Combine(Application.StartupPath, "wkhtmltopdf.exe")
             objProcess.StartInfo.Arguments = Chr(34) + loading.percorsodoc.Text + "\stampa.html" + Chr(34) + " " + Chr(34) + loading.percorsodoc.Text + "\stampa.pdf" + Chr(34)
             objProcess.Start()
 

@@ -370,11 +370,11 @@ Public Class manutenzione
         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Compattazione Database ", True)
         ' compatta.exe is started first. The closing program follows after the pause, with
         ' principale.controllochiusura set beforehand.
-        Process.Start(Application.StartupPath + "\compatta.exe")
+        Process.Start(IO.Path.Combine(Application.StartupPath, "compatta.exe"))
         Try
             principale.controllochiusura = "saltacontrollo"
             loading.Pausa(9000)
-            Process.Start(Application.StartupPath + "\chiusura_programma.exe")
+            Process.Start(IO.Path.Combine(Application.StartupPath, "chiusura_programma.exe"))
         Catch ex As Exception
             ' Only a failure to start the closing program is logged here. A failure to start
             ' compatta.exe is not caught by this block.

@@ -165,7 +165,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " + label_txt_user.Text + "  Avviato modulo ripristino backup ", True)
             ' The restore tool runs as a separate process and receives the installation id as its
             ' only argument.
-            Dim myProcess As Process = Process.Start(Application.StartupPath + "\ripristinabackup.exe", loading.id_installazione)
+            Dim myProcess As Process = Process.Start(IO.Path.Combine(Application.StartupPath, "ripristinabackup.exe"), loading.id_installazione)
             ' Waits 9000 ms (9 s) before the handler returns.
             loading.Pausa(9000)
 
