@@ -93,8 +93,9 @@ Public Class InserimentoTests
         f.FileName.Text = percorso
     End Sub
 
-    ''' <summary>Titolo, "Aggiungi alla lista".</summary>
-    Private Shared Sub aggiungi_alla_lista(ByVal f As Global.fennevia.inseriscidocumenti, ByVal titolo As String)
+    ''' <summary>La carpetta scelta (se data: dopo ogni aggiunta la finestra torna alla prima), titolo, "Aggiungi alla lista".</summary>
+    Private Shared Sub aggiungi_alla_lista(ByVal f As Global.fennevia.inseriscidocumenti, ByVal titolo As String, Optional ByVal carpetta As String = Nothing)
+        If carpetta IsNot Nothing Then f.combo_carpetta.Text = carpetta
         f.titolo_documento.Text = titolo
         ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_aggiungi_documento_Click", f.bt_aggiungi_documento))
     End Sub
@@ -147,11 +148,11 @@ Public Class InserimentoTests
         File.WriteAllText(xls, "Voce" & vbTab & "Importo" & vbLf & "Affitto" & vbTab & "1200" & vbLf)
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("fattura.pdf", "Fattura 12"))
-        aggiungi_alla_lista(f, "Fattura dodici")
+        aggiungi_alla_lista(f, "Fattura dodici", "Contratti")
         scegli_file(f, docx)
-        aggiungi_alla_lista(f, "Contratto locazione")
+        aggiungi_alla_lista(f, "Contratto locazione", "Contratti")
         scegli_file(f, xls)
-        aggiungi_alla_lista(f, "Bilancio annuale")
+        aggiungi_alla_lista(f, "Bilancio annuale", "Contratti")
         Assert.Equal(3, f.lista_documenti_da_salvare.Items.Count)
         salva(f)
 
@@ -370,7 +371,7 @@ Public Class InserimentoTests
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("ordine.pdf", "Ordine"))
         f.ck_timbro_protocollo.Checked = True
-        aggiungi_alla_lista(f, "Ordine timbrato")
+        aggiungi_alla_lista(f, "Ordine timbrato", "Contratti")
         salva(f)
 
         Dim rs As ADODB.Recordset = riga_doc("Ordine timbrato")
@@ -389,7 +390,7 @@ Public Class InserimentoTests
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("ricevuta.pdf", "Ricevuta"))
-        aggiungi_alla_lista(f, "Ricevuta affitto")
+        aggiungi_alla_lista(f, "Ricevuta affitto", "Contratti")
         ' Il report si apre col programma predefinito (xdg-open): qui un xdg-open che annota il file.
         Dim aperti As String = Path.Combine(archivio.cartella, "aperti.txt")
         File.WriteAllText(Path.Combine(archivio.cartella, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & aperti & """" & vbLf)

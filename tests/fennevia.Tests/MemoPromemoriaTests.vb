@@ -121,8 +121,8 @@ Public Class MemoPromemoriaTests
         Dim f As New Global.fennevia.inseriscimemo()
         f.Show()
         Application.DoEvents()
-        Assert.Equal(1, f.combo_carpetta.Items.Count)
-        f.combo_carpetta.SelectedIndex = 0
+        Assert.Equal({"Archivio E-mail", "Contratti"}, f.combo_carpetta.Items.Cast(Of Object)().Select(Function(c) c.ToString()))
+        f.combo_carpetta.SelectedIndex = 1
         f.titolo.Text = "Rinnovo contratto"
         f.note_file.Text = "Chiamare il fornitore per la chiave e la chiave di riserva"
         f.testo.Text = "Rinnovare"

@@ -467,8 +467,11 @@ Public Class RicercaPostaRubricaTests
 
     <Fact>
     Public Sub Email_in_entrata_vista_eliminata_solo_l_ultima_e_anno_scelto()
-        Dim id_archivio As Integer = carpetta("Archivio E-mail")
-        Dim rs As ADODB.Recordset = archivio.Apri("protocollo_email_entrata")
+        ' La carpetta "Archivio E-mail" è nell'archivio iniziale.
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From categorie where categorie='Archivio E-mail'")
+        Dim id_archivio As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        rs = archivio.Apri("protocollo_email_entrata")
         For Each riga As Object() In {New Object() {1, 2025, "Vecchia"}, New Object() {2, Year(Now), "Preventivo"}, New Object() {3, Year(Now), "Ordine"}}
             rs.AddNew()
             rs.Fields("numero_protocollo").Value = riga(0)

@@ -350,10 +350,11 @@ INSERT INTO impostazioni (id, loginattiva) VALUES
   (1, 'f3-f8-65-57-11f8-65-57-11-8165-57-11-81-c357-11-81-c3-de11-81-c3-de-9f81-c3-de-9f-aec3-de-9f-ae-0ade-9f-ae-0a-3b9f-ae-0a-3b-4bae-0a-3b-4b-9c0a-3b-4b-9c-ac3b-4b-9c-ac-044b-9c-ac-04-34'),
   (2, '44-e1-67-2b-84e1-67-2b-84-ad67-2b-84-ad-f22b-84-ad-f2-5684-ad-f2-56-5fad-f2-56-5f-36f2-56-5f-36-9856-5f-36-98-785f-36-98-78-a336-98-78-a3-2f98-78-a3-2f-3778-a3-2f-37-ffa3-2f-37-ff-be');
 
--- cartelle riservate (nascoste nell'elenco)
+-- cartelle riservate (Eventi e Memo nascoste nell'elenco, l'Archivio E-mail vi compare)
 INSERT INTO categorie (categorie, icona, psw, id_gruppo) VALUES
   ('Eventi da ricordare', '0', '', 0),
-  ('Memo', '20', '', 0);
+  ('Memo', '20', '', 0),
+  ('Archivio E-mail', '37', '', 0);
 
 -- Amministratore, password "admin": SHA1(MD5("admin")) come in loading.4.vb
 INSERT INTO utenti (nome, cognome, nomeutente, password_utente, email_untente,
