@@ -38,10 +38,10 @@ Public Class gestione_log
                 Dim log2 As String
                 log2 = ""
                 Dim f() As String
-                ' Splitting on Cr alone leaves each Lf at the start of the next piece, so only
-                ' fully empty pieces are dropped. Walking the pieces backwards puts the newest
-                ' entry first.
-                f = log.Split(ControlChars.Cr) 'break it line for line
+                ' Splitting on both Cr and Lf works for either line end: a CrLf leaves an empty
+                ' piece between the two, and empty pieces are dropped. Walking the pieces
+                ' backwards puts the newest entry first.
+                f = log.Split(ControlChars.Cr, ControlChars.Lf) 'break it line for line
                 For t As Integer = f.Length - 1 To 0 Step -1
                     If f(t) <> "" Then
                         log2 = log2 + f(t) & Environment.NewLine

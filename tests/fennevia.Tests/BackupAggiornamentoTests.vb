@@ -234,15 +234,16 @@ Public Class BackupAggiornamentoTests
     End Sub
 
     <Fact>
-    Public Sub Il_log_delle_operazioni_mostra_error_log()
+    Public Sub Il_log_delle_operazioni_mostra_error_log_dalla_riga_piu_recente()
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
         Dim permesso_precedente = accesso.visualizza_log
         accesso.visualizza_log = True
         ArchivioDiProva.Caricamento.ScriviLogErroreData("  - Prova del log di backup", True)
+        ArchivioDiProva.Caricamento.ScriviLogErroreData("  - Riga scritta dopo", True)
         Dim f As New Global.fennevia.gestione_log()
         Try
             f.Show()
-            Assert.Contains("Prova del log di backup", f.testo.Text)
+            Assert.InRange(f.testo.Text.IndexOf("Riga scritta dopo"), 0, f.testo.Text.IndexOf("Prova del log di backup"))
         Finally
             f.Close()
             accesso.visualizza_log = permesso_precedente
