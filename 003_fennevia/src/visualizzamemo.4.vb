@@ -470,9 +470,9 @@ Partial Public Class visualizzamemo
 
 
         ' This closes after any outcome, including a cancelled or failed print, but only when
-        ' opened with "stampa".
+        ' opened with "stampa", once its Load is over (Mono would dispose it inside Load).
         If estraiunastampa = "stampa" Then
-            Close()
+            BeginInvoke(New MethodInvoker(AddressOf Close))
         End If
 
     End Sub

@@ -69,9 +69,9 @@ Partial Public Class visualizzamemo
         End Try
 
         ' When the window was opened only to export a PDF, it closes afterwards, whether or not
-        ' the user saved.
+        ' the user saved, once its Load is over (Mono would dispose it inside Load).
         If estraiunastampa = "pdf" Then
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Close))
         End If
 
     End Sub

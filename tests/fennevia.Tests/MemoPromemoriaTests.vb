@@ -16,14 +16,16 @@ Public Class MemoPromemoriaTests
 
     ''' <summary>
     ''' Come dopo l'avvio: loading tiene il percorso dell'archivio (le righe della lista promemoria
-    ''' lo usano) e le viste lette da impostazioni.ini (principale le usa per ricaricare le liste).
+    ''' lo usano) e le viste lette da impostazioni.ini (principale le usa per ricaricare le liste,
+    ''' coi titoli delle tessere come li legge loading.4.vb: 7 se impostazioni.ini non li dice).
     ''' </summary>
     Public Sub New()
         Dim l As Global.fennevia.loading = ArchivioDiProva.Caricamento
-        valori_di_loading = {l.percorsodatabase.Text, l.vis_categorie.Text, l.vis_categorie_carpette.Text}
+        valori_di_loading = {l.percorsodatabase.Text, l.vis_categorie.Text, l.vis_categorie_carpette.Text, l.visulizzatitolodeidocumenti}
         l.percorsodatabase.Text = Path.Combine(archivio.cartella, "fennevia.dan")
         l.vis_categorie.Text = "0"
         l.vis_categorie_carpette.Text = "1"
+        l.visulizzatitolodeidocumenti = "7"
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -31,6 +33,7 @@ Public Class MemoPromemoriaTests
         l.percorsodatabase.Text = valori_di_loading(0)
         l.vis_categorie.Text = valori_di_loading(1)
         l.vis_categorie_carpette.Text = valori_di_loading(2)
+        l.visulizzatitolodeidocumenti = valori_di_loading(3)
         archivio.Dispose()
     End Sub
 
@@ -180,26 +183,53 @@ Public Class MemoPromemoriaTests
     End Sub
 
     <Fact>
-    Public Sub Memo_esportata_in_pdf_si_copia_dove_l_utente_sceglie()
+    Public Sub Memo_esportata_dal_tasto_destro_si_salva_in_pdf_dove_l_utente_sceglie()
         Dim id As Integer = aggiungi_memo("Memo da stampare", "Riga della memo", "")
-        Dim v As Global.fennevia.visualizzamemo = apri_memo(id)
+        ' La carpetta della memo aperta in principale (ordine e date dei filtri come dopo l'avvio),
+        ' la tessera della memo selezionata (la lista, come sullo schermo, ha la sua finestra).
+        Dim p As Global.fennevia.principale = Forms.principale
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From categorie where categorie='Contratti'")
+        p.ordinaper = "descrizione"
+        p.ordinaper1 = "Asc"
+        p.ordina_data_da.Value = New Date(2000, 1, 1)
+        p.ordina_data_a.Value = New Date(2030, 12, 31)
+        p.flag = 1
+        p.appoggiocategoria = "Contratti"
+        p.appoggio_idcarpetta = CInt(rs.Fields("id").Value)
+        rs.Close()
+        Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() p.visualizzadocumenti()))
+        Dim finestra As IntPtr = p.ListView1.Handle
+        p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.StartsWith("Memo da stampare")).Selected = True
+
+        ' "Esporta il Documento": la memo si apre per l'esportazione; nella finestra di salvataggio
+        ' (sotto Mono un form modale con la casella del nome) si scrive il file e si preme Salva.
+        ' Dopo un minuto ogni finestra modale si chiude.
+        Dim scelto As String = Path.Combine(archivio.cartella, "memo.pdf")
+        Dim fine As Date = Now.AddSeconds(60)
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal AndAlso (x.GetType().Name = "DialogForm" OrElse Now > fine)).ToList()
+                                   If d.GetType().Name = "DialogForm" Then d.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = scelto
+                                   If d.AcceptButton IsNot Nothing Then d.AcceptButton.PerformClick() Else d.Close()
+                               Next
+                           End Sub
+        t.Start()
         Try
-            ' Come Button3 (Esporta PDF) e ButtonX1 (Stampa) prima della finestra di salvataggio
-            ' o della stampante.
-            Dim nome As String = "memo_stampa_prova.pdf"
-            v.creahtml(nome)
-            Dim pdf As String = Path.Combine(archivio.cartella_documenti, "temp", nome & ".pdf")
-            Dim scelto As String = Path.Combine(archivio.cartella, "memo.pdf")
-            File.Copy(pdf, scelto)
-            Dim lettore As New iTextSharp.text.pdf.PdfReader(scelto)
-            Dim testo As String = iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(lettore, 1)
-            lettore.Close()
-            Assert.Contains("Memo con ID " & id & " prot.7/" & Year(Now), testo)
-            Assert.Contains("Memo da stampare", testo)
-            Assert.Contains("Riga della memo", testo)
+            ArchivioDiProva.Esegui(p, "ToolStripMenuItem11_Click", Nothing)
         Finally
-            v.Dispose()
+            t.Stop()
+            t.Dispose()
+            p.flag = 0
+            p.appoggiocategoria = ""
         End Try
+
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(x) TypeOf x Is Global.fennevia.visualizzamemo)
+        Dim lettore As New iTextSharp.text.pdf.PdfReader(scelto)
+        Dim testo As String = iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(lettore, 1)
+        lettore.Close()
+        Assert.Contains("Memo con ID " & id & " prot.7/" & Year(Now), testo)
+        Assert.Contains("Memo da stampare", testo)
+        Assert.Contains("Riga della memo", testo)
     End Sub
 
     <Fact>
