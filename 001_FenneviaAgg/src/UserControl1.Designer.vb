@@ -52,6 +52,7 @@ Partial Class UserControl1
         '
         'lb_descrizione
         '
+        Me.lb_descrizione.AutoSize = True
         Me.lb_descrizione.Font = New System.Drawing.Font("Segoe UI", 9.0!)
         Me.lb_descrizione.ForeColor = System.Drawing.Color.DimGray
         Me.lb_descrizione.Location = New System.Drawing.Point(100, 4)

@@ -153,6 +153,8 @@ Public Class BackupAggiornamentoTests
             Assert.Single(righe)
             Assert.Equal("9.9.9.9 del 15/12/2026", righe(0).lb_versione.Text)
             Assert.Contains("Backup automatico corretto", righe(0).lb_descrizione.Text)
+            ' La descrizione ha l'altezza delle sue righe (una più bassa non si disegna).
+            Assert.True(righe(0).lb_descrizione.Height >= 2 * righe(0).lb_descrizione.Font.Height)
 
             ' "Scarica aggiornamento": update.exe arriva intero, poi viene avviato e l'aggiornamento si chiude
             ArchivioDiProva.Esegui(f, "aggiorna_Click", f.aggiorna)
