@@ -14,6 +14,7 @@ Partial Class inseriscidocumenti
         Me.apri_ppt = New System.Windows.Forms.OpenFileDialog()
         Me.apri_zip_rar = New System.Windows.Forms.OpenFileDialog()
         Me.file_conv_pdf = New System.Windows.Forms.OpenFileDialog()
+        Me.Allegati = New System.Windows.Forms.OpenFileDialog()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ModificaInserimentoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VisualizzaSulProgrammaPredefinitoDiWindowsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -58,6 +59,11 @@ Partial Class inseriscidocumenti
         Me.RibbonBar2 = New DevComponents.DotNetBar.RibbonBar()
         Me.RibbonBar5 = New DevComponents.DotNetBar.RibbonBar()
         Me.KryptonRibbonTab3 = New DevComponents.DotNetBar.RibbonTabItem()
+        Me.KryptonRibbon1 = New ComponentFactory.Krypton.Ribbon.KryptonRibbon()
+        Me.KryptonRibbonTab1 = New ComponentFactory.Krypton.Ribbon.KryptonRibbonTab()
+        Me.KryptonRibbonGroup4 = New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroup()
+        Me.KryptonRibbonGroupTriple4 = New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroupTriple()
+        Me.p_scadenza = New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroupButton()
         Me.salva = New DevComponents.DotNetBar.ButtonItem()
         Me.ButtonItem6 = New DevComponents.DotNetBar.ButtonItem()
         Me.bt_opzioni = New DevComponents.DotNetBar.ButtonItem()
@@ -152,6 +158,10 @@ Partial Class inseriscidocumenti
         'data_ora
         '
         Me.data_ora.Interval = 1000
+        '
+        'Allegati
+        '
+        Me.Allegati.Multiselect = True
         '
         'ContextMenuStrip1
         '
@@ -354,6 +364,7 @@ Partial Class inseriscidocumenti
         '
         'ribbonPanel1
         '
+        Me.ribbonPanel1.Controls.Add(Me.KryptonRibbon1)
         Me.ribbonPanel1.Controls.Add(Me.RibbonBar3)
         Me.ribbonPanel1.Controls.Add(Me.RibbonBar2)
         Me.ribbonPanel1.Controls.Add(Me.RibbonBar5)
@@ -399,6 +410,33 @@ Partial Class inseriscidocumenti
         Me.KryptonRibbonTab3.Name = "KryptonRibbonTab3"
         Me.KryptonRibbonTab3.Panel = Me.ribbonPanel1
         Me.KryptonRibbonTab3.Text = "INSERISCI"
+        '
+        'KryptonRibbon1
+        '
+        Me.KryptonRibbon1.Dock = System.Windows.Forms.DockStyle.Left
+        Me.KryptonRibbon1.Location = New System.Drawing.Point(720, 0)
+        Me.KryptonRibbon1.Name = "KryptonRibbon1"
+        Me.KryptonRibbon1.RibbonTabs.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonTab() {Me.KryptonRibbonTab1})
+        Me.KryptonRibbon1.Size = New System.Drawing.Size(120, 88)
+        Me.KryptonRibbon1.TabIndex = 6
+        '
+        'KryptonRibbonTab1
+        '
+        Me.KryptonRibbonTab1.Groups.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroup() {Me.KryptonRibbonGroup4})
+        Me.KryptonRibbonTab1.Text = "Eventi"
+        '
+        'KryptonRibbonGroup4
+        '
+        Me.KryptonRibbonGroup4.Items.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroupContainer() {Me.KryptonRibbonGroupTriple4})
+        Me.KryptonRibbonGroup4.TextLine1 = "Eventi"
+        '
+        'KryptonRibbonGroupTriple4
+        '
+        Me.KryptonRibbonGroupTriple4.Items.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroupItem() {Me.p_scadenza})
+        '
+        'p_scadenza
+        '
+        Me.p_scadenza.TextLine1 = "Scadenza"
         '
         'salva
         '
@@ -1034,5 +1072,7 @@ Partial Class inseriscidocumenti
         Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents KryptonRibbon1 As ComponentFactory.Krypton.Ribbon.KryptonRibbon
 
 End Class

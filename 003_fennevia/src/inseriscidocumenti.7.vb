@@ -430,7 +430,12 @@ Partial Public Class inseriscidocumenti
                 msg_show.icona = "errore"
                 msg_show.ShowDialog()
             Else
-                combo_carpetta.Items.Add("Eventi da ricordare")
+                ' The event folder goes in as the other folders do, with its id, which the
+                ' sub-folder lookup and the save read from the selected item.
+                Dim eventi As New ADODB.Recordset
+                eventi.Open("Select * From categorie where categorie='Eventi da ricordare'", loading.stringa_connect_db, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+                combo_carpetta.Items.Add(New ExtendComboBox(CInt(eventi.Fields("id").Value), "Eventi da ricordare"))
+                eventi.Close()
                 combo_carpetta.Text = "Eventi da ricordare"
                 combo_carpetta.Enabled = False
                 controlloevento()

@@ -107,6 +107,7 @@ Partial Class principale
         Me.Panel2.Controls.Add(Me.BunifuShadowPanel1)
         Me.Panel2.Controls.Add(Me.KryptonPanel2)
         Me.Panel2.Controls.Add(Me.BunifuShadowPanel2)
+        Me.Panel2.Controls.Add(Me.ora_attuale)
         Me.Panel2.Location = New System.Drawing.Point(0, 187)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(215, 739)
@@ -116,7 +117,7 @@ Partial Class principale
         '
         Me.BunifuShadowPanel3.Controls.Add(Me.Panel15)
         Me.BunifuShadowPanel3.Controls.Add(Me.Panel10)
-        Me.BunifuShadowPanel3.Location = New System.Drawing.Point(5, 458)
+        Me.BunifuShadowPanel3.Location = New System.Drawing.Point(5, 498)
         Me.BunifuShadowPanel3.Name = "BunifuShadowPanel3"
         Me.BunifuShadowPanel3.Size = New System.Drawing.Size(205, 140)
         Me.BunifuShadowPanel3.TabIndex = 2402
@@ -200,7 +201,7 @@ Partial Class principale
         'KryptonPanel2
         '
         Me.KryptonPanel2.Controls.Add(Me.KryptonLabel5)
-        Me.KryptonPanel2.Location = New System.Drawing.Point(5, 131)
+        Me.KryptonPanel2.Location = New System.Drawing.Point(5, 171)
         Me.KryptonPanel2.Name = "KryptonPanel2"
         Me.KryptonPanel2.Size = New System.Drawing.Size(205, 22)
         Me.KryptonPanel2.TabIndex = 2411
@@ -356,7 +357,7 @@ Partial Class principale
         Me.BunifuShadowPanel1.Controls.Add(Me.reflectionImage1)
         Me.BunifuShadowPanel1.Controls.Add(Me.ordinamento)
         Me.BunifuShadowPanel1.Controls.Add(Me.KryptonPanel1)
-        Me.BunifuShadowPanel1.Location = New System.Drawing.Point(5, 155)
+        Me.BunifuShadowPanel1.Location = New System.Drawing.Point(5, 195)
         Me.BunifuShadowPanel1.Name = "BunifuShadowPanel1"
         Me.BunifuShadowPanel1.Size = New System.Drawing.Size(205, 295)
         Me.BunifuShadowPanel1.TabIndex = 2426

@@ -114,6 +114,7 @@ Partial Class visualizza_sottocarpette
         Me.BunifuDragControl1 = New Bunifu.Framework.UI.BunifuDragControl(Me.components)
         Me.BunifuFormDock1 = New Bunifu.UI.WinForms.BunifuFormDock()
         Me.BunifuToolTip1 = New Bunifu.UI.WinForms.BunifuToolTip(Me.components)
+        Me.KryptonRibbon1 = New ComponentFactory.Krypton.Ribbon.KryptonRibbon()
         Me.KryptonRibbonTab3 = New ComponentFactory.Krypton.Ribbon.KryptonRibbonTab()
         Me.KryptonRibbonGroup3 = New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroup()
         Me.KryptonRibbonGroupTriple3 = New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroupTriple()
@@ -351,6 +352,7 @@ Partial Class visualizza_sottocarpette
         Me.PanelEx3.Controls.Add(Me.ButtonX2)
         Me.PanelEx3.Controls.Add(Me.ButtonX1)
         Me.PanelEx3.Controls.Add(Me.ButtonX3)
+        Me.PanelEx3.Controls.Add(Me.KryptonRibbon1)
         Me.PanelEx3.Location = New System.Drawing.Point(0, 64)
         Me.PanelEx3.Name = "PanelEx3"
         Me.PanelEx3.Size = New System.Drawing.Size(1000, 40)
@@ -890,13 +892,27 @@ Partial Class visualizza_sottocarpette
         '
         Me.SaveFileDialog1.Title = "Esporta il documento"
         '
+        'KryptonRibbon1
+        '
+        Me.KryptonRibbon1.Location = New System.Drawing.Point(610, 0)
+        Me.KryptonRibbon1.Name = "KryptonRibbon1"
+        Me.KryptonRibbon1.RibbonTabs.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonTab() {Me.KryptonRibbonTab3})
+        Me.KryptonRibbon1.Size = New System.Drawing.Size(390, 40)
+        Me.KryptonRibbon1.TabIndex = 4
+        '
         'KryptonRibbonTab3
         '
+        Me.KryptonRibbonTab3.Groups.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroup() {Me.KryptonRibbonGroup3})
         Me.KryptonRibbonTab3.Text = "Documento"
         '
         'KryptonRibbonGroup3
         '
+        Me.KryptonRibbonGroup3.Items.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroupContainer() {Me.KryptonRibbonGroupTriple3})
         Me.KryptonRibbonGroup3.TextLine1 = "Documento"
+        '
+        'KryptonRibbonGroupTriple3
+        '
+        Me.KryptonRibbonGroupTriple3.Items.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonGroupItem() {Me.ToolStripButton3, Me.ToolStripButton4})
         '
         'ToolStripButton2
         '
@@ -905,10 +921,12 @@ Partial Class visualizza_sottocarpette
         'ToolStripButton3
         '
         Me.ToolStripButton3.Enabled = False
+        Me.ToolStripButton3.TextLine1 = "Invia per email"
         '
         'ToolStripButton4
         '
         Me.ToolStripButton4.Enabled = False
+        Me.ToolStripButton4.TextLine1 = "Esporta il Documento"
         '
         'visualizza_sottocarpette
         '
@@ -948,5 +966,7 @@ Partial Class visualizza_sottocarpette
         Me.PerformLayout()
 
     End Sub
+
+    Friend WithEvents KryptonRibbon1 As ComponentFactory.Krypton.Ribbon.KryptonRibbon
 
 End Class

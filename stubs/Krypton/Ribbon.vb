@@ -1,6 +1,6 @@
-' Sostituto di ComponentFactory.Krypton.Ribbon: schede, gruppi, contenitori e voci della barra
-' multifunzione. Le voci sono componenti: il pulsante solleva Click, la casella combinata
-' tiene una ComboBox vera.
+' Sostituto di ComponentFactory.Krypton.Ribbon: la barra multifunzione, le sue schede, gruppi,
+' contenitori e voci. Le voci sono componenti: il pulsante tiene un Button vero e solleva Click,
+' la casella combinata tiene una ComboBox vera.
 Imports System.ComponentModel
 
 Namespace ComponentFactory.Krypton.Ribbon
@@ -9,6 +9,28 @@ Namespace ComponentFactory.Krypton.Ribbon
         Small
         Large
     End Enum
+
+    ''' <summary>
+    ''' La barra: per ogni gruppo delle sue schede il titolo del gruppo e i pulsanti delle sue voci,
+    ''' in fila (a capo se non c'è posto), messi quando la barra viene mostrata.
+    ''' </summary>
+    Public Class KryptonRibbon
+        Inherits FlowLayoutPanel
+
+        Public ReadOnly Property RibbonTabs As New List(Of KryptonRibbonTab)
+
+        Protected Overrides Sub OnCreateControl()
+            MyBase.OnCreateControl()
+            For Each scheda In RibbonTabs
+                For Each gruppo In scheda.Groups
+                    Controls.Add(New System.Windows.Forms.Label With {.Text = gruppo.TextLine1, .AutoSize = True, .Margin = New Padding(3, 8, 3, 3)})
+                    For Each contenitore In gruppo.Items
+                        Controls.AddRange(contenitore.Items.OfType(Of KryptonRibbonGroupButton)().Select(Function(v) CType(v.Pulsante, Control)).ToArray())
+                    Next
+                Next
+            Next
+        End Sub
+    End Class
 
     Public Class KryptonRibbonTab
         Inherits Component
@@ -28,7 +50,20 @@ Namespace ComponentFactory.Krypton.Ribbon
     Public Class KryptonRibbonGroupItem
         Inherits Component
 
-        Public Property Enabled As Boolean = True
+        Private _abilitata As Boolean = True
+
+        Public Property Enabled As Boolean
+            Get
+                Return _abilitata
+            End Get
+            Set(value As Boolean)
+                _abilitata = value
+                AbilitazioneCambiata()
+            End Set
+        End Property
+
+        Friend Overridable Sub AbilitazioneCambiata()
+        End Sub
     End Class
 
     ' Contenitore di voci (righe, terne)
@@ -58,6 +93,30 @@ Namespace ComponentFactory.Krypton.Ribbon
         Inherits KryptonRibbonGroupItem
 
         Public Event Click As EventHandler
+
+        ' Il pulsante che la barra mostra: testo ed abilitazione seguono quelli della voce
+        Friend ReadOnly Pulsante As New Button With {.AutoSize = True}
+
+        Public Sub New()
+            AddHandler Pulsante.Click, Sub() PerformClick()
+        End Sub
+
+        Public Property TextLine1 As String
+            Get
+                Return Pulsante.Text
+            End Get
+            Set(value As String)
+                Pulsante.Text = value
+            End Set
+        End Property
+
+        Public Sub PerformClick()
+            OnClick(EventArgs.Empty)
+        End Sub
+
+        Friend Overrides Sub AbilitazioneCambiata()
+            Pulsante.Enabled = Enabled
+        End Sub
 
         ' Il clic sul pulsante: solo se abilitato
         Protected Overridable Sub OnClick(e As EventArgs)

@@ -326,8 +326,10 @@ Public Class InserimentoTests
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("contratto.pdf", "Contratto"))
-        Dim planimetria As String = crea_pdf("planimetria.pdf", "Planimetria")
-        ArchivioDiProva.ConDialoghiChiusi(Sub() f.inserisciallegato(planimetria, "Planimetria piano terra"))
+        ' "Aggiungi da File": il file scelto nella finestra di apertura, Invio (Sì) sul titolo uguale al nome.
+        f.Allegati.FileName = crea_pdf("planimetria.pdf", "Planimetria")
+        Dim allegati As Global.fennevia.add_allegati = Global.fennevia.My.MyProject.Forms.add_allegati
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(allegati, "agg_file_Click", allegati.agg_file))
         Assert.Equal("Allegati ( 0001 )", f.tot_allegati.Text)
         aggiungi_alla_lista(f, "Contratto con allegato")
         salva(f)
@@ -337,10 +339,10 @@ Public Class InserimentoTests
         rs.Close()
         rs = archivio.Apri("Select * From allegati where id_documento = " & id)
         Assert.False(rs.EOF)
-        Assert.Equal("Planimetria piano terra", rs.Fields("titoloallegato").Value.ToString)
+        Assert.Equal("planimetria", rs.Fields("titoloallegato").Value.ToString)
         Dim nome As String = rs.Fields("percorso_allegato").Value.ToString
         Assert.StartsWith("ID" & id & "-prot.", nome)
-        Assert.Contains("-Planimetria_piano_terra_allegato_", nome)
+        Assert.Contains("-planimetria_allegato_", nome)
         Assert.Contains("Planimetria", testo_pdf(Path.Combine(archivio.cartella_documenti, nome)))
         Assert.Equal(Global.fennevia.principale.CreateMD5StringFromFile(Path.Combine(archivio.cartella_documenti, nome)), rs.Fields("documento_md5").Value.ToString)
         rs.Close()
@@ -362,6 +364,37 @@ Public Class InserimentoTests
         Assert.Equal("Pagare il bollo", rs.Fields("testo").Value.ToString)
         Assert.Equal(New Date(2030, 5, 1, 9, 30, 0), CDate(rs.Fields("datascadenza").Value))
         Assert.Equal(7, CInt(rs.Fields("giorni_promemoria").Value))
+        rs.Close()
+    End Sub
+
+    <Fact>
+    Public Sub M20_Scadenza_dalla_barra_fa_un_evento_da_ricordare()
+        crea_carpetta("Contratti")
+        ' L'agenda risulta già attiva: "Scadenza" non la propone.
+        Dim agenda As String = Path.Combine(Application.StartupPath, "Gestione Eventi.lnk")
+        Dim agenda_presente As Boolean = File.Exists(agenda)
+        If Not agenda_presente Then File.WriteAllText(agenda, "")
+        Try
+            Dim f = apri_nuovo_documento()
+            scegli_file(f, crea_pdf("imu.pdf", "IMU"))
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() f.p_scadenza.PerformClick()))
+            Assert.Equal("Eventi da ricordare", f.combo_carpetta.Text)
+            f.testo_promemoria.Text = "Pagare l'IMU"
+            f.data_promemoria.Value = New Date(2030, 6, 16, 9, 0, 0)
+            aggiungi_alla_lista(f, "Acconto IMU")
+            Assert.Empty(salva(f))
+        Finally
+            If Not agenda_presente Then File.Delete(agenda)
+        End Try
+
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From categorie where categorie='Eventi da ricordare'")
+        Dim id_eventi As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        rs = riga_doc("Acconto IMU")
+        Assert.Equal("Eventi da ricordare", rs.Fields("categorie").Value.ToString)
+        Assert.Equal(id_eventi, CInt(rs.Fields("id_carpetta").Value))
+        Assert.True(CBool(rs.Fields("ricorda").Value))
+        Assert.Equal(New Date(2030, 6, 16, 9, 0, 0), CDate(rs.Fields("datascadenza").Value))
         rs.Close()
     End Sub
 
