@@ -281,6 +281,8 @@ Partial Public Class inseriscidocumenti
                     "\" & lafacciamoda_the_saint, x)
 
                     leggi.Fields("documento").Value = x
+                    ' The row keeps its saved name, by which the report finds its own ID.
+                    lista_documenti_da_salvare.Items(conta).SubItems(1).Text = x
                     leggi.Fields("documento_md5").Value = principale.CreateMD5StringFromFile(loading.percorsodoc.Text & "\" & x)
                     leggi.Fields("numeroprotocollo").Value = principale.ritornaultimonumeroprograssivoprotocollo(Year(Now))
                     leggi.Fields("annoprotocollo").Value = Year(Now)

@@ -88,7 +88,7 @@ Partial Public Class inseriscidocumenti
                     Dim rs As ADODB.Recordset = New ADODB.RecordsetClass()
                     con.ConnectionString = loading.stringa_connect_db
                     con.Open("", "", "", -1)
-                    Dim Query = "Select * From doc where documento='" + Replace(nomedocumentofile, "'", "''") + "' and categorie='" + Replace(lista_documenti_da_salvare.Items(i).SubItems(6).Text, "'", "''") + "' and id_carpetta=" + CStr(CInt(lista_documenti_da_salvare.Items(i).SubItems(12).Text)) + ""
+                    Dim Query = "Select * From doc where documento='" + Replace(lista_documenti_da_salvare.Items(i).SubItems(1).Text, "'", "''") + "' and categorie='" + Replace(lista_documenti_da_salvare.Items(i).SubItems(6).Text, "'", "''") + "' and id_carpetta=" + CStr(CInt(lista_documenti_da_salvare.Items(i).SubItems(12).Text)) + ""
                     rs.Open(Query, con, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic, -1)
                     ' If several rows match, the last id read wins. If none match or the query
                     ' throws, the cell shows 0.

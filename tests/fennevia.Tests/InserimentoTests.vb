@@ -419,11 +419,14 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M22_Salva_con_report_crea_il_pdf_del_report_con_la_carpetta_del_documento()
+    Public Sub M22_Salva_con_report_crea_il_pdf_del_report_con_la_carpetta_e_l_id_di_ogni_documento()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
-        scegli_file(f, crea_pdf("ricevuta.pdf", "Ricevuta"))
-        aggiungi_alla_lista(f, "Ricevuta affitto", "Contratti")
+        Dim titoli As String() = {"Ricevuta affitto", "Ricevuta luce", "Ricevuta gas"}
+        For Each titolo As String In titoli
+            scegli_file(f, crea_pdf(titolo.Replace(" ", "_") & ".pdf", titolo))
+            aggiungi_alla_lista(f, titolo, "Contratti")
+        Next
         ' Il report si apre col programma predefinito (xdg-open): qui un xdg-open che annota il file.
         Dim aperti As String = Path.Combine(archivio.cartella, "aperti.txt")
         File.WriteAllText(Path.Combine(archivio.cartella, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & aperti & """" & vbLf)
@@ -439,13 +442,16 @@ Public Class InserimentoTests
         End Try
 
         Assert.Empty(avvisi)
-        riga_doc("Ricevuta affitto").Close()
         Dim report() As String = Directory.GetFiles(Path.Combine(archivio.cartella_documenti, "temp"), "report_inserimento_*.pdf")
         Assert.Single(report)
         Assert.Equal(report(0), File.ReadAllText(aperti).Trim())
         Dim testo As String = testo_pdf(report(0))
         Assert.Contains("REPORT INSERIMENTO", testo)
-        Assert.Contains("Ricevuta affitto", testo)
+        For Each titolo As String In titoli
+            Dim rs As ADODB.Recordset = riga_doc(titolo)
+            Assert.Contains(rs.Fields("id").Value.ToString & " " & titolo, testo)
+            rs.Close()
+        Next
         Assert.Contains("Carpetta : Contratti", testo)
         Assert.DoesNotContain("Sottofascicolo", testo)
     End Sub
