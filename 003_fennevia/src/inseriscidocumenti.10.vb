@@ -517,12 +517,11 @@ Partial Public Class inseriscidocumenti
     Private Sub ButtonItem2_Click(sender As Object, e As EventArgs) Handles bt_creacarpetta.Click ' crea carpetta
         crea_carpette.Dispose()
         crea_carpette.ShowDialog()
+        combo_carpetta.Items.Clear()
         caricacat()   ' aggiorna combo carpette
-        ' The subfolder and dossier lists depend on the selected folder, so they are emptied and
-        ' locked until a folder is chosen again.
-        combo_sottocarpetta.Items.Clear()
+        ' The subfolder list stays as loaded for the selected folder; the dossier lists are emptied
+        ' and locked until a subfolder is chosen again.
         combo_fascicoli.Items.Clear()   'resetto i combo fascicoli e il loro
-        combo_sottocarpetta.Enabled = False
         combo_fascicoli.Enabled = False
         combo_sottofascicoli.Items.Clear()
         combo_sottofascicoli.Enabled = False

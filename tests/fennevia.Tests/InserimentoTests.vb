@@ -457,6 +457,24 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
+    Public Sub Una_carpetta_creata_dalla_finestra_prende_il_documento()
+        crea_carpetta("Contratti")
+        Dim f = apri_nuovo_documento()
+        ' "Carpetta" della barra: la carpetta che crea_carpette scrive, poi le liste ricaricate.
+        Dim id As Integer = crea_carpetta("Agenzie")
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "ButtonItem2_Click", f.bt_creacarpetta))
+        Assert.Equal(1, f.combo_carpetta.Items.Cast(Of Object)().Count(Function(c) c.ToString() = "Agenzie"))
+        Assert.Equal("Agenzie", f.combo_carpetta.Text)
+        scegli_file(f, crea_pdf("incarico.pdf", "Incarico"))
+        f.titolo_documento.Text = "Incarico agenzia"
+        Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_aggiungi_documento_Click", f.bt_aggiungi_documento)))
+        salva(f)
+        Dim rs As ADODB.Recordset = riga_doc("Incarico agenzia")
+        Assert.Equal(id, CInt(rs.Fields("id_carpetta").Value))
+        rs.Close()
+    End Sub
+
+    <Fact>
     Public Sub M23_Il_riepilogo_dopo_il_salvataggio_elenca_il_protocollo_assegnato()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
