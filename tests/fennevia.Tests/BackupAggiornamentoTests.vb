@@ -175,6 +175,8 @@ Public Class BackupAggiornamentoTests
             Assert.Single(righe)
             Assert.Equal("9.9.9.9 del 15/12/2026", righe(0).lb_versione.Text)
             Assert.Contains("Backup automatico corretto", righe(0).lb_descrizione.Text)
+            ' La descrizione ha l'altezza delle sue righe (una più bassa non si disegna).
+            Assert.True(righe(0).lb_descrizione.Height >= 2 * righe(0).lb_descrizione.Font.Height)
 
             ' "Scarica aggiornamento": update.exe arriva intero, poi viene avviato e l'aggiornamento si chiude
             ArchivioDiProva.Esegui(f, "aggiorna_Click", f.aggiorna)
@@ -256,16 +258,17 @@ Public Class BackupAggiornamentoTests
     End Sub
 
     <Fact>
-    Public Sub Il_log_delle_operazioni_mostra_error_log_e_cancella_log_lo_svuota()
+    Public Sub Il_log_delle_operazioni_mostra_error_log_dalla_riga_piu_recente_e_cancella_log_lo_svuota()
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
         Dim permesso_precedente = accesso.visualizza_log
         accesso.visualizza_log = True
         ArchivioDiProva.Caricamento.ScriviLogErroreData("  - Prova del log di backup", True)
+        ArchivioDiProva.Caricamento.ScriviLogErroreData("  - Riga scritta dopo", True)
         Dim log As String = Path.Combine(Application.StartupPath, "error.log")
         Dim f As New Global.fennevia.gestione_log()
         Try
             f.Show()
-            Assert.Contains("Prova del log di backup", f.testo.Text)
+            Assert.InRange(f.testo.Text.IndexOf("Riga scritta dopo"), 0, f.testo.Text.IndexOf("Prova del log di backup"))
             ' "Cancella log": del_log.exe svuota error.log
             ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "KryptonButton2_Click", f.bt_cancella))
             Attendi(Function() New FileInfo(log).Length > 0)

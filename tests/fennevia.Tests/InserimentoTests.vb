@@ -93,8 +93,9 @@ Public Class InserimentoTests
         f.FileName.Text = percorso
     End Sub
 
-    ''' <summary>Titolo, "Aggiungi alla lista".</summary>
-    Private Shared Sub aggiungi_alla_lista(ByVal f As Global.fennevia.inseriscidocumenti, ByVal titolo As String)
+    ''' <summary>La carpetta scelta (se data: dopo ogni aggiunta la finestra torna alla prima), titolo, "Aggiungi alla lista".</summary>
+    Private Shared Sub aggiungi_alla_lista(ByVal f As Global.fennevia.inseriscidocumenti, ByVal titolo As String, Optional ByVal carpetta As String = Nothing)
+        If carpetta IsNot Nothing Then f.combo_carpetta.Text = carpetta
         f.titolo_documento.Text = titolo
         ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_aggiungi_documento_Click", f.bt_aggiungi_documento))
     End Sub
@@ -147,11 +148,11 @@ Public Class InserimentoTests
         File.WriteAllText(xls, "Voce" & vbTab & "Importo" & vbLf & "Affitto" & vbTab & "1200" & vbLf)
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("fattura.pdf", "Fattura 12"))
-        aggiungi_alla_lista(f, "Fattura dodici")
+        aggiungi_alla_lista(f, "Fattura dodici", "Contratti")
         scegli_file(f, docx)
-        aggiungi_alla_lista(f, "Contratto locazione")
+        aggiungi_alla_lista(f, "Contratto locazione", "Contratti")
         scegli_file(f, xls)
-        aggiungi_alla_lista(f, "Bilancio annuale")
+        aggiungi_alla_lista(f, "Bilancio annuale", "Contratti")
         Assert.Equal(3, f.lista_documenti_da_salvare.Items.Count)
         salva(f)
 
@@ -348,8 +349,10 @@ Public Class InserimentoTests
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("contratto.pdf", "Contratto"))
-        Dim planimetria As String = crea_pdf("planimetria.pdf", "Planimetria")
-        ArchivioDiProva.ConDialoghiChiusi(Sub() f.inserisciallegato(planimetria, "Planimetria piano terra"))
+        ' "Aggiungi da File": il file scelto nella finestra di apertura, Invio (Sì) sul titolo uguale al nome.
+        f.Allegati.FileName = crea_pdf("planimetria.pdf", "Planimetria")
+        Dim allegati As Global.fennevia.add_allegati = Global.fennevia.My.MyProject.Forms.add_allegati
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(allegati, "agg_file_Click", allegati.agg_file))
         Assert.Equal("Allegati ( 0001 )", f.tot_allegati.Text)
         aggiungi_alla_lista(f, "Contratto con allegato")
         salva(f)
@@ -359,10 +362,10 @@ Public Class InserimentoTests
         rs.Close()
         rs = archivio.Apri("Select * From allegati where id_documento = " & id)
         Assert.False(rs.EOF)
-        Assert.Equal("Planimetria piano terra", rs.Fields("titoloallegato").Value.ToString)
+        Assert.Equal("planimetria", rs.Fields("titoloallegato").Value.ToString)
         Dim nome As String = rs.Fields("percorso_allegato").Value.ToString
         Assert.StartsWith("ID" & id & "-prot.", nome)
-        Assert.Contains("-Planimetria_piano_terra_allegato_", nome)
+        Assert.Contains("-planimetria_allegato_", nome)
         Assert.Contains("Planimetria", testo_pdf(Path.Combine(archivio.cartella_documenti, nome)))
         Assert.Equal(Global.fennevia.principale.CreateMD5StringFromFile(Path.Combine(archivio.cartella_documenti, nome)), rs.Fields("documento_md5").Value.ToString)
         rs.Close()
@@ -388,12 +391,43 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
+    Public Sub M20_Scadenza_dalla_barra_fa_un_evento_da_ricordare()
+        crea_carpetta("Contratti")
+        ' L'agenda risulta già attiva: "Scadenza" non la propone.
+        Dim agenda As String = Path.Combine(Application.StartupPath, "Gestione Eventi.lnk")
+        Dim agenda_presente As Boolean = File.Exists(agenda)
+        If Not agenda_presente Then File.WriteAllText(agenda, "")
+        Try
+            Dim f = apri_nuovo_documento()
+            scegli_file(f, crea_pdf("imu.pdf", "IMU"))
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() f.p_scadenza.PerformClick()))
+            Assert.Equal("Eventi da ricordare", f.combo_carpetta.Text)
+            f.testo_promemoria.Text = "Pagare l'IMU"
+            f.data_promemoria.Value = New Date(2030, 6, 16, 9, 0, 0)
+            aggiungi_alla_lista(f, "Acconto IMU")
+            Assert.Empty(salva(f))
+        Finally
+            If Not agenda_presente Then File.Delete(agenda)
+        End Try
+
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From categorie where categorie='Eventi da ricordare'")
+        Dim id_eventi As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        rs = riga_doc("Acconto IMU")
+        Assert.Equal("Eventi da ricordare", rs.Fields("categorie").Value.ToString)
+        Assert.Equal(id_eventi, CInt(rs.Fields("id_carpetta").Value))
+        Assert.True(CBool(rs.Fields("ricorda").Value))
+        Assert.Equal(New Date(2030, 6, 16, 9, 0, 0), CDate(rs.Fields("datascadenza").Value))
+        rs.Close()
+    End Sub
+
+    <Fact>
     Public Sub M21_Il_timbro_protocollo_si_imprime_sul_pdf_archiviato()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("ordine.pdf", "Ordine"))
         f.ck_timbro_protocollo.Checked = True
-        aggiungi_alla_lista(f, "Ordine timbrato")
+        aggiungi_alla_lista(f, "Ordine timbrato", "Contratti")
         salva(f)
 
         Dim rs As ADODB.Recordset = riga_doc("Ordine timbrato")
@@ -408,11 +442,14 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M22_Salva_con_report_crea_il_pdf_del_report_con_la_carpetta_del_documento()
+    Public Sub M22_Salva_con_report_crea_il_pdf_del_report_con_la_carpetta_e_l_id_di_ogni_documento()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
-        scegli_file(f, crea_pdf("ricevuta.pdf", "Ricevuta"))
-        aggiungi_alla_lista(f, "Ricevuta affitto")
+        Dim titoli As String() = {"Ricevuta affitto", "Ricevuta luce", "Ricevuta gas"}
+        For Each titolo As String In titoli
+            scegli_file(f, crea_pdf(titolo.Replace(" ", "_") & ".pdf", titolo))
+            aggiungi_alla_lista(f, titolo, "Contratti")
+        Next
         ' Il report si apre col programma predefinito (xdg-open): qui un xdg-open che annota il file.
         Dim aperti As String = Path.Combine(archivio.cartella, "aperti.txt")
         File.WriteAllText(Path.Combine(archivio.cartella, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & aperti & """" & vbLf)
@@ -428,15 +465,36 @@ Public Class InserimentoTests
         End Try
 
         Assert.Empty(avvisi)
-        riga_doc("Ricevuta affitto").Close()
         Dim report() As String = Directory.GetFiles(Path.Combine(archivio.cartella_documenti, "temp"), "report_inserimento_*.pdf")
         Assert.Single(report)
         Assert.Equal(report(0), File.ReadAllText(aperti).Trim())
         Dim testo As String = testo_pdf(report(0))
         Assert.Contains("REPORT INSERIMENTO", testo)
-        Assert.Contains("Ricevuta affitto", testo)
+        For Each titolo As String In titoli
+            Dim rs As ADODB.Recordset = riga_doc(titolo)
+            Assert.Contains(rs.Fields("id").Value.ToString & " " & titolo, testo)
+            rs.Close()
+        Next
         Assert.Contains("Carpetta : Contratti", testo)
         Assert.DoesNotContain("Sottofascicolo", testo)
+    End Sub
+
+    <Fact>
+    Public Sub Una_carpetta_creata_dalla_finestra_prende_il_documento()
+        crea_carpetta("Contratti")
+        Dim f = apri_nuovo_documento()
+        ' "Carpetta" della barra: la carpetta che crea_carpette scrive, poi le liste ricaricate.
+        Dim id As Integer = crea_carpetta("Agenzie")
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "ButtonItem2_Click", f.bt_creacarpetta))
+        Assert.Equal(1, f.combo_carpetta.Items.Cast(Of Object)().Count(Function(c) c.ToString() = "Agenzie"))
+        Assert.Equal("Agenzie", f.combo_carpetta.Text)
+        scegli_file(f, crea_pdf("incarico.pdf", "Incarico"))
+        f.titolo_documento.Text = "Incarico agenzia"
+        Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_aggiungi_documento_Click", f.bt_aggiungi_documento)))
+        salva(f)
+        Dim rs As ADODB.Recordset = riga_doc("Incarico agenzia")
+        Assert.Equal(id, CInt(rs.Fields("id_carpetta").Value))
+        rs.Close()
     End Sub
 
     <Fact>
