@@ -44,7 +44,7 @@ Partial Public Class cercadoc
 
             ' Opens the file in the document folder with the program Windows associates with its
             ' extension.
-            System.Diagnostics.Process.Start(loading.percorsodoc.Text + "\" + ListView1.SelectedItems(0).SubItems(1).Text)
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + ListView1.SelectedItems(0).SubItems(1).Text)
 
         End If
     End Sub
@@ -119,7 +119,7 @@ Partial Public Class cercadoc
             ' search still runs.
             principale.chiudiattendere()
             loading.Pausa(9000)
-            System.Diagnostics.Process.Start(System.Windows.Forms.Application.StartupPath & "\attendere.exe")
+            System.Diagnostics.Process.Start(IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "attendere.exe"))
         Catch ex As Exception
 
         End Try

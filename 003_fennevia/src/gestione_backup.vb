@@ -281,7 +281,7 @@ Public Class gestione_backup
             ' The service starts only if the exe is present, but the shortcut and the Run value
             ' are written either way.
             If File.Exists(Application.StartupPath & "\fennevia_serv_autobackup.exe") Then
-                Process.Start(Application.StartupPath & "\fennevia_serv_autobackup.exe")
+                Process.Start(IO.Path.Combine(Application.StartupPath, "fennevia_serv_autobackup.exe"))
             End If
 
         ElseIf ck_back_avvio_windows.Checked = False Then
@@ -298,7 +298,7 @@ Public Class gestione_backup
             ' The process list is re-read on every pass, so each running instance is killed in
             ' turn. The loop ends only when no process with this name remains.
             Do
-                procList = Process.GetProcessesByName("fennevia_serv_autobackup")
+                procList = ProcessiPerNome("fennevia_serv_autobackup")
                 If procList.Length > 0 Then
                     procList(0).Kill()
                     ' Kill returns before the process has exited. The pause lets it disappear so

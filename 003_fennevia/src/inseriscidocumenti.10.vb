@@ -25,7 +25,7 @@ Partial Public Class inseriscidocumenti
 
             End If
 
-            Process.Start(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(14).Text) 'apre il doc
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(14).Text) 'apre il doc
         Catch ex As Exception
 
 
@@ -242,7 +242,7 @@ Partial Public Class inseriscidocumenti
 
             End If
 
-            Process.Start(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(15).Text) 'apre il doc
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(15).Text) 'apre il doc
 
         Catch ex As Exception
 
@@ -316,7 +316,7 @@ Partial Public Class inseriscidocumenti
 
             End If
 
-            Process.Start(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(16).Text) 'apre il doc
+            ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_documenti_da_salvare.SelectedItems(0).SubItems(16).Text) 'apre il doc
 
         Catch ex As Exception
 
@@ -478,7 +478,7 @@ Partial Public Class inseriscidocumenti
 
 
                 ' Errors here are only logged; no dialog is shown.
-                Process.Start(loading.percorsodoc.Text + "\" + lista_allegati.SelectedItems(0).SubItems(1).Text) 'apre il doc
+                ApriIndirizzo(loading.percorsodoc.Text + "\" + lista_allegati.SelectedItems(0).SubItems(1).Text) 'apre il doc
 
             Catch ex As Exception
 
@@ -517,12 +517,11 @@ Partial Public Class inseriscidocumenti
     Private Sub ButtonItem2_Click(sender As Object, e As EventArgs) Handles bt_creacarpetta.Click ' crea carpetta
         crea_carpette.Dispose()
         crea_carpette.ShowDialog()
+        combo_carpetta.Items.Clear()
         caricacat()   ' aggiorna combo carpette
-        ' The subfolder and dossier lists depend on the selected folder, so they are emptied and
-        ' locked until a folder is chosen again.
-        combo_sottocarpetta.Items.Clear()
+        ' The subfolder list stays as loaded for the selected folder; the dossier lists are emptied
+        ' and locked until a subfolder is chosen again.
         combo_fascicoli.Items.Clear()   'resetto i combo fascicoli e il loro
-        combo_sottocarpetta.Enabled = False
         combo_fascicoli.Enabled = False
         combo_sottofascicoli.Items.Clear()
         combo_sottofascicoli.Enabled = False

@@ -373,7 +373,7 @@ Partial Public Class inseriscidocumenti
                 ' The program is started only if the executable is present. The Run entry is
                 ' written either way.
                 If System.IO.File.Exists(Application.StartupPath & "\evento.exe") = True Then
-                    System.Diagnostics.Process.Start(Application.StartupPath & "\evento.exe")
+                    System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "evento.exe"))
                 End If
             ElseIf msg_show.no = 1 Then
                 impostazioni.avvio_evento.Text = "Non attivo"
@@ -387,7 +387,7 @@ Partial Public Class inseriscidocumenti
                 ' Kills one matching process per pass and waits 300 ms before checking again,
                 ' until no process named evento is left.
                 Do
-                    processi = System.Diagnostics.Process.GetProcessesByName("evento")
+                    processi = ProcessiPerNome("evento")
                     If processi.Length > 0 Then
                         processi(0).Kill()
                         System.Threading.Thread.Sleep(300)
@@ -430,7 +430,12 @@ Partial Public Class inseriscidocumenti
                 msg_show.icona = "errore"
                 msg_show.ShowDialog()
             Else
-                combo_carpetta.Items.Add("Eventi da ricordare")
+                ' The event folder goes in as the other folders do, with its id, which the
+                ' sub-folder lookup and the save read from the selected item.
+                Dim eventi As New ADODB.Recordset
+                eventi.Open("Select * From categorie where categorie='Eventi da ricordare'", loading.stringa_connect_db, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+                combo_carpetta.Items.Add(New ExtendComboBox(CInt(eventi.Fields("id").Value), "Eventi da ricordare"))
+                eventi.Close()
                 combo_carpetta.Text = "Eventi da ricordare"
                 combo_carpetta.Enabled = False
                 controlloevento()

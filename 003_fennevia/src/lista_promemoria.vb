@@ -93,9 +93,9 @@ Public Class lista_promemoria
         Try
             Try
                 loading.Pausa(9000)
-                If System.Diagnostics.Process.GetProcessesByName("attendere", My.Computer.Name).Length > 0 Then
+                If ProcessiPerNome("attendere", My.Computer.Name).Length > 0 Then
                 Else
-                    System.Diagnostics.Process.Start(Application.StartupPath & "\attendere.exe")
+                    System.Diagnostics.Process.Start(IO.Path.Combine(Application.StartupPath, "attendere.exe"))
                 End If
                 loading.Pausa(9000)
             Catch ex As Exception
@@ -686,7 +686,7 @@ Public Class lista_promemoria
                     .StartInfo.WindowStyle = System.Diagnostics.ProcessWindowStyle.Hidden
                     .StartInfo.UseShellExecute = True
                     .StartInfo.CreateNoWindow = True
-                    .Start()
+                    StampaFile(pProcess)
                 End With
                 principale.operazioneconclusa()
             End If

@@ -69,9 +69,9 @@ Partial Public Class visualizzamemo
         End Try
 
         ' When the window was opened only to export a PDF, it closes afterwards, whether or not
-        ' the user saved.
+        ' the user saved, once its Load is over (Mono would dispose it inside Load).
         If estraiunastampa = "pdf" Then
-            Me.Close()
+            Me.BeginInvoke(New MethodInvoker(AddressOf Close))
         End If
 
     End Sub
@@ -121,10 +121,10 @@ Partial Public Class visualizzamemo
         ' Verifica se il link contiene un indirizzo email
         If link.Contains("@") Then
             ' Se è un indirizzo email, apri il client di posta con l'indirizzo
-            System.Diagnostics.Process.Start("mailto:" & link)
+            ApriIndirizzo("mailto:" & link)
         Else
             ' Altrimenti, apri il link nel browser predefinito
-            System.Diagnostics.Process.Start(link)
+            ApriIndirizzo(link)
         End If
 
     End Sub

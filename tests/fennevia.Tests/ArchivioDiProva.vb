@@ -88,6 +88,26 @@ Public Class ArchivioDiProva
     End Function
 
     ''' <summary>
+    ''' Il passo della finestra Apri/Salva di Mono: la cartella del file, poi il percorso nel campo
+    ''' "File name" e conferma. Mono rifiuta ogni nome (un avviso, e la finestra resta aperta) se non
+    ''' esiste la cartella che la finestra mostra: l'ultima usata (~/.mono/mwf_config) o, se quella non
+    ''' c'è più (la cartella di un test già finito), la Scrivania, che una macchina nuova non ha.
+    ''' </summary>
+    Public Shared Function SceltaFile(ByVal percorso As String) As Passo
+        Return New Passo With {
+            .Riconosci = Function(f) TypeOf f.AcceptButton Is Button AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm",
+            .Fai = Function(f)
+                       ' La cartella nella vista dei file della finestra, come la sceglie "Look in"
+                       Dim finestra As Object = f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                       Dim vista As Object = GetType(FileDialog).GetField("mwfFileView", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(finestra)
+                       vista.GetType().GetMethod("ChangeDirectory", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(vista, {Nothing, Path.GetDirectoryName(percorso)})
+                       f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
+                       f.AcceptButton.PerformClick()
+                       Return True
+                   End Function}
+    End Function
+
+    ''' <summary>
     ''' Esegue un lavoro che può aprire finestre modali (avvisi, conferme, ShowDialog). La finestra
     ''' modale in primo piano (l'unica abilitata: ShowDialog di Mono disabilita le altre) che il passo
     ''' successivo riconosce riceve quel passo, in ordine; le altre si chiudono come farebbe Invio (il

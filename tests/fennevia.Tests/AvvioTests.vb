@@ -59,9 +59,9 @@ Public Class AvvioTests
     ''' <summary>
     ''' L'avvio del programma (loading: il Load e i passi di Timer1) da una cartella del programma
     ''' nuova, con i percorsi dell'archivio di prova, fino al login. Restituisce le finestre modali
-    ''' apparse (chiuse come Invio).
+    ''' apparse (chiuse come Invio, o con le risposte date).
     ''' </summary>
-    Private Function avvia(<Runtime.CompilerServices.CallerFilePath> Optional ByVal questo_file As String = "") As List(Of String)
+    Private Function avvia(Optional ByVal risposta_attesa As ArchivioDiProva.Passo = Nothing, <Runtime.CompilerServices.CallerFilePath> Optional ByVal questo_file As String = "") As List(Of String)
         ' La cartella dei test come una cartella del programma nuova: i file delle impostazioni del modello
         ' (003_fennevia/src/programma), con i percorsi (non standard) dell'archivio di prova
         Dim modello As String = Path.Combine(Path.GetDirectoryName(questo_file), "..", "..", "003_fennevia", "src", "programma")
@@ -90,7 +90,7 @@ Public Class AvvioTests
                 ld.Timer1.Stop()
                 ld.prima_installazione.Stop()
                 ld.inviastatistiche.Stop()
-            End Sub)
+            End Sub, If(risposta_attesa Is Nothing, {}, {risposta_attesa}))
     End Function
 
     ''' <summary>L'avvio e l'accesso dell'Amministratore: la finestra principale aperta.</summary>
@@ -215,6 +215,27 @@ Public Class AvvioTests
         Assert.DoesNotContain(righe_log().Skip(log_prima), Function(r) r.Contains("Errore"))
     End Sub
 
+    ' --- M2 doppia apertura --------------------------------------------------------------------
+
+    <Fact>
+    Public Sub Con_il_programma_gia_aperto_l_avvio_lo_dice_e_Chiudi_il_programma_ne_termina_le_istanze()
+        ' Due programmi fennevia.exe dello stesso utente (il test non è uno di loro: sul computer
+        ' dell'utente l'avvio conta anche sé stesso)
+        Dim istanze() As Process = {Process.Start("sh", "-c ""sleep 60; true"" fennevia.exe"), Process.Start("sh", "-c ""sleep 60; true"" fennevia.exe")}
+        Try
+            Dim dialoghi As List(Of String) = avvia(risposta("verifica_doppia_apertura_software", Sub(d)
+                                                                                                       ArchivioDiProva.Esegui(d, "riavvia_Click", Nothing)
+                                                                                                       d.Close()
+                                                                                                   End Sub))
+            Assert.Contains(dialoghi, Function(d) d.Contains("Software già avviato sul tuo computer"))
+            Assert.All(istanze, Sub(p) Assert.True(p.WaitForExit(5000)))
+        Finally
+            For Each p As Process In istanze.Where(Function(i) Not i.HasExited)
+                p.Kill()
+            Next
+        End Try
+    End Sub
+
     ' --- M3 accesso e cambio utente -------------------------------------------------------------
 
     <Fact>
@@ -224,6 +245,8 @@ Public Class AvvioTests
         Assert.False(Global.fennevia.My.MyProject.Forms.login.Visible)
         Assert.Equal("Amministratore", p.label_txt_user.Text)
         Assert.Equal("Amministratore", leggi("Generale", "ultimoutenteloggato"))
+        ' Il ruolo che attiva_admin legge è il nome dell'utente entrato
+        Assert.Equal("Amministratore", p.amministratore)
         ' Senza licenza la barra di attivazione resta in vista
         Assert.True(CType(controllo(p, "barra_attivazione"), Control).Visible)
 
@@ -433,9 +456,14 @@ Public Class AvvioTests
         rs.Update()
         rs.Close()
         Dim p As Global.fennevia.principale = principale_aperto()
+        ' Il ruolo come lo imposta il login per l'utente "Partner"
+        p.amministratore = "Partner"
+        Dim schede As String = ""
         Dim elencate As New List(Of String)
         ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing),
                                           risposta("impostazioni", Sub(d)
+                                                                       Dim i As Global.fennevia.impostazioni = CType(d, Global.fennevia.impostazioni)
+                                                                       schede = i.bt_partner.Visible & " " & i.Bt_admin.Visible
                                                                        ArchivioDiProva.Esegui(d, "Button19_Click", Nothing)
                                                                        d.Close()
                                                                    End Sub),
@@ -446,8 +474,58 @@ Public Class AvvioTests
                                                                         ArchivioDiProva.Esegui(l, "EliminaCarpettaToolStripMenuItem_Click", Nothing)
                                                                         l.Close()
                                                                     End Sub))
+        ' Scheda Partner in vista, scheda Admin no
+        Assert.Equal("True False", schede)
         Assert.Contains("licenza-da-eliminare", elencate)
         Assert.Equal(0, archivio.Conta("Select * From attivazione where codiceattivazione='licenza-da-eliminare'"))
+    End Sub
+
+    <Fact>
+    Public Sub Gli_strumenti_della_scheda_Admin_si_aprono_e_la_multilicenza_rifiuta_un_codice_inventato()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        ' Il ruolo come lo imposta il login per l'utente "Programmatore"
+        p.amministratore = "Programmatore"
+        Dim righe As Integer = archivio.Conta("Select * From attivazione")
+        Dim admin_in_vista As Boolean
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "bt_impost_Click", Nothing),
+                         risposta("impostazioni", Sub(d)
+                                                      Try
+                                                          admin_in_vista = CType(d, Global.fennevia.impostazioni).Bt_admin.Visible
+                                                          For Each pulsante As String In {"Button7_Click", "Button8_Click", "Button9_Click"}
+                                                              ArchivioDiProva.Esegui(d, pulsante, Nothing)
+                                                          Next
+                                                      Finally
+                                                          d.Close()
+                                                      End Try
+                                                  End Sub),
+                         risposta("multilicenza", Sub(d)
+                                                      Try
+                                                          Dim m As Global.fennevia.multilicenza = CType(d, Global.fennevia.multilicenza)
+                                                          m.id_inst.Text = "postazione-inventata"
+                                                          m.codice_attivazione.Text = "codice-inventato"
+                                                          ArchivioDiProva.Esegui(m, "bt_ok_Click", m.bt_ok)
+                                                      Finally
+                                                          d.Close()
+                                                      End Try
+                                                  End Sub))
+        Assert.True(admin_in_vista)
+        Assert.Contains(dialoghi, Function(d) d.StartsWith("Menù Manutenzione"))
+        Assert.Contains(dialoghi, Function(d) d.StartsWith("Genera Password Provvisoria:"))
+        Assert.Contains(dialoghi, Function(d) d.Contains("non è valido"))
+        Assert.Equal(righe, archivio.Conta("Select * From attivazione"))
+    End Sub
+
+    <Fact>
+    Public Sub Un_installazione_partner_apre_la_licenza_partner()
+        ' Partner attivo nella tabella partner, che l'avvio legge al passo 30
+        Dim rs As ADODB.Recordset = archivio.Apri("partner where id=1")
+        rs.Fields("attiva").Value = True
+        rs.Update()
+        rs.Close()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "bt_attivazione_Click", Nothing))
+        Assert.True(dialoghi.Count = 1, String.Join(" | ", dialoghi))
+        Assert.StartsWith("Licenza Partner:", dialoghi(0))
     End Sub
 
     <Fact>

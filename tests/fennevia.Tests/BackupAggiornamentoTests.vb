@@ -50,16 +50,21 @@ Public Class BackupAggiornamentoTests
         Loop
     End Sub
 
-    <Fact>
-    Public Sub Il_backup_copia_archivio_e_documenti_registra_la_riga_e_toglie_i_vecchi_oltre_il_limite()
-        ' Cartelle dell'archivio di prova, come le scrive percorsi_software ([Percorsi] non standard)
+    ''' <summary>Le cartelle dell'archivio di prova in [Percorsi] (non standard), come le scrive percorsi_software. Restituisce quella dei backup.</summary>
+    Private Function cartelle_di_prova() As String
         Dim cartella_backup As String = Path.Combine(archivio.cartella, "backup")
         Directory.CreateDirectory(cartella_backup)
-        File.WriteAllText(Path.Combine(archivio.cartella_documenti, "contratto.txt"), "documento da salvare")
         imposta("Percorsi", "Percorso_Standard", "0")
         imposta("Percorsi", "Percorso_Database", archivio.cartella)
         imposta("Percorsi", "Percorso_Documenti", archivio.cartella_documenti)
         imposta("Percorsi", "Percorso_Backup", cartella_backup)
+        Return cartella_backup
+    End Function
+
+    <Fact>
+    Public Sub Il_backup_copia_archivio_e_documenti_registra_la_riga_e_toglie_i_vecchi_oltre_il_limite()
+        Dim cartella_backup As String = cartelle_di_prova()
+        File.WriteAllText(Path.Combine(archivio.cartella_documenti, "contratto.txt"), "documento da salvare")
         imposta("Backup", "backupdb", "0")
         imposta("Backup", "backupdocumenti", "0")
         imposta("Backup", "backup_da_salvare", "2")
@@ -114,6 +119,23 @@ Public Class BackupAggiornamentoTests
     End Sub
 
     <Fact>
+    Public Sub La_pulizia_cancella_i_file_temporanei_e_mai_un_documento()
+        cartelle_di_prova()
+        Directory.CreateDirectory(Path.Combine(archivio.cartella_documenti, "temp", Environment.UserName))
+        Dim temporanei As String() = {Path.Combine(archivio.cartella_documenti, "temp", "memo.pdf"),
+                                      Path.Combine(archivio.cartella_documenti, "temp", Environment.UserName, "allegato.txt"),
+                                      Path.Combine(archivio.cartella_documenti, "stampa.pdf")}
+        Dim documento As String = Path.Combine(archivio.cartella_documenti, "contratto.pdf")
+        For Each file_prova As String In temporanei.Concat({documento})
+            File.WriteAllText(file_prova, "x")
+        Next
+        ArchivioDiProva.Esegui(Global.fennevia.My.MyProject.Forms.principale, "cancella_cache_Click", Nothing)
+        Attendi(Function() temporanei.Any(Function(t) File.Exists(t)))
+        Assert.False(temporanei.Any(Function(t) File.Exists(t)))
+        Assert.True(File.Exists(documento))
+    End Sub
+
+    <Fact>
     Public Sub L_aggiornamento_vede_la_versione_nuova_elenca_le_novita_e_scarica_update_exe()
         ' Il server degli aggiornamenti: una cartella servita su 127.0.0.1
         Dim cartella_server As String = Path.Combine(archivio.cartella, "server")
@@ -153,6 +175,8 @@ Public Class BackupAggiornamentoTests
             Assert.Single(righe)
             Assert.Equal("9.9.9.9 del 15/12/2026", righe(0).lb_versione.Text)
             Assert.Contains("Backup automatico corretto", righe(0).lb_descrizione.Text)
+            ' La descrizione ha l'altezza delle sue righe (una più bassa non si disegna).
+            Assert.True(righe(0).lb_descrizione.Height >= 2 * righe(0).lb_descrizione.Font.Height)
 
             ' "Scarica aggiornamento": update.exe arriva intero, poi viene avviato e l'aggiornamento si chiude
             ArchivioDiProva.Esegui(f, "aggiorna_Click", f.aggiorna)
@@ -234,15 +258,21 @@ Public Class BackupAggiornamentoTests
     End Sub
 
     <Fact>
-    Public Sub Il_log_delle_operazioni_mostra_error_log()
+    Public Sub Il_log_delle_operazioni_mostra_error_log_dalla_riga_piu_recente_e_cancella_log_lo_svuota()
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
         Dim permesso_precedente = accesso.visualizza_log
         accesso.visualizza_log = True
         ArchivioDiProva.Caricamento.ScriviLogErroreData("  - Prova del log di backup", True)
+        ArchivioDiProva.Caricamento.ScriviLogErroreData("  - Riga scritta dopo", True)
+        Dim log As String = Path.Combine(Application.StartupPath, "error.log")
         Dim f As New Global.fennevia.gestione_log()
         Try
             f.Show()
-            Assert.Contains("Prova del log di backup", f.testo.Text)
+            Assert.InRange(f.testo.Text.IndexOf("Riga scritta dopo"), 0, f.testo.Text.IndexOf("Prova del log di backup"))
+            ' "Cancella log": del_log.exe svuota error.log
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "KryptonButton2_Click", f.bt_cancella))
+            Attendi(Function() New FileInfo(log).Length > 0)
+            Assert.Equal(0L, New FileInfo(log).Length)
         Finally
             f.Close()
             accesso.visualizza_log = permesso_precedente
@@ -268,6 +298,43 @@ Public Class BackupAggiornamentoTests
         ' Le ricreava vuote manipoladb.exe (non in questo checkout): il sostituto ADODB ne toglie le righe.
         Assert.Equal(0, archivio.Conta("Select * From doc_logmodifiche"))
         Assert.Equal(0, archivio.Conta("Select * From allegati_logmodifiche"))
+    End Sub
+
+    <Fact>
+    Public Sub La_compattazione_verifica_e_compatta_l_archivio_poi_riavvia_il_programma()
+        imposta("Percorsi", "Percorso_Standard", "0")
+        imposta("Percorsi", "Percorso_Database", archivio.cartella)
+        Dim db As String = Path.Combine(archivio.cartella, "fennevia.dan")
+        ' Spazio lasciato libero nell'archivio da una riga grande scritta e tolta
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc_logmodifiche")
+        rs.AddNew()
+        rs.Fields("descrizione").Value = New String("x"c, 1000000)
+        rs.Update()
+        rs.Delete()
+        rs.Close()
+        Dim prima As Long = New FileInfo(db).Length
+        Dim log As String = Path.Combine(Application.StartupPath, "error.log")
+        Dim righe_log As Integer = If(File.Exists(log), File.ReadAllLines(log).Length, 0)
+
+        ' M80 dalla scheda Manutenzione. Qui il programma principale non gira (e chiusura_programma.exe non è
+        ' accanto ai test): compatta.exe compatta subito e riavvia fennevia.exe, che il test chiude.
+        Dim p As Global.fennevia.principale = Global.fennevia.My.MyProject.Forms.principale
+        Dim riavviato As Boolean = False
+        Try
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "ButtonItem6_Click", Nothing))
+            Attendi(Function() ProcessiPerNome("fennevia").Length = 0)
+            riavviato = ProcessiPerNome("fennevia").Length > 0
+        Finally
+            For Each programma As Process In ProcessiPerNome("fennevia").Concat(ProcessiPerNome("compatta"))
+                Try
+                    programma.Kill()
+                Catch ex As InvalidOperationException
+                End Try
+            Next
+        End Try
+        Assert.True(riavviato)
+        Assert.InRange(New FileInfo(db).Length, 0, prima - 900000)
+        Assert.Contains(File.ReadAllLines(log).Skip(righe_log), Function(r) r.EndsWith("Database compattato, verifica integrità: ok"))
     End Sub
 
     <Fact>

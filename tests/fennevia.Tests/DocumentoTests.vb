@@ -195,26 +195,6 @@ Public Class DocumentoTests
         Return c.Controls.Cast(Of Control)().SelectMany(Function(figlio) {figlio}.Concat(discendenti(figlio)))
     End Function
 
-    ''' <summary>
-    ''' Il passo della finestra Apri/Salva di Mono: la cartella del file, poi il percorso nel campo
-    ''' "File name" e conferma. Mono rifiuta ogni nome (un avviso, e la finestra resta aperta) se non
-    ''' esiste la cartella che la finestra mostra: l'ultima usata (~/.mono/mwf_config) o, se quella non
-    ''' c'è più (la cartella di un test già finito), la Scrivania, che una macchina nuova non ha.
-    ''' </summary>
-    Private Shared Function scegli_file(ByVal percorso As String) As ArchivioDiProva.Passo
-        Return New ArchivioDiProva.Passo With {
-            .Riconosci = Function(f) TypeOf f.AcceptButton Is Button AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm",
-            .Fai = Function(f)
-                       ' La cartella nella vista dei file della finestra, come la sceglie "Look in"
-                       Dim finestra As Object = f.GetType().GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
-                       Dim vista As Object = GetType(FileDialog).GetField("mwfFileView", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(finestra)
-                       vista.GetType().GetMethod("ChangeDirectory", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(vista, {Nothing, Path.GetDirectoryName(percorso)})
-                       f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
-                       f.AcceptButton.PerformClick()
-                       Return True
-                   End Function}
-    End Function
-
     ' --- lavori ------------------------------------------------------------------------------
 
     <Fact>
@@ -356,7 +336,7 @@ Public Class DocumentoTests
                                                   ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
                                                   ArchivioDiProva.Esegui(v, "agg_file_Click", v.fileallegato1)
                                                   ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
-                                              End Sub, scegli_file(sorgente))
+                                              End Sub, ArchivioDiProva.SceltaFile(sorgente))
         Finally
             v.Dispose()
         End Try
@@ -373,7 +353,7 @@ Public Class DocumentoTests
             Assert.Equal("Allegati ( 0001 )", v.bt_allegati_men.Text)
             Dim copia As String = Path.Combine(archivio.cartella, "copia_planimetria.pdf")
             v.lista_allegati.Items(0).Selected = True
-            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(v, "SalvaAllegatoToolStripMenuItem_Click", v.SalvaAllegatoToolStripMenuItem), scegli_file(copia))
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(v, "SalvaAllegatoToolStripMenuItem_Click", v.SalvaAllegatoToolStripMenuItem), ArchivioDiProva.SceltaFile(copia))
             Assert.Equal(1, pagine_pdf(copia))
 
             ArchivioDiProva.ConDialoghiChiusi(
@@ -394,7 +374,7 @@ Public Class DocumentoTests
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf", 3)
         seleziona(id)
         Dim copia As String = Path.Combine(archivio.cartella, "Contratto affitto.pdf")
-        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "EsportaDocumentoToolStripMenu_Click", principale.EsportaDocumentoToolStripMenu), scegli_file(copia))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "EsportaDocumentoToolStripMenu_Click", principale.EsportaDocumentoToolStripMenu), ArchivioDiProva.SceltaFile(copia))
         Assert.Equal(3, pagine_pdf(copia))
     End Sub
 
@@ -500,7 +480,7 @@ Public Class DocumentoTests
                                                   Assert.Equal(2, v.lista_documenti.Items.Count)
                                                   ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
                                               End Sub,
-                                              scegli_file(nuovo),
+                                              ArchivioDiProva.SceltaFile(nuovo),
                                               ArchivioDiProva.Risposta(Of Global.fennevia.inseriscipiudocumenti)(
                                                   Function(piu)
                                                       ' La pagina convertita che "Aggiungi da File" mette nella lista, poi Salva
