@@ -20,9 +20,10 @@ Public Module Processi
         Return trovati.ToArray()
     End Function
 
-    ''' <summary>Il nome del programma del processo: il primo .exe della riga di comando, altrimenti il nome del processo.</summary>
+    ''' <summary>Il nome del programma del processo: per Mono il primo .exe della sua riga di comando, altrimenti il nome del processo.</summary>
     Private Function NomeProgramma(ByVal p As Process) As String
         Try
+            If Not p.ProcessName.StartsWith("mono", StringComparison.OrdinalIgnoreCase) Then Return p.ProcessName
             For Each argomento As String In File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ChrW(0))
                 If argomento.EndsWith(".exe", StringComparison.OrdinalIgnoreCase) Then Return Path.GetFileNameWithoutExtension(argomento.Replace("\"c, "/"c))
             Next

@@ -219,9 +219,11 @@ Public Class AvvioTests
 
     <Fact>
     Public Sub Con_il_programma_gia_aperto_l_avvio_lo_dice_e_Chiudi_il_programma_ne_termina_le_istanze()
-        ' Due programmi fennevia.exe dello stesso utente (il test non è uno di loro: sul computer
+        ' Due programmi fennevia dello stesso utente (il test non è uno di loro: sul computer
         ' dell'utente l'avvio conta anche sé stesso)
-        Dim istanze() As Process = {Process.Start("sh", "-c ""sleep 60; true"" fennevia.exe"), Process.Start("sh", "-c ""sleep 60; true"" fennevia.exe")}
+        Dim programma As String = Path.Combine(archivio.cartella, "fennevia")
+        File.Copy("/bin/sleep", programma)
+        Dim istanze() As Process = {Process.Start(programma, "60"), Process.Start(programma, "60")}
         Try
             Dim dialoghi As List(Of String) = avvia(risposta("verifica_doppia_apertura_software", Sub(d)
                                                                                                        ArchivioDiProva.Esegui(d, "riavvia_Click", Nothing)
