@@ -97,7 +97,9 @@ Public Class gestione_log
             Try
                 ' This value must be set before Close so principale sees it while closing.
                 principale.controllochiusura = "saltacontrollo"
-                principale.Close()
+                ' Mono non chiude principale finché questo dialogo modale è aperto: prima si chiude il dialogo.
+                Me.Close()
+                principale.BeginInvoke(New MethodInvoker(AddressOf principale.Close))
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
