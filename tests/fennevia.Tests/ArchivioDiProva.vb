@@ -95,11 +95,10 @@ Public Class ArchivioDiProva
     ''' </summary>
     Public Shared Function SceltaFile(ByVal percorso As String) As Passo
         Return New Passo With {
-            .Riconosci = Function(f) TypeOf f.AcceptButton Is Button AndAlso f.GetType().FullName = "System.Windows.Forms.CommonDialog+DialogForm",
+            .Riconosci = Function(f) TypeOf f.AcceptButton Is Button AndAlso vista_dei_file(f) IsNot Nothing,
             .Fai = Function(f)
                        ' La cartella nella vista dei file della finestra, come la sceglie "Look in"
-                       Dim finestra As Object = f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
-                       Dim vista As Object = GetType(FileDialog).GetField("mwfFileView", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(finestra)
+                       Dim vista As Object = vista_dei_file(f)
                        vista.GetType().GetMethod("ChangeDirectory", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public, Nothing, {GetType(Object), GetType(String)}, Nothing).Invoke(vista, {Nothing, Path.GetDirectoryName(percorso)})
                        f.Controls.OfType(Of ComboBox)().First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = percorso
                        f.AcceptButton.PerformClick()
@@ -206,13 +205,20 @@ Public Class ArchivioDiProva
     ''' chiudere la finestra (Stop) lo chiede: chiusa in quel momento, tutto resta fermo per sempre.
     ''' </summary>
     Private Shared Function lucchetto_miniature(ByVal f As Form) As Object
+        Dim vista As Object = vista_dei_file(f)
+        If vista Is Nothing Then Return Nothing
+        Dim privato As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim miniature As Object = vista.GetType().GetField("thumbCreator", privato).GetValue(vista)
+        Return If(miniature Is Nothing, Nothing, miniature.GetType().GetField("lockobject", privato).GetValue(miniature))
+    End Function
+
+    ''' <summary>La vista dei file della finestra Apri/Salva di Mono, se f è quella finestra.</summary>
+    Private Shared Function vista_dei_file(ByVal f As Form) As Object
         If f.GetType().FullName <> "System.Windows.Forms.CommonDialog+DialogForm" Then Return Nothing
         Dim privato As Reflection.BindingFlags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim finestra As FileDialog = TryCast(f.GetType().GetField("owner", privato).GetValue(f), FileDialog)
         If finestra Is Nothing Then Return Nothing
-        Dim vista As Object = GetType(FileDialog).GetField("mwfFileView", privato).GetValue(finestra)
-        Dim miniature As Object = vista.GetType().GetField("thumbCreator", privato).GetValue(vista)
-        Return If(miniature Is Nothing, Nothing, miniature.GetType().GetField("lockobject", privato).GetValue(miniature))
+        Return GetType(FileDialog).GetField("mwfFileView", privato).GetValue(finestra)
     End Function
 
     ''' <summary>
@@ -241,6 +247,11 @@ Public Class ArchivioDiProva
 
     Private Shared Function testi(ByVal c As Control) As String
         Return String.Join(" ", c.Controls.Cast(Of Control)().Select(Function(figlio) figlio.Text & " " & testi(figlio)))
+    End Function
+
+    ''' <summary>Le voci della lista, ognuna con la sua prima riga (sotto il titolo di un documento c'è il protocollo).</summary>
+    Public Shared Function Voci(ByVal lista As ListView) As List(Of String)
+        Return lista.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(ChrW(10))(0)).ToList()
     End Function
 
     ''' <summary>Quante righe dà la query.</summary>

@@ -178,11 +178,6 @@ Public Class AvvioTests
         Return id
     End Function
 
-    ''' <summary>Le voci della lista, ognuna con la sua prima riga (sotto il titolo di un documento c'è il protocollo).</summary>
-    Private Shared Function voci(ByVal lista As ListView) As List(Of String)
-        Return lista.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(ChrW(10))(0)).ToList()
-    End Function
-
     ' --- M1 avvio ------------------------------------------------------------------------------
 
     <Fact>
@@ -299,19 +294,19 @@ Public Class AvvioTests
         Dim id_carpetta As Integer = nuova_carpetta("Contratti")
         nuovo_documento("Contratto di affitto", "Contratti", id_carpetta)
         Dim p As Global.fennevia.principale = principale_aperto()
-        Assert.Contains("Contratti", voci(p.ListView1))
-        Assert.DoesNotContain("Memo", voci(p.ListView1))
+        Assert.Contains("Contratti", ArchivioDiProva.Voci(p.ListView1))
+        Assert.DoesNotContain("Memo", ArchivioDiProva.Voci(p.ListView1))
 
         Dim clic As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
         p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Contratti").Selected = True
         ArchivioDiProva.ConDialoghiChiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
         Assert.Equal("Contratti", p.appoggiocategoria)
-        Assert.Contains("Contratto di affitto", voci(p.ListView1))
+        Assert.Contains("Contratto di affitto", ArchivioDiProva.Voci(p.ListView1))
 
         p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "LISTA CARPETTE").Selected = True
         ArchivioDiProva.ConDialoghiChiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
         Assert.Equal("", p.appoggiocategoria)
-        Assert.Contains("Contratti", voci(p.ListView1))
+        Assert.Contains("Contratti", ArchivioDiProva.Voci(p.ListView1))
     End Sub
 
     <Fact>
@@ -321,8 +316,8 @@ Public Class AvvioTests
         Dim p As Global.fennevia.principale = principale_aperto()
         p.BunifuTextBox1.Text = "FATT"
         ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(Chr(13))))
-        Assert.Contains("Fatture", voci(p.ListView1))
-        Assert.DoesNotContain("Contratti", voci(p.ListView1))
+        Assert.Contains("Fatture", ArchivioDiProva.Voci(p.ListView1))
+        Assert.DoesNotContain("Contratti", ArchivioDiProva.Voci(p.ListView1))
     End Sub
 
     ' --- M7 aspetto della lista ------------------------------------------------------------------
@@ -370,7 +365,7 @@ Public Class AvvioTests
         Try
             ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "Timer1_Tick_1", p.apri_scorciatoia))
             Assert.Equal("Contratti", p.appoggiocategoria)
-            Assert.Contains("Contratto di affitto", voci(p.ListView1))
+            Assert.Contains("Contratto di affitto", ArchivioDiProva.Voci(p.ListView1))
         Finally
             ArchivioDiProva.Caricamento.argomentostring = ""
         End Try
@@ -471,7 +466,7 @@ Public Class AvvioTests
                                                                    End Sub),
                                           risposta("lista_licenze", Sub(d)
                                                                         Dim l As Global.fennevia.lista_licenze = CType(d, Global.fennevia.lista_licenze)
-                                                                        elencate.AddRange(voci(l.ListView1))
+                                                                        elencate.AddRange(ArchivioDiProva.Voci(l.ListView1))
                                                                         l.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "licenza-da-eliminare").Selected = True
                                                                         ArchivioDiProva.Esegui(l, "EliminaCarpettaToolStripMenuItem_Click", Nothing)
                                                                         l.Close()

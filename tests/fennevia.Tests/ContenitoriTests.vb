@@ -125,17 +125,13 @@ Public Class ContenitoriTests
         Return chiusi
     End Function
 
-    Private Shared Function testi(ByVal lista As ListView) As List(Of String)
-        Return lista.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(ChrW(10))(0)).ToList()
-    End Function
-
     Private Shared Sub seleziona(ByVal lista As ListView, ByVal testo As String)
         ' Senza handle la ListView di Mono non ha elementi selezionati.
         Dim maniglia As IntPtr = lista.Handle
         For Each i As ListViewItem In lista.Items
             i.Selected = (i.Text.Split(ChrW(10))(0) = testo)
         Next
-        Assert.True(lista.SelectedItems.Count = 1, testo & " in: " & String.Join("|", testi(lista)))
+        Assert.True(lista.SelectedItems.Count = 1, testo & " in: " & String.Join("|", ArchivioDiProva.Voci(lista)))
     End Sub
 
     ''' <summary>Clic sinistro su una tessera di principale (ListView1a_MouseClick).</summary>
@@ -208,14 +204,14 @@ Public Class ContenitoriTests
         Dim id As Integer = ultimo_id("carpette")
         Assert.Equal(CStr(id_carpetta), valore("Select * From carpette where id=" & id, "id_categoria"))
         Assert.Equal("Contratti", valore("Select * From carpette where id=" & id, "categorie"))
-        Assert.Contains("Anno 2024", testi(principale.ListView1))
+        Assert.Contains("Anno 2024", ArchivioDiProva.Voci(principale.ListView1))
 
         documento("Fattura gennaio", "Contratti", id_carpetta, id)
         senza_errori(Sub() clic_tessera("Anno 2024"))
         Dim v As Global.fennevia.visualizza_sottocarpette = Forms.visualizza_sottocarpette
         Assert.True(v.Visible)
-        Assert.Contains("Fattura gennaio", testi(v.ListView1))
-        Assert.DoesNotContain("Fattura altrove", testi(v.ListView1))
+        Assert.Contains("Fattura gennaio", ArchivioDiProva.Voci(v.ListView1))
+        Assert.DoesNotContain("Fattura altrove", ArchivioDiProva.Voci(v.ListView1))
     End Sub
 
     <Fact>
@@ -240,7 +236,7 @@ Public Class ContenitoriTests
             End Function))
         Dim id As Integer = ultimo_id("fascicolo")
         Assert.Equal(CStr(id_sotto), valore("Select * From fascicolo where id=" & id, "id_associato"))
-        Assert.Contains("Fornitore Rossi", testi(v.ListView1))
+        Assert.Contains("Fornitore Rossi", ArchivioDiProva.Voci(v.ListView1))
 
         documento("Preventivo", "Contratti", id_carpetta, id_sotto, id)
         senza_errori(
@@ -250,7 +246,7 @@ Public Class ContenitoriTests
             End Sub)
         Dim vf As Global.fennevia.visualizza_fascicoli = Forms.visualizza_fascicoli
         Assert.True(vf.Visible)
-        Assert.Equal({"Preventivo"}, testi(vf.ListView1).Where(Function(t) t <> "").ToArray())
+        Assert.Equal({"Preventivo"}, ArchivioDiProva.Voci(vf.ListView1).Where(Function(t) t <> "").ToArray())
     End Sub
 
     <Fact>
@@ -279,7 +275,7 @@ Public Class ContenitoriTests
         Dim id As Integer = ultimo_id("sottofascicolo")
         Assert.Equal({CStr(id_carpetta), CStr(id_sotto), CStr(id_fasc)},
                      {valore("Select * From sottofascicolo where id=" & id, "id_carpetta"), valore("Select * From sottofascicolo where id=" & id, "id_sottocarpetta"), valore("Select * From sottofascicolo where id=" & id, "id_fascicolo")})
-        Assert.Contains("Fatture 2024", testi(vf.ListView1))
+        Assert.Contains("Fatture 2024", ArchivioDiProva.Voci(vf.ListView1))
 
         documento("Fattura marzo", "Contratti", id_carpetta, id_sotto, id_fasc, id)
         senza_errori(
@@ -289,7 +285,7 @@ Public Class ContenitoriTests
             End Sub)
         Dim vs As Global.fennevia.visualizza_sottofascicoli = Forms.visualizza_sottofascicoli
         Assert.True(vs.Visible)
-        Assert.Equal({"Fattura marzo"}, testi(vs.ListView1).Where(Function(t) t <> "").ToArray())
+        Assert.Equal({"Fattura marzo"}, ArchivioDiProva.Voci(vs.ListView1).Where(Function(t) t <> "").ToArray())
     End Sub
 
     ' --- M53-M56 modifica, eliminazione, conversione, spostamento --------------------------
@@ -316,8 +312,8 @@ Public Class ContenitoriTests
         Assert.Equal("27", valore("Select * From categorie where id=" & id, "icona"))
         Assert.Equal("Contratti 2025", valore("Select * From carpette where id=" & id_sotto, "categorie"))
         Assert.Equal("Contratti 2025", valore("Select * From doc where id=" & id_doc, "categorie"))
-        Assert.Contains("Contratti 2025", testi(principale.ListView1))
-        Assert.DoesNotContain("Contratti", testi(principale.ListView1))
+        Assert.Contains("Contratti 2025", ArchivioDiProva.Voci(principale.ListView1))
+        Assert.DoesNotContain("Contratti", ArchivioDiProva.Voci(principale.ListView1))
     End Sub
 
     <Fact>
@@ -351,7 +347,7 @@ Public Class ContenitoriTests
         Assert.Equal(0, archivio.Conta("Select * From sottofascicolo where id=" & id_sottofasc))
         Assert.False(File.Exists(Path.Combine(archivio.cartella_documenti, "Contratto.pdf")))
         Assert.False(File.Exists(Path.Combine(archivio.cartella_documenti, "Fattura_marzo.pdf")))
-        Assert.DoesNotContain("Contratti", testi(principale.ListView1))
+        Assert.DoesNotContain("Contratti", ArchivioDiProva.Voci(principale.ListView1))
         ' Bollette resta com'era.
         Assert.Equal(1, archivio.Conta("Select * From fascicolo where id=" & id_fasc_altro))
         Assert.Equal(1, archivio.Conta("Select * From doc where id_carpetta=" & id_altra))
@@ -382,7 +378,7 @@ Public Class ContenitoriTests
         Assert.Equal("Archivio", valore("Select * From doc where id=" & id_doc, "categorie"))
         Assert.Equal(CStr(id_dest), valore("Select * From doc where id=" & id_doc, "id_carpetta"))
         Assert.Equal(CStr(id_sotto), valore("Select * From doc where id=" & id_doc, "id_associato"))
-        Assert.DoesNotContain("Contratti", testi(principale.ListView1))
+        Assert.DoesNotContain("Contratti", ArchivioDiProva.Voci(principale.ListView1))
     End Sub
 
     <Fact>
@@ -407,7 +403,7 @@ Public Class ContenitoriTests
         Assert.Equal("Archivio", valore("Select * From carpette where id=" & id_sotto, "categorie"))
         Assert.Equal(CStr(id_dest), valore("Select * From doc where id=" & id_doc, "id_carpetta"))
         Assert.Equal("Archivio", valore("Select * From doc where id=" & id_doc, "categorie"))
-        Assert.DoesNotContain("Anno 2024", testi(principale.ListView1))
+        Assert.DoesNotContain("Anno 2024", ArchivioDiProva.Voci(principale.ListView1))
     End Sub
 
     ' --- M57 password, M58 gruppi, M59 organigramma -----------------------------------------
@@ -462,7 +458,7 @@ Public Class ContenitoriTests
             ArchivioDiProva.Risposta(Of Global.fennevia.gestione_gruppi)(
             Function(g)
                 ArchivioDiProva.Esegui(g, "Bt_crea_Click", g.bt_crea)
-                gruppi_mostrati = testi(g.ListView1)
+                gruppi_mostrati = ArchivioDiProva.Voci(g.ListView1)
                 Return True
             End Function),
             ArchivioDiProva.Risposta(Of Global.fennevia.gestione_gruppi_add_edit)(
@@ -573,7 +569,7 @@ Public Class ContenitoriTests
                 Dim v As Global.fennevia.visualizza_sottocarpette = Forms.visualizza_sottocarpette
                 seleziona(v.ListView1, "Verdi")
                 ArchivioDiProva.Esegui(v, "EliminaCarpettaToolStripMenuItem_Click", Nothing)
-                Assert.DoesNotContain("Verdi", testi(v.ListView1))
+                Assert.DoesNotContain("Verdi", ArchivioDiProva.Voci(v.ListView1))
             End Sub)
         Assert.Equal(0, archivio.Conta("Select * From carpette where id=" & id_sotto))
         Assert.Equal(0, archivio.Conta("Select * From fascicolo where id in (" & id_fasc & "," & id_fasc2 & ")"))
