@@ -43,9 +43,9 @@ Public Class Archivio_Password
 		Else
 			Size = New Size(910, 700)  ' Dimensioni iniziali della finestra
 		End If
-		' Entry is allowed when login.accesso_rubrica is set or the user ID is "Programmatore" or
+		' Entry is allowed when login.accesso_archivio_password is set or the user ID is "Programmatore" or
 		' "Partner". Exit Sub after Close keeps the rest of Load from running on a closing form.
-		If Not login.accesso_rubrica Then
+		If Not login.accesso_archivio_password Then
 			If login.txt_idutente.Text <> "Programmatore" And login.txt_idutente.Text <> "Partner" Then
 				' Disposing the default instance makes the next access to msg_show create a fresh
 				' form, so texts, icon and button states from an earlier use don't carry over.

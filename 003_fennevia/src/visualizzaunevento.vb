@@ -256,7 +256,7 @@ Public Class visualizzaunevento
               principale.appoggiocategoria = ""
               principale.caricacat()
               principale.nomecarpetta.Text = ""
-            ElseIf page = "lanciatodaevento" Then
+            ElseIf page = "lanciatodaevento" Or page = "lista_promemoria" Then
             ElseIf page = "stampalista" Then
               stampalista.ListView1.SelectedItems(0).Remove()
             Else
