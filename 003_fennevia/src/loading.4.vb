@@ -634,11 +634,11 @@ Partial Public Class loading
                 livellocompressione.Text = leggi_ini(Application.StartupPath & "\impostazioni.ini", "generale", "livello_di_compressionepdf")
                 If livellocompressione.Text = "" Then
                     scrivi_ini(Application.StartupPath & "\impostazioni.ini", "generale", "livello_di_compressionepdf", 9)
-                    livellocompressione.Text = leggi_ini(Application.StartupPath & "\impostazioni.ini", "Default", "livello_di_compressionepdf")
+                    livellocompressione.Text = leggi_ini(Application.StartupPath & "\impostazioni.ini", "generale", "livello_di_compressionepdf")
                 End If
             Catch ex As Exception
                 scrivi_ini(Application.StartupPath & "\impostazioni.ini", "generale", "livello_di_compressionepdf", 9)
-                livellocompressione.Text = leggi_ini(Application.StartupPath & "\impostazioni.ini", "Default", "livello_di_compressionepdf")
+                livellocompressione.Text = leggi_ini(Application.StartupPath & "\impostazioni.ini", "generale", "livello_di_compressionepdf")
             End Try
 
             Try
