@@ -355,6 +355,7 @@ Partial Class inseriscidocumenti
         'barra
         '
         Me.barra.Controls.Add(Me.ribbonPanel1)
+        Me.barra.Controls.Add(Me.KryptonRibbon1)
         Me.barra.Dock = System.Windows.Forms.DockStyle.Top
         Me.barra.Items.AddRange(New DevComponents.DotNetBar.BaseItem() {Me.KryptonRibbonTab3})
         Me.barra.Location = New System.Drawing.Point(0, 0)
@@ -364,7 +365,6 @@ Partial Class inseriscidocumenti
         '
         'ribbonPanel1
         '
-        Me.ribbonPanel1.Controls.Add(Me.KryptonRibbon1)
         Me.ribbonPanel1.Controls.Add(Me.RibbonBar3)
         Me.ribbonPanel1.Controls.Add(Me.RibbonBar2)
         Me.ribbonPanel1.Controls.Add(Me.RibbonBar5)
@@ -413,11 +413,11 @@ Partial Class inseriscidocumenti
         '
         'KryptonRibbon1
         '
-        Me.KryptonRibbon1.Dock = System.Windows.Forms.DockStyle.Left
-        Me.KryptonRibbon1.Location = New System.Drawing.Point(720, 0)
+        Me.KryptonRibbon1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.KryptonRibbon1.Location = New System.Drawing.Point(754, 0)
         Me.KryptonRibbon1.Name = "KryptonRibbon1"
         Me.KryptonRibbon1.RibbonTabs.AddRange(New ComponentFactory.Krypton.Ribbon.KryptonRibbonTab() {Me.KryptonRibbonTab1})
-        Me.KryptonRibbon1.Size = New System.Drawing.Size(120, 88)
+        Me.KryptonRibbon1.Size = New System.Drawing.Size(140, 32)
         Me.KryptonRibbon1.TabIndex = 6
         '
         'KryptonRibbonTab1
