@@ -576,9 +576,9 @@ Partial Class inseriscidocumenti
         Me.Panel_promemoria.Controls.Add(Me.KryptonLabel4)
         Me.Panel_promemoria.Controls.Add(Me.data_promemoria)
         Me.Panel_promemoria.Controls.Add(Me.giorni_prima_da_ricordare)
-        Me.Panel_promemoria.Location = New System.Drawing.Point(8, 160)
+        Me.Panel_promemoria.Location = New System.Drawing.Point(8, 228)
         Me.Panel_promemoria.Name = "Panel_promemoria"
-        Me.Panel_promemoria.Size = New System.Drawing.Size(878, 300)
+        Me.Panel_promemoria.Size = New System.Drawing.Size(436, 232)
         Me.Panel_promemoria.TabIndex = 11
         '
         'Panel_opzioni
@@ -662,7 +662,7 @@ Partial Class inseriscidocumenti
         '
         Me.GroupBox1.Controls.Add(Me.ck_entrata)
         Me.GroupBox1.Controls.Add(Me.ck_uscita)
-        Me.GroupBox1.Location = New System.Drawing.Point(220, 152)
+        Me.GroupBox1.Location = New System.Drawing.Point(652, 256)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(208, 44)
         Me.GroupBox1.TabIndex = 20
@@ -687,17 +687,17 @@ Partial Class inseriscidocumenti
         '
         'ck_rilievo
         '
-        Me.ck_rilievo.Location = New System.Drawing.Point(8, 202)
+        Me.ck_rilievo.Location = New System.Drawing.Point(444, 236)
         Me.ck_rilievo.Name = "ck_rilievo"
-        Me.ck_rilievo.Size = New System.Drawing.Size(250, 20)
+        Me.ck_rilievo.Size = New System.Drawing.Size(200, 20)
         Me.ck_rilievo.TabIndex = 23
         Me.ck_rilievo.Text = "Metti il documento in rilievo."
         '
         'ck_timbro_protocollo
         '
-        Me.ck_timbro_protocollo.Location = New System.Drawing.Point(8, 226)
+        Me.ck_timbro_protocollo.Location = New System.Drawing.Point(660, 236)
         Me.ck_timbro_protocollo.Name = "ck_timbro_protocollo"
-        Me.ck_timbro_protocollo.Size = New System.Drawing.Size(250, 20)
+        Me.ck_timbro_protocollo.Size = New System.Drawing.Size(200, 20)
         Me.ck_timbro_protocollo.TabIndex = 24
         Me.ck_timbro_protocollo.Text = "Timbro protocollo sul PDF"
         '
@@ -839,7 +839,7 @@ Partial Class inseriscidocumenti
         '
         Me.lista_allegati.Location = New System.Drawing.Point(444, 194)
         Me.lista_allegati.Name = "lista_allegati"
-        Me.lista_allegati.Size = New System.Drawing.Size(416, 66)
+        Me.lista_allegati.Size = New System.Drawing.Size(416, 38)
         Me.lista_allegati.TabIndex = 41
         Me.lista_allegati.View = System.Windows.Forms.View.List
         '

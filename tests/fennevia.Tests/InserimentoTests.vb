@@ -402,6 +402,12 @@ Public Class InserimentoTests
             scegli_file(f, crea_pdf("imu.pdf", "IMU"))
             Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() f.p_scadenza.PerformClick()))
             Assert.Equal("Eventi da ricordare", f.combo_carpetta.Text)
+            ' Il pulsante sta nella finestra; il promemoria davanti non copre i campi del documento rimasti attivi.
+            Dim pulsante As Control = f.KryptonRibbon1.Controls.OfType(Of Button)().Single()
+            Assert.True(f.ClientRectangle.Contains(f.RectangleToClient(pulsante.RectangleToScreen(pulsante.ClientRectangle))))
+            For Each c As Control In f.Panel_principale.Controls
+                If c.Enabled AndAlso c.Visible AndAlso Not TypeOf c Is Label Then Assert.False(f.Panel_promemoria.Bounds.IntersectsWith(f.RectangleToClient(c.RectangleToScreen(c.ClientRectangle))), c.Name)
+            Next
             f.testo_promemoria.Text = "Pagare l'IMU"
             f.data_promemoria.Value = New Date(2030, 6, 16, 9, 0, 0)
             aggiungi_alla_lista(f, "Acconto IMU")
