@@ -1037,7 +1037,7 @@ Partial Class inseriscidocumenti
         'inseriscidocumenti
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.ClientSize = New System.Drawing.Size(894, 664)
         Me.Controls.Add(Me.barra)
         Me.Controls.Add(Me.GunaPanel2)
