@@ -88,7 +88,8 @@ Public Class inseriscipiudocumenti
 
                     objDocument = New iTextSharp.text.Document(objReader.GetPageSizeWithRotation(1), 18, 18, 18, 18)
 
-                    objWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(objDocument, New System.IO.FileStream(outputPath, System.IO.FileMode.Create))
+                    Dim objOutput As New System.IO.FileStream(outputPath, System.IO.FileMode.Create)
+                    objWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(objDocument, objOutput)
 
                     'inserimento meta dati nel documento
                     With objDocument
@@ -148,6 +149,8 @@ Public Class inseriscipiudocumenti
                     Loop
 
                     objDocument.Close()
+                    'iTextSharp.LGPLv2.Core non chiude il file con il documento: chiuso qui, o "Aggiungi alla lista" lo trova aperto
+                    objOutput.Close()
                     blnSuccess = True
                 End If
 

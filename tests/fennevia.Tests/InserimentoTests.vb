@@ -289,6 +289,7 @@ Public Class InserimentoTests
 
     <Fact>
     Public Sub M17_Piu_pagine_unisce_i_file_in_un_solo_pdf_che_torna_nel_documento()
+        crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         Dim piu As Global.fennevia.inseriscipiudocumenti = Global.fennevia.My.MyProject.Forms.inseriscipiudocumenti
         piu.page = "iseriscidocumento"
@@ -298,10 +299,14 @@ Public Class InserimentoTests
         ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva))
 
         Assert.StartsWith(archivio.cartella_documenti, f.FileName.Text)
-        Dim lettore As New PdfReader(f.FileName.Text)
+        ' Il pdf unito non resta aperto: "Aggiungi alla lista" lo accetta e Salva lo archivia.
+        aggiungi_alla_lista(f, "Due parti", "Contratti")
+        salva(f)
+        Dim archiviato As String = Path.Combine(archivio.cartella_documenti, riga_doc("Due parti").Fields("documento").Value.ToString)
+        Dim lettore As New PdfReader(archiviato)
         Assert.Equal(2, lettore.NumberOfPages)
         lettore.Close()
-        Dim testo As String = testo_pdf(f.FileName.Text)
+        Dim testo As String = testo_pdf(archiviato)
         Assert.True(testo.IndexOf("Prima parte") < testo.IndexOf("Seconda parte"))
     End Sub
 
