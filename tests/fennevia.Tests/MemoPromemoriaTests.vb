@@ -236,15 +236,22 @@ Public Class MemoPromemoriaTests
             l.combo_selezione.SelectedIndex = 2
             Assert.Equal({vicino, lontano}, ids_in_lista(l))
 
-            ' VISUALIZZA apre l'evento.
-            Dim aperti As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(riga(l, lontano), "bt_edit_Click", Nothing))
+            ' VISUALIZZA apre l'evento; Elimina, confermato con Si, lo toglie senza errori.
+            Dim aperti As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(riga(l, lontano), "bt_edit_Click", Nothing),
+                                                                              ArchivioDiProva.Risposta(Of Global.fennevia.visualizzaunevento)(
+                                                                                  Function(v)
+                                                                                      v.bt_elimina.PerformClick()
+                                                                                      Return True
+                                                                                  End Function))
             Assert.Contains(aperti, Function(t) t.Contains("Revisione caldaia"))
+            Assert.DoesNotContain(aperti, Function(t) t.StartsWith("Errore riscontrato"))
+            Assert.Equal(0, archivio.Conta("Select * From doc where id = " & lontano))
 
             ' DISATTIVA spegne il promemoria, che passa tra i non attivi.
             Dim avvisi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(riga(l, vicino), "bt_disattiva_Click", Nothing))
             Assert.Single(avvisi)
             Assert.Equal(1, archivio.Conta("Select * From doc where id = " & vicino & " and ricorda = False"))
-            Assert.Equal({lontano}, ids_in_lista(l))
+            Assert.Empty(ids_in_lista(l))
             l.combo_selezione.SelectedIndex = 4
             Assert.Equal({vicino}, ids_in_lista(l))
         Finally

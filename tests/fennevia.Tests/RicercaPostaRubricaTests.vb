@@ -641,15 +641,31 @@ Public Class RicercaPostaRubricaTests
 
     <Fact>
     Public Sub Rubrica_e_password_chiedono_il_diritto_e_un_nome_di_almeno_quattro_lettere()
-        ' Un utente senza accesso_rubrica non apre né la rubrica né l'archivio delle password.
+        ' Un utente senza accesso_rubrica non apre la rubrica.
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
         accesso.accesso_rubrica = False
-        For Each finestra As Windows.Forms.Form In {New Global.fennevia.rubrica_telefonica(), New Global.fennevia.Archivio_Password()}
-            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() finestra.Show())
-            Assert.Single(dialoghi)
-            Assert.Contains("L'utente non ha i permessi per accedere a questa funzione.", dialoghi(0))
-            finestra.Dispose()
-        Next
+        Dim rubrica As New Global.fennevia.rubrica_telefonica()
+        Assert.Contains("L'utente non ha i permessi per accedere a questa funzione.", ArchivioDiProva.ConDialoghiChiusi(Sub() rubrica.Show()).Single())
+        rubrica.Dispose()
+
+        ' Un utente fatto in gestione utenti con la rubrica ma senza l'archivio password non apre
+        ' l'archivio delle password; uno con quel diritto lo apre.
+        Dim colonne As String() = Global.fennevia.gestione_utenti.colonne_diritti
+        Dim diritti(colonne.Length - 1) As Boolean
+        diritti(Array.IndexOf(colonne, "accesso_rubrica")) = True
+        Dim g As New Global.fennevia.gestione_utenti()
+        Assert.Equal("", g.salva_utente(0, "ugo.rubrica", "segreta1", "Ugo", "Neri", "", diritti))
+        diritti(Array.IndexOf(colonne, "accesso_archivio_password")) = True
+        Assert.Equal("", g.salva_utente(0, "ugo.password", "segreta1", "Ugo", "Neri", "", diritti))
+        g.Dispose()
+        Assert.True(accesso.verifica_credenziali("ugo.rubrica", "segreta1"))
+        Dim vault As New Global.fennevia.Archivio_Password()
+        Assert.Contains("L'utente non ha i permessi per accedere a questa funzione.", ArchivioDiProva.ConDialoghiChiusi(Sub() vault.Show()).Single())
+        vault.Dispose()
+        Assert.True(accesso.verifica_credenziali("ugo.password", "segreta1"))
+        vault = Global.fennevia.My.MyProject.Forms.Archivio_Password
+        Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() vault.Show()))
+        vault.Close()
 
         Dim contatto As New Global.fennevia.rubrina_nuovo_contatto()
         contatto.salva.Text = "Aggiungi"
