@@ -201,6 +201,8 @@ Public Class AvvioTests
         Assert.Equal("7", leggi("Backup", "giornodibackup"))
         Assert.Equal("120", leggi("Generale", "giornipromemoriacompattazione"))
         Assert.NotEqual("", leggi("Generale", "ultimacompattazioneautomatica"))
+        ' e rilegge (il livello di compressione dei pdf serve già alla prima conversione di un'immagine)
+        Assert.Equal("9", ld.livellocompressione.Text)
         ' L'esito del controllo della licenza e l'installazione registrati nell'archivio
         Assert.Equal(1, archivio.Conta("Select * From attivazione_esito"))
         Assert.Equal(1, archivio.Conta("Select * From aggiornamento"))
