@@ -46,9 +46,10 @@ Namespace DevComponents.DotNetBar
 
         Public Sub New()
             _striscia = BaseItem.NuovoPannello(False)
-            _striscia.AutoSize = False
+            ' Gli elementi che non stanno nella larghezza vanno a capo
+            _striscia.WrapContents = True
             _striscia.Dock = DockStyle.Top
-            _striscia.Height = 32
+            _striscia.MinimumSize = New Size(0, 32)
             Items = New SubItemsCollection(Me, AddressOf ElementiCambiati)
             QuickToolbarItems = New SubItemsCollection(Me, AddressOf ElementiCambiati)
             Controls.Add(_striscia)
@@ -138,6 +139,18 @@ Namespace DevComponents.DotNetBar
     ''' <summary>Pannello di una scheda: contiene le barre.</summary>
     Public Class RibbonPanel
         Inherits Panel
+
+        ' Le barre che non stanno nella larghezza si raggiungono scorrendo
+        Public Sub New()
+            AutoScroll = True
+        End Sub
+
+        ' Mono riporta all'inizio il pannello che torna in vista senza ridisporre le barre, che resterebbero alte
+        ' quanto tutto il pannello, con il titolo sotto la barra di scorrimento
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            PerformLayout()
+        End Sub
 
         Public Property ColorSchemeStyle As eDotNetBarStyle
         Public ReadOnly Property Style As New ElementStyle

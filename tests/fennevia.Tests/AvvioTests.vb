@@ -255,6 +255,21 @@ Public Class AvvioTests
         Assert.True(p.Visible)
     End Sub
 
+    <Fact>
+    Public Sub Ogni_barra_delle_schede_della_principale_si_raggiunge_scorrendo()
+        Dim p As Global.fennevia.principale = principale_aperto()
+        For Each scheda As DevComponents.DotNetBar.RibbonTabItem In p.ribbonControl1.Items.OfType(Of DevComponents.DotNetBar.RibbonTabItem)()
+            scheda.Select()
+            ' Scorsa fino in fondo, la scheda mostra intera anche l'ultima barra
+            Dim pannello As DevComponents.DotNetBar.RibbonPanel = scheda.Panel
+            pannello.AutoScrollPosition = New Drawing.Point(pannello.DisplayRectangle.Width, 0)
+            Application.DoEvents()
+            For Each barra As Control In pannello.Controls
+                Assert.True(barra.Right <= pannello.ClientSize.Width, scheda.Text & " › " & barra.Name)
+            Next
+        Next
+    End Sub
+
     ' --- M4 immagine del profilo ----------------------------------------------------------------
 
     <Fact>
