@@ -28,11 +28,13 @@ Public Class conversione_pdf
             loading.Pausa(9000)
             'CREA UN NUOVO DOCUMENTO PDF
             Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.LETTER, 0, 0, 0, 0)
+            Dim uscita As FileStream = Nothing
             Try
                 'SETTO UN NUOVO FILE DI SCRITTURA PDF E LO APRO
                 Dim filesalvapdf As String = nomeepercorso + ".pdf"
                 ' FileMode.Create overwrites any PDF already at this path.
-                iTextSharp.text.pdf.PdfWriter.GetInstance(documento, New FileStream(filesalvapdf, FileMode.Create))
+                uscita = New FileStream(filesalvapdf, FileMode.Create)
+                iTextSharp.text.pdf.PdfWriter.GetInstance(documento, uscita)
                 'ASSEGNO LE CARATTERISTICHE DEL DOCUMENTO
                 documento.AddTitle("Documento salvato / " + Format(Now, "dd/MM/yyyy"))
                 documento.AddAuthor("fenneVia")
@@ -113,6 +115,8 @@ Public Class conversione_pdf
                 Exit Sub
             Finally
                 documento.Close()
+                'iTextSharp.LGPLv2.Core non chiude il file con il documento: chiuso qui, o "Più pagine" non riesce a copiarlo
+                If uscita IsNot Nothing Then uscita.Close()
             End Try
         End If
     End Sub

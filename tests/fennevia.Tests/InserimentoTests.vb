@@ -308,6 +308,19 @@ Public Class InserimentoTests
         lettore.Close()
         Dim testo As String = testo_pdf(archiviato)
         Assert.True(testo.IndexOf("Prima parte") < testo.IndexOf("Seconda parte"))
+
+        ' Una sola immagine da "Aggiungi da File": il pdf convertito non resta aperto e Salva lo copia nel documento.
+        ArchivioDiProva.Caricamento.livellocompressione.Text = "9"
+        Global.fennevia.My.MyProject.Forms.principale.dimensionimassimeunionefile = 60
+        f = apri_nuovo_documento()
+        piu = Global.fennevia.My.MyProject.Forms.inseriscipiudocumenti
+        piu.page = "iseriscidocumento"
+        piu.dlgapri.FileName = crea_immagine(Path.Combine(file_di_prova, "pagina.png"), Sub(g) g.FillRectangle(Drawing.Brushes.Black, 100, 100, 400, 200))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(piu, "KryptonButton1_Click", piu.agg_file))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva))
+        lettore = New PdfReader(f.FileName.Text)
+        Assert.Equal(1, lettore.NumberOfPages)
+        lettore.Close()
     End Sub
 
     <Fact>
