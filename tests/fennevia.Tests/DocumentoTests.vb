@@ -712,8 +712,14 @@ Public Class DocumentoTests
         Assert.False(rs.EOF)
         Assert.Equal(id_carpetta, CInt(rs.Fields("id_carpetta").Value))
         Dim unito As String = Path.Combine(archivio.cartella_documenti, rs.Fields("documento").Value.ToString)
+        Dim id_unito As Integer = CInt(rs.Fields("id").Value)
         rs.Close()
         Assert.Equal(3, pagine_pdf(unito))
+
+        ' Il documento unito si apre in visualizza senza finestra d'errore
+        Dim v As Global.fennevia.visualizza = Nothing
+        Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() v = apri(id_unito)))
+        v.Dispose()
     End Sub
 
     <Fact>

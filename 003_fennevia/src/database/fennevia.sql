@@ -16,7 +16,8 @@ CREATE TABLE doc (
   documento TEXT COLLATE NOCASE,
   data DATETIME,
   datascadenza DATETIME,
-  data_inserimento DATETIME,
+  -- 01/01/2000 00:00 = nessuna data di inserimento per i lettori (l'unione dei documenti non la scrive)
+  data_inserimento DATETIME DEFAULT '2000-01-01 00:00:00',
   ricorda YESNO NOT NULL DEFAULT 0,
   in_rilievo YESNO NOT NULL DEFAULT 0,
   crypt YESNO NOT NULL DEFAULT 0,
