@@ -23,6 +23,36 @@ Namespace ADODB
             Percorso = Nothing
         End Sub
 
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(Percorso Is Nothing, ObjectStateEnum.adStateClosed, ObjectStateEnum.adStateOpen)
+            End Get
+        End Property
+
+        ' Transazione sul file, come Jet con un solo utente: BeginTrans ne fa una copia,
+        ' RollbackTrans la rimette al suo posto, CommitTrans la cancella.
+        Private _copia As String
+
+        Public Function BeginTrans() As Integer
+            If Percorso Is Nothing Then Throw JetSqlite.ErroreAdo(3704, "Operazione non consentita se l'oggetto è chiuso.")
+            _copia = Percorso & ".trans"
+            IO.File.Copy(Percorso, _copia, True)
+            Return 1
+        End Function
+
+        Public Sub CommitTrans()
+            If _copia Is Nothing Then Throw JetSqlite.ErroreAdo(3251, "Nessuna transazione attiva.")
+            IO.File.Delete(_copia)
+            _copia = Nothing
+        End Sub
+
+        Public Sub RollbackTrans()
+            If _copia Is Nothing Then Throw JetSqlite.ErroreAdo(3251, "Nessuna transazione attiva.")
+            IO.File.Copy(_copia, Percorso, True)
+            IO.File.Delete(_copia)
+            _copia = Nothing
+        End Sub
+
     End Class
 
     Public Class ConnectionClass

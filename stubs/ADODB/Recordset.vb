@@ -21,6 +21,7 @@ Namespace ADODB
             Public Nuova As Boolean
             Public Eliminata As Boolean
             Public ReadOnly Modificate As New HashSet(Of Integer)
+            Public ReadOnly Precedenti As New Dictionary(Of Integer, Object)
         End Class
 
         Private _aperto As Boolean
@@ -113,6 +114,36 @@ Namespace ADODB
             _aperto = False
             _colonne.Clear() : _nomi.Clear() : _righe.Clear()
             _campi = Nothing
+        End Sub
+
+        Public ReadOnly Property State As ObjectStateEnum
+            Get
+                Return If(_aperto, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+            End Get
+        End Property
+
+        ''' <summary>adEditAdd per una riga di AddNew non ancora scritta, adEditInProgress per campi cambiati e non scritti.</summary>
+        Public ReadOnly Property EditMode As EditModeEnum
+            Get
+                If _pos < 0 OrElse _pos >= _righe.Count Then Return EditModeEnum.adEditNone
+                Dim riga = _righe(_pos)
+                If riga.Nuova Then Return EditModeEnum.adEditAdd
+                Return If(riga.Modificate.Count > 0, EditModeEnum.adEditInProgress, EditModeEnum.adEditNone)
+            End Get
+        End Property
+
+        ''' <summary>Scarta una riga di AddNew non scritta o i campi cambiati e non scritti.</summary>
+        Public Sub CancelUpdate()
+            Dim riga = RigaCorrente()
+            If riga.Nuova Then
+                _righe.RemoveAt(_pos)
+                _pos = _righe.Count - 1
+            Else
+                For Each campo In riga.Precedenti
+                    riga.Valori(campo.Key) = campo.Value
+                Next
+                riga.Precedenti.Clear() : riga.Modificate.Clear()
+            End If
         End Sub
 
         Public ReadOnly Property Fields As Fields
@@ -210,7 +241,7 @@ Namespace ADODB
                     Next
                 End If
             End Using
-            riga.Modificate.Clear()
+            riga.Modificate.Clear() : riga.Precedenti.Clear()
         End Sub
 
         Private Sub Inserisci(db As SqliteConnection, riga As Riga)
@@ -270,6 +301,7 @@ Namespace ADODB
         Friend Sub ScriviCampo(i As Integer, valore As Object)
             Dim riga = RigaCorrente()
             If _colonne(i).Tabella < 0 Then Throw ErroreNonSupportato()
+            If Not riga.Nuova AndAlso Not riga.Precedenti.ContainsKey(i) Then riga.Precedenti(i) = riga.Valori(i)
             riga.Valori(i) = JetSqlite.ConvertiPerColonna(valore, _colonne(i).Tipo)
             riga.Modificate.Add(i)
         End Sub
