@@ -252,6 +252,19 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
+        ''' <summary>Riga e colonna (da 1) della prima cella del range.</summary>
+        Public ReadOnly Property Row As Integer
+            Get
+                Return Riga1
+            End Get
+        End Property
+
+        Public ReadOnly Property Column As Integer
+            Get
+                Return Colonna1
+            End Get
+        End Property
+
         Public ReadOnly Property Count As Integer
             Get
                 Return If(_conta >= 0, _conta, (Riga2 - Riga1 + 1) * (Colonna2 - Colonna1 + 1))
