@@ -46,7 +46,7 @@ Public Class aggiornamento
 
             Catch ex As Exception
                 'messaggio='ERRORE LETTURA FILE NON CRIPTATO'
-
+                Throw
             End Try
 
             Return decrypted
@@ -478,7 +478,7 @@ Public Class aggiornamento
             End If
 
         Catch ex As Exception
-
+            Exit Sub
         End Try
         Pausa(0)
 
@@ -641,7 +641,7 @@ Public Class aggiornamento
         End If
 
         Try
-            If ver.Text < N.DownloadString(controlloagglink) Then
+            If New Version(ver.Text) < New Version(N.DownloadString(controlloagglink).Trim()) Then
                 aggiorna.Enabled = True
             End If
             veragg.Text = N.DownloadString(controlloagglink)
