@@ -24,7 +24,7 @@ Public Class Form1
     ''' one run share the same timestamp and the record at step 55 pairs them.
     ''' </summary>
     Dim data = Now.ToString("dd-MM-yyyy H:mm:ss")
-    Dim resultDate As DateTime = DateTime.Parse(data)
+    Dim resultDate As DateTime = DateTime.ParseExact(data, "dd-MM-yyyy H:mm:ss", System.Globalization.CultureInfo.CurrentCulture)
 
 
     'Funtion decripta stringa criptata con KEY
@@ -557,12 +557,12 @@ Public Class Form1
                             ' An empty or non-numeric value makes CInt throw. The outer Catch
                             ' shows the message and the Finally still restarts the timer.
                             If CInt(ReadIniData("Upload_File", "traferimento_file_windows")) = 1 Then
-                                Dim srcStream As FileStream = New FileStream(percorsodb.Text, FileMode.Open)
-                                Dim SaveToStream As FileStream = New FileStream(percorsoback.Text & "\" & nomebackupdb, FileMode.Create)
-                                ' Length is one less than the file size and drives the percentage.
-                                ' Example: a 10,001-byte file gives Length 10,000, and after the
+                                Using srcStream As FileStream = New FileStream(percorsodb.Text, FileMode.Open)
+                                Using SaveToStream As FileStream = New FileStream(percorsoback.Text & "\" & nomebackupdb, FileMode.Create)
+                                ' Length is the file size and drives the percentage.
+                                ' Example: a 10,001-byte file gives Length 10,001, and after the
                                 ' first 4096-byte read the bar shows 41.
-                                Dim Length As Long = srcStream.Length - 1
+                                Dim Length As Long = srcStream.Length
                                 Dim Buffer(4096) As Byte
                                 While (srcStream.Position < Length)
                                     Dim BytesRead As Integer = srcStream.Read(Buffer, 0, 4096)
@@ -574,6 +574,8 @@ Public Class Form1
                                 SaveToStream.Flush()
                                 SaveToStream.Close()
                                 srcStream.Close()
+                                End Using
+                                End Using
                             Else
                                 ' With AllDialogs, Windows shows its own copy dialog. Pressing
                                 ' Cancel raises OperationCanceledException, which is handled
@@ -681,13 +683,13 @@ Public Class Form1
                 ' Step 55 records the run in the backup table, with the full paths of both files
                 ' and the time as text. The row is added even when the document archive was not
                 ' made.
+                Dim cn As New ADODB.Connection
+                Dim rs As New ADODB.Recordset
                 Try
                     Try
                         Timer1.Stop()
                         scritta.Text = "Memorizzo il Backup"
                         Pausa(9000)
-                        Dim cn As New ADODB.Connection
-                        Dim rs As New ADODB.Recordset
                         ' The Jet OLEDB 4.0 provider exists only as 32-bit, so this process must
                         ' run as x86 for the connection to open. The database password is
                         ' decrypted with MyKey, which must match the key the cipher text was made
@@ -712,6 +714,11 @@ Public Class Form1
                         ScriviLogErroreData("  - Errore : " & ex.Message, True)
                         ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                         ScriviLogErroreData("  ***  ", False)
+                        Try
+                            If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+                        Catch
+                        End Try
+                        If (cn.State And ObjectStateEnum.adStateOpen) <> 0 Then cn.Close()
                     End Try
                 Finally
                     Timer1.Start()
@@ -847,7 +854,7 @@ Public Class Form1
                     'parametri da passare all'exe
                     If My.Application.CommandLineArgs.Count > 0 Then
                         For intArg As Integer = 0 To My.Application.CommandLineArgs.Count - 1
-                            myProcess.StartInfo.Arguments &= My.Application.CommandLineArgs.Item(intArg)
+                            myProcess.StartInfo.Arguments &= If(intArg > 0, " ", "") & """" & My.Application.CommandLineArgs.Item(intArg) & """"
                         Next
                     End If
                 Catch ex As Exception
