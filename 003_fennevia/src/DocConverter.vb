@@ -118,18 +118,20 @@ Public Class DocConverter : Implements IDisposable
             'Verifichiamo se siamo riusciti ad aprire il file
             If Not doc Is Nothing Then
 
-                ' The name is lowercased and ".doc" becomes ".rtf", so "Report.DOC" turns into
+                ' The name is lowercased and its extension becomes ".rtf", so "Report.DOC" turns into
                 ' "report.rtf". With a destinationPath, only the file name is kept and placed in
                 ' that folder.
                 If Not String.IsNullOrEmpty(destinationPath) Then
                     Dim fInfo As New FileInfo(fileName)
-                    rtfFileName = Path.Combine(destinationPath, fInfo.Name.ToLower.Replace(".doc", ".rtf"))
+                    rtfFileName = Path.Combine(destinationPath, Path.ChangeExtension(fInfo.Name.ToLower, ".rtf"))
                 Else
-                    rtfFileName = fileName.ToLower.Replace(".doc", ".rtf")
+                    rtfFileName = Path.ChangeExtension(fileName.ToLower, ".rtf")
                 End If
 
                 Return SaveDocumentAs(doc, rtfFileName, 6)
 
+            Else
+                ret = DocConverterResult.DestinationFileNotCreate
             End If
 
         Else
@@ -175,6 +177,8 @@ Public Class DocConverter : Implements IDisposable
                     pdfFileName = fileName.ToLower.Replace(".rtf", ".pdf")
                 End If
                 Return SaveDocumentAs(doc, pdfFileName, wdFormatPDF)
+            Else
+                ret = DocConverterResult.DestinationFileNotCreate
             End If
         Else
             ret = DocConverterResult.OfficeComponentNotFound
@@ -190,14 +194,16 @@ Public Class DocConverter : Implements IDisposable
             Dim doc As Document = OpenDocument(CType(fileName, Object))
             'Verifichiamo se siamo riusciti ad aprire il file
             If Not doc Is Nothing Then
-                ' Same naming rule, but ".doc" is replaced with ".pdf".
+                ' Same naming rule, but the extension is replaced with ".pdf".
                 If Not String.IsNullOrEmpty(destinationPath) Then
                     Dim fInfo As New FileInfo(fileName)
-                    pdfFileName = Path.Combine(destinationPath, fInfo.Name.ToLower.Replace(".doc", ".pdf"))
+                    pdfFileName = Path.Combine(destinationPath, Path.ChangeExtension(fInfo.Name.ToLower, ".pdf"))
                 Else
-                    pdfFileName = fileName.ToLower.Replace(".doc", ".pdf")
+                    pdfFileName = Path.ChangeExtension(fileName.ToLower, ".pdf")
                 End If
                 Return SaveDocumentAs(doc, pdfFileName, wdFormatPDF)
+            Else
+                ret = DocConverterResult.DestinationFileNotCreate
             End If
         Else
             ret = DocConverterResult.OfficeComponentNotFound
