@@ -21,9 +21,10 @@ Public Class donazione
 
     Private Sub ToolStripTextBox1_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles ToolStripTextBox1.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Return) Then
-            ' The text must be an absolute URI, or the Uri constructor throws.
+            ' Text that is not an absolute URI is ignored.
             Dim nuovolink As String = ToolStripTextBox1.Text
-            Me.WebBrowser1.Url = New System.Uri(nuovolink)
+            Dim indirizzo As System.Uri = Nothing
+            If System.Uri.TryCreate(nuovolink, System.UriKind.Absolute, indirizzo) Then Me.WebBrowser1.Url = indirizzo
         End If
     End Sub
     ''' <summary>
