@@ -173,6 +173,9 @@ Public Class gestione_errore
 
         Thread.Sleep(0)
 
+        Dim SmtpMail As Net.Mail.SmtpClient = Nothing
+        Dim mail As Net.Mail.MailMessage = Nothing
+        Dim inviato As Boolean = False
         Try
             Dim strBody As New Text.StringBuilder("")
 
@@ -208,8 +211,7 @@ Public Class gestione_errore
             strBody.Append("</td></tr></table></div>")
             strBody.Append("</body></html>")
 
-            Dim SmtpMail As New Net.Mail.SmtpClient()
-            Dim mail As New Net.Mail.MailMessage()
+            SmtpMail = New Net.Mail.SmtpClient()
             SmtpMail.UseDefaultCredentials = False
             SmtpMail.Credentials = New System.Net.NetworkCredential(loading.smtp_user.Text, loading.smtp_psw.Text)
             SmtpMail.Host = loading.smtp.Text
@@ -227,6 +229,7 @@ Public Class gestione_errore
             mail.IsBodyHtml = True
             mail.Body = strBody.ToString
             SmtpMail.Send(mail)
+            inviato = True
 
 
         Catch ex As SmtpException
@@ -238,7 +241,7 @@ Public Class gestione_errore
 
 
             ' Only an "invalid domain" failure shows a message and stops here. Every other failure
-            ' is logged, and execution continues to the confirmation below.
+            ' is logged, and a failure message is shown after the Try block.
             If ex.Message.ToString.Contains("invalid domain") Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore."
@@ -254,7 +257,19 @@ Public Class gestione_errore
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
 
+        Finally
+            If mail IsNot Nothing Then mail.Dispose()
+            If SmtpMail IsNot Nothing Then SmtpMail.Dispose()
         End Try
+
+        If Not inviato Then
+            msg_show.Dispose()
+            msg_show.titolo.Text = "Errore."
+            msg_show.testo.Text = "Impossibile inviare l'errore. Riprovare più tardi."
+            msg_show.icona = "errore"
+            msg_show.ShowDialog()
+            Exit Sub
+        End If
 
         msg_show.Dispose()
         msg_show.titolo.Text = "Invio effettutato."
