@@ -20,7 +20,7 @@ Partial Public Class loading
         Try
             If (My.Application.CommandLineArgs.Count > 0) Then
                 For i As Integer = 0 To My.Application.CommandLineArgs.Count - 1
-                    parametri &= My.Application.CommandLineArgs.Item(i)
+                    parametri &= If(i > 0, " ", "") & """" & My.Application.CommandLineArgs.Item(i) & """"
                 Next
 
             End If
