@@ -23,15 +23,15 @@ Public Class Modifica_Carpetta
         ' Runs before the Try, so a folder must already be selected in principale.ListView1 when
         ' the button is pressed.
         Dim cat As String = principale.ListView1.SelectedItems(0).Text
+        Dim conn As New ADODB.Connection
+        Dim mrs As New ADODB.Recordset
         Try
 
             ' Titles shorter than 3 characters show an error dialog, and nothing is written to the
             ' database.
             If Len(txt_nome.Text) >= 3 Then
-                Dim conn As New ADODB.Connection
                 conn.ConnectionString = loading.stringa_connect_db
                 conn.Open()
-                Dim mrs As New ADODB.Recordset
                 ' combo_gruppo always holds at least the blank entry with id 0 that caricagruppi
                 ' adds, so saving a value of 0 means no group.
                 Dim item As inseriscidocumenti.ExtendComboBox = combo_gruppo.SelectedItem
@@ -100,6 +100,8 @@ Public Class Modifica_Carpetta
                 msg_show.ShowDialog()
             End If
         Catch ex As Exception
+            If mrs.State <> ADODB.ObjectStateEnum.adStateClosed Then mrs.Close()
+            If conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
@@ -252,10 +254,10 @@ Public Class Modifica_Carpetta
         conn.Close()
     End Sub
     Public Sub caricagruppi()
+        Dim conn As New ADODB.Connection
+        Dim mrs As New ADODB.Recordset
         Try
             combo_gruppo.Items.Clear()
-            Dim conn As New ADODB.Connection
-            Dim mrs As New ADODB.Recordset
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
             ' Only groups tied to 'Schermata Iniziale' are listed, the same category used when the
@@ -269,6 +271,8 @@ Public Class Modifica_Carpetta
             mrs.Close()
             conn.Close()
         Catch ex As Exception
+            If mrs.State <> ADODB.ObjectStateEnum.adStateClosed Then mrs.Close()
+            If conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
