@@ -39,12 +39,12 @@ Public Class UserControl1
     End Sub
 
     Private Sub bt_disattiva_Click(sender As Object, e As EventArgs) Handles bt_disattiva.Click
+        Dim ConnDB As New ADODB.Connection
+        Dim RS As New ADODB.Recordset
         Try
-            Dim ConnDB As New ADODB.Connection
             ConnDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & loading.percorsodatabase.Text & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             ConnDB.Open()
 
-            Dim RS As New ADODB.Recordset
             ' Optimistic locking lets this recordset be updated in place.
             RS.Open("Select * From doc where id=" & CInt(bt_disattiva.Tag), ConnDB, 1, ADODB.LockTypeEnum.adLockOptimistic)
 
@@ -58,7 +58,13 @@ Public Class UserControl1
             lista_promemoria.lista("")
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+        Finally
+            If RS.State <> ADODB.ObjectStateEnum.adStateClosed Then
+                If Not (RS.BOF OrElse RS.EOF) AndAlso RS.EditMode <> ADODB.EditModeEnum.adEditNone Then RS.CancelUpdate()
+                RS.Close()
+            End If
+            If ConnDB.State <> ADODB.ObjectStateEnum.adStateClosed Then ConnDB.Close()
         End Try
 
 
@@ -73,12 +79,12 @@ Public Class UserControl1
         pres11 = ""
         data = ""
 
+        Dim ConnDB As New ADODB.Connection
+        Dim RS As New ADODB.Recordset
         Try
-            Dim ConnDB As New ADODB.Connection
             ConnDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & loading.percorsodatabase.Text & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             ConnDB.Open()
 
-            Dim RS As New ADODB.Recordset
             RS.Open("Select * From doc where id=" & CInt(Me.bt_invia.Tag), ConnDB, 1, ADODB.LockTypeEnum.adLockOptimistic)
 
 
@@ -98,6 +104,9 @@ Public Class UserControl1
 
         Catch ex As Exception
 
+        Finally
+            If RS.State <> ADODB.ObjectStateEnum.adStateClosed Then RS.Close()
+            If ConnDB.State <> ADODB.ObjectStateEnum.adStateClosed Then ConnDB.Close()
         End Try
 
 
