@@ -156,11 +156,13 @@ Partial Public Class visualizza
                         pannello_lettore_pdf.Visible = True
                         ' OpenDocument returns Nothing after showing its own error box.
                         lettorepdf.Document = OpenDocument(url)
-                        stampa.Enabled = True
-                        Dim tot_pagine As Integer = 0
-                        tot_pagine = lettorepdf.Document.PageCount
-                        ' D4 pads the count to four digits: 12 pages shows as "Pagine ( 0012 )".
-                        txt_tot_page_pdf.Text = "Pagine ( " + tot_pagine.ToString("D4") + " )"
+                        If lettorepdf.Document IsNot Nothing Then
+                            stampa.Enabled = True
+                            Dim tot_pagine As Integer = 0
+                            tot_pagine = lettorepdf.Document.PageCount
+                            ' D4 pads the count to four digits: 12 pages shows as "Pagine ( 0012 )".
+                            txt_tot_page_pdf.Text = "Pagine ( " + tot_pagine.ToString("D4") + " )"
+                        End If
 
 
                     Case ".xls", ".xlsx", ".doc", ".docx", ".ppt", ".pptx"
