@@ -36,8 +36,8 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
                             inserisciallegato(percorsoallegato, nome(findex).ToString)
                         End If
                     End If
-                    findex = findex + 1
                 End If
+                findex = findex + 1
 
             Next piece
         End If
@@ -173,7 +173,7 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
 
     Private Sub VisualizzaLegameToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VisualizzaLegameToolStripMenuItem.Click
         Try
-            SaveFileDialog1.Filter = "Salva File (" + Path.GetExtension(lista_allegati.SelectedItems(0).SubItems(0).Text) + "*)|" + Path.GetExtension(lista_allegati.SelectedItems(0).SubItems(0).Text) & ""
+            SaveFileDialog1.Filter = "Salva File (*" + Path.GetExtension(lista_allegati.SelectedItems(0).SubItems(0).Text) + ")|*" + Path.GetExtension(lista_allegati.SelectedItems(0).SubItems(0).Text) & ""
             SaveFileDialog1.FileName = lista_allegati.SelectedItems(0).SubItems(1).Text
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 System.IO.File.Copy(lista_allegati.SelectedItems(0).SubItems(1).Text, SaveFileDialog1.FileName.ToString())
