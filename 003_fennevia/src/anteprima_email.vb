@@ -57,11 +57,11 @@ Public Class anteprima_email
         If e.KeyChar = Chr(27) Then Close()
     End Sub
     Private Sub load()
+        Dim cn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
-            Dim cn As New ADODB.Connection
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open("", "", "", -1)
-            Dim rs As New ADODB.Recordset
             ' The record id is read from the fifth column of the row selected in
             ' gestione_mail.ListView1, so that list must have a selection. Without one, the
             ' exception goes to the error dialog below. The cursor and lock arguments 1 and 3 are
@@ -142,8 +142,8 @@ Public Class anteprima_email
                                     listitem.SubItems.Add("")
                                 End Try
                             End If
-                            x += 1
                         End If
+                        x += 1
                     Next
                 End If
             End If
@@ -163,6 +163,9 @@ Public Class anteprima_email
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+        Finally
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            If cn.State = ObjectStateEnum.adStateOpen Then cn.Close()
         End Try
     End Sub
     ''' <summary>
@@ -216,11 +219,12 @@ Public Class anteprima_email
         Catch ex As Exception
         End Try
         loading.Pausa(9000)
+        Dim stream As FileStream = Nothing
         Try
             ' A4 page with 100-point left and right margins and 25-point top and bottom margins.
             Dim document As Document = New Document(PageSize.A4, 100, 100, 25, 25)
             ' FileShare.None locks stampa.pdf until the stream is closed after document.Close().
-            Dim stream As FileStream = New FileStream(loading.percorsodoc.Text & "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
+            stream = New FileStream(loading.percorsodoc.Text & "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             PdfWriter.GetInstance(document, stream)
             document.Open()
             Dim img As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(Application.StartupPath & "/icon/icone_grandi/add_email_entrata.png")
@@ -276,11 +280,12 @@ Ricerca_di_doc:
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
+            If stream IsNot Nothing Then stream.Dispose()
             attendere.Close()
         End Try
 Attesa_doc:
         If Not File.Exists(loading.percorsodoc.Text & "\stampa.pdf") Then
-            GoTo Attesa_doc
+            Exit Sub
         End If
     End Sub
     Private Sub mittente_KeyPress(sender As Object, e As KeyPressEventArgs) Handles mittente.KeyPress
@@ -296,8 +301,8 @@ Attesa_doc:
 
     End Sub
     Private Sub lista_allegati_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles lista_allegati.MouseDoubleClick
-        If InStr(lista_allegati.Items(0).Text, "Memo/id_") <= 0 Then
-            If Not System.IO.File.Exists(loading.percorsodoc.Text & "\" & lista_allegati.Items(0).Text) Then
+        If InStr(lista_allegati.SelectedItems(0).Text, "Memo/id_") <= 0 Then
+            If Not System.IO.File.Exists(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).Text) Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore."
                 msg_show.testo.Text = "Il file non è stato trovato" & vbLf & "Il file è stato eliminato o spostato."
@@ -325,7 +330,7 @@ Attesa_doc:
             visualizzamemo.page = "recenti"
             ' The memo id is the item text without its prefix, for example "Memo/id_42" gives
             ' "42".
-            visualizzamemo.id_item = lista_allegati.Items(0).Text.Replace("Memo/id_", "").Trim
+            visualizzamemo.id_item = lista_allegati.SelectedItems(0).Text.Replace("Memo/id_", "").Trim
             visualizzamemo.Show()
         End If
     End Sub
