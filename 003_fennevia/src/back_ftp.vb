@@ -372,6 +372,8 @@ Public Class back_ftp
             End If
 
         Catch ex As Exception
+            attendere.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Servizio Ftp")
         Finally
             If System.IO.File.Exists(Application.StartupPath & "\Testftp.txt") = True Then
                 System.IO.File.Delete(Application.StartupPath & "\Testftp.txt")
