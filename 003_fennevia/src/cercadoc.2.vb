@@ -97,8 +97,8 @@ Partial Public Class cercadoc
             ' again.
             loading.Pausa(900000000000000000)
             controlloerrore += 1
-            ' Logging and the error dialog fire only when the count reaches exactly 30, so a long
-            ' failure streak reports once until a successful open resets it.
+            ' Logging and the error dialog fire only when the count reaches exactly 30, after
+            ' which the retries stop and the count starts again.
             If controlloerrore = 30 Then
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -112,12 +112,17 @@ Partial Public Class cercadoc
             End If
             attendere.Close()
 
+            If controlloerrore >= 30 Then
+                controlloerrore = 0
+                Exit Sub
+            End If
             ' The retry rebuilds the list from scratch because the loader clears it first.
             Call caricasottocarpette()
             Exit Sub
         End Try
 
         controlloerrore = 0
+        Try
         Dim carpette_id As inseriscidocumenti.ExtendComboBox
 
         'carico combo documento
@@ -148,8 +153,10 @@ Partial Public Class cercadoc
             combo_sottocarpetta.Enabled = False
 
         End If
-        rs.Close()
-        conn.Close()
+        Finally
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            If conn.State = ObjectStateEnum.adStateOpen Then conn.Close()
+        End Try
 
     End Sub
     Public Sub caricafascicoli()
@@ -178,11 +185,16 @@ Partial Public Class cercadoc
             End If
             attendere.Close()
 
+            If controlloerrore >= 30 Then
+                controlloerrore = 0
+                Exit Sub
+            End If
             Call caricafascicoli()
             Exit Sub
         End Try
 
         controlloerrore = 0
+        Try
         Dim carpette_id As inseriscidocumenti.ExtendComboBox
 
         'carico combo documento
@@ -213,8 +225,10 @@ Partial Public Class cercadoc
             combo_fascicoli.Enabled = False
 
         End If
-        rs.Close()
-        conn.Close()
+        Finally
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            If conn.State = ObjectStateEnum.adStateOpen Then conn.Close()
+        End Try
 
     End Sub
 
@@ -244,11 +258,16 @@ Partial Public Class cercadoc
             End If
             attendere.Close()
 
+            If controlloerrore >= 30 Then
+                controlloerrore = 0
+                Exit Sub
+            End If
             Call caricasottofascicoli()
             Exit Sub
         End Try
 
         controlloerrore = 0
+        Try
         Dim carpette_id As inseriscidocumenti.ExtendComboBox
 
         'carico combo documento
@@ -281,8 +300,10 @@ Partial Public Class cercadoc
             combo_sottofascicoli.StateCommon.ComboBox.Back.Color1 = System.Drawing.Color.LightYellow
 
         End If
-        rs.Close()
-        conn.Close()
+        Finally
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            If conn.State = ObjectStateEnum.adStateOpen Then conn.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' The switches form a chain: subfolder, then file, then subfile. Turning a parent off turns
