@@ -269,13 +269,16 @@ Partial Public Class cercadoc
 
             sql = "Select * From categorie ORDER BY categorie Asc"
             ' 1 and 3 are the ADO values for a keyset cursor and optimistic locking.
-            rs.Open(sql, connection, 1, 3)
-            Do While Not rs.EOF
-                combo_carpette.Items.Add(New inseriscidocumenti.ExtendComboBox(rs.Fields("id").Value, rs.Fields("categorie").Value))
-                rs.MoveNext()
-            Loop
-            rs.Close()
-            connection.Close()
+            Try
+                rs.Open(sql, connection, 1, 3)
+                Do While Not rs.EOF
+                    combo_carpette.Items.Add(New inseriscidocumenti.ExtendComboBox(rs.Fields("id").Value, rs.Fields("categorie").Value))
+                    rs.MoveNext()
+                Loop
+            Finally
+                If rs.State <> 0 Then rs.Close()
+                If connection.State <> 0 Then connection.Close()
+            End Try
             Try
                 ' With no stored category the selection falls on "Tutte". Otherwise the stored
                 ' name is selected by its text.
