@@ -108,9 +108,10 @@ Partial Public Class cercadoc
                 End If
 
             Catch ex As Exception
-                ' Exit Sub is skipped after an exception, so execution goes on into the document
-                ' branch below with the same selection.
+                ' After an exception the message is shown and the document branch below is not
+                ' reached.
                 MsgBox(ex.Message)
+                Exit Sub
 
             End Try
             ' Cleared on every click so a password from an earlier protected result is not left
