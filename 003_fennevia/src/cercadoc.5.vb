@@ -17,15 +17,15 @@ Partial Public Class cercadoc
         Dim risultato As Integer
 
 
+        Dim rscerca As New ADODB.Recordset
+        Dim cnsearch As New ADODB.Connection
         Try
 
 
             Dim ListItem As ListViewItem
-            Dim rscerca As New ADODB.Recordset
             Dim comando As String
 
 
-            Dim cnsearch As New ADODB.Connection
 
             cnsearch.ConnectionString = loading.stringa_connect_db
             cnsearch.Open()
@@ -161,6 +161,7 @@ Partial Public Class cercadoc
 
                                 filedaleggere = New StreamReader(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString())
                                 strstr = filedaleggere.ReadToEnd
+                                filedaleggere.Close()
 
                                 ' IndexOf returns -1 when the term is absent. An empty search term
                                 ' returns 0, so every readable file counts as a hit.
@@ -394,10 +395,10 @@ Partial Public Class cercadoc
                                 sheet = objDoc.Worksheets(1)
 
 
-                                ' The row and column counts of UsedRange bound the loops below,
+                                ' The last row and column of UsedRange bound the loops below,
                                 ' which start at cell (1,1).
-                                Dim lastRow As Integer = sheet.UsedRange.Rows.Count
-                                Dim lastCol As Integer = sheet.UsedRange.Columns.Count
+                                Dim lastRow As Integer = sheet.UsedRange.Row + sheet.UsedRange.Rows.Count - 1
+                                Dim lastCol As Integer = sheet.UsedRange.Column + sheet.UsedRange.Columns.Count - 1
 
                                 Dim strTestorec As String = ""
                                 For row As Integer = 1 To lastRow
@@ -545,6 +546,12 @@ evitante:
 
         Catch ex As Exception
 
+        Finally
+            Try
+                If (rscerca.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rscerca.Close()
+                If (cnsearch.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then cnsearch.Close()
+            Catch ex As Exception
+            End Try
         End Try
     End Sub
 
