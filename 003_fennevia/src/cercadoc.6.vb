@@ -23,6 +23,8 @@ Partial Public Class cercadoc
     ''' </summary>
     Sub cercafile(ByVal testodaricercare)
         Dim x As String
+        Dim db1 As ADODB.Connection = Nothing
+        Dim rs1 As ADODB.Recordset = Nothing
         Try
 
             bt_ferma_ricerca.Visible = True
@@ -134,17 +136,17 @@ Partial Public Class cercadoc
             If ordinaper.Text = "Nome documento" Then campo1 = "descrizione"
             If ordinaper.Text = "Data inserimento" Then campo1 = "data"
             If ordinaper.Text = "Data scadenza" Then campo1 = "datascadenza"
-            ' For protocol ordering, campo1 holds two columns, and the direction set below is
-            ' appended after annoprotocollo.
-            If ordinaper.Text = "Numero Protocollo" Then campo1 = "numeroprotocollo " & campo2 & ", annoprotocollo "
-
             If ordinedivisualizzazione.Text = "Crescente" Then campo2 = "ASC"
             If ordinedivisualizzazione.Text = "Decrescente" Then campo2 = "DESC"
 
-            Dim db1 As New ADODB.Connection
+            ' For protocol ordering, campo1 holds two columns, and the direction set above is
+            ' appended after annoprotocollo.
+            If ordinaper.Text = "Numero Protocollo" Then campo1 = "numeroprotocollo " & campo2 & ", annoprotocollo "
+
+            db1 = New ADODB.Connection
             db1.ConnectionString = loading.stringa_connect_db
             db1.Open()
-            Dim rs1 As New ADODB.Recordset
+            rs1 = New ADODB.Recordset
             ListView1.Enabled = True
 
             Dim it As Integer
@@ -208,7 +210,7 @@ Partial Public Class cercadoc
                         ' At folder level the query also takes memos linked to this folder through
                         ' id_legame_memo.
                         x = "Select doc.categorie as cat, doc.id as iddi, * From doc INNER JOIN categorie ON " &
-                            " doc.id_carpetta=categorie.id  where ((doc." & nometabella & " )" & " and doc.id_carpetta =" & contaricercategoriae.Value & ") or ((doc." & nometabella & " like '%" & testoricercasql & "%') and doc.id_legame_memo =" & contaricercategoriae.Value & ") ORDER BY doc." & campo1 & " " & campo2
+                            " doc.id_carpetta=categorie.id  where ((doc." & nometabella & " )" & " and doc.id_carpetta =" & contaricercategoriae.Value & ") or ((doc." & nometabella & " ) and doc.id_legame_memo =" & contaricercategoriae.Value & ") ORDER BY doc." & campo1 & " " & campo2
                     End If
 
                 End If
@@ -285,7 +287,7 @@ Partial Public Class cercadoc
 
 
                     Dim immagine As Object
-                    Dim dimensione As Object
+                    Dim dimensione As Object = Nothing
 
                     ' The image key is the lowercase extension with its dot. For report.PDF the
                     ' key is ".pdf" and the icon file is icon\icons\pdf.png. If no such file
@@ -745,13 +747,14 @@ Partial Public Class cercadoc
 
                         If ck_doc.Checked = True Then
                             If (LCase(System.IO.Path.GetExtension(rs1.Fields("documento").Value)) = ".doc" Or LCase(System.IO.Path.GetExtension(rs1.Fields("documento").Value)) = ".docx") And System.IO.File.Exists(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value) Then
+                                Dim wrdApp As Microsoft.Office.Interop.Word.ApplicationClass = Nothing
                                 Try
 
                                     ' A separate Word instance is started for each document, and
                                     ' the file is opened read-only. The text is copied into
                                     ' vedotesto first, so the search below runs after Word has
                                     ' been shut down.
-                                    Dim wrdApp As New Microsoft.Office.Interop.Word.ApplicationClass
+                                    wrdApp = New Microsoft.Office.Interop.Word.ApplicationClass
                                     Dim FileName As Object
                                     Dim wrdDoc As Microsoft.Office.Interop.Word.Document
 
@@ -765,6 +768,7 @@ Partial Public Class cercadoc
                                     Try
 
                                         wrdApp.Quit()
+                                        wrdApp = Nothing
 
                                         wrdDoc.Close()
 
@@ -823,6 +827,10 @@ Partial Public Class cercadoc
                                         it = it + 1
                                     End If
                                 Catch ex As Exception
+                                    Try
+                                        If wrdApp IsNot Nothing Then wrdApp.Quit()
+                                    Catch
+                                    End Try
                                     ' Any Word error shows a message box and then moves on to the
                                     ' next row. It does not stop the scan.
                                     MsgBox(ex.Message)
@@ -833,10 +841,11 @@ Partial Public Class cercadoc
                         If ck_excel.Checked = True Then
 
                             If (LCase(System.IO.Path.GetExtension(rs1.Fields("documento").Value)) = ".xls" Or LCase(System.IO.Path.GetExtension(rs1.Fields("documento").Value)) = ".xlsx") And System.IO.File.Exists(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value) Then
+                                Dim oExcelApp As Microsoft.Office.Interop.Excel.ApplicationClass = Nothing
                                 Try
                                     ' A separate Excel instance is started for each document. Only
                                     ' the first worksheet is searched.
-                                    Dim oExcelApp As New Microsoft.Office.Interop.Excel.ApplicationClass
+                                    oExcelApp = New Microsoft.Office.Interop.Excel.ApplicationClass
                                     Dim wkBooks As Microsoft.Office.Interop.Excel.Workbook
                                     Dim wkSheet As Microsoft.Office.Interop.Excel.Worksheet
 
@@ -845,8 +854,8 @@ Partial Public Class cercadoc
                                     wkBooks.Activate()
                                     wkSheet = wkBooks.Worksheets(1)
 
-                                    Dim nRows As Integer = wkSheet.UsedRange.Rows.Count
-                                    Dim nCols As Integer = wkSheet.UsedRange.Columns.Count
+                                    Dim nRows As Integer = wkSheet.UsedRange.Row + wkSheet.UsedRange.Rows.Count - 1
+                                    Dim nCols As Integer = wkSheet.UsedRange.Column + wkSheet.UsedRange.Columns.Count - 1
 
                                     Dim stringatotale As String = ""
 
@@ -924,6 +933,10 @@ Partial Public Class cercadoc
                                     GC.Collect()
                                     GC.WaitForPendingFinalizers()
                                 Catch ex As Exception
+                                    Try
+                                        If oExcelApp IsNot Nothing Then oExcelApp.Quit()
+                                    Catch
+                                    End Try
 
                                 End Try
                             End If
@@ -946,6 +959,7 @@ Partial Public Class cercadoc
 
                     principale.chiudiattendere()
                     attendere.Close()
+                    MsgBox(ex.Message)
                 End Try
             End If
 
@@ -1015,6 +1029,8 @@ Partial Public Class cercadoc
             bt_ferma_ricerca.Visible = False
             Panel3.Visible = False
             bt_cerca.Enabled = True
+            If rs1 IsNot Nothing AndAlso rs1.State = ObjectStateEnum.adStateOpen Then rs1.Close()
+            If db1 IsNot Nothing AndAlso db1.State = ObjectStateEnum.adStateOpen Then db1.Close()
         End Try
 
     End Sub
