@@ -15,6 +15,7 @@ Partial Public Class cercadoc
             buffer.AppendLine(iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(pdfreader, page))
             page += 1
         Loop
+        pdfreader.Close()
         Return buffer.ToString()
     End Function
 
@@ -101,6 +102,7 @@ Partial Public Class cercadoc
             risultato = rs.Fields("psw").Value.ToString
         End If
         rs.Close()
+        connessione_protezione.Close()
         Return risultato
     End Function
     Public Sub ricercanomecategoria()
@@ -270,7 +272,7 @@ Partial Public Class cercadoc
                     caricaicona(icona)
                     mail = ListView1.Items.Add(stampalista.listacarpette.Item(rs.Fields("id_carpetta").Value).ToString, icona)
                     mail.SubItems.Add(stampalista.listasottocarpette.Item(rs.Fields("id_sottocarpetta").Value).ToString)
-                    mail.SubItems.Add(stampalista.listasottofascicolo.Item(rs.Fields("id_fascicolo").Value.ToString))
+                    mail.SubItems.Add(stampalista.listafascicolo.Item(rs.Fields("id_fascicolo").Value.ToString).ToString)
                     mail.SubItems.Add(rs.Fields("nomesottofascicolo").Value.ToString)
                     mail.SubItems.Add(rs.Fields("id_carpetta").Value.ToString)
                     mail.SubItems.Add(rs.Fields("id_sottocarpetta").Value.ToString)
