@@ -9,6 +9,7 @@ Partial Public Class cercadoc
         ' A value longer than one character in column 4 marks the document as password-protected,
         ' and the deletion is refused before anything is touched. Exactly one row must be
         ' selected, since SelectedItems(0) is read throughout.
+        If ListView1.SelectedItems.Count = 0 Then Exit Sub
         If Len(ListView1.SelectedItems(0).SubItems(4).Text) > 1 Then
             msg_show.Dispose()
             msg_show.titolo.Text = "Protezione da Password."
@@ -81,10 +82,10 @@ Partial Public Class cercadoc
                 caricasottocarpette()
             Else
                 'IMPOSTO IL PATH DOVE VOGLIO CHE LA RICERCA PARTA DAL PERCORSO GENERALE 
-                categoriadovecarcare = ""
-                combo_sottocarpetta.SelectedIndex = 0
+                If combo_sottocarpetta.Items.Count > 0 Then combo_sottocarpetta.SelectedIndex = 0
                 combo_sottocarpetta.Items.Clear()
                 combo_sottocarpetta.Enabled = False
+                categoriadovecarcare = ""
             End If
         Catch ex As Exception
         End Try
