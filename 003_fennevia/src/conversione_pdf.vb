@@ -106,12 +106,18 @@ Public Class conversione_pdf
                 'AGGIUNGO L'IMMAGINE AL PDF
                 documento.Add(img)
             Catch de As iTextSharp.text.DocumentException
-                ' Every failure ends the sub without logging. The Finally block still closes the
+                ' Every failure is logged and ends the sub. The Finally block still closes the
                 ' document.
+                loading.ScriviLogErroreData(de.Message, False)
+                loading.ScriviLogErroreData(de.StackTrace, False)
                 Exit Sub
             Catch ioe As IOException
+                loading.ScriviLogErroreData(ioe.Message, False)
+                loading.ScriviLogErroreData(ioe.StackTrace, False)
                 Exit Sub
             Catch ex As Exception
+                loading.ScriviLogErroreData(ex.Message, False)
+                loading.ScriviLogErroreData(ex.StackTrace, False)
                 Exit Sub
             Finally
                 documento.Close()
@@ -131,7 +137,7 @@ Public Class conversione_pdf
                 ' Both objects are late-bound, so ExportAsFixedFormat and Close are resolved at
                 ' run time.
                 Dim word_app As Object = New Microsoft.Office.Interop.Word.ApplicationClass()
-                Dim word_application As Object = New Microsoft.Office.Interop.Word.DocumentClass()
+                Dim word_application As Object = Nothing
                 Dim nomeFilePdfOUT As String
                 ' Example: risultato "fattura" gives percorsodoc\fattura.pdf. Both branches below
                 ' build the same path, so tmp does not change the output.
@@ -155,8 +161,9 @@ Public Class conversione_pdf
                                                                 True, True, False)
                     End If
                 Catch ex As Exception
+                    Throw
                 Finally
-                    ' Errors from opening or exporting are discarded above. Only errors while
+                    ' Errors from opening or exporting are passed on to the outer catch. Errors while
                     ' closing the document or quitting Word are logged and shown here.
                     Try
                         'CLOSE WORD FILE
@@ -226,9 +233,10 @@ Public Class conversione_pdf
                     xlapp.Workbooks(1).ExportAsFixedFormat(Microsoft.Office.Interop.Excel.XlFixedFormatType.xlTypePDF, targetWorkbook)
                 End If
             Catch ex As Exception
-                ' Open or export errors only close the waiting form here. The outer catch sees
-                ' only errors from creating Excel.
+                ' Open or export errors close the waiting form here and are passed on to the
+                ' outer catch, which logs and shows them.
                 attendere.Close()
+                Throw
             Finally
                 ' Quit sits in Finally so Excel is asked to exit even when the export fails.
                 If xlapp IsNot Nothing Then
@@ -272,17 +280,23 @@ Public Class conversione_pdf
             sw.Close()
             Dim allegati As String() = {loading.percorsodoc.Text + "\temp" + "\allegato.txt"} 
             Dim myDocumentoPdf As New PdfReader(FileName)
-            ' The source PDF is left unchanged. Example: risultato "fattura" writes
-            ' temp\fatturafiletmp.pdf.
-            Dim fs As New FileStream(loading.percorsodoc.Text + "\temp\" + risultato + "filetmp" + ".pdf", FileMode.Create)
-            Dim pdfStamper As New PdfStamper(myDocumentoPdf, fs)
-            Dim pfs As PdfFileSpecification
-            ' The full path of the text file serves as both the file to embed and its display
-            ' name. It is also passed as the attachment description.
-            pfs = PdfFileSpecification.FileEmbedded(pdfStamper.Writer, allegati(0), allegati(0), Nothing)
-            pdfStamper.AddFileAttachment(allegati(0), pfs)
-            'Chiusura dello stamper
-            pdfStamper.Close()
+            Dim fs As FileStream = Nothing
+            Try
+                ' The source PDF is left unchanged. Example: risultato "fattura" writes
+                ' temp\fatturafiletmp.pdf.
+                fs = New FileStream(loading.percorsodoc.Text + "\temp\" + risultato + "filetmp" + ".pdf", FileMode.Create)
+                Dim pdfStamper As New PdfStamper(myDocumentoPdf, fs)
+                Dim pfs As PdfFileSpecification
+                ' The full path of the text file serves as both the file to embed and its display
+                ' name. It is also passed as the attachment description.
+                pfs = PdfFileSpecification.FileEmbedded(pdfStamper.Writer, allegati(0), allegati(0), Nothing)
+                pdfStamper.AddFileAttachment(allegati(0), pfs)
+                'Chiusura dello stamper
+                pdfStamper.Close()
+            Finally
+                If fs IsNot Nothing Then fs.Close()
+                myDocumentoPdf.Close()
+            End Try
             loading.Pausa(9000)
             attendere.Close()
         Catch ex As Exception
