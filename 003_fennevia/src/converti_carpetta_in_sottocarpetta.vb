@@ -68,9 +68,9 @@ Public Class converti_carpetta_in_sottocarpetta
         End If
     End Sub
     Public Sub caricacat()
+        Dim cn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset
         Try
-            Dim cn As ADODB.Connection
-            Dim rs As ADODB.Recordset
             Dim sqlselect As String
             cn = New ADODB.Connection
             rs = New ADODB.Recordset
@@ -96,6 +96,7 @@ Public Class converti_carpetta_in_sottocarpetta
             carpetta_destinazione.SelectedIndex = 0
 
         Catch ex As Exception
+            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -110,11 +111,14 @@ Public Class converti_carpetta_in_sottocarpetta
     End Sub
     Private Sub bt_ok_Click(sender As Object, e As EventArgs) Handles bt_ok.Click
         attendere.Show()
+        Dim cn As ADODB.Connection = Nothing
+        Dim intransazione As Boolean = False
         Try
-            Dim cn As ADODB.Connection
             cn = New ADODB.ConnectionClass
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
+            cn.BeginTrans()
+            intransazione = True
             Dim rs As ADODB.Recordset
             rs = New ADODB.Recordset
 
@@ -131,13 +135,10 @@ Public Class converti_carpetta_in_sottocarpetta
             rs.Fields("icona").Value = icona
 
             rs.Update()
-            rs.Close()
-            loading.Pausa(9000)
-            ' The new subfolder's id is read back as the highest id in carpette, so this relies on
-            ' the row just added being the newest one.
-            rs.Open("Select top 1 id From carpette ORDER BY id desc", cn, 1, 3)
+            ' The new subfolder's id is read back from the row just added.
             valoreid = rs.Fields("id").Value
             rs.Close()
+            loading.Pausa(9000)
 
             loading.Pausa(9000)
             ' Takes both the folder's own documents (id_carpetta) and the memos attached to it
@@ -180,6 +181,8 @@ Public Class converti_carpetta_in_sottocarpetta
             End While
 
             rs.Close()
+            cn.CommitTrans()
+            intransazione = False
             cn.Close()
             ' The list item is removed only when every database step has succeeded. On error it
             ' stays in place.
@@ -189,6 +192,8 @@ Public Class converti_carpetta_in_sottocarpetta
             Me.Close()
 
         Catch ex As Exception
+            If intransazione Then cn.RollbackTrans()
+            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
 
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
