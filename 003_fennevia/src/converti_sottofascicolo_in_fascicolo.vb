@@ -77,7 +77,7 @@ Public Class converti_sottofascicolo_in_fascicolo
             connessione.Open()
         Catch ex As Exception
             ' If the connection cannot be opened, the method waits, counts the failure and calls
-            ' itself again. The error dialog appears only when the count reaches exactly 30.
+            ' itself again until the count reaches 30, when the error dialog appears and it stops.
             loading.Pausa(900000000000000000)
             controlloerrore = controlloerrore + 1
             If controlloerrore = 30 Then
@@ -91,7 +91,11 @@ Public Class converti_sottofascicolo_in_fascicolo
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
-            caricasottocarpette()
+            If controlloerrore < 30 Then
+                caricasottocarpette()
+            Else
+                controlloerrore = 0
+            End If
             Exit Sub
 
 
@@ -139,11 +143,10 @@ Public Class converti_sottofascicolo_in_fascicolo
         ' have a selection.
         rs.Fields("id_associato").Value = combobox.Value
         rs.Update()
-        rs.Close()
-        ' The highest id in fascicolo is taken as the id of the row just added.
-        rs.Open("Select top 1 id From fascicolo ORDER BY id desc", connessione, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        ' The new dossier's id is read back from the row just added.
         Dim stringa = rs.Fields("id").Value
         rs.Close()
+        connessione.Close()
         Return stringa
 
     End Function
@@ -262,11 +265,11 @@ Public Class converti_sottofascicolo_in_fascicolo
     End Sub
 
     Private Sub Bt_ok_Click(sender As Object, e As EventArgs) Handles bt_ok.Click
+        Dim connessione As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
-            Dim connessione As New ADODB.Connection
             connessione.ConnectionString = loading.stringa_connect_db
             connessione.Open()
-            Dim rs As New ADODB.Recordset
 
             Dim combobox As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
             Dim combobox2 As inseriscidocumenti.ExtendComboBox = combo_carpette.SelectedItem
@@ -278,8 +281,8 @@ Public Class converti_sottofascicolo_in_fascicolo
             ' below.
             rs.Open("Select * From doc where CInt(id_sottofascicolo)  = " & CInt(visualizza_fascicoli.ListView1.SelectedItems(0).SubItems(3).Text), connessione, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
             ' Each document is saved by its own Update. If something fails partway, the new
-            ' dossier and any rows already updated stay as they are, and the catch only logs and
-            ' reports.
+            ' dossier and any rows already updated stay as they are, and the catch closes the
+            ' connection, logs and reports.
             While rs.EOF = False
                 loading.Pausa(0)
                 ' Memo documents keep their category and only their memo link is moved. All other
@@ -319,6 +322,17 @@ Public Class converti_sottofascicolo_in_fascicolo
             principale.operazioneconclusa()
             Me.Close()
         Catch ex As Exception
+            Try
+                If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then
+                    If rs.EditMode <> ADODB.EditModeEnum.adEditNone Then rs.CancelUpdate()
+                    rs.Close()
+                End If
+            Catch
+            End Try
+            Try
+                If connessione.State <> ADODB.ObjectStateEnum.adStateClosed Then connessione.Close()
+            Catch
+            End Try
             loading.ScriviLogErroreData("  ***  ")
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
