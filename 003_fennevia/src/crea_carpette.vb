@@ -302,6 +302,7 @@ Public Class crea_carpette
                 Dim connessione_db As New ADODB.Connection
                 connessione_db.ConnectionString = loading.stringa_connect_db
                 connessione_db.Open()
+                Try
                 Dim recordset As New ADODB.Recordset
                 Dim righe As Object = 1
                 ' The table is opened by name with a keyset cursor so AddNew and Update can append
@@ -316,7 +317,9 @@ Public Class crea_carpette
                 recordset.Fields("id_gruppo").Value = sel.Value
                 recordset.Update()
                 recordset.Close()
+                Finally
                 connessione_db.Close()
+                End Try
 
                 principale.operazioneconclusa()
                 loading.Pausa(1000)
