@@ -227,7 +227,11 @@ Public Class crea_fascicolo
                     gestione_errore.ShowDialog()
                 End If
                 attendere.Close()
-                caricacat()
+                If controlloerrore < 30 Then
+                    caricacat()
+                Else
+                    controlloerrore = 0
+                End If
                 Return
             End Try
             ' Reset on success, so a later failure starts counting from zero again.
@@ -311,7 +315,11 @@ Public Class crea_fascicolo
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
-            caricasottocarpette()
+            If controlloerrore < 30 Then
+                caricasottocarpette()
+            Else
+                controlloerrore = 0
+            End If
 
             Return
         End Try
@@ -409,7 +417,7 @@ Public Class crea_fascicolo
                 cn.ConnectionString = loading.stringa_connect_db
                 cn.Open()
                 Dim scelta_categoria = DirectCast(combo_sottocarpetta.SelectedItem, inseriscidocumenti.ExtendComboBox)
-                sql = "Select * From carpette where id_categoria=" & scelta_categoria.Value
+                sql = "Select * From carpette where id=" & scelta_categoria.Value
                 rs.Open(sql, cn, 1, 3)
                 ' Only the id of the last row returned is kept. With no rows,
                 ' flag_aggiungicarpetta_idassociato keeps its previous value.
@@ -422,7 +430,14 @@ Public Class crea_fascicolo
 
             End If
         Catch ex As Exception
-
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
+            gestione_errore.Dispose()
+            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
+            gestione_errore.ShowDialog()
         End Try
     End Sub
 
@@ -435,6 +450,8 @@ Public Class crea_fascicolo
     End Sub
 
     Private Sub bt_ok_Click(sender As Object, e As EventArgs) Handles bt_crea.Click
+        Dim cn As New ADODB.Connection()
+        Dim rs As New ADODB.RecordsetClass
         Try
             ' Only the title length is enforced here, with a minimum of 3 characters; the title
             ' field's own change handler never checks it.
@@ -455,10 +472,8 @@ Public Class crea_fascicolo
                 Return
             End If
 
-            Dim cn As New ADODB.Connection()
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
-            Dim rs As New ADODB.RecordsetClass
 
             ' Opens the whole fascicolo table with a keyset cursor (1) and optimistic locking (3)
             ' only so that AddNew and Update can insert one row.
@@ -487,6 +502,8 @@ Public Class crea_fascicolo
             principale.aggiornatotalecontatorecategorie()
             Me.Close()
         Catch ex As Exception
+            If rs.State <> 0 AndAlso rs.EditMode = 0 Then rs.Close()
+            If cn.State <> 0 Then cn.Close()
 
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
