@@ -12,9 +12,11 @@ Public Class crea_sottocarpetta
     Public Sub caricacat()
 
         'carica list view con tutte le categorie
+        Dim cn As Connection = Nothing
+        Dim rs As Recordset = Nothing
         Try
-            Dim cn As Connection = New ConnectionClass
-            Dim rs As Recordset = New RecordsetClass
+            cn = New ConnectionClass
+            rs = New RecordsetClass
             cn.ConnectionString = loading.stringa_connect_db ' imposta stringa di connessione
             cn.Open()
             Dim query As String = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
@@ -47,6 +49,7 @@ Public Class crea_sottocarpetta
 
         Catch ex As Exception
             attendere.Close()
+            chiudi_risorse(rs, cn)
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
@@ -58,6 +61,17 @@ Public Class crea_sottocarpetta
         End Try
 
     End Sub
+    Private Sub chiudi_risorse(rs As Recordset, cn As Connection)
+        Try
+            If rs IsNot Nothing AndAlso rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+        Catch
+        End Try
+        Try
+            If cn IsNot Nothing AndAlso cn.State <> ObjectStateEnum.adStateClosed Then cn.Close()
+        Catch
+        End Try
+    End Sub
+
     Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
@@ -403,6 +417,8 @@ Public Class crea_sottocarpetta
         End If
 
 
+        Dim cn As Connection = Nothing
+        Dim rs As Recordset = Nothing
         Try
             Dim risultato As Object
             risultato = titolo_sottocarpetta.Text
@@ -411,10 +427,10 @@ Public Class crea_sottocarpetta
                 attendere.Show()
 
 
-                Dim cn As Connection = New ConnectionClass
+                cn = New ConnectionClass
                 cn.ConnectionString = loading.stringa_connect_db ' imposta stringa di connessione
                 cn.Open()
-                Dim rs As Recordset = New RecordsetClass
+                rs = New RecordsetClass
                 'inserisce gruppo
                 Dim datiestratti As inseriscidocumenti.ExtendComboBox
                 ' The blank group entry carries id 0, which becomes id_gruppo when no group is
@@ -474,6 +490,7 @@ Public Class crea_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
+            chiudi_risorse(rs, cn)
             gestione_errore.Dispose()
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
