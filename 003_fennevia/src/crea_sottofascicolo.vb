@@ -200,8 +200,8 @@ Public Class crea_sottofascicolo
 				Conn.Open()
 			Catch ex As Exception
 
-				' On a failed open the method calls itself again; every failure is counted, but it
-				' is logged and shown only on the 30th.
+				' On a failed open the method calls itself again; every failure is counted, it is
+				' logged and shown on the 30th, and then the count restarts and retrying stops.
 				loading.Pausa(900000000000000000)
 				controlloerrore = controlloerrore + 1
 				If controlloerrore = 30 Then
@@ -215,6 +215,10 @@ Public Class crea_sottofascicolo
 					gestione_errore.ShowDialog()
 				End If
 				attendere.Close()
+				If controlloerrore >= 30 Then
+					controlloerrore = 0
+					Exit Sub
+				End If
 				caricacat()
 				Exit Sub
 
@@ -289,31 +293,47 @@ Public Class crea_sottofascicolo
 				gestione_errore.ShowDialog()
 			End If
 			attendere.Close()
+			If controlloerrore >= 30 Then
+				controlloerrore = 0
+				Exit Sub
+			End If
 			caricasottocarpette()
 			Exit Sub
 
 		End Try
 		controlloerrore = 0
-		' Runs from combo_carpetta.SelectedIndexChanged, so a carpetta item is selected and its
-		' Value is the category id.
-		Dim extended As inseriscidocumenti.ExtendComboBox = combo_carpetta.SelectedItem
-		Query = "Select * From carpette where id_categoria=" & extended.Value
-		RS.Open(Query, Conn, 1, 3)
+		Try
+			' Runs from combo_carpetta.SelectedIndexChanged, so a carpetta item is selected and its
+			' Value is the category id.
+			Dim extended As inseriscidocumenti.ExtendComboBox = combo_carpetta.SelectedItem
+			Query = "Select * From carpette where id_categoria=" & extended.Value
+			RS.Open(Query, Conn, 1, 3)
 
-		combo_sottocarpetta.Items.Add(" ")
-		While RS.EOF <> True
-			combo_sottocarpetta.Items.Add(New inseriscidocumenti.ExtendComboBox(RS.Fields("id").Value, RS.Fields("nomecarpetta").Value))
-			RS.MoveNext()
-		End While
-		' Cursor type 1 (keyset) makes RecordCount the real row count. The combo is enabled only
-		' if the carpetta has at least one sottocarpetta.
-		If RS.RecordCount >= 1 Then
-			combo_sottocarpetta.Enabled = True
-		Else
-			combo_sottocarpetta.Enabled = False
-		End If
-		RS.Close()
-		Conn.Close()
+			combo_sottocarpetta.Items.Add(" ")
+			While RS.EOF <> True
+				combo_sottocarpetta.Items.Add(New inseriscidocumenti.ExtendComboBox(RS.Fields("id").Value, RS.Fields("nomecarpetta").Value))
+				RS.MoveNext()
+			End While
+			' Cursor type 1 (keyset) makes RecordCount the real row count. The combo is enabled only
+			' if the carpetta has at least one sottocarpetta.
+			If RS.RecordCount >= 1 Then
+				combo_sottocarpetta.Enabled = True
+			Else
+				combo_sottocarpetta.Enabled = False
+			End If
+			RS.Close()
+			Conn.Close()
+		Catch ex As Exception
+			If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then Conn.Close()
+			loading.ScriviLogErroreData("  ***  ", False)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
+			loading.ScriviLogErroreData("  ***  ", False)
+			gestione_errore.Dispose()
+			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
+			gestione_errore.ShowDialog()
+		End Try
 		loading.Pausa(9000)
 
 		Try
@@ -381,34 +401,46 @@ Public Class crea_sottofascicolo
 		Dim Conn As New ADODB.Connection
 		Dim RS As New ADODB.Recordset
 		Dim Query As String
-		Conn.ConnectionString = loading.stringa_connect_db
-		Conn.Open()
-
-		Dim extended As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
-		Query = "Select * From fascicolo where id_associato=" & extended.Value
-		RS.Open(Query, Conn, 1, 3)
-		While RS.EOF <> True
-			combo_fascicoli.Items.Add(New inseriscidocumenti.ExtendComboBox(RS.Fields("id").Value, RS.Fields("nomefascicolo").Value))
-			RS.MoveNext()
-		End While
 		Try
-			If page = "aggiungisottofascicolo" Then
+			Conn.ConnectionString = loading.stringa_connect_db
+			Conn.Open()
 
-				' This reads visualizza_sottocarpette's list, not principale's. With no selected
-				' row the index throws, and the Catch leaves the combo unselected.
-				combo_fascicoli.Text = visualizza_sottocarpette.ListView1.SelectedItems(0).SubItems(0).Text
+			Dim extended As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
+			Query = "Select * From fascicolo where id_associato=" & extended.Value
+			RS.Open(Query, Conn, 1, 3)
+			While RS.EOF <> True
+				combo_fascicoli.Items.Add(New inseriscidocumenti.ExtendComboBox(RS.Fields("id").Value, RS.Fields("nomefascicolo").Value))
+				RS.MoveNext()
+			End While
+			Try
+				If page = "aggiungisottofascicolo" Then
+
+					' This reads visualizza_sottocarpette's list, not principale's. With no selected
+					' row the index throws, and the Catch leaves the combo unselected.
+					combo_fascicoli.Text = visualizza_sottocarpette.ListView1.SelectedItems(0).SubItems(0).Text
+				End If
+			Catch ex As Exception
+
+			End Try
+
+			If RS.RecordCount >= 1 Then
+				combo_fascicoli.Enabled = True
+			Else
+				combo_fascicoli.Enabled = False
 			End If
+			RS.Close()
+			Conn.Close()
 		Catch ex As Exception
-
+			If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then Conn.Close()
+			loading.ScriviLogErroreData("  ***  ", False)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
+			loading.ScriviLogErroreData("  ***  ", False)
+			gestione_errore.Dispose()
+			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
+			gestione_errore.ShowDialog()
 		End Try
-
-		If RS.RecordCount >= 1 Then
-			combo_fascicoli.Enabled = True
-		Else
-			combo_fascicoli.Enabled = False
-		End If
-		RS.Close()
-		Conn.Close()
 	End Sub
 
 	Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo_carpetta.SelectedIndexChanged
@@ -417,6 +449,7 @@ Public Class crea_sottofascicolo
 
 	Private Sub bt_ok_Click(sender As Object, e As EventArgs) Handles bt_crea.Click
 
+		Dim Conn As New ADODB.Connection
 		Try
 			' The title must have at least 3 characters; the button's enabling rule does not check
 			' it.
@@ -438,7 +471,6 @@ Public Class crea_sottofascicolo
 				Exit Sub
 			End If
 
-			Dim Conn As New ADODB.Connection
 			Conn.ConnectionString = loading.stringa_connect_db
 			Conn.Open()
 
@@ -482,6 +514,7 @@ Public Class crea_sottofascicolo
 			Me.Close()
 
 		Catch ex As Exception
+			If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then Conn.Close()
 			loading.ScriviLogErroreData("  ***  ", False)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
