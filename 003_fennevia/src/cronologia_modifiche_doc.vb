@@ -72,6 +72,8 @@ Public Class cronologia_modifiche_doc
         Call lancia()
     End Sub
     Private Sub lancia()
+        Dim oAccessConnection As New ADODB.Connection
+        Dim oAccessRecordset As New ADODB.Recordset
         Try
             '- Chiudi attendere
             Try
@@ -92,10 +94,8 @@ Public Class cronologia_modifiche_doc
 
             loading.Pausa(0)
             attendere.Show()
-            Dim oAccessConnection As New ADODB.Connection
             oAccessConnection.ConnectionString = loading.stringa_connect_db
             oAccessConnection.Open()
-            Dim oAccessRecordset As New ADODB.Recordset
 
             ' Rows arrive newest first. That order is kept inside each group.
             Dim oAccessSQL As String = "Select * From doc_logmodifiche ORDER BY data_modifica DESC"
@@ -113,7 +113,6 @@ Public Class cronologia_modifiche_doc
                 ' 01/03 to 05/03, a change at 05/03 18:30 is listed.
                 If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(oAccessRecordset.Fields("data_modifica").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(oAccessRecordset.Fields("data_modifica").Value), "dd/MM/yyyy")) Then
                     '*** carico le info
-                    errori = 0
                     Dim carpetta As ListViewItem
                     colonna = colonna + 1
                     colore = colonna
@@ -204,7 +203,7 @@ Public Class cronologia_modifiche_doc
                         If Len(oAccessRecordset.Fields("id_legame_memo").Value.ToString()) > 0 Then
                             carpetta.SubItems.Add(oAccessRecordset.Fields("id_legame_memo").Value)
                         Else
-                            carpetta.SubItems.Add(oAccessRecordset.Fields("id_carpetta").Value)
+                            carpetta.SubItems.Add(oAccessRecordset.Fields("id_carpetta").Value.ToString())
                         End If
                         carpetta.BackColor = Color.Red
                         carpetta.ForeColor = Color.White
@@ -222,7 +221,7 @@ Public Class cronologia_modifiche_doc
                         loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "Effettuando un controllo sugli ID dei documenti ho rilevato un errore sul documento con ID " & oAccessRecordset.Fields("id").Value & " chiamato " & oAccessRecordset.Fields("descrizione").Value & ", si consiglia di aprire il documento, usare la funzione modifica e verificare se tutte le categorie siano corrette e salvare in modo che gli ID vengano sistemati automaticamente dal programma." & EX.Message, True)
                         loading.ScriviLogErroreData("  ***  ")
                         '--- inserisco ID nella descrizione temporanea
-                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_associato").Value)
+                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_associato").Value.ToString())
                         carpetta.BackColor = Color.Red
                         carpetta.ForeColor = Color.White
                         errori = 1
@@ -239,7 +238,7 @@ Public Class cronologia_modifiche_doc
                         loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "Effettuando un controllo sugli ID dei documenti ho rilevato un errore sul documento con ID " & oAccessRecordset.Fields("id").Value & " chiamato " & oAccessRecordset.Fields("descrizione").Value & ", si consiglia di aprire il documento, usare la funzione modifica e verificare se tutte le categorie siano corrette e salvare in modo che gli ID vengano sistemati automaticamente dal programma." & EX.Message, True)
                         loading.ScriviLogErroreData("  ***  ")
                         '--- inserisco ID nella descrizione temporanea
-                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_fascicolo").Value)
+                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_fascicolo").Value.ToString())
                         carpetta.BackColor = Color.Red
                         carpetta.ForeColor = Color.White
                         errori = 1
@@ -256,7 +255,7 @@ Public Class cronologia_modifiche_doc
                         loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "Effettuando un controllo sugli ID dei documenti ho rilevato un errore sul documento con ID " & oAccessRecordset.Fields("id").Value & " chiamato " & oAccessRecordset.Fields("descrizione").Value & ", si consiglia di aprire il documento, usare la funzione modifica e verificare se tutte le categorie siano corrette e salvare in modo che gli ID vengano sistemati automaticamente dal programma." & EX.Message, True)
                         loading.ScriviLogErroreData("  ***  ")
                         '--- inserisco ID nella descrizione temporanea
-                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_sottofascicolo").Value)
+                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_sottofascicolo").Value.ToString())
                         carpetta.BackColor = Color.Red
                         carpetta.ForeColor = Color.White
                         errori = 1
@@ -301,7 +300,7 @@ Public Class cronologia_modifiche_doc
                     If Len(oAccessRecordset.Fields("id_legame_memo").Value.ToString()) > 0 Then
                         carpetta.SubItems.Add(oAccessRecordset.Fields("id_legame_memo").Value)
                     Else
-                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_carpetta").Value)
+                        carpetta.SubItems.Add(oAccessRecordset.Fields("id_carpetta").Value.ToString())
                     End If
 
 
@@ -377,6 +376,8 @@ Public Class cronologia_modifiche_doc
         Catch ex As Exception
             attendere.Close()
             ListView1.Enabled = True
+            If oAccessRecordset.State <> ObjectStateEnum.adStateClosed Then oAccessRecordset.Close()
+            If oAccessConnection.State <> ObjectStateEnum.adStateClosed Then oAccessConnection.Close()
             '*********************** log errore ************************
             loading.ScriviLogErroreData("  ***  ")
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
