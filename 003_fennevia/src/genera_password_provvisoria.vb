@@ -78,10 +78,10 @@ Public Class genera_password_provvisoria
             & "</html>")
 
             If conferma = True Then
-                my_mail.Headers.Add("Disposition-Notification-To", addr)
+                my_mail.Headers.Add("Disposition-Notification-To", mitt)
             End If
             If conferma_visualizzazione <> 0 Then
-                my_mail.Headers.Add("Return-Receipt-To", addr) 'CONFERMA
+                my_mail.Headers.Add("Return-Receipt-To", mitt) 'CONFERMA
                 my_mail.DeliveryNotificationOptions = DeliveryNotificationOptions.OnSuccess Or DeliveryNotificationOptions.OnFailure
             End If
 
@@ -100,8 +100,14 @@ Public Class genera_password_provvisoria
 
 
             ' Impostazione mittente e destinatario
-            my_mail.From = New MailAddress(mitt)
-            my_mail.To.Add(addr)
+            Try
+                my_mail.From = New MailAddress(mitt)
+                my_mail.To.Add(addr)
+            Catch ex As Exception
+                MsgBox("Errore durante l'invio della mail: " & ex.Message)
+                my_mail.Dispose()
+                Exit Sub
+            End Try
 
             ' Impostazione titolo e messaggio mail
             my_mail.Subject = "Reset password di Fennevia - Document Management"
@@ -128,6 +134,9 @@ Public Class genera_password_provvisoria
                 MsgBox("La mail è stata inviata correttamente!")
             Catch ex As Exception
                 MsgBox("Errore durante l'invio della mail: " & ex.Message)
+            Finally
+                email_client.Dispose()
+                my_mail.Dispose()
             End Try
         End If
     End Sub
