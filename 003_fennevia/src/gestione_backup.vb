@@ -277,7 +277,7 @@ Public Class gestione_backup
             ' The Run value points to the shortcut, not the exe. Deleting the .lnk therefore stops
             ' the startup launch even if the registry value remains.
             rkApp.SetValue("FenneviaAutobackup", Application.StartupPath & "\serv_autobackup.lnk", Microsoft.Win32.RegistryValueKind.String)
-            Microsoft.Win32.Registry.LocalMachine.Close()
+            rkApp.Close()
             ' The service starts only if the exe is present, but the shortcut and the Run value
             ' are written either way.
             If File.Exists(Application.StartupPath & "\fennevia_serv_autobackup.exe") Then
@@ -291,6 +291,7 @@ Public Class gestione_backup
             ' Passing False means an absent value does not throw, so unchecking works even if the
             ' value was never written.
             regKey.DeleteValue("FenneviaAutobackup", False)
+            regKey.Close()
             If File.Exists(Application.StartupPath & "\serv_autobackup.lnk") Then
                 File.Delete(Application.StartupPath & "\serv_autobackup.lnk")
             End If
