@@ -16,6 +16,8 @@ Public Class gestione_gruppi
         End If
     End Sub
     Public Sub caricagruppi(ByVal flag As String)
+        Dim cn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
             ListView1.Items.Clear()
             Dim group4 As New ListViewGroup("A/B/C/D/E")
@@ -42,8 +44,6 @@ Public Class gestione_gruppi
                 ListView1.Groups.Add(group4)
             End If
 
-            Dim cn As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
             Dim stringa As String
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
@@ -90,6 +90,8 @@ Public Class gestione_gruppi
             rs.Close()
             cn.Close()
         Catch ex As Exception
+            If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+            If (cn.State And ObjectStateEnum.adStateOpen) <> 0 Then cn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + fennevia.principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " + fennevia.principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
@@ -177,11 +179,11 @@ Public Class gestione_gruppi
         ' This needs a selected row. MultiSelect is off, so there is at most one. MessageBoxEx
         ' renders the <b> markup as bold.
         If DevComponents.DotNetBar.MessageBoxEx.Show("Sei sicuro di voler eliminare <b>" + ListView1.SelectedItems(0).SubItems(0).Text + "</b> ?!?", "Elimina l elemento selezionato.", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
+            Dim cn As New ADODB.Connection
+            Dim rs As New ADODB.Recordset
             Try
-                Dim cn As New ADODB.Connection
                 cn.ConnectionString = loading.stringa_connect_db
                 cn.Open()
-                Dim rs As New ADODB.Recordset
                 If flag = "contenitori" Then
                     ' Cursor type 1 (keyset) with lock type 3 (optimistic) lets Delete and Update
                     ' write back through the recordset.
@@ -196,22 +198,22 @@ Public Class gestione_gruppi
                 rs.Delete()
                 loading.ScriviLogErroreData("  - Utente: " + fennevia.principale.label_txt_user.Text + "  GESTIONE GRUPPI ( " + flag + " ) :  Nominativo eliminato ' " + ListView1.SelectedItems(0).SubItems(1).Text + "'", True)
                 rs.Close()
-                ' The table is chosen from categoria as set by the caller, not from the current
-                ' combo selection.
+                ' The table is chosen from the current combo selection, the same one that filtered
+                ' the list.
                 If flag = "contenitori" Then
-                    If categoria = "Schermata Iniziale" Then
+                    If combo_categoria.Text = "Schermata Iniziale" Then
                         rs.Open("Select * From categorie where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
                     End If
-                    If categoria = "Carpette" Then
+                    If combo_categoria.Text = "Carpette" Then
                         rs.Open("Select * From carpette where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
                     End If
-                    If categoria = "SottoCarpette" Then
+                    If combo_categoria.Text = "SottoCarpette" Then
                         rs.Open("Select * From fascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
                     End If
-                    If categoria = "Fascicoli" Then
+                    If combo_categoria.Text = "Fascicoli" Then
                         rs.Open("Select * From sottofascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
                     End If
-                    If categoria = "SottoFascicoli" Then
+                    If combo_categoria.Text = "SottoFascicoli" Then
                         rs.Open("Select * From sottofascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
                     End If
 
@@ -234,6 +236,11 @@ Public Class gestione_gruppi
                 principale.caricacat()
                 principale.operazioneconclusa()
             Catch ex As Exception
+                If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then
+                    If rs.EditMode = EditModeEnum.adEditInProgress Then rs.CancelUpdate()
+                    rs.Close()
+                End If
+                If (cn.State And ObjectStateEnum.adStateOpen) <> 0 Then cn.Close()
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " + fennevia.principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
                 loading.ScriviLogErroreData("  - Utente: " + fennevia.principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
