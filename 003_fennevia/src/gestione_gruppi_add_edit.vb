@@ -40,8 +40,9 @@ Public Class gestione_gruppi_add_edit
         titolo_form.ForeColor = Color.White
     End Sub
     Private Sub Bt_crea_Click(sender As Object, e As EventArgs) Handles bt_crea.Click
+        Dim adocn As New ADODB.Connection
         Try
-            If Len(nomegruppo.Text) < 2 Then
+            If Len(nomegruppo.Text) < 3 Then
                 ' Disposing the default instance makes the next access build a fresh form, so no
                 ' earlier text or icon carries over.
                 msg_show.Dispose()
@@ -53,7 +54,6 @@ Public Class gestione_gruppi_add_edit
             End If
             ' Only names of three or more characters are saved.
             If Len(nomegruppo.Text) >= 3 Then
-                Dim adocn As New ADODB.Connection
                 adocn.ConnectionString = loading.stringa_connect_db
                 adocn.Open()
                 Dim adorc As New ADODB.Recordset
@@ -91,6 +91,10 @@ Public Class gestione_gruppi_add_edit
                 Me.Close()
             End If
         Catch ex As Exception
+            Try
+                If adocn.State <> ADODB.ObjectStateEnum.adStateClosed Then adocn.Close()
+            Catch
+            End Try
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.ToString.Replace(" ", "").Trim, True)
