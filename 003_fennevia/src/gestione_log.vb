@@ -51,6 +51,7 @@ Public Class gestione_log
                 Me.testo.Text = log2
             End If
         Catch ex As Exception
+            testo.Text = "IMPOSSIBILE LEGGERE IL FILE DI LOG: " & ex.Message
         Finally
             ' This runs even on failure, so the wait window never stays open.
             attendere.Close()
