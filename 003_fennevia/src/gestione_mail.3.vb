@@ -18,9 +18,9 @@ Partial Public Class gestione_mail
     Private Sub caricaemail()
         attendere.Show()
         Me.ListView1.Enabled = False
+        Dim oDbc1 As New ADODB.ConnectionClass
+        Dim oRS As New ADODB.RecordsetClass
         Try
-            Dim oDbc1 As New ADODB.ConnectionClass
-            Dim oRS As New ADODB.RecordsetClass
             oDbc1.ConnectionString = loading.stringa_connect_db
             oDbc1.Open()
 
@@ -41,11 +41,13 @@ Partial Public Class gestione_mail
             oRS.Close()
             oDbc1.Close()
 
-            If combo_anno.SelectedItem.Count < 1 Then
+            If combo_anno.SelectedItem Is Nothing Then
                 combo_anno.SelectedIndex = 1
             End If
 
         Catch ex As Exception
+            If oRS.State <> ObjectStateEnum.adStateClosed Then oRS.Close()
+            If oDbc1.State <> ObjectStateEnum.adStateClosed Then oDbc1.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente:  " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & (ex.StackTrace.Replace(" ", "").Trim()), True)
@@ -61,6 +63,8 @@ Partial Public Class gestione_mail
             Exit Sub
         End If
 
+        Dim oDbc As ADODB.ConnectionClass = New ADODB.ConnectionClass
+        Dim oRSMail As ADODB.Recordset = New ADODB.Recordset
         Try
             Dim stringaanno As String = ""
             If Me.combo_anno.Text = "Tutti" Then
@@ -71,10 +75,8 @@ Partial Public Class gestione_mail
                 stringaanno = " where Year(data)=? "
             End If
 
-            Dim oDbc As ADODB.ConnectionClass = New ADODB.ConnectionClass
             oDbc.ConnectionString = loading.stringa_connect_db
             oDbc.Open()
-            Dim oRSMail As ADODB.Recordset = New ADODB.Recordset
             Me.ListView1.Items.Clear()
 
             Dim stringa As String = "Select * From send_mail " & stringaanno & " ORDER BY data DESC"
@@ -149,6 +151,8 @@ Partial Public Class gestione_mail
         Finally
             ' This runs on success, on error and after the early exit, so the list is never left
             ' disabled.
+            If oRSMail.State <> ObjectStateEnum.adStateClosed Then oRSMail.Close()
+            If oDbc.State <> ObjectStateEnum.adStateClosed Then oDbc.Close()
             Me.ListView1.Enabled = True
             attendere.Close()
         End Try
@@ -171,6 +175,8 @@ Partial Public Class gestione_mail
     ''' years.
     ''' </summary>
     Public Sub cercafile(ByVal nomedelfile As Object)
+        Dim oDbc As ADODB.Connection = New ADODB.ConnectionClass
+        Dim oRSMail As ADODB.Recordset = New ADODB.Recordset
         Try
 
             If Me.combo_anno.Text = "Seleziona un Anno" Then
@@ -208,9 +214,6 @@ Partial Public Class gestione_mail
                 tipocercafile = "messaggio"
             End If
 
-
-            Dim oDbc As ADODB.Connection = New ADODB.ConnectionClass
-            Dim oRSMail As ADODB.Recordset = New ADODB.Recordset
 
             oDbc.ConnectionString = loading.stringa_connect_db
             oDbc.Open()
@@ -300,6 +303,8 @@ Partial Public Class gestione_mail
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & (ex.StackTrace.Replace(" ", "").Trim()), True)
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
+            If oRSMail.State <> ObjectStateEnum.adStateClosed Then oRSMail.Close()
+            If oDbc.State <> ObjectStateEnum.adStateClosed Then oDbc.Close()
             gestione_errore.Dispose()
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
