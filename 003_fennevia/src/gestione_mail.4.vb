@@ -56,6 +56,7 @@ Partial Public Class gestione_mail
                     Dim cn As Connection = New Connection()
                     cn.ConnectionString = loading.stringa_connect_db
                     cn.Open()
+                    Try
 
                     Dim rs As Recordset = New Recordset()
                     rs.Open("Select * From doc where id =" & iddi, cn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -69,7 +70,9 @@ Partial Public Class gestione_mail
                     data_ora_inserimento = rs("data_inserimento").Value.ToString
 
                     rs.Close()
-                    cn.Close()
+                    Finally
+                        cn.Close()
+                    End Try
                 Catch ex As Exception
 
                 End Try
@@ -99,7 +102,7 @@ Partial Public Class gestione_mail
                 strHTMLBody.Append("</font><br><br>")
 
                 'Aggiungo il MIO DESCRIZIONE TESTO EMAIL
-                Dim messagioemail As String = testo.Text
+                Dim messagioemail As String = If(testo.Text = placeholderText AndAlso testo.ForeColor = Color.Gray, "", testo.Text)
                 ' Encoding runs before the line breaks are swapped for <br>, so the tags stay live
                 ' markup while typed characters like < and & show as text. CrLf is replaced before
                 ' Lf so each Windows line break gives one <br>, not two. For example, "a" CrLf "b"
@@ -141,6 +144,7 @@ Partial Public Class gestione_mail
     .IsBodyHtml = True,
     .Body = strHTMLBody.ToString
     }
+                Try
                 ' MailAddressCollection.Add accepts a comma-separated list, so several recipients
                 ' can be typed in this one field.
                 mymail.To.Add(destinatario.Text)
@@ -157,6 +161,10 @@ Partial Public Class gestione_mail
                 End If
                 ' Send is synchronous and blocks the form until the server answers or fails.
                 SmtpMail.Send(mymail)
+                Finally
+                    mymail.Dispose()
+                    SmtpMail.Dispose()
+                End Try
 
             Catch ex As Mail.SmtpException
                 ' The wait form is closed before any dialog opens, so it does not stay on screen
@@ -181,6 +189,7 @@ Partial Public Class gestione_mail
                     gestione_errore.testo.Text = ex.Message.ToString
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
+                    Exit Sub
                 End If
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)
@@ -201,6 +210,7 @@ Partial Public Class gestione_mail
                 Dim cn As Connection = New Connection()
                 cn.ConnectionString = loading.stringa_connect_db
                 cn.Open()
+                Try
 
                 Dim rs As Recordset = New Recordset()
                 ' Opening the table by name and calling AddNew appends one new row per send.
@@ -231,14 +241,16 @@ Partial Public Class gestione_mail
                 End If
 
 
-                rs("messaggio").Value = testo.Text
+                rs("messaggio").Value = If(testo.Text = placeholderText AndAlso testo.ForeColor = Color.Gray, "", testo.Text)
                 rs("oggetto").Value = txt_oggetto.Text
                 ' The timestamp is stored as text, day first, with a 24-hour clock.
                 rs("data").Value = Format(Now(), "dd/MM/yyyy HH:mm:ss")
                 rs.Update()
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Nuova e-mail inviata salvata " & "'" & mittente.Text & "' ", True)
                 rs.Close()
-                cn.Close()
+                Finally
+                    cn.Close()
+                End Try
             Catch ex As Exception
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -507,7 +519,7 @@ Partial Public Class gestione_mail
     End Sub
 
     Private Sub lista_allegati_KeyDown(sender As Object, e As KeyEventArgs) Handles lista_allegati.KeyDown
-        If e.KeyCode = System.Windows.Forms.Keys.Delete Then
+        If e.KeyCode = System.Windows.Forms.Keys.Delete AndAlso lista_allegati.SelectedItems.Count > 0 Then
             lista_allegati.SelectedItems(0).Remove()
         End If
     End Sub
