@@ -34,6 +34,9 @@ Partial Public Class gestione_mail
                 cMenu.Items.Add(pasteMenuItem)
             End If
 
+            ' Libera il menu quando viene chiuso, dopo che l'eventuale clic è stato gestito
+            AddHandler cMenu.Closed, Sub(s As Object, a As ToolStripDropDownClosedEventArgs) Me.BeginInvoke(New MethodInvoker(AddressOf cMenu.Dispose))
+
             ' Mostra il menu contestuale
             cMenu.Show(testo, e.Location)
         End If
