@@ -47,14 +47,14 @@ Public Class gestione_qrcode
     ''' error form.
     ''' </summary>
     Sub caricaqrcorde()
+        Dim cn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
             ListView1.Items.Clear()
             ' The list stays disabled and the wait form stays open until loading ends. Every exit
             ' path re-enables the list and closes the wait form.
             ListView1.Enabled = False
             attendere.Show()
-            Dim cn As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
             Dim strsql As String
             Dim lvItem As ListViewItem
             '***colore alternato
@@ -76,14 +76,15 @@ Public Class gestione_qrcode
 
                 Try
                     ' A category id of 0 means none and shows an empty cell. A null or non-numeric
-                    ' id, or a failing name lookup, goes to the Catch, which logs the error and
-                    ' shows a message but adds no cell for that column.
+                    ' id, or a failing name lookup, goes to the Catch, which logs the error,
+                    ' shows a message and adds an empty cell for that column.
                     If CInt(rs.Fields("idcarpetta").Value.ToString) <> 0 Then
                         lvItem.SubItems.Add(principale.restituiscinomecarpetta(CInt(rs.Fields("idcarpetta").Value)).ToString)
                     Else
                         lvItem.SubItems.Add("")
                     End If
                 Catch ex As Exception
+                    lvItem.SubItems.Add("")
                     ListView1.Enabled = True
                     attendere.Close()
                     loading.ScriviLogErroreData("  ***  ", False)
@@ -102,6 +103,7 @@ Public Class gestione_qrcode
                         lvItem.SubItems.Add("")
                     End If
                 Catch ex As Exception
+                    lvItem.SubItems.Add("")
                     ListView1.Enabled = True
                     attendere.Close()
                     loading.ScriviLogErroreData("  ***  ", False)
@@ -120,6 +122,7 @@ Public Class gestione_qrcode
                         lvItem.SubItems.Add("")
                     End If
                 Catch ex As Exception
+                    lvItem.SubItems.Add("")
                     ListView1.Enabled = True
                     attendere.Close()
                     loading.ScriviLogErroreData("  ***  ", False)
@@ -138,6 +141,7 @@ Public Class gestione_qrcode
                         lvItem.SubItems.Add("")
                     End If
                 Catch ex As Exception
+                    lvItem.SubItems.Add("")
                     ListView1.Enabled = True
                     attendere.Close()
                     loading.ScriviLogErroreData("  ***  ", False)
@@ -186,6 +190,8 @@ Public Class gestione_qrcode
             ListView1.Enabled = True
             attendere.Close()
         Catch ex As Exception
+            If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+            If (cn.State And ObjectStateEnum.adStateOpen) <> 0 Then cn.Close()
             ListView1.Enabled = True
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
@@ -251,6 +257,7 @@ Public Class gestione_qrcode
                             rs3.Delete()
                             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  QRcorde (" & lv.Text & " - " & lv.SubItems(1).Text & ") eliminato.", True)
                             rs3.Close()
+                            cn3.Close()
                             loading.Alert("QRcode Eliminato.", lv.Text & " - " & lv.SubItems(1).Text, frmAlert.alertTypeEnum.Success)
                             loading.Pausa(90)
                             ' The row leaves the list only after the record is deleted and the
@@ -258,7 +265,13 @@ Public Class gestione_qrcode
                             lv.Remove()
                         Next
                     Catch ex As Exception
-
+                        loading.ScriviLogErroreData("  ***  ", False)
+                        loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
+                        loading.ScriviLogErroreData("  ***  ", False)
+                        gestione_errore.Dispose()
+                        gestione_errore.testo.Text = ex.Message.ToString
+                        gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
+                        gestione_errore.ShowDialog()
                     End Try
                 End If
             End If
