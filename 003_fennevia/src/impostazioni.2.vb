@@ -34,10 +34,10 @@ Partial Public Class impostazioni
 
         ' Any exception below jumps to the catch, which closes the wait window and shows one
         ' generic message, so the steps after the failing one in this block are skipped.
+        Dim conn As New ConnectionClass, r As New RecordsetClass
         Try
             Me.Icon = principale.Icon
             Me.TopMost = True
-            Dim conn As New ConnectionClass, r As New RecordsetClass
             principale.attiva_admin()
             loading.Pausa(900)
             colorepannelliform()
@@ -235,6 +235,9 @@ Partial Public Class impostazioni
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
+            Me.TopMost = False
+            If r.State <> ObjectStateEnum.adStateClosed Then r.Close()
+            If conn.State <> ObjectStateEnum.adStateClosed Then conn.Close()
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."
             msg_show.testo.Text = "Ci sono impostazioni nel software non validi, controllare la corretta impostazione."
@@ -261,7 +264,7 @@ Partial Public Class impostazioni
 
         combo_recenti.Text = loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "numerorecentidacaricare").ToString
         ' A stored 0 is shown as "Disattiva" rather than as a number of days.
-        If loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "giornipromemoriacompattazione").ToString = 0 Then
+        If Val(loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "giornipromemoriacompattazione").ToString) = 0 Then
             ck_compattazione.Text = "Disattiva"
         Else
             ck_compattazione.Text = loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "giornipromemoriacompattazione").ToString
@@ -283,7 +286,7 @@ Partial Public Class impostazioni
 
 
         ' Like traferimento_file_windows, here 0 means off.
-        If CInt(loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "pausa")) = 0 Then
+        If Val(loading.leggi_ini(Application.StartupPath & "\impostazioni.ini", "Generale", "pausa")) = 0 Then
             ck_pausa.Checked = False
         Else
             ck_pausa.Checked = True
