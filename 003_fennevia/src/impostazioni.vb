@@ -73,6 +73,7 @@ Partial Public Class impostazioni
         Dim rs As New ADODB.Recordset
         cn.ConnectionString = loading.stringa_connect_db
         cn.Open()
+        Try
         ' Only the row with id 1 is read. Reading Fields when no row matches raises an error, so
         ' that row must exist before this runs.
         rs.Open("partner where id=1", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
@@ -95,9 +96,11 @@ Partial Public Class impostazioni
         ck_partner.Checked = rs.Fields("attiva").Value
 
 
+        Finally
         ' The recordset is closed before the connection it was opened on.
-        rs.Close()
+        If rs.State = ADODB.ObjectStateEnum.adStateOpen Then rs.Close()
         cn.Close()
+        End Try
     End Sub
 
 
