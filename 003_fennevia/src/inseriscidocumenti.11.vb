@@ -312,7 +312,7 @@ Partial Public Class inseriscidocumenti
                 ElseIf gr_f = "TIMES_BOLD" Then
                     FONT_NAME = "Times-Bold"
                 ElseIf gr_f = "WINANSI" Then
-                    FONT_NAME = "Cp1252"
+                    FONT_NAME = "Helvetica"
                 ElseIf gr_f = "COURIER" Then
                     FONT_NAME = "Courier"
                 ElseIf gr_f = "COURIER_BOLD" Then
@@ -326,7 +326,7 @@ Partial Public Class inseriscidocumenti
                 Dim baseFont As BaseFont = BaseFont.CreateFont(FONT_NAME, "Cp1252", BaseFont.NOT_EMBEDDED)
 
                 'CREAZIONE IMPRIMI TESTO COLORATO
-                Dim field As TextField = New TextField(stamper.Writer, New Rectangle(10, ((_top * 2) - 45), testo.Length + 288, 30), "Protocollo")
+                Dim field As TextField = New TextField(stamper.Writer, New Rectangle(10, (_top - 45), testo.Length + 288, (_top - 45) + 30), "Protocollo")
                 field.Alignment = Element.ALIGN_LEFT
                 field.BorderStyle = PdfBorderDictionary.STYLE_SOLID
                 field.Font = baseFont
