@@ -21,6 +21,8 @@ Imports ADODB
 Partial Public Class inseriscidocumenti
     Inherits DevComponents.DotNetBar.Office2007RibbonForm
 
+    Private Declare Function DestroyIcon_2 Lib "user32" Alias "DestroyIcon" (ByVal hIcon As IntPtr) As Boolean
+
     ''' <summary>
     ''' Returns the shell icon for a path, small when blnSmall is True and the large size otherwise.
     ''' No file is opened, so the path may name a document not yet archived.
@@ -40,9 +42,12 @@ Partial Public Class inseriscidocumenti
         ' fails, hIcon stays zero.
         SHGetFileInfo(strPath, 256, shinfo, _
             System.Runtime.InteropServices.Marshal.SizeOf(shinfo), lngFlags)
-        ' The Icon wraps the shell's handle rather than a copy of the image. A zero handle from a
+        ' The returned Icon is an owned copy; the shell's handle is released here. A zero handle from a
         ' failed lookup makes FromHandle throw instead of returning an empty icon.
-        GetIcons_2 = System.Drawing.Icon.FromHandle(shinfo.hIcon)
+        Dim icoShell As System.Drawing.Icon = System.Drawing.Icon.FromHandle(shinfo.hIcon)
+        GetIcons_2 = CType(icoShell.Clone(), System.Drawing.Icon)
+        icoShell.Dispose()
+        DestroyIcon_2(shinfo.hIcon)
 
     End Function
 
