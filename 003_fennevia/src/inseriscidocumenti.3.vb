@@ -80,12 +80,15 @@ Partial Public Class inseriscidocumenti
                     gestione_errore.testo.Text = ex.Message.ToString
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
+                    controlloerrore = 0
+                    attendere.Close()
+                    Exit Sub
 
                 End If
                 attendere.Close()
-                ' Retries the whole save by calling itself. The error dialog appears only when
-                ' exactly 30 consecutive failures are reached. The count is reset after a
-                ' successful open.
+                ' Retries the whole save by calling itself. After 30 consecutive failures the
+                ' error dialog appears and retrying stops. The count is reset after a
+                ' successful open or when retrying stops.
                 salvadocumento()
                 Exit Sub
             End Try
@@ -99,6 +102,7 @@ Partial Public Class inseriscidocumenti
             Dim x As String = ""
             Dim lupin As String = ""
 
+            Try
             rs.Open("doc", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
             For conta = 0 To lista_documenti_da_salvare.Items.Count - 1
@@ -177,10 +181,14 @@ Partial Public Class inseriscidocumenti
                 Dim nprot As Integer = 0
                 Dim titolo As String = ""
 
-                ' Reads back the newest joined row by highest id to get the new record's id. psw
+                ' Reads back the row just added by its id. psw
                 ' is overwritten on every pass, so after the loop it holds the value from the last
                 ' document.
-                leggi.Open("SELECT TOP 1 doc.id, descrizione, psw FROM doc INNER JOIN categorie ON doc.id_carpetta=categorie.id ORDER BY doc.id DESC", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+                Dim cmdid As New Command
+                cmdid.ActiveConnection = conn
+                cmdid.CommandText = "SELECT doc.id, descrizione, psw FROM doc LEFT JOIN categorie ON doc.id_carpetta=categorie.id WHERE doc.id=?"
+                cmdid.Parameters.Append(cmdid.CreateParameter("id", DataTypeEnum.adInteger, ParameterDirectionEnum.adParamInput, 4, CInt(rs.Fields("id").Value)))
+                leggi.Open(cmdid, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
                 ' A DBNull value is not Nothing, but its ToString gives an empty string, so a null
                 ' psw still leaves psw empty.
@@ -208,7 +216,7 @@ Partial Public Class inseriscidocumenti
 
                         For Each testo As String In elencoallegati
                             If Len(testo) > 1 Then
-                                Dim filename As String() = Split(elencoallegati(cont), "&&")
+                                Dim filename As String() = Split(testo, "&&")
 
                                 loading.Pausa(9000)
 
@@ -240,13 +248,16 @@ Partial Public Class inseriscidocumenti
                         rs1.Close()
                     End If
                 Catch ex As Exception
-
+                    chiudirecordset(rs1)
+                    loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
                 End Try
 
-                leggi.Open("SELECT TOP 1 doc.id, documento, documento_md5, numeroprotocollo, annoprotocollo, descrizione FROM doc INNER JOIN categorie ON doc.id_carpetta=categorie.id ORDER BY doc.id DESC", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+                cmdid.CommandText = "SELECT doc.id, documento, documento_md5, numeroprotocollo, annoprotocollo, descrizione FROM doc LEFT JOIN categorie ON doc.id_carpetta=categorie.id WHERE doc.id=?"
+                leggi.Open(cmdid, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
                 ' Takes the file name from the row just added, before stamping may change it.
                 Dim lafacciamoda_the_saint As String = rs.Fields("documento").Value.ToString
+                x = lafacciamoda_the_saint
 
                 autosave_cloud(nprot)
 
@@ -293,7 +304,8 @@ Partial Public Class inseriscidocumenti
 
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & " Ha aggiunto un Documento " & leggi.Fields("descrizione").Value & "  -  " & x, True)
                 Catch ex As Exception
-
+                    If leggi.EditMode <> EditModeEnum.adEditNone Then leggi.CancelUpdate()
+                    loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
                 End Try
 
                 ' Keyed by row index, with values like "7/" & Year(Now) & "|description", for the
@@ -303,6 +315,13 @@ Partial Public Class inseriscidocumenti
 
                 leggi.Close()
             Next
+            Catch
+                chiudirecordset(leggi)
+                chiudirecordset(rs1)
+                chiudirecordset(rs)
+                If conn.State <> ObjectStateEnum.adStateClosed Then conn.Close()
+                Throw
+            End Try
 
             conn.Close()
 
@@ -376,6 +395,13 @@ Partial Public Class inseriscidocumenti
         End Try
 
 
+    End Sub
+
+    Private Sub chiudirecordset(ByVal r As Recordset)
+        If r.State <> ObjectStateEnum.adStateClosed Then
+            If r.EditMode <> EditModeEnum.adEditNone Then r.CancelUpdate()
+            r.Close()
+        End If
     End Sub
 
 
