@@ -83,8 +83,8 @@ Partial Public Class inseriscidocumenti
                     promemoria = "Promemoria" + vbLf + "Non Attivo"
                 End If
 
+                Dim con As ADODB.Connection = New ADODB.ConnectionClass()
                 Try
-                    Dim con As ADODB.Connection = New ADODB.ConnectionClass()
                     Dim rs As ADODB.Recordset = New ADODB.RecordsetClass()
                     con.ConnectionString = loading.stringa_connect_db
                     con.Open("", "", "", -1)
@@ -101,6 +101,7 @@ Partial Public Class inseriscidocumenti
                     rs.Close()
                     con.Close()
                 Catch ex As Exception
+                    If con.State <> CInt(ObjectStateEnum.adStateClosed) Then con.Close()
 
                 End Try
                 tabella.AddCell(New Phrase(CStr(idfile), FT7))
@@ -226,7 +227,7 @@ Partial Public Class inseriscidocumenti
                 con.Open("", "", "", -1)
             Catch ex As Exception
                 ' A failed open pauses, counts the failure and calls caricacat again. The error
-                ' dialog appears only on the 30th consecutive failure, and retries go on after it.
+                ' dialog appears on the 30th consecutive failure, which ends the retries.
                 loading.Pausa(900000000000000000L)
                 controlloerrore += 1
                 If controlloerrore = 30 Then
@@ -242,7 +243,7 @@ Partial Public Class inseriscidocumenti
                 End If
 
                 attendere.Close()
-                caricacat()
+                If controlloerrore < 30 Then caricacat() Else controlloerrore = 0
                 Exit Sub
             End Try
             ' The open succeeded, so the failure count starts over for the next run.
