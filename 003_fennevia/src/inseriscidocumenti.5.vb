@@ -107,8 +107,7 @@ Partial Public Class inseriscidocumenti
             ' The counter is a form field shared by all three loaders, and a successful open
             ' anywhere resets it to 0.
             controlloerrore = controlloerrore + 1
-            ' The error is logged and shown only when the count is exactly 30; later failures keep
-            ' retrying silently until an open succeeds.
+            ' The error is logged and shown when the count reaches 30, and retrying stops there.
             If controlloerrore = 30 Then
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -120,9 +119,9 @@ Partial Public Class inseriscidocumenti
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
-            ' The method calls itself to retry, so each failure adds one stack frame until the
-            ' connection opens.
-            Call caricasottocarpette()
+            ' The method calls itself to retry, so each failure adds one stack frame. The 30th
+            ' failure resets the count and ends the retries.
+            If controlloerrore < 30 Then Call caricasottocarpette() Else controlloerrore = 0
             Exit Sub
         End Try
         controlloerrore = 0
@@ -174,7 +173,7 @@ Partial Public Class inseriscidocumenti
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
-            Call caricafascicoli()
+            If controlloerrore < 30 Then Call caricafascicoli() Else controlloerrore = 0
             Exit Sub
         End Try
         controlloerrore = 0
@@ -226,7 +225,7 @@ Partial Public Class inseriscidocumenti
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
-            Call caricasottofascicoli()
+            If controlloerrore < 30 Then Call caricasottofascicoli() Else controlloerrore = 0
             Exit Sub
         End Try
         controlloerrore = 0
