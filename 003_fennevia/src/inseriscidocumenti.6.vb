@@ -163,13 +163,13 @@ Partial Public Class inseriscidocumenti
             Me.Close()
             Exit Sub
         End If
+        Dim db As Connection = Nothing
+        Dim rc As Recordset = Nothing
         Try
-            Dim db As Connection
             db = New Connection
             db.ConnectionString = loading.stringa_connect_db
             db.Open()
 
-            Dim rc As Recordset
             rc = New Recordset
             ' TOP 1 ordered by id descending returns the highest id. On an empty table, reading
             ' the field throws, the error is ignored, and ultimo_id_documento keeps its current
@@ -181,6 +181,15 @@ Partial Public Class inseriscidocumenti
 
         Catch ex As Exception
 
+        Finally
+            Try
+                If rc IsNot Nothing AndAlso rc.State <> ObjectStateEnum.adStateClosed Then rc.Close()
+            Catch
+            End Try
+            Try
+                If db IsNot Nothing AndAlso db.State <> ObjectStateEnum.adStateClosed Then db.Close()
+            Catch
+            End Try
         End Try
 
         Try
