@@ -72,7 +72,7 @@ Partial Public Class inseriscidocumenti
             For Each pp As String In allegati
                 If Len(pp) > 1 Then
                     Dim aalle() As String
-                    aalle = Split(allegati(elemento), "&&")
+                    aalle = Split(pp, "&&")
                     loading.Pausa(9000)
 
                     Dim iconaogget As Icon = System.Drawing.SystemIcons.WinLogo
@@ -97,6 +97,7 @@ Partial Public Class inseriscidocumenti
                 .ConnectionString = loading.stringa_connect_db
                 .Open()
             End With
+            Try
 
             ' The category is always looked up. If no row matches, reading Fields at EOF throws
             ' and the edit is abandoned.
@@ -134,6 +135,10 @@ Partial Public Class inseriscidocumenti
 
             End If
             cn.Close()
+            Finally
+                If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+                If cn.State = ObjectStateEnum.adStateOpen Then cn.Close()
+            End Try
             loading.Pausa(9000)
             Try
 
