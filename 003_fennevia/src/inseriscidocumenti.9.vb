@@ -108,9 +108,10 @@ Partial Public Class inseriscidocumenti
                     End If
                 End If
 
-                ' Conversion runs only when the setting is "si" and the file is not already a PDF.
+                ' Conversion runs only when the setting is "si", the file is not already a PDF and its
+                ' extension is one the converters handle.
                 ' Otherwise the file is copied unchanged, keeping its lowercased extension.
-                If attivaconversioneinpdfperalcunifile = "si" And Not Path.GetExtension(FileName.Text).ToLower = ".pdf" Then
+                If attivaconversioneinpdfperalcunifile = "si" And Not Path.GetExtension(FileName.Text).ToLower = ".pdf" And Array.IndexOf(New String() {".bmp", ".jpg", ".png", ".jpeg", ".tif", ".tiff", ".doc", ".docx", ".txt", ".xps", ".oxps", ".xls", ".xlsx"}, estensione) >= 0 Then
 
                     If Path.GetExtension(FileName.Text).ToLower = ".pdf" Or Path.GetExtension(FileName.Text).ToLower = ".bmp" Or Path.GetExtension(FileName.Text).ToLower = ".jpg" Or Path.GetExtension(FileName.Text).ToLower = ".png" Or Path.GetExtension(FileName.Text).ToLower = ".jpeg" Or Path.GetExtension(FileName.Text).ToLower = ".tif" Or Path.GetExtension(FileName.Text).ToLower = ".tiff" _
                             Or Path.GetExtension(FileName.Text).ToLower = ".doc" Or Path.GetExtension(FileName.Text).ToLower = ".docx" Or Path.GetExtension(FileName.Text).ToLower = ".txt" Or Path.GetExtension(FileName.Text).ToLower = ".xps" Or Path.GetExtension(FileName.Text).ToLower = ".oxps" _
@@ -119,25 +120,19 @@ Partial Public Class inseriscidocumenti
 
                         If Path.GetExtension(FileName.Text).ToLower = ".bmp" Or Path.GetExtension(FileName.Text).ToLower = ".jpg" Or Path.GetExtension(FileName.Text).ToLower = ".png" Or Path.GetExtension(FileName.Text).ToLower = ".jpeg" Or Path.GetExtension(FileName.Text).ToLower = ".tif" Or Path.GetExtension(FileName.Text).ToLower = ".tiff" Then
                             ' The image converter gets the full destination path without
-                            ' extension. The loop below only ends once "<stem>.pdf" exists in
-                            ' percorsodoc.
+                            ' extension. When no "<stem>.pdf" exists in percorsodoc afterwards, the
+                            ' conversion failed and nothing is added.
                             conversione_pdf.converti_bmp_jpg_png_tif(FileName.Text, nomedelfile_da_spostare_nel_percorso_del_doc, "")
-                            Do While System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomedelfilesalvato & ".pdf") = False
-                                loading.Pausa(9000)
-                            Loop
+                            If System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomedelfilesalvato & ".pdf") = False Then Exit Sub
                         ElseIf Path.GetExtension(FileName.Text).ToLower = ".doc" Or Path.GetExtension(FileName.Text).ToLower = ".docx" Or Path.GetExtension(FileName.Text).ToLower = ".txt" Or Path.GetExtension(FileName.Text).ToLower = ".xps" Or Path.GetExtension(FileName.Text).ToLower = ".oxps" Or Path.GetExtension(FileName.Text).ToLower = ".pdf" Then
-                            ' Only the stem is passed here, yet the wait still looks in
+                            ' Only the stem is passed here, yet the check still looks in
                             ' percorsodoc, so the converter is expected to write "<stem>.pdf"
                             ' there.
                             conversione_pdf.converti_doc_txt_xps(FileName.Text, nomedelfilesalvato, "")
-                            Do While System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomedelfilesalvato & ".pdf") = False
-                                loading.Pausa(9000)
-                            Loop
+                            If System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomedelfilesalvato & ".pdf") = False Then Exit Sub
                         ElseIf Path.GetExtension(FileName.Text).ToLower = ".xls" Or Path.GetExtension(FileName.Text).ToLower = ".xlsx" Then
                             conversione_pdf.converti_xls(FileName.Text, nomedelfilesalvato)
-                            Do While System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomedelfilesalvato & ".pdf") = False
-                                loading.Pausa(9000)
-                            Loop
+                            If System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomedelfilesalvato & ".pdf") = False Then Exit Sub
                         ElseIf Path.GetExtension(FileName.Text).ToLower = ".pdf" Then
                             Try
                                 unlock_pdf.sblocca_pdf(FileName.Text, loading.percorsodoc.Text & "\temp\" & nomedelfilesalvato & "filetmp.pdf")
@@ -162,8 +157,8 @@ Partial Public Class inseriscidocumenti
                                 End With
                                 If principale.trasfermento_file_windows = 0 Then
 
-                                    Dim src As New IO.FileStream(loading.percorsodoc.Text & "\temp\" & nomedelfilesalvato & "filetmp.pdf", IO.FileMode.Open)
-                                    Dim dst As New IO.FileStream(nomedelfile_da_spostare_nel_percorso_del_doc & ".pdf", IO.FileMode.Create)
+                                    Using src As New IO.FileStream(loading.percorsodoc.Text & "\temp\" & nomedelfilesalvato & "filetmp.pdf", IO.FileMode.Open)
+                                    Using dst As New IO.FileStream(nomedelfile_da_spostare_nel_percorso_del_doc & ".pdf", IO.FileMode.Create)
 
                                     Dim length As Long = src.Length
                                     Dim buffer(4096) As Byte
@@ -186,6 +181,8 @@ Partial Public Class inseriscidocumenti
                                     dst.Flush()
                                     dst.Close()
                                     src.Close()
+                                    End Using
+                                    End Using
                                 Else
                                     FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\temp\" & nomedelfilesalvato & "filetmp.pdf", nomedelfile_da_spostare_nel_percorso_del_doc & ".pdf", Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
 
@@ -251,13 +248,13 @@ Partial Public Class inseriscidocumenti
                         ' handled just below.
                         If principale.trasfermento_file_windows = 0 Then
 
-                            ' FileStream(path, FileMode.Open) opens with read-write access and
-                            ' lets others only read, so a read-only source or one held open
-                            ' elsewhere fails here and reaches the general handler below. The
-                            ' open-file check at the top screens for the second case.
-                            Dim src As New IO.FileStream(FileName.Text, IO.FileMode.Open)
+                            ' The source is opened with read access and lets others only
+                            ' read, so a source held open elsewhere for writing fails here and
+                            ' reaches the general handler below. The open-file check at the
+                            ' top screens for that case.
+                            Using src As New IO.FileStream(FileName.Text, IO.FileMode.Open, IO.FileAccess.Read)
                             ' FileMode.Create overwrites a file with the same stored name.
-                            Dim dst As New IO.FileStream(loading.percorsodoc.Text & "\" & nomedelfileacquisito, IO.FileMode.Create)
+                            Using dst As New IO.FileStream(loading.percorsodoc.Text & "\" & nomedelfileacquisito, IO.FileMode.Create)
 
                             Dim length As Long = src.Length
                             Dim buffer(4096) As Byte
@@ -273,6 +270,8 @@ Partial Public Class inseriscidocumenti
                             dst.Flush()
                             dst.Close()
                             src.Close()
+                            End Using
+                            End Using
                         Else
                             FileIO.FileSystem.CopyFile(FileName.Text, loading.percorsodoc.Text & "\" & nomedelfileacquisito, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
 
@@ -481,8 +480,8 @@ Partial Public Class inseriscidocumenti
                 loading.Pausa(9000)
 
                 Dim mylvi5 As ListViewItem
-                mylvi5 = visualizza.lista_documenti.Items.Add(loading.percorsodoc.Text & "\" & nomedelfilesalvato & ".pdf")
-                mylvi5.SubItems.Add(nomedelfilesalvato & ".pdf")
+                mylvi5 = visualizza.lista_documenti.Items.Add(loading.percorsodoc.Text & "\" & nomedelfileacquisito)
+                mylvi5.SubItems.Add(nomedelfileacquisito)
                 ' A checked ck_reset_cat keeps the current categories. Unchecked, and with no
                 ' category load or page flags set, both folder combos go back to their first
                 ' entry.
