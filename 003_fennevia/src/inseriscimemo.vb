@@ -34,6 +34,8 @@ Public Class inseriscimemo
     ''' </summary>
     Dim placeholderText As String = "Inserisci del testo qui..."
 
+    Private menuNote As ContextMenuStrip
+
 
     Private Sub bt_chiudi_Click(sender As Object, e As EventArgs)
         Me.Close()
@@ -72,8 +74,9 @@ Public Class inseriscimemo
                     gestione_errore.ShowDialog()
                 End If
                 attendere.Close()
-                ' Retries by calling itself again; the counter only decides when the error is
-                ' shown, not when retrying stops.
+                ' Retries by calling itself again until the 30th failure, which shows the error
+                ' and stops retrying.
+                If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
                 caricacat()
                 Exit Sub
 
@@ -89,6 +92,7 @@ Public Class inseriscimemo
 
             rs_SCELTA.Open(SQL, connessione_db_SCELTA, ADODB.CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
+            combo_carpetta.Items.Clear()
             While rs_SCELTA.EOF <> True
                 'Aggiunge gli Items all'elenco
 
@@ -209,6 +213,7 @@ Public Class inseriscimemo
 
 
         Else
+            connessione_db_SCELTA.Close()
             combo_carpetta.SelectedIndex = 0
 
         End If
@@ -243,6 +248,7 @@ Public Class inseriscimemo
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricafascicoli()
             Exit Sub
 
@@ -314,6 +320,7 @@ Public Class inseriscimemo
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricasottofascicoli()
             Exit Sub
 
@@ -714,8 +721,8 @@ Public Class inseriscimemo
                 rs.Fields("id_legame_memo").Value = app_carpetta.Value
             End If
 
-            Dim app_sottocarpetta As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
-            Dim app_fascicolo As inseriscidocumenti.ExtendComboBox = combo_fascicoli.SelectedItem
+            Dim app_sottocarpetta As inseriscidocumenti.ExtendComboBox = TryCast(combo_sottocarpetta.SelectedItem, inseriscidocumenti.ExtendComboBox)
+            Dim app_fascicolo As inseriscidocumenti.ExtendComboBox = TryCast(combo_fascicoli.SelectedItem, inseriscidocumenti.ExtendComboBox)
             Dim app_sottofascicolo As inseriscidocumenti.ExtendComboBox = combo_sottofascicoli.SelectedItem
             Dim appidsottocarpette As Integer = 0
             Dim appidfascicolo As Integer = 0
@@ -889,7 +896,9 @@ Public Class inseriscimemo
     ''' </summary>
     Private Sub richTextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles note_file.MouseDown
         If e.Button = MouseButtons.Right Then
+            If menuNote IsNot Nothing Then menuNote.Dispose()
             Dim contextMenu As New ContextMenuStrip()
+            menuNote = contextMenu
             Dim copyMenuItem As New ToolStripMenuItem("Copia")
             AddHandler copyMenuItem.Click, AddressOf CopyMenuItem_Click
 
