@@ -588,8 +588,8 @@ Public Class inseriscitramitenaps2
             TextBox1.Visible = True
             bt_opzioni_scanner.Visible = True
 
-            ' OutputDataReceived is raised off the UI thread, and prg_OutputDataReceived appends
-            ' to TextBox1 directly. This switch is process-wide: it turns off the cross-thread
+            ' OutputDataReceived is raised off the UI thread, and prg_OutputDataReceived posts the
+            ' append to TextBox1 to the UI thread. This switch is process-wide: it turns off the cross-thread
             ' check for every control, not just this form.
             Control.CheckForIllegalCrossThreadCalls = False
             Dim prg As New System.Diagnostics.Process()
@@ -615,7 +615,7 @@ Public Class inseriscitramitenaps2
                 percorsofile = percorso_file_temp & ".pdf"
             End If
 
-            Dim ristro As String = "-o " & Chr(34) & percorsofile & Chr(34) & " -p  fennevia -v -f " & Chr(34) & ocr & Chr(34) & " --progress --pdfcompat A3-b "
+            Dim ristro As String = "-o " & Chr(34) & percorsofile & Chr(34) & " -p  fennevia -v -f" & ocr & " --progress --pdfcompat A3-b "
             prg.StartInfo.Arguments = ristro
 
             
@@ -647,11 +647,11 @@ Public Class inseriscitramitenaps2
                 prg1.Start()
                 prg1.BeginOutputReadLine()
                 prg1.WaitForExit()
-                prg1.Close()
-                ' Spins with no delay or timeout until the file exists. The branches below wait on
-                ' their PDF the same way.
+                ' Checks for the file only while the export process is still running. The branches
+                ' below spin on their PDF with no delay or timeout.
                 Do
-                Loop While System.IO.File.Exists(percorso_file & ".bmp") = False
+                Loop While System.IO.File.Exists(percorso_file & ".bmp") = False AndAlso Not prg1.HasExited
+                prg1.Close()
             End If
             ' page selects the receiver: the multi-document list, an attachment of the document
             ' being inserted, an acquisition from the viewer (result left in nomefileacquisito),
@@ -713,12 +713,14 @@ Public Class inseriscitramitenaps2
     End Sub
 
     ''' <summary>
-    ''' Runs on a worker thread. e.Data is Nothing when the stream ends, which adds a final empty
-    ''' line.
+    ''' Runs on a worker thread and posts the line to the UI thread; with no window yet there is
+    ''' nothing to show, so the line is dropped. e.Data is Nothing when the stream ends, which adds
+    ''' a final empty line.
     ''' </summary>
     Private Sub prg_OutputDataReceived(ByVal sender As Object, ByVal e As System.Diagnostics.DataReceivedEventArgs)
 
-        TextBox1.AppendText(e.Data & vbCrLf)
+        Dim riga As String = e.Data
+        If TextBox1.IsHandleCreated Then TextBox1.BeginInvoke(New MethodInvoker(Sub() TextBox1.AppendText(riga & vbCrLf)))
 
     End Sub
     Private Sub Slider1_ValueChanged(sender As System.Object, e As System.EventArgs) Handles compressione.ValueChanged
@@ -807,8 +809,10 @@ Public Class inseriscitramitenaps2
             bt_avanzate_naps2.Visible = False
         End If
 
+        If Not ck_driver_twain.Checked Then Exit Sub
+
         Try
-            ' Opens the TWAIN data source manager each time this radio changes.
+            ' Opens the TWAIN data source manager each time this radio becomes checked.
             _twain32.OpenDSM()
             lista_sorgente.Items.Clear()
 
