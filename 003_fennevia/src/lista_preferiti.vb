@@ -379,7 +379,7 @@ Public Class lista_preferiti
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "Effettuando un controllo sugli ID dei documenti ho rilevato un errore sul documento con ID " & oRs.Fields("id").Value & " chiamato " & oRs.Fields("descrizione").Value & ", si consiglia di aprire il documento, usare la funzione modifica e verificare se tutte le categorie siano corrette e salvare in modo che gli ID vengano sistemati automaticamente dal programma." & ex.Message, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     elemento.SubItems.Add(oRs.Fields("id_fascicolo").Value)
-                    msgdoc &= "Fascicolo: " & oRs.Fields("id_fascicolo").Value
+                    msgdoc &= "Fascicolo: " & oRs.Fields("id_fascicolo").Value & vbLf
                     elemento.BackColor = Color.Red
                     elemento.ForeColor = Color.White
                 End Try
@@ -496,6 +496,8 @@ Public Class lista_preferiti
             gestione_errore.ShowDialog()
         Finally
             attendere.Close()
+            If oRs.State <> 0 Then oRs.Close()
+            If oCon.State <> 0 Then oCon.Close()
         End Try
         ' Zero-padded to 8 digits, e.g. 42 rows give "00000042". It also runs after a failed fill,
         ' counting the rows added so far.
@@ -593,7 +595,7 @@ Public Class lista_preferiti
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
-            oq.Close()
+            If oq.State <> 0 Then oq.Close()
             oConn.Close()
         End Try
         Timer1.Start()
