@@ -22,6 +22,7 @@ Public Class lista_promemoria
     Public tipologiacat As New Dictionary(Of Integer, String)
     Public idrichiedente As Integer
     Public page As String
+    Private pdf_creato As Boolean
     Private Sub lista_scadenziario_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.DoubleBuffered = True
@@ -90,6 +91,8 @@ Public Class lista_promemoria
         End If
     End Function
     Public Sub lista(ByVal scadenza As String)
+        Dim conn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
         Try
             Try
                 loading.Pausa(9000)
@@ -100,8 +103,6 @@ Public Class lista_promemoria
                 loading.Pausa(9000)
             Catch ex As Exception
             End Try
-            Dim conn As ADODB.Connection
-            Dim rs As ADODB.Recordset
 
             conn = New ADODB.Connection
             rs = New ADODB.Recordset
@@ -116,7 +117,7 @@ Public Class lista_promemoria
                 conn.ConnectionString = loading.stringa_connect_db
                 conn.Open()
             Catch ex As Exception
-                Exit Sub
+                Throw
             End Try
 
             Dim resultq As String = ""
@@ -158,7 +159,7 @@ Public Class lista_promemoria
                         tipologiacat.Add(rs.Fields("id").Value, rs.Fields("categorie").Value)
                     End If
 
-                    If Not rs.Fields("descrizione").Value = "" Then
+                    If Not rs.Fields("descrizione").Value.ToString = "" Then
                         Dim categoriad As String = ""
                         ' If any lookup fails, the tooltip shows the path built up to that point.
                         Try
@@ -214,7 +215,7 @@ Public Class lista_promemoria
                     loading.Pausa(0)
                     Cassetto.txt_descrizione.Top = (Cassetto.txt_descrizione.Parent.Height \ 2) - (Cassetto.txt_descrizione.Height \ 2)
 
-                    If Not rs.Fields("datascadenza").Value Is Nothing Then
+                    If Not IsDBNull(rs.Fields("datascadenza").Value) Then
                         Cassetto.txt_scadenza.Text = Format(CDate(rs.Fields("datascadenza").Value), "dd/MM/yyyy HH:mm")
                     End If
                     Cassetto.txt_id.Text = rs.Fields("id").Value
@@ -235,22 +236,22 @@ Public Class lista_promemoria
                     ' Time of day now minus the deadline's time of day, both cut to whole minutes,
                     ' as TimeSpan text. Example: now 10:15 and deadline 08:00 give "02:15:00"; now
                     ' 07:30 and deadline 09:00 give "-01:30:00".
-                    Dim orario_att As String = DateTime.Parse(Format(Now, "HH:mm")).Subtract(DateTime.Parse(Format(CDate(rs.Fields("datascadenza").Value), "HH:mm"))).ToString
+                    Dim orario_att As String = If(IsDBNull(rs.Fields("datascadenza").Value), "", DateTime.Parse(Format(Now, "HH:mm")).Subtract(DateTime.Parse(Format(CDate(rs.Fields("datascadenza").Value), "HH:mm"))).ToString)
                     Try
                         ' The reminder window opens when the whole days left are at most
                         ' giorni_promemoria - 1. Example: with 3 days of notice, a deadline in 2
                         ' days gives 2 - 2 = 0 (inside) and one in 3 days gives 1 (outside). Past
                         ' deadlines are negative and always fall inside.
-                        If DateDiff("d", Now, Format(CDate(rs.Fields("datascadenza").Value), "dd/MM/yyyy")) - CInt(rs.Fields("giorni_promemoria").Value - 1) <= 0 Then
+                        ' With zero days of notice the deadline day itself is also inside.
+                        If DateDiff("d", Now, Format(CDate(rs.Fields("datascadenza").Value), "dd/MM/yyyy")) - CInt(rs.Fields("giorni_promemoria").Value - 1) <= 0 Or (CInt(rs.Fields("giorni_promemoria").Value) = 0 And Format(CDate(rs.Fields("datascadenza").Value), "dd/MM/yyyy") = Format(Now, "dd/MM/yyyy")) Then
                             ' On the deadline day itself the time of day also counts. Any other
                             ' day inside the window is flagged at once.
                             If DateDiff("d", Now, Format(CDate(rs.Fields("datascadenza").Value), "dd/MM/yyyy")) = 0 Then
                                 Try
-                                    ' With colons and zeros removed, the sign is all that
-                                    ' survives. "02:15:00" becomes "215" (passes) and "-01:30:00"
-                                    ' becomes "-13" (fails), so a row due today is flagged only
+                                    ' Only the sign counts. "02:15:00" and "00:00:00" pass and
+                                    ' "-01:30:00" fails, so a row due today is flagged only
                                     ' once its time has been reached.
-                                    If CInt(orario_att.Replace(":", "").Replace("0", "")) >= 0 Then
+                                    If Not orario_att.StartsWith("-") Then
 
                                         ' Records each id only once, with its deadline, however
                                         ' often the list is rebuilt.
@@ -275,7 +276,7 @@ Public Class lista_promemoria
                                 If CInt(rs.Fields("giorni_promemoria").Value) = 0 Then
                                     If Format(CDate(rs.Fields("datascadenza").Value), "dd/MM/yyyy") = Format(Now, "dd/MM/yyyy") Then
                                         Try
-                                            If CInt(orario_att.Replace(":", "").Replace("0", "")) >= 0 Then
+                                            If Not orario_att.StartsWith("-") Then
 
                                                 If Not lista_controllo_alert.ContainsKey(rs.Fields("id").Value) Then
                                                     lista_controllo_alert.Add(rs.Fields("id").Value, rs.Fields("datascadenza").Value)
@@ -354,6 +355,16 @@ Public Class lista_promemoria
                 lista("scadenza")
             End If
         Catch ex As Exception
+            If rs IsNot Nothing AndAlso rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+            If conn IsNot Nothing AndAlso conn.State <> ObjectStateEnum.adStateClosed Then conn.Close()
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
+            gestione_errore.Dispose()
+            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
+            gestione_errore.ShowDialog()
         End Try
         principale.chiudiattendere()
     End Sub
@@ -370,12 +381,15 @@ Public Class lista_promemoria
 
         conn.ConnectionString = loading.stringa_connect_db
         conn.Open()
-        Dim query As String = "Select * From sottofascicolo where id=" & id
-        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
-        Dim nome As String = rs.Fields("nomesottofascicolo").Value
-        rs.Close()
-        conn.Close()
-        Return nome
+        Try
+            Dim query As String = "Select * From sottofascicolo where id=" & id
+            rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+            Dim nome As String = rs.Fields("nomesottofascicolo").Value
+            rs.Close()
+            Return nome
+        Finally
+            conn.Close()
+        End Try
     End Function
     Function restituiscinomefascicolo(id As Integer) As String
         Dim conn As ADODB.Connection
@@ -387,12 +401,15 @@ Public Class lista_promemoria
 
         conn.ConnectionString = loading.stringa_connect_db
         conn.Open()
-        query = "Select * From fascicolo where id=" & id
-        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
-        nome = rs.Fields("nomefascicolo").Value
+        Try
+            query = "Select * From fascicolo where id=" & id
+            rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+            nome = rs.Fields("nomefascicolo").Value
 
-        rs.Close()
-        conn.Close()
+            rs.Close()
+        Finally
+            conn.Close()
+        End Try
         Return nome
     End Function
     Function restituiscinomesottocarpetta(id As Integer) As String
@@ -405,11 +422,14 @@ Public Class lista_promemoria
 
         conn.ConnectionString = loading.stringa_connect_db
         conn.Open()
-        query = "Select * From carpette where id=" & id
-        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
-        nome = rs.Fields("nomecarpetta").Value
-        rs.Close()
-        conn.Close()
+        Try
+            query = "Select * From carpette where id=" & id
+            rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+            nome = rs.Fields("nomecarpetta").Value
+            rs.Close()
+        Finally
+            conn.Close()
+        End Try
         Return nome
 
 
@@ -425,11 +445,14 @@ Public Class lista_promemoria
 
         conn.ConnectionString = loading.stringa_connect_db
         conn.Open()
-        query = "Select * From categorie where id=" & id
-        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
-        nome = rs.Fields("categorie").Value
-        rs.Close()
-        conn.Close()
+        Try
+            query = "Select * From categorie where id=" & id
+            rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+            nome = rs.Fields("categorie").Value
+            rs.Close()
+        Finally
+            conn.Close()
+        End Try
 
         loading.Pausa(9000)
         Return nome
@@ -522,6 +545,8 @@ Public Class lista_promemoria
         Catch ex As Exception
         End Try
         loading.Pausa(9000)
+        Dim fs As System.IO.FileStream = Nothing
+        pdf_creato = False
         Try
 
             '/// CREAZIONE ENDEVELOP
@@ -563,7 +588,7 @@ Public Class lista_promemoria
 
 
             ''// BLOCCO CHE CREA IL PDF SUL DISCO 
-            Dim fs As System.IO.FileStream = New System.IO.FileStream(loading.percorsodoc.Text & "\stampa.pdf", System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
+            fs = New System.IO.FileStream(loading.percorsodoc.Text & "\stampa.pdf", System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
 
             ' Step 2:  We Define a writer class by. extending PdfWriter
             Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
@@ -606,6 +631,7 @@ Public Class lista_promemoria
 
             ' The PDF is complete on disk only after Close has written it out.
             doc.Close()
+            pdf_creato = True
             ' The iTextSharp in use leaves the file open after Close; the copy needs it closed.
             fs.Close()
             Do
@@ -625,10 +651,11 @@ Public Class lista_promemoria
             gestione_errore.ShowDialog()
 
         Finally
+            If fs IsNot Nothing Then fs.Close()
             attendere.Close()
         End Try
         Do
-        Loop Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf") = True
+        Loop Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf") = True Or Not pdf_creato
 
     End Sub
 
@@ -636,7 +663,7 @@ Public Class lista_promemoria
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         creahtml()
         Do
-        Loop Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf") = True
+        Loop Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf") = True Or Not pdf_creato
         Try
 
             SaveFileDialog1.Filter = "Salva File (*.Pdf)|*.pdf"
@@ -667,7 +694,7 @@ Public Class lista_promemoria
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         creahtml()
         Do
-        Loop Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf") = True
+        Loop Until System.IO.File.Exists(loading.percorsodoc.Text & "\stampa.pdf") = True Or Not pdf_creato
         Try
 
 
