@@ -131,7 +131,7 @@ Partial Public Class loading
 		sTemp = Space(1024)
 		lpdefault = ""
 		iStat = GetPrivateProfileString(Section, Key, lpdefault, sTemp, sTemp.Length, percorsofile)
-		leggi_ini = Trim$(sTemp.ToString)
+		leggi_ini = Trim$(sTemp.Substring(0, CInt(iStat)))
 	End Function
 
 	Public Sub ordina_listview(nomelistview As ListView, e As ColumnClickEventArgs)
