@@ -57,9 +57,8 @@ Partial Public Class loading
             Dim sisoperativo As String = ""
             Try
                 Dim bitt32 As String = ""
-                ' The 64 or 32 bit label depends only on whether this folder exists on drive C. No
-                ' other check is made.
-                If Directory.Exists("C:\Program Files (x86)") Then
+                ' The 64 or 32 bit label comes from the bitness the operating system reports.
+                If Environment.Is64BitOperatingSystem Then
                     bitt32 = "64 Bit"
                 Else
                     bitt32 = "32 Bit"
@@ -203,6 +202,7 @@ Partial Public Class loading
             Pausa(9000)
             Dim mySmtpClient As New SmtpClient()
             Dim myMailMessage As New System.Net.Mail.MailMessage()
+            Try
             ' This must stay before the Credentials assignment. Setting UseDefaultCredentials on
             ' SmtpClient replaces Credentials, and False clears them, so swapping the two lines
             ' would send without the configured user and password.
@@ -217,6 +217,7 @@ Partial Public Class loading
             ' CInt throws on non-numeric or out-of-range text. That also ends the method without
             ' sending.
             mySmtpClient.Port = CInt(smtp_porta.Text)
+            myMailMessage.Dispose()
             myMailMessage = New System.Net.Mail.MailMessage()
             myMailMessage.From = New MailAddress(from_)
             myMailMessage.To.Add(to_)
@@ -229,6 +230,10 @@ Partial Public Class loading
             ' client times out. Failures such as SmtpException go to the outer Catch, and nothing
             ' is reported.
             mySmtpClient.Send(myMailMessage)
+            Finally
+                myMailMessage.Dispose()
+                mySmtpClient.Dispose()
+            End Try
         Catch ex As Exception
         End Try
         ' This sits outside the Try, so it runs whether the mail was sent, failed, or was never
