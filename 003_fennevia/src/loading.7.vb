@@ -8,8 +8,8 @@ Partial Public Class loading
     Inherits System.Windows.Forms.Form
 
     Private Sub calcola()
+        Dim Connection As New ADODB.Connection
         Try
-            Dim Connection As New ADODB.Connection
             Dim Recordset As New ADODB.Recordset
 
 
@@ -33,6 +33,7 @@ Partial Public Class loading
                 codiceidentificativo = Recordset.Fields("codice").Value
                 Recordset.Close()
             Catch ex As Exception
+                If Recordset.State <> 0 Then Recordset.Close()
 
             End Try
 
@@ -74,6 +75,7 @@ Partial Public Class loading
             ScriviLogErroreData("  - Errore : " + ex.Message, True)
             ScriviLogErroreData("  - Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             ScriviLogErroreData("  ***  ", False)
+            If Connection.State <> 0 Then Connection.Close()
         Finally
             ' The loaders run as a chain through Finally: calcola, then caricacategorie, then
             ' caricaestensioni, then inviomail. Each step runs even when the one before it failed,
@@ -169,8 +171,8 @@ Partial Public Class loading
         End Try
     End Sub
     Private Sub caricacategorie()
+        Dim Connection As New ADODB.Connection
         Try
-            Dim Connection As New ADODB.Connection
             Dim Recordset As New ADODB.Recordset
 
             Connection.ConnectionString = stringa_connect_db
@@ -239,6 +241,7 @@ Partial Public Class loading
             ScriviLogErroreData("  - Errore : " + ex.Message, True)
             ScriviLogErroreData("  - Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             ScriviLogErroreData("  ***  ", False)
+            If Connection.State <> 0 Then Connection.Close()
         Finally
             caricaestensioni()
         End Try
