@@ -113,6 +113,7 @@ Public Class logerrori
             ' The attachment opens the file here, before the empty-path check below, so a missing
             ' log ends in the Catch block.
             Dim data As New Net.Mail.Attachment(file_allegato)
+            Try
 
             newMail.To.Add(sendto)
             newMail.From = From
@@ -128,11 +129,16 @@ Public Class logerrori
 
             Threading.Thread.Sleep(0)
             ' ########   Creo oggetto e lo imposto
-            Dim SmtpServer As New SmtpClient(loading.smtp.Text) With {.Port = CInt(loading.smtp_porta.Text), .EnableSsl = CBool(loading.smtp_EnableSsl.Text)}
+            Using SmtpServer As New SmtpClient(loading.smtp.Text) With {.Port = CInt(loading.smtp_porta.Text), .EnableSsl = CBool(loading.smtp_EnableSsl.Text)}
             Threading.Thread.Sleep(0)
             SmtpServer.Credentials = New System.Net.NetworkCredential(loading.smtp_user.Text, loading.smtp_psw.Text)
             Threading.Thread.Sleep(0)
             SmtpServer.Send(newMail)
+            End Using
+            Finally
+                data.Dispose()
+                newMail.Dispose()
+            End Try
             Threading.Thread.Sleep(0)
 
 
