@@ -302,6 +302,7 @@ Public Class manutenzione
             mail.IsBodyHtml = True
             mail.Body = sb.ToString
             SmtpServer.Send(mail)
+            mail.Dispose()
             msg_show.Dispose()
             msg_show.titolo.Text = "Invio di Fennevia.Dan"
             msg_show.testo.Text = "Fennevia.dan e error.log sono stati inviati correttamente al programmatore."
