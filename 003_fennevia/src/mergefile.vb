@@ -79,9 +79,9 @@ Public Class mergefile
     ''' id_fascicolo are both 0.
     ''' </summary>
     Sub caricacat()
+        Dim con As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
         Try
-            Dim con As ADODB.Connection
-            Dim rs As ADODB.Recordset
             Dim strSQL As String
             Dim filesize As Object
             Dim encryption As Object
@@ -102,6 +102,7 @@ Public Class mergefile
             While (Not rs.EOF())
                 ' The extension test is case-sensitive, so files ending in ".PDF" are not listed.
                 If Path.GetExtension(rs.Fields("documento").Value) = ".pdf" Then
+                    filesize = ""
                     If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) Then
                         If File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True Then
 
@@ -142,6 +143,8 @@ Public Class mergefile
 
             loading.ScriviLogErroreData("  ***  ", False)
 
+            If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If con IsNot Nothing AndAlso con.State <> ADODB.ObjectStateEnum.adStateClosed Then con.Close()
             attendere.Close()
             gestione_errore.Dispose()
 
@@ -172,8 +175,9 @@ Public Class mergefile
         ' DoDragDrop returns only after the drop, so the source item is removed after the target
         ' has added its copy. The drop handlers read the clone from the lvi field, not from
         ' e.Data.
-        sender.DoDragDrop(New DataObject("System.Windows.Forms.ListViewItem", lvi), DragDropEffects.Copy)
-        ListView1.SelectedItems.Item(0).Remove()
+        If sender.DoDragDrop(New DataObject("System.Windows.Forms.ListViewItem", lvi), DragDropEffects.Copy) = DragDropEffects.Copy Then
+            ListView1.SelectedItems.Item(0).Remove()
+        End If
         conta()
 
     End Sub
@@ -189,6 +193,24 @@ Public Class mergefile
     End Sub
 
     Private Sub ListView2_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ListView2.DragDrop
+        If lvi.ImageIndex = 3 Or lvi.ImageIndex = 2 Then
+            e.Effect = DragDropEffects.None
+            msg_show.Dispose()
+            msg_show.titolo.Text = "Errore."
+            msg_show.testo.Text = "Prima di unire il documento devi togliere la password"
+            msg_show.icona = "errore"
+            msg_show.ShowDialog()
+            Exit Sub
+        End If
+        If lvi.ImageIndex = 0 AndAlso Not (ListView2.Items.Count < principale.dimensionimassimeunionefile) Then
+            e.Effect = DragDropEffects.None
+            msg_show.Dispose()
+            msg_show.titolo.Text = "Errore."
+            msg_show.testo.Text = "Non puoi inserire altre pagine al documento"
+            msg_show.icona = "errore"
+            msg_show.ShowDialog()
+            Exit Sub
+        End If
         ListView2.Items.Add(lvi)
 
     End Sub
@@ -210,8 +232,9 @@ Public Class mergefile
 
     Private Sub ListView2_ItemDrag(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemDragEventArgs) Handles ListView2.ItemDrag
         lvi = ListView2.SelectedItems.Item(0).Clone()
-        sender.DoDragDrop(New DataObject("System.Windows.Forms.ListViewItem", lvi), DragDropEffects.Copy)
-        ListView2.SelectedItems.Item(0).Remove()
+        If sender.DoDragDrop(New DataObject("System.Windows.Forms.ListViewItem", lvi), DragDropEffects.Copy) = DragDropEffects.Copy Then
+            ListView2.SelectedItems.Item(0).Remove()
+        End If
         conta()
 
 
@@ -445,6 +468,7 @@ Public Class mergefile
         Dim filePath As String = String.Empty
         Dim pdfDoc As Document = Nothing
         Dim writer As PdfWriter = Nothing
+        Dim fs As FileStream = Nothing
         Dim cb As PdfContentByte = Nothing
         Dim imported As PdfImportedPage = Nothing
         Dim totPages As Integer = 0
@@ -461,7 +485,8 @@ Public Class mergefile
                 reader = New PdfReader(filePath)
                 totPages = reader.NumberOfPages
                 pdfDoc = New Document(reader.GetPageSizeWithRotation(1), 18, 18, 18, 18)
-                writer = PdfWriter.GetInstance(pdfDoc, New FileStream(outputPath, FileMode.Create))
+                fs = New FileStream(outputPath, FileMode.Create)
+                writer = PdfWriter.GetInstance(pdfDoc, fs)
                 With pdfDoc
                     .AddAuthor("fenneVia")
                     .AddCreationDate()
@@ -506,7 +531,7 @@ Public Class mergefile
                             If pageRotation = 90 Then
                                 cb.AddTemplate(imported, 0, -1.0F, 1.0F, 0, 0, reader.GetPageSizeWithRotation(currentPage).Height)
                             ElseIf pageRotation = 270 Then
-                                cb.AddTemplate(imported, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(currentPage).Width + 60, -30)
+                                cb.AddTemplate(imported, 0, 1.0F, -1.0F, 0, reader.GetPageSizeWithRotation(currentPage).Width, 0)
                             Else
                                 ' Unrotated pages, and rotations other than 90 and 270, are placed
                                 ' unchanged at the origin.
@@ -548,6 +573,8 @@ Public Class mergefile
 
 
             gestione_errore.ShowDialog()
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
 
 
@@ -573,6 +600,7 @@ Public Class mergefile
             ' InputBox returns an empty string on cancel. Cancelling and one-character titles both
             ' end at the error message below.
             If Len(nomedocumentoaggiungi) > 1 Then
+                Dim con As ADODB.Connection = Nothing
 
                 Try
 
@@ -626,7 +654,6 @@ Public Class mergefile
                             Return
 
                         End If
-                        Dim con As ADODB.Connection
                         Dim rs As ADODB.Recordset
 
                         con = New ADODB.Connection
@@ -696,6 +723,7 @@ Public Class mergefile
                     Me.Close()
                 Catch ex As Exception
 
+                    If con IsNot Nothing AndAlso con.State <> ADODB.ObjectStateEnum.adStateClosed Then con.Close()
 
                     attendere.Close()
                     loading.ScriviLogErroreData("  ***  ", False)
