@@ -22,9 +22,9 @@ Public Class modifica_fasciloli
         End If
     End Sub
     Sub caricagruppi()
+        Dim db As New ADODB.Connection
         Try
             combo_gruppo.Items.Clear()
-            Dim db As New ADODB.Connection
             Dim rs As New ADODB.Recordset
             db.ConnectionString = loading.stringa_connect_db
             db.Open()
@@ -39,6 +39,7 @@ Public Class modifica_fasciloli
             db.Close()
 
         Catch ex As Exception
+            If db.State = ADODB.ObjectStateEnum.adStateOpen Then db.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
@@ -95,8 +96,8 @@ Public Class modifica_fasciloli
         caricagruppi()
 
 
+        Dim db As New ADODB.Connection
         Try
-            Dim db As New ADODB.Connection
             db.ConnectionString = loading.stringa_connect_db
             db.Open()
 
@@ -115,7 +116,7 @@ Public Class modifica_fasciloli
             rs.Close()
             db.Close()
         Catch ex As Exception
-
+            If db.State = ADODB.ObjectStateEnum.adStateOpen Then db.Close()
         End Try
 
         ' -- INSERIMENTO ICONE NEI GRUPPI
@@ -228,6 +229,7 @@ Public Class modifica_fasciloli
         Me.titolo_form.ForeColor = Color.White
     End Sub
     Private Sub Salva_Click(sender As Object, e As EventArgs) Handles bt_crea.Click
+        Dim db As New ADODB.Connection
         Try
             ' Spaces count toward the length: "ab" is rejected, but three spaces pass.
             If Len(nomefascicolo.Text) < 3 Then
@@ -250,7 +252,6 @@ Public Class modifica_fasciloli
                 Exit Sub
             End If
 
-            Dim db As New ADODB.Connection
             db.ConnectionString = loading.stringa_connect_db
             db.Open()
             Dim rs As New ADODB.Recordset
@@ -273,7 +274,7 @@ Public Class modifica_fasciloli
             principale.operazioneconclusa()
             Me.Close()
         Catch ex As Exception
-
+            If db.State = ADODB.ObjectStateEnum.adStateOpen Then db.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
