@@ -23,11 +23,13 @@ Public Class modifica_sottocarpetta
         End If
     End Sub
     Public Sub caricagruppi()
+        Dim connessione1 As ADODB.Connection = Nothing
+        Dim db5 As ADODB.Recordset = Nothing
         Try
             ' Cleared first because this also runs again after the group dialog closes.
             combo_gruppo.Items.Clear()
-            Dim connessione1 As New ADODB.Connection
-            Dim db5 As New ADODB.Recordset
+            connessione1 = New ADODB.Connection
+            db5 = New ADODB.Recordset
             connessione1.ConnectionString = loading.stringa_connect_db
             connessione1.Open()
             Dim sql1 As String
@@ -49,6 +51,9 @@ Public Class modifica_sottocarpetta
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+        Finally
+            If db5 IsNot Nothing AndAlso db5.State = ObjectStateEnum.adStateOpen Then db5.Close()
+            If connessione1 IsNot Nothing AndAlso connessione1.State = ObjectStateEnum.adStateOpen Then connessione1.Close()
         End Try
         ' This entry is added outside the Try, so the combo always has a blank entry built with id
         ' 0, even when the query fails. The save writes the selected entry's value into id_gruppo.
@@ -102,14 +107,14 @@ Public Class modifica_sottocarpetta
 
         Me.caricagruppi()
 
+        Dim connessione As New ADODB.Connection
         Try
-            Dim connessione As New ADODB.Connection
             connessione.ConnectionString = loading.stringa_connect_db
             connessione.Open()
 
             Dim db As New ADODB.Recordset
             ' The row id comes from the second column of the selected item. If this fails, the
-            ' error is swallowed: the name stays empty and iconaselect stays "0", so the "Gialla"
+            ' error is logged and shown: the name stays empty and iconaselect stays "0", so the "Gialla"
             ' icon is preselected.
             db.Open("Select * From carpette where id = " & CInt(principale.ListView1.SelectedItems.Item(0).SubItems(1).Text), connessione, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
             Me.nomecarpetta.Text = db.Fields.Item("nomecarpetta").Value
@@ -122,7 +127,15 @@ Public Class modifica_sottocarpetta
             connessione.Close()
 
         Catch ex As Exception
-
+            If connessione.State = ObjectStateEnum.adStateOpen Then connessione.Close()
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
+            gestione_errore.Dispose()
+            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
+            gestione_errore.ShowDialog()
         End Try
 
 
@@ -229,12 +242,13 @@ Public Class modifica_sottocarpetta
             Return
         End If
 
+        Dim connessione1 As ADODB.Connection = Nothing
         Try
 
 
             If Len(nomecarpetta.Text) >= 2 Then
 
-                Dim connessione1 As New ADODB.Connection
+                connessione1 = New ADODB.Connection
                 connessione1.ConnectionString = loading.stringa_connect_db
                 connessione1.Open()
 
@@ -279,6 +293,8 @@ Public Class modifica_sottocarpetta
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+        Finally
+            If connessione1 IsNot Nothing AndAlso connessione1.State = ObjectStateEnum.adStateOpen Then connessione1.Close()
         End Try
 
     End Sub
