@@ -34,10 +34,10 @@ Public Class modifica_sottofasciloli
     End Sub
 
     Sub caricagruppi()
+        Dim objConn As New ADODB.Connection
         Try
             ' Cleared so that reloading after gestione_gruppi does not duplicate entries.
             combo_gruppo.Items.Clear()
-            Dim objConn As New ADODB.Connection
             Dim objRs As New ADODB.Recordset
             objConn.ConnectionString = loading.stringa_connect_db
             objConn.Open()
@@ -51,6 +51,7 @@ Public Class modifica_sottofasciloli
             objRs.Close()
             objConn.Close()
         Catch ex As Exception
+            If objConn.State <> ObjectStateEnum.adStateClosed Then objConn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
@@ -116,10 +117,10 @@ Public Class modifica_sottofasciloli
 
         caricagruppi()
 
+        Dim objConn As New ADODB.Connection
         Try
 
 
-            Dim objConn As New ADODB.Connection
             objConn.ConnectionString = loading.stringa_connect_db
             objConn.Open()
             Dim objRs As New ADODB.Recordset
@@ -141,7 +142,9 @@ Public Class modifica_sottofasciloli
 
 
         Catch ex As Exception
-
+            ' Closing the connection also closes any recordset opened on it.
+            If objConn.State <> ObjectStateEnum.adStateClosed Then objConn.Close()
+            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
         End Try
 
         'INIZIO CARICAMENTO DELLE ICONE DEI FASCICOLI
@@ -229,6 +232,7 @@ Public Class modifica_sottofasciloli
 
     Private Sub Salva_Click(sender As Object, e As EventArgs) Handles bt_crea.Click
 
+        Dim objConn As New ADODB.Connection
         Try
             ' Len of an empty or Nothing text is 0. "AB" is rejected and "ABC" is accepted.
             If Len(nomesottofascicolo.Text) < 3 Then
@@ -250,7 +254,6 @@ Public Class modifica_sottofasciloli
             End If
 
 
-            Dim objConn As New ADODB.Connection
             objConn.ConnectionString = loading.stringa_connect_db
             objConn.Open()
 
@@ -283,6 +286,8 @@ Public Class modifica_sottofasciloli
             Me.Close()
 
         Catch ex As Exception
+            ' Closing the connection also closes the recordset and discards pending changes.
+            If objConn.State <> ObjectStateEnum.adStateClosed Then objConn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
