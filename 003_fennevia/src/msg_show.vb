@@ -77,7 +77,7 @@ Public Class msg_show
         lettere = CInt(testo.Width / mylabelwidth)
 
         Dim controllo As Integer
-        controllo = CInt(testo.Height / lettere)
+        controllo = CInt(testo.Text.Length / lettere)
 
         testo.Height = controllo * mylabelwidth
         Dim altezza As Integer = 0
