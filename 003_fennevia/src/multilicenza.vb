@@ -24,7 +24,7 @@ Public Class multilicenza
     Private Sub inviomail(stringa As String)
         Try
             Dim logfile As New StringBuilder("")
-            Dim mailMsg As New System.Net.Mail.MailMessage
+            Using mailMsg As New System.Net.Mail.MailMessage
 
 
             ' devo prendere il file di log e inviarlo all' assistenza altrimenti mi diventa complicato
@@ -81,7 +81,7 @@ Public Class multilicenza
             mailMsg.IsBodyHtml = True
             mailMsg.Body = logfile.ToString
             Threading.Thread.Sleep(0)
-            Dim smtp As New System.Net.Mail.SmtpClient(loading.smtp.Text)
+            Using smtp As New System.Net.Mail.SmtpClient(loading.smtp.Text)
             smtp.Port = loading.smtp_porta.Text
             smtp.EnableSsl = loading.smtp_EnableSsl.Text
             Threading.Thread.Sleep(0)
@@ -89,6 +89,8 @@ Public Class multilicenza
             Threading.Thread.Sleep(0)
 
             smtp.Send(mailMsg)
+            End Using
+            End Using
 
             'gestione errori dell' invio email
 
@@ -193,6 +195,11 @@ Public Class multilicenza
                 principale.controllochiusura = "saltacontrollo"
                 Application.Restart()
             Catch ex As Exception
+                If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then
+                    If rs.EditMode <> EditModeEnum.adEditNone Then rs.CancelUpdate()
+                    rs.Close()
+                End If
+                If (conn.State And ObjectStateEnum.adStateOpen) <> 0 Then conn.Close()
                 loading.ScriviLogErroreData("  ***  ", False)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
