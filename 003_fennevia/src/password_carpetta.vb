@@ -22,6 +22,7 @@ Public Class password_carpetta
         psw.Text = loading.Decrypt(rs.Fields("psw").Value.ToString)
         rs.Update()
         rs.Close()
+        cn.Close()
 
         msg_show.Dispose()
         msg_show.titolo.Text = "Rimozione Password"
@@ -143,6 +144,7 @@ Public Class password_carpetta
             rs.Fields("psw").Value = loading.Crypt(psw.Text)
             rs.Update()
             rs.Close()
+            cn.Close()
             loading.Pausa(900)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Carpetta '" & principale.ListView1.SelectedItems(0).SubItems(0).Text & "' protetta con password ", True)
             principale.ListView1.SelectedItems(0).SubItems(2).Text = loading.Crypt(psw.Text)
@@ -196,6 +198,7 @@ Public Class password_carpetta
             rs.Fields("psw").Value = loading.Crypt(ripetipsw.Text)
             rs.Update()
             rs.Close()
+            cn.Close()
             loading.Pausa(900)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Carpetta '" & principale.ListView1.SelectedItems(0).SubItems(0).Text & "' la password è stata modificata. ", True)
             principale.ListView1.SelectedItems(0).SubItems(2).Text = loading.Crypt(ripetipsw.Text)
@@ -235,6 +238,7 @@ Public Class password_carpetta
             rs.Fields("psw").Value = ""
             rs.Update()
             rs.Close()
+            cn.Close()
             loading.Pausa(900)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Carpetta '" & principale.ListView1.SelectedItems(0).SubItems(0).Text & "' la password è stata modificata. ", True)
             principale.ListView1.SelectedItems(0).SubItems(2).Text = ""
