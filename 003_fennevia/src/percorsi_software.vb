@@ -255,8 +255,8 @@ Public Class percorsi_software
     End Sub
 
     Private Sub KryptonButton3_MouseHover(sender As Object, e As EventArgs) Handles KryptonButton3.MouseHover
-        Panel3.Height = KryptonButton2.Height
-        Panel3.Left = KryptonButton2.Left - 8
+        Panel3.Height = KryptonButton3.Height
+        Panel3.Left = KryptonButton3.Left - 8
         Panel3.BackColor = Color.FromArgb(loading.coloreuno, loading.coloredue, loading.coloretre)
     End Sub
     Private Sub KryptonButton3_MouseLeave(sender As Object, e As EventArgs) Handles KryptonButton3.MouseLeave
