@@ -124,11 +124,11 @@ Partial Public Class principale
         End If
     End Sub
     Sub elmina_allegati_documento(ByVal id As Integer)
+        Dim com As New Recordset
+        Dim conn As New Connection
         Try
             ' Called before any attachment row is touched, so it runs while the rows still exist.
             salvalogmodificaallegati(id, "si")
-            Dim com As New Recordset
-            Dim conn As New Connection
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
             com.Open("Select * From allegati where id_documento=" & id, conn, 1, 3)
@@ -155,6 +155,8 @@ Partial Public Class principale
 
         Catch ex As Exception
 
+        Finally
+            If conn.State <> ObjectStateEnum.adStateClosed Then conn.Close()
         End Try
     End Sub
     Private Sub EliminaCategoriaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EliminaCategoriaToolStripMenuItem.Click
@@ -237,6 +239,7 @@ Partial Public Class principale
                             gestione_errore.testo.Text = ex.Message.ToString
                             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                             gestione_errore.ShowDialog()
+                            Exit Sub
 
                         End Try
 
@@ -341,6 +344,9 @@ Partial Public Class principale
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                         gestione_errore.ShowDialog()
 
+                    Finally
+                        ListView1.Enabled = True
+                        If conn IsNot Nothing AndAlso conn.State <> ObjectStateEnum.adStateClosed Then conn.Close()
                     End Try
 
                 End If
@@ -414,10 +420,10 @@ Partial Public Class principale
     ''' "ID12-Alleg-Fattura.pdf".
     ''' </summary>
     Private Sub cloudallegati(ByVal id As Integer, ByVal percorso As String)
+        Dim conn As New Connection
+        Dim com As New Recordset
         Try
 
-            Dim conn As New Connection
-            Dim com As New Recordset
             Dim myquery As String
             Dim i As Integer = 0
 
@@ -447,6 +453,9 @@ Partial Public Class principale
         Catch ex As Exception
             ' Any failure stops the remaining copies and is shown in a message box.
             MsgBox(ex.Message)
+        Finally
+            If com.State <> ObjectStateEnum.adStateClosed Then com.Close()
+            If conn.State <> ObjectStateEnum.adStateClosed Then conn.Close()
         End Try
 
 
