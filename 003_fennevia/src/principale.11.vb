@@ -43,6 +43,7 @@ Partial Public Class principale
     ' condivide su cloud documento completo
     Sub condivididocumentosucloud(id_documento As Integer, percorso As String, chiediconferma As String)
 
+        Dim apriforzato As New ADODB.Connection
         Try
 
             If Not Directory.Exists(percorso) Then
@@ -59,7 +60,6 @@ Partial Public Class principale
                 Exit Sub
             End If
 
-            Dim apriforzato As New ADODB.Connection
             Dim ricercaforzata As New ADODB.Recordset
             Dim sql As String
             Dim nomecarpetta, nomesottocarpetta, nomefascicolo, nomesottofascicolo As String
@@ -139,7 +139,7 @@ Partial Public Class principale
 
             Else
                 ' Any value other than "si" skips the question and counts as a yes. The folder
-                ' loop passes "" so it asks only once for the whole carpetta.
+                ' loop passes "no" so it asks only once for the whole carpetta.
                 msg_show.si = 1
 
             End If
@@ -153,12 +153,11 @@ Partial Public Class principale
 
                 percorso_carpette_pelnorix = ""
 
-                ' Only the carpetta level puts the base path in front. With no carpetta name the
-                ' path starts at "\" instead. With no names at all it stays empty, and
-                ' CreateDirectory then throws into the outer handler.
+                ' The levels are joined first and the base path is put in front afterwards. With
+                ' no names at all the target is the base folder itself.
                 If Len(nomecarpetta) > 0 Then
 
-                    percorso_carpette_pelnorix = percorso & "\" & nomecarpetta
+                    percorso_carpette_pelnorix = percorso_carpette_pelnorix & "\" & nomecarpetta
 
 
                 End If
@@ -177,10 +176,9 @@ Partial Public Class principale
                     percorso_carpette_pelnorix = percorso_carpette_pelnorix & "\" & nomesottofascicolo
                 End If
 
-                ' The replace runs on the whole path, base folder included. A base such as C:\My
-                ' Cloud becomes C:\My_Cloud, which is a different folder from the one checked at
-                ' the start, and the next step creates it.
-                percorso_carpette_pelnorix = percorso_carpette_pelnorix.Replace(" ", "_")
+                ' The replace runs only on the joined levels, so the base folder checked at the
+                ' start is kept as it is.
+                percorso_carpette_pelnorix = percorso & percorso_carpette_pelnorix.Replace(" ", "_")
 
                 If Not Directory.Exists(percorso_carpette_pelnorix) Then
                     Directory.CreateDirectory(percorso_carpette_pelnorix)
@@ -278,8 +276,10 @@ Partial Public Class principale
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
-                attendere.Close()
-                Call operazioneconclusa()
+                If chiediconferma <> "no" Then
+                    attendere.Close()
+                    Call operazioneconclusa()
+                End If
             End If
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
@@ -292,6 +292,8 @@ Partial Public Class principale
             gestione_errore.ShowDialog()
             attendere.Close()
 
+        Finally
+            If apriforzato.State <> ADODB.ObjectStateEnum.adStateClosed Then apriforzato.Close()
         End Try
 
     End Sub
@@ -389,10 +391,9 @@ Partial Public Class principale
                 Do While Not rs.EOF
 
                     loading.Pausa(9)
-                    ' Each call opens its own connection, closes attendere and calls
-                    ' operazioneconclusa. Both of these happen once per document as well as once
-                    ' more at the end.
-                    condivididocumentosucloud(rs.Fields("id").Value, percorso, "")
+                    ' Each call opens its own connection. "no" leaves attendere open and
+                    ' operazioneconclusa to the end of the loop, so both happen once.
+                    condivididocumentosucloud(rs.Fields("id").Value, percorso, "no")
 
                     rs.MoveNext()
                     Thread.Sleep(1)
@@ -475,8 +476,8 @@ Partial Public Class principale
     Private Sub EsportaDocumentoToolStripMenu_Click(sender As Object, e As EventArgs) Handles EsportaDocumentoToolStripMenu.Click
         Try
             ' The filter is built from the stored file's extension. For a .pdf file it becomes
-            ' "Salva File (.pdf*)|.pdf".
-            SaveFileDialog1.Filter = "Salva File (" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & "*)|" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
+            ' "Salva File (*.pdf)|*.pdf".
+            SaveFileDialog1.Filter = "Salva File (*" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ")|*" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
             SaveFileDialog1.FileName = ListView1.SelectedItems(0).SubItems(5).Text
 
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
@@ -540,9 +541,11 @@ Partial Public Class principale
 
             Try
                 If rs.RecordCount >= 1 Then
-                    ' Delete removes only the current record, the first one matched. Any further
-                    ' preferiti rows for the same document stay.
-                    rs.Delete()
+                    ' Every preferiti row for the same document is removed.
+                    Do While Not rs.EOF
+                        rs.Delete()
+                        rs.MoveNext()
+                    Loop
                 End If
             Catch ex As Exception
 
