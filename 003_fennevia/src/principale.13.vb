@@ -344,6 +344,7 @@ Partial Public Class principale
             verificafileprotetto = DB.Fields("documento_criptato").Value
             DB.MoveNext()
             DB.Close()
+            DBc.Close()
         Catch ex As Exception
         End Try
     End Function
@@ -560,6 +561,8 @@ Partial Public Class principale
     ''' </summary>
     Private Sub azzerapara(ByVal parametro As Integer)
         If parametro = 0 Then
+            ordinamento.SelectedIndex = 0
+            ordinamento1.SelectedIndex = 0
 
             ordina_data_da.Value = Format(CDate("01/01/2000"), "dd/MM/yyyy")
             If ordinamento.SelectedIndex = 0 Then
@@ -595,8 +598,6 @@ Partial Public Class principale
                 ordinaper1 = "Desc"
             End If
             ck_rilievo.Checked = False
-            ordinamento.SelectedIndex = 0
-            ordinamento1.SelectedIndex = 0
         End If
         BunifuTextBox1.Text = "" 'azzero cerca generale
         text_cerca.Text = ""
