@@ -84,6 +84,7 @@ Partial Public Class principale
             objcreateshortcut.Save()
             operazioneconclusa()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -109,6 +110,7 @@ Partial Public Class principale
             objcreateshortcut.Save()
             operazioneconclusa()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -131,9 +133,10 @@ Partial Public Class principale
             If CInt((mystore(1).ToString())) > 0 Then
                 Dim id_legame_memo = 0
                 Dim connessione As Connection = New ConnectionClass()
+                Dim rs2 As Recordset = New RecordsetClass()
+                Try
                 connessione.ConnectionString = loading.stringa_connect_db
                 connessione.Open()
-                Dim rs2 As Recordset = New RecordsetClass()
                 ' Memo documents reach their folder through doc.id_legame_memo. Plain documents at
                 ' the join below use doc.id_carpetta instead.
                 rs2.Open("Select * From doc INNER JOIN categorie ON doc.id_legame_memo=categorie.id where doc.id =" & CInt((mystore(1).ToString())), connessione, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -142,6 +145,20 @@ Partial Public Class principale
                 id_legame_memo = rs2.Fields("id_legame_memo").Value.ToString
                 rs2.Close()
                 connessione.Close()
+                Catch ex As Exception
+                    loading.ScriviLogErroreData("  ***  ", False)
+                    loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
+                    loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
+                    loading.ScriviLogErroreData("  ***  ", False)
+                    gestione_errore.Dispose()
+                    gestione_errore.testo.Text = ex.Message.ToString()
+                    gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
+                    gestione_errore.ShowDialog()
+                    Exit Sub
+                Finally
+                    If rs2.State <> ObjectStateEnum.adStateClosed Then rs2.Close()
+                    If connessione.State <> ObjectStateEnum.adStateClosed Then connessione.Close()
+                End Try
 
                 Try
                     Try
@@ -217,6 +234,7 @@ Partial Public Class principale
                         connessione.ConnectionString = loading.stringa_connect_db
                         connessione.Open()
                         Dim rs As Recordset = New RecordsetClass()
+                        Try
                         rs.Open("Select * From doc INNER JOIN categorie ON doc.id_carpetta=categorie.id where doc.id =" & CInt((mystore(1).ToString())), connessione, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
 
@@ -225,6 +243,10 @@ Partial Public Class principale
 
                         rs.Close()
                         connessione.Close()
+                        Finally
+                            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+                            If connessione.State <> ObjectStateEnum.adStateClosed Then connessione.Close()
+                        End Try
 
                         Try
                             Try
