@@ -145,6 +145,10 @@ Partial Public Class principale
             ' line shorter but harder to read.
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
+            gestione_errore.Dispose()
+            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
+            gestione_errore.ShowDialog()
         End Try
     End Sub
 
@@ -299,11 +303,19 @@ Partial Public Class principale
 		Loop
 		visualizzamemo.Close()
 		Try
-            ' A failed move is ignored here; the loop that follows still waits for the target
-            ' file.
+            ' A failed move is logged and ends the export; otherwise the loop that follows waits
+            ' for the target file.
             System.IO.File.Move(loading.percorsodoc.Text & "\temp\" & nomefilememo & ".pdf", loading.percorsodoc.Text & "\" & nomefinale)
         Catch ex As Exception
-
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
+            gestione_errore.Dispose()
+            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
+            gestione_errore.ShowDialog()
+            Return
 		End Try
 		Do While Not System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomefinale)
 
