@@ -46,9 +46,9 @@ Partial Public Class principale
     End Sub
     Private Sub ToolStripMenuItem13_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem13.Click
         ' elimina
+        Dim connessione1 As New ADODB.Connection
+        Dim recordset1 As New ADODB.Recordset
         Try
-            Dim connessione1 As New ADODB.Connection
-            Dim recordset1 As New ADODB.Recordset
 
             ''''imposta connessione
             connessione1.ConnectionString = loading.stringa_connect_db
@@ -110,6 +110,7 @@ Partial Public Class principale
             End If
         Catch ex As Exception
 
+            If connessione1.State <> ObjectStateEnum.adStateClosed Then connessione1.Close()
             ' Closes the wait form in case it was left open when the error happened.
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
@@ -175,6 +176,10 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " + label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
+            gestione_errore.Dispose()
+            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
+            gestione_errore.ShowDialog()
         End Try
 
     End Sub
@@ -416,7 +421,7 @@ Partial Public Class principale
         Finally
             ' Runs on both success and error, so the recordset and connection are closed either
             ' way.
-            recordset.Close()
+            If recordset.State <> ObjectStateEnum.adStateClosed Then recordset.Close()
             connessione.Close()
 
         End Try
