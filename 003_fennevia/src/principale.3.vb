@@ -28,10 +28,10 @@ Partial Public Class principale
 
     Function ritornanotefile(id As Integer) As String
         ritornanotefile = ""
+        Dim cn As New ADODB.Connection
         Try
             'apro la connessione
             Dim strsql As String
-            Dim cn As New ADODB.Connection
             Dim rs As New ADODB.Recordset
             'apro la connessione e il recordset
             cn.ConnectionString = loading.stringa_connect_db
@@ -57,6 +57,8 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
+        Finally
+            If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
         End Try
     End Function
 
@@ -104,9 +106,9 @@ Partial Public Class principale
     ''' <param name="id_app"></param>
     ''' <param name="elimina"></param>
     Sub salvalogmodificaallegati(id_app As Integer, elimina As String)
+        Dim cn As New ADODB.Connection
         Try
             Dim rec As Integer
-            Dim cn As New ADODB.Connection
             Dim rs As New ADODB.Recordset
 
             cn.ConnectionString = loading.stringa_connect_db
@@ -117,7 +119,7 @@ Partial Public Class principale
                 ' The next log id is the highest id_doc plus one, for example 41 gives 42; an
                 ' empty table gives 1, and a failed query leaves it at 0.
                 rs.Open("Select TOP 1 * From allegati_logmodifiche ORDER BY id_doc DESC", cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-                If rs.RecordCount >= 1 Then
+                If Not rs.EOF Then
                     rec = rs.Fields("id_doc").Value + 1
                 Else
                     rec = 1
@@ -158,19 +160,21 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
+        Finally
+            If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
         End Try
     End Sub
 
 
     Sub salvalogmodifica(id_app As Integer, elimina As String)
+        Dim cn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
             Dim data_corrente As Date
             Dim rec As Integer
-            Dim cn As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
 
             'mi serve la data corrente
-            data_corrente = Format(Now(), "dd/MM/yyyy HH:mm:ss")
+            data_corrente = Now()
 
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
@@ -178,7 +182,7 @@ Partial Public Class principale
             'mi serve un nuovo id da dare al log
             Try
                 rs.Open("Select TOP 1 * From doc_logmodifiche ORDER BY id_doc DESC", cn, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-                If rs.RecordCount >= 1 Then
+                If Not rs.EOF Then
                     rec = rs.Fields("id_doc").Value + 1
                 Else
                     rec = 1
@@ -248,6 +252,9 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
+        Finally
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
         End Try
     End Sub
 
@@ -262,10 +269,14 @@ Partial Public Class principale
         Dim md5_obj As System.Security.Cryptography.SHA512 = System.Security.Cryptography.SHA512.Create()
         Dim rd_stream As System.IO.FileStream
         rd_stream = System.IO.File.OpenRead(file_name)
-        rd_stream.Position = 0
+        Dim result As String
+        Try
+            rd_stream.Position = 0
 
-        Dim result = GetStringFromHash(md5_obj.ComputeHash(rd_stream))
-        rd_stream.Close()
+            result = GetStringFromHash(md5_obj.ComputeHash(rd_stream))
+        Finally
+            rd_stream.Close()
+        End Try
         Return result
     End Function
 
