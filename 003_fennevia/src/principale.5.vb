@@ -70,8 +70,8 @@ Partial Public Class principale
     ''' </summary>
     Function ckpreferiti(iddi As Int32)
         Dim risu As String = ""
+        Dim cn As Connection = Nothing
         Try
-            Dim cn As Connection
             Dim TRIGGER_ As Recordset
             cn = New Connection
             cn.ConnectionString = loading.stringa_connect_db
@@ -98,7 +98,7 @@ Partial Public Class principale
             TRIGGER_.Close()
             cn.Close()
         Catch ex As Exception
-
+            If cn IsNot Nothing AndAlso cn.State = ObjectStateEnum.adStateOpen Then cn.Close()
         End Try
         Return risu
     End Function
