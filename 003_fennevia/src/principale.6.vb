@@ -32,11 +32,13 @@ Partial Public Class principale
             numero_record = rs.Fields("TotalRecords").Value
             rs.Close()
             conn.Close()
-            ' On any failure the error is swallowed and the function returns Nothing, because the
-            ' return type is Object.
+            ' On any failure the error is logged and the function returns 0.
             Return numero_record
         Catch ex As Exception
-
+            loading.ScriviLogErroreData("***", False)
+            loading.ScriviLogErroreData("Errore calcolatotalesottocarpette: " & ex.Message, True)
+            loading.ScriviLogErroreData("***", False)
+            Return 0
         End Try
     End Function
     Public Function CalcolaTotaleFascicoli(id_categoria As Integer) As Integer
@@ -115,7 +117,9 @@ Partial Public Class principale
             rs.Close()
             conn.Close()
         Catch ex As Exception
-
+            loading.ScriviLogErroreData("***", False)
+            loading.ScriviLogErroreData("Errore calcolatotale: " & ex.Message, True)
+            loading.ScriviLogErroreData("***", False)
         End Try
     End Sub
 
@@ -147,6 +151,7 @@ Partial Public Class principale
         Dim rssottofascicolo As New Recordset
         connessionesottofascicolo.ConnectionString = loading.stringa_connect_db
         connessionesottofascicolo.Open()
+        Try
         Dim sqlsottofascicolo As String
         ' There is no handler here. A missing row raises an error when the field is read on an
         ' empty recordset, and that error reaches the caller.
@@ -157,6 +162,10 @@ Partial Public Class principale
         rssottofascicolo.Close()
         connessionesottofascicolo.Close()
         Return nomesottofascicolo
+        Finally
+            If rssottofascicolo.State = ObjectStateEnum.adStateOpen Then rssottofascicolo.Close()
+            If connessionesottofascicolo.State = ObjectStateEnum.adStateOpen Then connessionesottofascicolo.Close()
+        End Try
     End Function
 
     Function restituiscinomefascicolo(ByVal id As Integer) As String
@@ -197,6 +206,7 @@ Partial Public Class principale
         Dim nomecarpetta As String = ""
         connessionecarpetta.ConnectionString = loading.stringa_connect_db
         connessionecarpetta.Open()
+        Try
         Dim sqlcarpetta As String
         sqlcarpetta = "Select * From categorie where id=" & id
         rscarpetta.Open(sqlcarpetta, connessionecarpetta, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -207,6 +217,10 @@ Partial Public Class principale
         connessionecarpetta.Close()
         loading.Pausa(9000)
         Return nomecarpetta
+        Finally
+            If rscarpetta.State = ObjectStateEnum.adStateOpen Then rscarpetta.Close()
+            If connessionecarpetta.State = ObjectStateEnum.adStateOpen Then connessionecarpetta.Close()
+        End Try
     End Function
     Function restituiscipasswordcarpetta(ByVal idcarpetta As Integer) As String
         Dim stringa_password As String = ""
