@@ -41,6 +41,7 @@ Partial Public Class principale
 
             adoConnpro_.ConnectionString = loading.stringa_connect_db
             adoConnpro_.Open()
+            Try
 
             adoRs_.Open("Select doc.categorie as cat, doc.id As iddi, id_legame_memo, descrizione, id_carpetta, crypt, id_associato," &
                        " id_fascicolo, id_sottofascicolo, numeroprotocollo, annoprotocollo, documento, legame_memo From doc INNER Join categorie On doc.id_carpetta=categorie.id Order By doc.id Desc", adoConnpro_, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
@@ -124,9 +125,12 @@ Partial Public Class principale
 
 
             Loop
-            adoRs_.Close()
-            adoConnpro_.Close()
+            Finally
+                If adoRs_.State = ADODB.ObjectStateEnum.adStateOpen Then adoRs_.Close()
+                adoConnpro_.Close()
+            End Try
         Catch ex As Exception
+            loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
         End Try
     End Sub
 
@@ -140,10 +144,9 @@ Partial Public Class principale
             Timer_Aggiornamenti.Interval = TimeSpan.FromHours(4.0F).TotalMilliseconds
             Dim VarProcess2() As Process
             VarProcess2 = ProcessiPerNome("verifica_aggiornamento", My.Computer.Name)
-            ' This only runs when more than one checker is running. Those are all killed before a
-            ' fresh one starts. A single running instance is left alone and a second one is
-            ' started beside it.
-            If VarProcess2.Length > 1 Then
+            ' This runs when any checker is still running. Those are all killed before a
+            ' fresh one starts.
+            If VarProcess2.Length > 0 Then
                 Do
                     If VarProcess2.Length > 0 Then
                         VarProcess2(0).Kill()
