@@ -45,6 +45,9 @@ Partial Public Class principale
 
     Public Sub caricacat()
 
+        Dim conn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
+
         Try
 
 
@@ -53,10 +56,8 @@ Partial Public Class principale
             Dim nc As Integer
             nc = 0
             appoggionomegruppo = "Schermata Iniziale"
-            Dim conn As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
-
             ListView1.Items.Clear()
+            ListView1.Groups.Clear()
 
             flag = 0
 
@@ -72,12 +73,12 @@ Partial Public Class principale
 
 
                 ' The connection attempt is retried by calling caricacat again, so controlloerrore
-                ' counts consecutive failed opens. It is reset once an open succeeds.
+                ' counts consecutive failed opens. It is reset once an open succeeds or the retries stop.
                 loading.Pausa(900000000000000000)
 
                 controlloerrore += 1
                 ' Only the 30th consecutive failure is logged and shown to the user. Every
-                ' failure, including that one, still retries.
+                ' earlier failure retries; that one stops the retries.
                 If controlloerrore = 30 Then
 
                     loading.ScriviLogErroreData("  ***  ", False)
@@ -94,6 +95,9 @@ Partial Public Class principale
                     gestione_errore.ShowDialog()
 
                     attendere.Close()
+
+                    controlloerrore = 0
+                    Exit Sub
 
                 End If
 
@@ -355,6 +359,8 @@ Partial Public Class principale
 
             ' This runs on every exit path, so the waiting form is always closed.
             attendere.Close()
+            If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+            If (conn.State And ObjectStateEnum.adStateOpen) <> 0 Then conn.Close()
 
         End Try
 
