@@ -119,6 +119,19 @@ Public Class BackupAggiornamentoTests
     End Sub
 
     <Fact>
+    Public Sub Il_backup_si_apre_anche_su_un_computer_con_le_date_mese_giorno()
+        ' Con la cultura americana "17-12-2026" non è una data mese-giorno: dal 13 del mese il backup non partiva.
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Dim f As New Global.autobackup.Form1()
+            f.Dispose()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub La_pulizia_cancella_i_file_temporanei_e_mai_un_documento()
         cartelle_di_prova()
         Directory.CreateDirectory(Path.Combine(archivio.cartella_documenti, "temp", Environment.UserName))
