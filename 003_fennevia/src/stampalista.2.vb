@@ -111,8 +111,8 @@ Partial Public Class stampalista
             CN.Open()
         Catch ex As Exception
             ' When the connection fails, this loader waits, counts the failure and then calls
-            ' itself again. The error is logged and shown only on exactly the 30th failure in a
-            ' row.
+            ' itself again. On the 30th failure in a row the error is logged and shown, and the
+            ' retries stop.
             loading.Pausa(900000000000000000)
             ' The counter is shared by the three loaders and is reset to 0 after any connection
             ' opens.
@@ -131,6 +131,10 @@ Partial Public Class stampalista
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then
+                controlloerrore = 0
+                Exit Sub
+            End If
             caricasottocarpette()
             Exit Sub
         End Try
@@ -189,6 +193,10 @@ Partial Public Class stampalista
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then
+                controlloerrore = 0
+                Exit Sub
+            End If
             caricafascicoli()
             Exit Sub
         End Try
@@ -242,6 +250,10 @@ Partial Public Class stampalista
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then
+                controlloerrore = 0
+                Exit Sub
+            End If
             caricasottofascicoli()
             Exit Sub
         End Try
