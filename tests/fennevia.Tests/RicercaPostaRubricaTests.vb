@@ -128,6 +128,22 @@ Public Class RicercaPostaRubricaTests
             Assert.StartsWith("Fattura acqua", f.ListView1.Items(0).Text)
             Assert.StartsWith("Allegato - Bolla della fattura", f.ListView1.Items(1).Text)
             Assert.Equal("Fornitori", f.ListView1.Items(0).Group.Header)
+
+            ' Nella sola carpetta Fornitori si trova anche il memo legato ad essa.
+            rs = archivio.Apri("doc")
+            rs.AddNew()
+            rs.Fields("descrizione").Value = "Fattura da pagare"
+            rs.Fields("categorie").Value = "Memo"
+            rs.Fields("id_carpetta").Value = carpetta("Memo")
+            rs.Fields("id_legame_memo").Value = id_carpetta
+            rs.Fields("legame_memo").Value = "Fornitori"
+            rs.Fields("documento").Value = ""
+            rs.Fields("nota_file").Value = ""
+            rs.Update()
+            rs.Close()
+            f.combo_carpette.SelectedItem = f.combo_carpette.Items.Cast(Of Object)().First(Function(c) c.ToString = "Fornitori")
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "PictureBox1_Click", f.bt_cerca)))
+            Assert.Contains(f.ListView1.Items.Cast(Of Windows.Forms.ListViewItem)(), Function(i) i.Text.StartsWith("Fattura da pagare"))
         Finally
             f.Close()
         End Try
