@@ -166,6 +166,22 @@ Public Class RicercaPostaRubricaTests
             Dim trovati As List(Of String) = testi(f.ListView1, 1)
             trovati.Sort()
             Assert.Equal({"bolletta.pdf", "relazione.doc", "spese.xls"}, trovati)
+
+            ' Un foglio i cui dati non partono da A1 si legge fino all'ultima cella, da documento e da allegato.
+            Dim id_inventario As Integer = documento("Inventario", id_carpetta, "Casa", "inventario.xls", 5, vbLf & vbTab & "ghiaccio secco")
+            File.WriteAllText(Path.Combine(archivio.cartella_documenti, "scorte.xls"), vbLf & vbTab & "ghiaccio tritato")
+            Dim rs As ADODB.Recordset = archivio.Apri("allegati")
+            rs.AddNew()
+            rs.Fields("id_documento").Value = id_inventario
+            rs.Fields("titoloallegato").Value = "Scorte"
+            rs.Fields("percorso_allegato").Value = "scorte.xls"
+            rs.Update()
+            rs.Close()
+            f.textcerca.Text = "ghiaccio"
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "PictureBox1_Click", f.bt_cerca)))
+            Assert.Equal(2, f.ListView1.Items.Count)
+            Assert.StartsWith("Inventario", f.ListView1.Items(0).Text)
+            Assert.StartsWith("Allegato - Scorte", f.ListView1.Items(1).Text)
         Finally
             f.Close()
         End Try
