@@ -204,6 +204,14 @@ Public Class RicercaPostaRubricaTests
             Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "PictureBox1_Click", f.bt_cerca))
             Assert.Single(dialoghi)
             Assert.Contains("Caratteri immessi per la ricerca non validi.", dialoghi(0))
+
+            ' Per numero di protocollo decrescente il 2 viene prima dell'1.
+            f.cercaper.Text = "Nome / Memo"
+            f.ordinaper.Text = "Numero Protocollo"
+            f.ordinedivisualizzazione.Text = "Decrescente"
+            f.textcerca.Text = "o"
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "PictureBox1_Click", f.bt_cerca)))
+            Assert.Equal({"secondo.pdf", "primo.pdf"}, testi(f.ListView1, 1))
         Finally
             f.Close()
         End Try
