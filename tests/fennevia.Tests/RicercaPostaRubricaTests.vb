@@ -238,6 +238,31 @@ Public Class RicercaPostaRubricaTests
             Assert.Equal({"carpetta", "sottocarpetta"}, testi(f.ListView1, 8))
             Assert.Equal({"", "Fatture 2026"}, testi(f.ListView1, 1))
             Assert.Equal({"Archivio fatture", "Archivio fatture"}, testi(f.ListView1, 0))
+
+            ' Un sottofascicolo trovato mostra il nome del suo fascicolo.
+            Dim id_sottocarpetta As Integer = CInt(archivio.Apri("Select * From carpette where nomecarpetta = 'Fatture 2026'").Fields("id").Value)
+            rs = archivio.Apri("fascicolo")
+            rs.AddNew()
+            rs.Fields("nomefascicolo").Value = "Primo trimestre"
+            rs.Fields("icona").Value = "0"
+            rs.Fields("id_associato").Value = id_sottocarpetta
+            rs.Update()
+            Dim id_fascicolo As Integer = CInt(rs.Fields("id").Value)
+            rs.Close()
+            rs = archivio.Apri("sottofascicolo")
+            rs.AddNew()
+            rs.Fields("nomesottofascicolo").Value = "Bollette acqua"
+            rs.Fields("icona").Value = "0"
+            rs.Fields("id_carpetta").Value = id_carpetta
+            rs.Fields("id_sottocarpetta").Value = id_sottocarpetta
+            rs.Fields("id_fascicolo").Value = id_fascicolo
+            rs.Update()
+            rs.Close()
+            f.textcerca.Text = "acqua"
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "PictureBox1_Click", f.bt_cerca)))
+            Assert.Equal({"sottofascicolo"}, testi(f.ListView1, 8))
+            Assert.Equal({"Primo trimestre"}, testi(f.ListView1, 2))
+            Assert.Equal({"Bollette acqua"}, testi(f.ListView1, 3))
         Finally
             f.Close()
         End Try
