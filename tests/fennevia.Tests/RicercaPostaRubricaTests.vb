@@ -824,6 +824,13 @@ Public Class RicercaPostaRubricaTests
             Assert.Single(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "ButtonX1_Click", Nothing)))
             Assert.Equal(0, archivio.Conta("Select * From qrcode"))
             Assert.Empty(f.ListView1.Items)
+
+            ' Un QR code di una carpetta che non c'è più avvisa, ma i codici dopo restano in lista.
+            Call New Global.fennevia.inserisci_e_genera_qrcode().salvaqrcode("Vecchie fatture", "Fatture del mese", id_carpetta + 1000, 0, 0, 0, New Date(2030, 1, 31), "", 0, True)
+            Call New Global.fennevia.inserisci_e_genera_qrcode().salvaqrcode("Fatture fornitori", "Fatture del mese", id_carpetta, 0, 0, 0, New Date(2030, 1, 31), "", 0, True)
+            Assert.Contains("Errore sul controllo degli ID", ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "Timer1_Tick", f.Timer1)).Single())
+            Assert.Equal(2, f.ListView1.Items.Count)
+            Assert.Equal("Fornitori", f.ListView1.Items(1).SubItems(4).Text)
         Finally
             f.Close()
         End Try
