@@ -466,6 +466,28 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
+    Public Sub M21_Il_timbro_col_carattere_WINANSI_si_imprime_dentro_la_prima_pagina()
+        ArchivioDiProva.Caricamento.scrivi_ini(Application.StartupPath & "\impostazioni.ini", "pdf", "impostazioniimprimi", "8|nero|WINANSI")
+        crea_carpetta("Contratti")
+        Dim f = apri_nuovo_documento()
+        scegli_file(f, crea_pdf("ordine.pdf", "Ordine"))
+        f.ck_timbro_protocollo.Checked = True
+        aggiungi_alla_lista(f, "Ordine timbrato", "Contratti")
+        salva(f)
+
+        Dim rs As ADODB.Recordset = riga_doc("Ordine timbrato")
+        Dim id As Integer = CInt(rs.Fields("id").Value)
+        Dim nome As String = rs.Fields("documento").Value.ToString
+        rs.Close()
+        Assert.EndsWith("timbro.pdf", nome)
+        Dim lettore As New PdfReader(Path.Combine(archivio.cartella_documenti, nome))
+        Assert.Equal("Doc.Num." & id & " -N.Prot. 1/" & Year(Now) & " - Contratti", lettore.AcroFields.GetField("Protocollo"))
+        Dim posizione() As Single = lettore.AcroFields.GetFieldPositions("Protocollo")
+        Assert.InRange(posizione(4), posizione(2), lettore.GetPageSize(1).Top)
+        lettore.Close()
+    End Sub
+
+    <Fact>
     Public Sub M22_Salva_con_report_crea_il_pdf_del_report_con_la_carpetta_e_l_id_di_ogni_documento()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
