@@ -304,15 +304,18 @@ Public Class MemoPromemoriaTests
         ' Oggi conta anche l'ora: un'ora fa è in scadenza, le 23:59 di stasera non ancora.
         Dim ora_passata As Integer = promemoria("Un'ora fa", Now.AddHours(-1), 1)
         Dim ora_futura As Integer = promemoria("Stasera", Today.AddHours(23).AddMinutes(59), 1)
+        ' Senza preavviso conta il giorno stesso della scadenza, con l'ora; domani non ancora.
+        Dim oggi_senza As Integer = promemoria("Oggi senza preavviso", Now.AddHours(-1), 0)
+        Dim domani_senza As Integer = promemoria("Domani senza preavviso", Now.AddDays(1).AddHours(-1), 0)
         Forms.lista_promemoria.Dispose()
         Dim l As Global.fennevia.lista_promemoria = Forms.lista_promemoria
         Try
             l.page = "attivi"
             l.Show()
             Application.DoEvents()
-            Assert.Equal({dentro, passato, ora_passata}, ids_in_lista(l))
+            Assert.Equal({dentro, passato, ora_passata, oggi_senza}, ids_in_lista(l))
             l.combo_selezione.SelectedIndex = 2
-            Assert.Equal({dentro, fuori, passato, ora_passata, ora_futura}, ids_in_lista(l))
+            Assert.Equal({dentro, fuori, passato, ora_passata, ora_futura, oggi_senza, domani_senza}, ids_in_lista(l))
         Finally
             l.Dispose()
         End Try
