@@ -763,4 +763,26 @@ Public Class DocumentoTests
         Assert.Equal("Contratto affitto", titolo_storico)
         Assert.True(dati_bloccati)
     End Sub
+
+    <Fact>
+    Public Sub La_cronologia_segna_in_rosso_la_modifica_senza_carpetta()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        principale.salvalogmodifica(id, "")
+        ' Nella cronologia la modifica non ha carpetta né legame memo
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc_logmodifiche where id=" & id)
+        rs.Fields("id_carpetta").Value = DBNull.Value
+        rs.Update()
+        rs.Close()
+
+        Dim rossa As Boolean = False
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "ButtonItem67_Click_1", Nothing),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.cronologia_modifiche_doc)(
+                                              Function(c)
+                                                  rossa = c.ListView1.Items.Count = 1 AndAlso c.ListView1.Items(0).BackColor = Drawing.Color.Red
+                                                  c.Close()
+                                                  Return True
+                                              End Function))
+        Assert.True(rossa)
+        Assert.Contains(dialoghi, Function(t) t.Contains("Errore sul controllo degli ID"))
+    End Sub
 End Class
