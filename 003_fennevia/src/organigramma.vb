@@ -448,8 +448,8 @@ Public Class organigramma
                 If File.Exists(percorsofile) = True Then ' Onclick Visualizza documento
                     Try
                         ' The filter pattern is the bare extension, e.g. ".pdf" gives "Salva File
-                        ' (.pdf*)|.pdf".
-                        Me.SaveFileDialog1.Filter = "Salva File (" & System.IO.Path.GetExtension(percorsofile) & "*)|" & System.IO.Path.GetExtension(percorsofile) & ""
+                        ' (*.pdf)|*.pdf".
+                        Me.SaveFileDialog1.Filter = "Salva File (*" & System.IO.Path.GetExtension(percorsofile) & ")|*" & System.IO.Path.GetExtension(percorsofile) & ""
                         Me.SaveFileDialog1.FileName = nomefile
                         If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                             ' AllDialogs shows the Windows progress and overwrite dialogs.
