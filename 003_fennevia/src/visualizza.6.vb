@@ -33,8 +33,8 @@ Partial Public Class visualizza
             ' The wait form is closed before each retry.
             attendere.Close()
             ' Each failed open raises controlloerrore and calls caricainfo again from the top.
-            ' Only the 30th failure is logged and shown to the user, and the counter is not reset
-            ' here.
+            ' Only the 30th failure is logged and shown to the user, and it stops the retries.
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricainfo()
             Exit Sub
         End Try
@@ -341,8 +341,8 @@ Partial Public Class visualizza
     Private Sub exprort_Click(sender As Object, e As EventArgs) Handles exprort.Click
         Try
             ' The filter comes from the file's extension. For a .pdf it gives "Salva File
-            ' (.pdf*)|.pdf".
-            SaveFileDialog1.Filter = "Salva File (" & Path.GetExtension(loading.percorsodoc.Text & "\" & principale.nomeallegatomail) & "*)|" & Path.GetExtension(loading.percorsodoc.Text & "\" & principale.nomeallegatomail) & ""
+            ' (*.pdf)|*.pdf".
+            SaveFileDialog1.Filter = "Salva File (*" & Path.GetExtension(loading.percorsodoc.Text & "\" & principale.nomeallegatomail) & ")|*" & Path.GetExtension(loading.percorsodoc.Text & "\" & principale.nomeallegatomail) & ""
             SaveFileDialog1.FileName = titolo.Text
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 ' AllDialogs shows the shell progress and overwrite prompts. If the user cancels
