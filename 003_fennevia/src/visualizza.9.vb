@@ -396,8 +396,8 @@ Partial Public Class visualizza
     Private Sub SalvaAllegatoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SalvaAllegatoToolStripMenuItem.Click
         Try
             ' The filter uses the stored file's extension. ".pdf" gives "Salva File allegato
-            ' (.pdf*)|.pdf". The default file name is the row's title.
-            SaveFileDialog1.Filter = "Salva File allegato (" & Path.GetExtension(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text) & "*)|" & Path.GetExtension(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text) & ""
+            ' (*.pdf)|*.pdf". The default file name is the row's title.
+            SaveFileDialog1.Filter = "Salva File allegato (*" & Path.GetExtension(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text) & ")|*" & Path.GetExtension(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text) & ""
             SaveFileDialog1.FileName = lista_allegati.SelectedItems(0).SubItems(0).Text
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & lista_allegati.SelectedItems(0).SubItems(1).Text, SaveFileDialog1.FileName.ToString, FileIO.UIOption.AllDialogs)
