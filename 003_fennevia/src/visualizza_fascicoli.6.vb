@@ -232,8 +232,8 @@ Partial Public Class visualizza_fascicoli
 
             principale.nomeallegatomail = ListView1.SelectedItems(0).SubItems(1).Text
             ' The filter keeps only the current extension, e.g. for "a.pdf" it becomes "Salva File
-            ' (.pdf*)|.pdf".
-            SaveFileDialog1.Filter = "Salva File (" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & "*)|" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
+            ' (*.pdf)|*.pdf".
+            SaveFileDialog1.Filter = "Salva File (*" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ")|*" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
 
             ' The suggested name is the document title, not the stored file name.
             SaveFileDialog1.FileName = ListView1.SelectedItems(0).SubItems(6).Text
