@@ -254,8 +254,8 @@ Partial Public Class visualizza_sottocarpette
     Private Sub EsportazioneFilesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EsportazioneFilesToolStripMenuItem.Click
         Try
             ' The filter is built from the file's extension, e.g. "scan.docx" gives "Salva File
-            ' (.docx*)|.docx".
-            SaveFileDialog1.Filter = "Salva File (" & Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & "*)|" & Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
+            ' (*.docx)|*.docx".
+            SaveFileDialog1.Filter = "Salva File (*" & Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ")|*" & Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
             SaveFileDialog1.FileName = ListView1.SelectedItems(0).SubItems(6).Text
 
 
