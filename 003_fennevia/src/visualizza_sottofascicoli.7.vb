@@ -211,7 +211,7 @@ Partial Public Class visualizza_sottofascicoli
     Private Sub EsportazioneFilesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EsportazioneFilesToolStripMenuItem.Click
         Try
             principale.nomeallegatomail = ListView1.SelectedItems(0).SubItems(1).Text
-            SaveFileDialog1.Filter = "Salva File (" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & "*)|" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
+            SaveFileDialog1.Filter = "Salva File (*" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ")|*" & System.IO.Path.GetExtension(ListView1.SelectedItems(0).SubItems(1).Text) & ""
             ' The suggested name is the document title from column 6, not the stored file name
             ' from column 1.
             SaveFileDialog1.FileName = ListView1.SelectedItems(0).SubItems(6).Text
