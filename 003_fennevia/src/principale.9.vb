@@ -204,9 +204,9 @@ Partial Public Class principale
                     ' window and then re-runs the whole method from the top.
                     loading.Pausa(900000000000000000)
                     controlloerrore = controlloerrore + 1
-                    ' Only the failure that brings the counter to exactly 30 is logged and shown.
-                    ' The counter is reset only after a successful open, so it counts consecutive
-                    ' failures.
+                    ' Only the failure that brings the counter to exactly 30 is logged and shown,
+                    ' and it stops the retries. The counter is reset then or after a successful
+                    ' open, so it counts consecutive failures.
                     If controlloerrore = 30 Then
 
                         loading.ScriviLogErroreData("  ***  ", False)
@@ -218,6 +218,10 @@ Partial Public Class principale
                         gestione_errore.testo.Text = ex.Message.ToString
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                         gestione_errore.ShowDialog()
+
+                        attendere.Close()
+                        controlloerrore = 0
+                        Exit Sub
 
                     End If
 
