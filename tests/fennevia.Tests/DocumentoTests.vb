@@ -576,6 +576,12 @@ Public Class DocumentoTests
             Directory.CreateDirectory(l.percorsodropbox.Text)
             ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "condividisuDropBoxToolStripMenuItem_Click", principale.condividisuDropBoxToolStripMenuItem))
             Assert.Equal(2, pagine_pdf(Path.Combine(l.percorsodropbox.Text, "Contratti", "ID" & id & "-Contratto_affitto.pdf")))
+
+            ' Una cartella del cloud con uno spazio nel nome resta quella scelta
+            l.percorsodropbox.Text = Path.Combine(archivio.cartella, "Google Drive")
+            Directory.CreateDirectory(l.percorsodropbox.Text)
+            ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "condividisuDropBoxToolStripMenuItem_Click", principale.condividisuDropBoxToolStripMenuItem))
+            Assert.True(File.Exists(Path.Combine(l.percorsodropbox.Text, "Contratti", "ID" & id & "-Contratto_affitto.pdf")))
         Finally
             l.percorsodropbox.Text = dropbox_originale
         End Try
