@@ -383,6 +383,10 @@ Public Class AvvioTests
             ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "Timer1_Tick_1", p.apri_scorciatoia))
             Assert.Equal("Contratti", p.appoggiocategoria)
             Assert.Contains("Contratto di affitto", ArchivioDiProva.Voci(p.ListView1))
+
+            ' La scorciatoia di un memo poi cancellato: un messaggio d'errore, il programma resta aperto
+            ArchivioDiProva.Caricamento.argomentostring = "-scorciatoia_documento_memo:|99999"
+            Assert.NotEmpty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "Timer1_Tick_1", p.apri_scorciatoia)))
         Finally
             ArchivioDiProva.Caricamento.argomentostring = ""
         End Try
