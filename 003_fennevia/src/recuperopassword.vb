@@ -88,10 +88,10 @@ Public Class recuperopassword
                 bodyTxt.Append(loading.privacyemail)
                 bodyTxt.Append("</td></tr></table></div></body></html>")
                 If _confermalettura = True Then
-                    message.Headers.Add("Disposition-Notification-To", dest)
+                    message.Headers.Add("Disposition-Notification-To", mitt)
                 End If
                 If _confermaConsegna <> 0 Then
-                    message.Headers.Add("Return-Receipt-To", dest)
+                    message.Headers.Add("Return-Receipt-To", mitt)
                     message.DeliveryNotificationOptions = System.Net.Mail.DeliveryNotificationOptions.OnFailure Or System.Net.Mail.DeliveryNotificationOptions.OnSuccess
                 End If
                 Dim path As String = Application.StartupPath + "\System.invio.dll"
