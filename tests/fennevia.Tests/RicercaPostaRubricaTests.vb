@@ -491,6 +491,13 @@ Public Class RicercaPostaRubricaTests
         f.destinatario.Text = "cliente@esempio.it"
         f.txt_oggetto.Text = "Offerta richiesta"
         f.testo.Text = "In allegato l'offerta."
+        ' Con il server di posta spento la mail non parte: non è registrata come inviata.
+        Dim spento As New PostaDiProva()
+        caricamento.smtp_porta.Text = spento.Porta.ToString
+        spento.Dispose()
+        Assert.Single(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "Button1_Click", f.invio_bt)))
+        Assert.Equal(0, archivio.Conta("Select * From send_mail"))
+        caricamento.smtp_porta.Text = posta.Porta.ToString
         Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "Button1_Click", f.invio_bt)))
         Dim mail As String = posta.PrimoMessaggio()
         posta.Dispose()
