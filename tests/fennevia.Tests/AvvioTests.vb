@@ -622,7 +622,7 @@ Public Class AvvioTests
         Using posta As New PostaDiProva()
             posta_locale(posta)
             principale_aperto()
-            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
+            Dim segnala As Func(Of List(Of String)) = Function() ArchivioDiProva.ConDialoghiChiusi(
                 Sub()
                     ' Come la mostrano i blocchi Catch del programma
                     Global.fennevia.My.MyProject.Forms.gestione_errore = Nothing
@@ -638,6 +638,13 @@ Public Class AvvioTests
                                                 g.testo_utente.Text = "Stavo salvando un documento."
                                                 ArchivioDiProva.Esegui(g, "KryptonButton1_Click", g.KryptonButton1)
                                             End Sub))
+            ' Con il server di posta spento la segnalazione non risulta inviata.
+            Dim spento As New PostaDiProva()
+            ArchivioDiProva.Caricamento.smtp_porta.Text = spento.Porta.ToString
+            spento.Dispose()
+            Assert.DoesNotContain(segnala(), Function(d) d.Contains("Invio errore effettuato correttamente"))
+            ArchivioDiProva.Caricamento.smtp_porta.Text = posta.Porta.ToString
+            Dim dialoghi As List(Of String) = segnala()
             Assert.Contains(dialoghi, Function(d) d.Contains("Invio errore effettuato correttamente"))
             Assert.Single(posta.Messaggi())
             Assert.Contains("supporto@helpdesk.example", posta.Messaggi()(0))
