@@ -689,6 +689,17 @@ Public Class DocumentoTests
     Public Sub Unisci_documenti_crea_un_solo_pdf_e_toglie_i_vecchi()
         Dim id1 As Integer = nuovo_documento("Contratto parte prima", "parte1.pdf", 2)
         Dim id2 As Integer = nuovo_documento("Contratto parte seconda", "parte2.pdf", 1)
+        ' Un documento il cui file manca dalla cartella non ferma l'elenco
+        nuovo_documento("Allegato perso", "perso.pdf")
+        File.Delete(Path.Combine(archivio.cartella_documenti, "perso.pdf"))
+        ' parte2.pdf: una pagina girata di 270 gradi con il testo vicino al bordo basso
+        Dim girata As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4.Rotate().Rotate().Rotate())
+        Using uscita As New FileStream(Path.Combine(archivio.cartella_documenti, "parte2.pdf"), FileMode.Create)
+            Dim scrittore As PdfWriter = PdfWriter.GetInstance(girata, uscita)
+            girata.Open()
+            iTextSharp.text.pdf.ColumnText.ShowTextAligned(scrittore.DirectContent, iTextSharp.text.Element.ALIGN_LEFT, New iTextSharp.text.Phrase("Ruotata"), 36, 20, 0)
+            girata.Close()
+        End Using
         principale.visualizzadocumenti()
         Dim maniglia As IntPtr = principale.ListView1.Handle
         principale.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "UNISCI DOCUMENTI").Selected = True
@@ -721,6 +732,12 @@ Public Class DocumentoTests
         Dim id_unito As Integer = CInt(rs.Fields("id").Value)
         rs.Close()
         Assert.Equal(3, pagine_pdf(unito))
+        ' La pagina girata resta sul foglio: il suo testo cade dentro la pagina 3
+        Using pdf As UglyToad.PdfPig.PdfDocument = UglyToad.PdfPig.PdfDocument.Open(unito)
+            Dim pagina3 As UglyToad.PdfPig.Content.Page = pdf.GetPage(3)
+            Dim scritta As UglyToad.PdfPig.Core.PdfRectangle = pagina3.GetWords().First(Function(w) w.Text = "Ruotata").BoundingBox
+            Assert.True(scritta.Left >= 0 AndAlso scritta.Bottom >= 0 AndAlso scritta.Right <= pagina3.Width AndAlso scritta.Top <= pagina3.Height, scritta.ToString())
+        End Using
 
         ' Il documento unito si apre in visualizza senza finestra d'errore
         Dim v As Global.fennevia.visualizza = Nothing
