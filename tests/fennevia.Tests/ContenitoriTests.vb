@@ -487,6 +487,22 @@ Public Class ContenitoriTests
         Assert.Equal(id_gruppo, valore("Select * From categorie where id=" & id, "id_gruppo"))
         seleziona(principale.ListView1, "Contratti")
         Assert.Equal("Lavoro", principale.ListView1.SelectedItems(0).Group.Header)
+
+        ' Un gruppo delle sottocarpette, eliminato dopo aver scelto "Carpette" nella finestra aperta
+        ' dalla schermata iniziale: la sottocarpetta che lo usava resta senza gruppo.
+        Dim id_annuali As Integer = riga("gruppo_contenitori", "nomegruppo", "Annuali", "legame_gruppo", "Carpette")
+        Dim id_sotto As Integer = riga("carpette", "nomecarpetta", "Anno 2024", "categorie", "Contratti", "id_categoria", id, "icona", "0", "psw", "", "id_gruppo", id_annuali)
+        nei_dialoghi(
+            Sub() ArchivioDiProva.Esegui(principale, "ButtonItem58_Click_1", Nothing),
+            ArchivioDiProva.Risposta(Of Global.fennevia.gestione_gruppi)(
+            Function(g)
+                g.combo_categoria.Text = "Carpette"
+                seleziona(g.ListView1, "Annuali")
+                ArchivioDiProva.Esegui(g, "EliminaIlDocumentoToolStripMenuItem_Click", Nothing)
+                Return True
+            End Function))
+        Assert.Null(valore("Select * From gruppo_contenitori where id=" & id_annuali, "id"))
+        Assert.Equal("0", valore("Select * From carpette where id=" & id_sotto, "id_gruppo"))
     End Sub
 
     <Fact>
