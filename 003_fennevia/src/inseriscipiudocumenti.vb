@@ -129,7 +129,7 @@ Public Class inseriscipiudocumenti
                                 objContent.AddTemplate(objPage, 0, -1, 1, 0, 0, objReader.GetPageSizeWithRotation(intPage).Height)
 
                             ElseIf intRotation = 270 Then
-                                objContent.AddTemplate(objPage, 0, 1, -1, 0, objReader.GetPageSizeWithRotation(intPage).Width + 60, -30)
+                                objContent.AddTemplate(objPage, 0, 1, -1, 0, objReader.GetPageSizeWithRotation(intPage).Width, 0)
 
                             Else
                                 objContent.AddTemplate(objPage, 1, 0, 0, 1, 0, 0)
