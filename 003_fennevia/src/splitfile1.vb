@@ -115,7 +115,7 @@ Public Class splitfile1
 
                         ElseIf tmpPageRotation = 270 Then
 
-                            cb.AddTemplate(newPage, 0, 1, -1, 0, tmpCurrentReader.GetPageSizeWithRotation(tmpCurrentReaderPageIndex).Width + 60, -30)
+                            cb.AddTemplate(newPage, 0, 1, -1, 0, tmpCurrentReader.GetPageSizeWithRotation(tmpCurrentReaderPageIndex).Width, 0)
 
                         Else
 
