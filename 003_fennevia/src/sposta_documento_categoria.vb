@@ -137,7 +137,7 @@ Public Class sposta_documento_categoria
         Catch ex As Exception
             ' A failed open retries by calling itself. controlloerrore counts consecutive failures
             ' across all four loaders, and the error dialog appears only when the count reaches
-            ' exactly 30.
+            ' exactly 30, after which the retries stop.
             loading.Pausa(9 * 100000000000000000)
             controlloerrore += 1
             If controlloerrore = 30 Then
@@ -151,6 +151,7 @@ Public Class sposta_documento_categoria
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricasottocarpette()
             Exit Sub
         End Try
@@ -198,6 +199,7 @@ Public Class sposta_documento_categoria
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricafascicoli()
             Exit Sub
         End Try
@@ -250,6 +252,7 @@ Public Class sposta_documento_categoria
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricasottofascicoli()
             Exit Sub
         End Try
