@@ -78,8 +78,8 @@ Public Class sposta_sottofascicolo_di_fascicolo
         Catch ex As Exception
             loading.Pausa(900000000000000000)
             ' Each failed Open pauses, adds one to this counter and calls the method again; the
-            ' error is logged and shown only on the 30th consecutive failure. The counter is
-            ' shared with caricafascicoli and is reset to 0 after any successful Open.
+            ' error is logged and shown on the 30th consecutive failure, which stops the retries.
+            ' The counter is shared with caricafascicoli and is reset to 0 after any successful Open.
             controlloerrore = controlloerrore + 1
             If controlloerrore = 30 Then
                 loading.ScriviLogErroreData("  ***  ", False)
@@ -92,6 +92,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricasottocarpette()
             Exit Sub
         End Try
@@ -144,6 +145,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricafascicoli()
             Exit Sub
         End Try
