@@ -325,7 +325,7 @@ Partial Public Class visualizza
 
             ' The three loaders share this counter of consecutive failed connection attempts. Each
             ' failure retries by calling the same method again, and the error window appears only
-            ' on the 30th failure in a row.
+            ' on the 30th failure in a row, after which the retries stop.
             controlloerrore += 1
             If controlloerrore = 30 Then
                 'in casi rari va benissimo qui il messaggio e il dettaglio errore
@@ -341,6 +341,7 @@ Partial Public Class visualizza
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricasottocarpette()
             Exit Sub
         End Try
@@ -404,6 +405,7 @@ Partial Public Class visualizza
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricafascicoli()
             Exit Sub
         End Try
@@ -468,6 +470,7 @@ Partial Public Class visualizza
                 gestione_errore.ShowDialog()
             End If
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricasottofascicoli()
             Exit Sub
         End Try
