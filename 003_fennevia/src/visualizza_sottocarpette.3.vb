@@ -26,7 +26,7 @@ Partial Class visualizza_sottocarpette
             Catch ex As Exception
                 loading.Pausa(900000000000000000)
                 ' The error is logged and the dialog shown only when the failure count reaches
-                ' exactly 30. Every failure closes attendere and runs the whole load again.
+                ' exactly 30. Every earlier failure closes attendere and runs the whole load again.
                 controlloerrore += 1
                 If controlloerrore = 30 Then
                     loading.ScriviLogErroreData("  ***  ", False)
@@ -39,6 +39,7 @@ Partial Class visualizza_sottocarpette
                     gestione_errore.ShowDialog()
                 End If
                 attendere.Close()
+                If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
                 caricadocumenti()
                 Exit Sub
             End Try
