@@ -24,8 +24,8 @@ Partial Public Class visualizzamemo
 
             caricacat()
             Dim c As New Connection
-            ' Each failed open closes the wait form and calls load() again. controlloerrore is not
-            ' reset here, so the error dialog appears only on the 30th failure in a row.
+            ' Each failed open closes the wait form and calls load() again, until the 30th failure
+            ' in a row shows the error dialog and stops the retries.
             Try : c.ConnectionString = loading.stringa_connect_db : c.Open() : Catch ex As Exception
                 loading.Pausa(900000000000000000) : controlloerrore += 1
                 If controlloerrore = 30 Then
@@ -38,7 +38,8 @@ Partial Public Class visualizzamemo
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End If
-                attendere.Close() : load() : Exit Sub
+                attendere.Close() : If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
+                load() : Exit Sub
             End Try
             Dim rs As New Recordset
 
