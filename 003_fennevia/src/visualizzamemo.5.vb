@@ -79,8 +79,8 @@ Partial Public Class visualizzamemo
                 connesioni_query.Open()
             Catch ex As Exception
                 ' On a failed open this waits, counts the failure and calls itself again, so
-                ' loading keeps retrying until a connection opens. The log entries and error
-                ' dialog appear only when the count reaches exactly 30.
+                ' loading keeps retrying until a connection opens or the count reaches exactly 30,
+                ' when the log entries and error dialog appear and the retries stop.
                 loading.Pausa(900000000000000000)
                 controlloerrore += 1
                 If controlloerrore = 30 Then
@@ -99,6 +99,7 @@ Partial Public Class visualizzamemo
                 End If
 
                 attendere.Close()
+                If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
                 caricacat()
                 Exit Sub
             End Try
@@ -198,6 +199,7 @@ Partial Public Class visualizzamemo
             End If
 
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricasottocarpette()
             Exit Sub
         End Try
@@ -261,6 +263,7 @@ Partial Public Class visualizzamemo
             End If
 
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricafascicoli()
             Exit Sub
         End Try
@@ -323,6 +326,7 @@ Partial Public Class visualizzamemo
             End If
 
             attendere.Close()
+            If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
             caricafascicoli()
             Exit Sub
         End Try
