@@ -788,9 +788,7 @@ Public Class inseriscipiudocumenti
                                 conversione_pdf.converti_bmp_jpg_png_tif(FileName.Text, percorso_nome_doc_agg, "")
 
                                 'controllo la creazione del file sia avvenuto in fase di aggiunta
-                                Do Until fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + ".pdf")
-                                    loading.Pausa(9000)
-                                Loop
+                                If Not fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + ".pdf") Then Throw New FileNotFoundException("Conversione in PDF non riuscita.", FileName.Text)
 
                             ElseIf Path.GetExtension(FileName.Text).ToLower = ".xls" Or Path.GetExtension(FileName.Text).ToLower = ".xlsx" Then
 
@@ -801,17 +799,13 @@ Public Class inseriscipiudocumenti
 
                                 'controllo la creazione del file sia avvenuto in fase di aggiunta 
                                 'se il file esiste nel percorso il caricamento è andato a buon fine
-                                Do Until fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + ".pdf")
-                                    loading.Pausa(9000)
-                                Loop
+                                If Not fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + ".pdf") Then Throw New FileNotFoundException("Conversione in PDF non riuscita.", FileName.Text)
                             ElseIf Path.GetExtension(FileName.Text).ToLower = ".doc" Or Path.GetExtension(FileName.Text).ToLower = ".docx" Or Path.GetExtension(FileName.Text).ToLower = ".txt" Or Path.GetExtension(FileName.Text).ToLower = ".xps" Or Path.GetExtension(FileName.Text).ToLower = ".oxps" Then
 
                                 conversione_pdf.converti_doc_txt_xps(FileName.Text, "temp\" + nome_corto, "temp")
                                 'controllo la creazione del file sia avvenuto in fase di aggiunta 
                                 'se il file esiste nel percorso il caricamento è andato a buon fine 
-                                Do Until fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + ".pdf")
-                                    loading.Pausa(9000)
-                                Loop
+                                If Not fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + ".pdf") Then Throw New FileNotFoundException("Conversione in PDF non riuscita.", FileName.Text)
 
                             ElseIf Path.GetExtension(FileName.Text).ToLower = ".pdf" Then
                                 'qualora il pdf sia digitalmente firmato con certificato
@@ -824,8 +818,7 @@ Public Class inseriscipiudocumenti
                                     conversione_pdf.converti_pdf_to_pdf(FileName.Text, nome_corto)
                                 End Try
 
-                                Do
-                                Loop Until fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + "filetmp.pdf")
+                                If Not fs.Exists(loading.percorsodoc.Text + "\temp\" + nome_corto + "filetmp.pdf") Then Throw New FileNotFoundException("Conversione in PDF non riuscita.", FileName.Text)
 
                                 Try
                                     loading.Pausa(900)
