@@ -136,10 +136,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         recordset.Fields("id_categoria").Value = idnuovodellacarpetta
         recordset.Fields("categorie").Value = categoria
         recordset.Update()
-        recordset.Close()
-        ' Takes the new id as the largest id in the table. This matches the row just added only if
-        ' no other insert lands between Update and this query.
-        recordset.Open("Select top 1 id From carpette ORDER BY id desc", connessione, 1, 3)
+        ' The new id is read back from the row just added.
         Dim y As Object = recordset.Fields("id").Value
         recordset.Close()
         Return y
@@ -160,9 +157,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         recordset.Fields("id_gruppo").Value = 0
         recordset.Fields("id_associato").Value = idsottocarpetta
         recordset.Update()
-        recordset.Close()
-        ' Uses the same largest-id rule as creasottocarpetta.
-        recordset.Open("Select top 1 id From fascicolo ORDER BY id desc", connessione, 1, 3)
+        ' The new id is read back from the row just added.
         Dim y As Object = recordset.Fields("id").Value
         recordset.Close()
         Return y
@@ -182,9 +177,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         recordset.Fields("icona").Value = iconanuova
         recordset.Fields("id_gruppo").Value = 0
         recordset.Update()
-        recordset.Close()
-        ' Uses the same largest-id rule as creasottocarpetta.
-        recordset.Open("Select top 1 id From categorie ORDER BY id desc", connessione, 1, 3)
+        ' The new id is read back from the row just added.
         Dim y As Object = recordset.Fields("id").Value
         recordset.Close()
         Return y
