@@ -34,9 +34,7 @@ Public Class converti_sottocarpetta_in_carpetta
         rs.Fields("icona").Value = iconanuova
         rs.Fields("id_gruppo").Value = 0
         rs.Update()
-        rs.Close()
-        ' The returned id is the highest id in categorie, which is taken to be the row just added.
-        rs.Open("Select top 1 id From categorie ORDER BY id desc", cn, 1, 3)
+        ' The new id is read back from the row just added.
         Dim id = rs.Fields("id").Value
         rs.Close()
         Return id
@@ -56,8 +54,6 @@ Public Class converti_sottocarpetta_in_carpetta
         rs.Fields("id_categoria").Value = idnuovodellacarpetta
         rs.Fields("categorie").Value = categoria
         rs.Update()
-        rs.Close()
-        rs.Open("Select top 1 id From carpette ORDER BY id desc", cn, 1, 3)
         Dim id = rs.Fields("id").Value
         rs.Close()
         Return id
@@ -75,8 +71,6 @@ Public Class converti_sottocarpetta_in_carpetta
         rs.Fields("id_gruppo").Value = 0
         rs.Fields("id_associato").Value = idsottocarpetta
         rs.Update()
-        rs.Close()
-        rs.Open("Select top 1 id From fascicolo ORDER BY id desc", cn, 1, 3)
         Dim id = rs.Fields("id").Value
         rs.Close()
         Return id
