@@ -126,9 +126,6 @@ Public Class inserisci_promemoria
             rs.Fields("annoprotocollo").Value = Year(Now)
             rs.Fields("autore").Value = principale.label_txt_user.Text & " / " & My.Computer.Name
             rs.Update()
-            rs.Close()
-
-            rs.Open("Select TOP 1 id From doc ORDER BY id DESC", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             nuovoid = CInt(rs.Fields("id").Value)
             rs.Close()
 
