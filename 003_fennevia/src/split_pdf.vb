@@ -199,9 +199,6 @@ Public Class split_pdf
             rs.Fields("annoprotocollo").Value = Year(Now)
             rs.Fields("autore").Value = principale.label_txt_user.Text & " / " & My.Computer.Name
             rs.Update()
-            rs.Close()
-
-            rs.Open("Select TOP 1 id From doc ORDER BY id DESC", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             nuovoid = CInt(rs.Fields("id").Value)
             rs.Close()
 
