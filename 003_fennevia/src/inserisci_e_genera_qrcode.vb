@@ -134,17 +134,13 @@ Public Class inserisci_e_genera_qrcode
             rs.Fields("giorni_promemoria").Value = giornipreavviso
             rs.Fields("autosave").Value = salvataggioautomatico
             rs.Update()
-            rs.Close()
 
             If nuovo Then
-                rs.Open("Select TOP 1 id From qrcode ORDER BY id DESC", cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                 idappoggio = CInt(rs.Fields("id").Value)
-                rs.Close()
-                rs.Open(comandoperid(cn, "qrcode", idappoggio), , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                 rs.Fields("codice").Value = codiceqrcode(idappoggio)
                 rs.Update()
-                rs.Close()
             End If
+            rs.Close()
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  QRcode (" & idappoggio & " - " & codiceqrcode(idappoggio) & ") salvato.", True)
         Finally
             cn.Close()
