@@ -325,14 +325,7 @@ Public Class crea_sottofascicolo
 			Conn.Close()
 		Catch ex As Exception
 			If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then Conn.Close()
-			loading.ScriviLogErroreData("  ***  ", False)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
-			loading.ScriviLogErroreData("  ***  ", False)
-			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
-			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
-			gestione_errore.ShowDialog()
+			segnala_errore(ex)
 		End Try
 		loading.Pausa(9000)
 
@@ -432,14 +425,7 @@ Public Class crea_sottofascicolo
 			Conn.Close()
 		Catch ex As Exception
 			If Conn.State = ADODB.ObjectStateEnum.adStateOpen Then Conn.Close()
-			loading.ScriviLogErroreData("  ***  ", False)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
-			loading.ScriviLogErroreData("  ***  ", False)
-			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
-			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
-			gestione_errore.ShowDialog()
+			segnala_errore(ex)
 		End Try
 	End Sub
 

@@ -357,14 +357,7 @@ Public Class lista_promemoria
         Catch ex As Exception
             If rs IsNot Nothing AndAlso rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
             If conn IsNot Nothing AndAlso conn.State <> ObjectStateEnum.adStateClosed Then conn.Close()
-            loading.ScriviLogErroreData("  ***  ", False)
-            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-            loading.ScriviLogErroreData("  ***  ", False)
-            gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
-            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-            gestione_errore.ShowDialog()
+            segnala_errore(ex)
         End Try
         principale.chiudiattendere()
     End Sub

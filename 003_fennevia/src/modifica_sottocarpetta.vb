@@ -128,14 +128,7 @@ Public Class modifica_sottocarpetta
 
         Catch ex As Exception
             If connessione.State = ObjectStateEnum.adStateOpen Then connessione.Close()
-            loading.ScriviLogErroreData("  ***  ", False)
-            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-            loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-            loading.ScriviLogErroreData("  ***  ", False)
-            gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
-            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-            gestione_errore.ShowDialog()
+            segnala_errore(ex)
         End Try
 
 

@@ -146,14 +146,7 @@ Partial Public Class principale
                 rs2.Close()
                 connessione.Close()
                 Catch ex As Exception
-                    loading.ScriviLogErroreData("  ***  ", False)
-                    loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
-                    loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
-                    loading.ScriviLogErroreData("  ***  ", False)
-                    gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString()
-                    gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
-                    gestione_errore.ShowDialog()
+                    segnala_errore(ex)
                     Exit Sub
                 Finally
                     If rs2.State <> ObjectStateEnum.adStateClosed Then rs2.Close()

@@ -307,14 +307,7 @@ Partial Public Class principale
             ' for the target file.
             System.IO.File.Move(loading.percorsodoc.Text & "\temp\" & nomefilememo & ".pdf", loading.percorsodoc.Text & "\" & nomefinale)
         Catch ex As Exception
-            loading.ScriviLogErroreData("  ***  ", False)
-            loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
-            loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-            loading.ScriviLogErroreData("  ***  ", False)
-            gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
-            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-            gestione_errore.ShowDialog()
+            segnala_errore(ex)
             Return
 		End Try
 		Do While Not System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomefinale)
