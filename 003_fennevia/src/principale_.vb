@@ -335,6 +335,9 @@ Partial Public Class principale
                 If ListView1.SelectedItems.Item(0).Text = "AGGIUNGI PROMEMORIA" Then
                     Exit Sub
                 End If
+                If ListView1.SelectedItems.Item(0).Text = "GESTISCI GRUPPI" Then
+                    Exit Sub
+                End If
 
                 If ListView1.SelectedItems.Item(0).Text = "AGGIUNGI DOCUMENTO" Then
                     Exit Sub
