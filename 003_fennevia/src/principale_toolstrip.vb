@@ -276,12 +276,12 @@ Partial Public Class principale
         ' Stays 0 if opening or reading fails. Callers can tell this apart from a real number,
         ' which is always at least 1.
         Dim ritorna As Integer = 0
+        Dim ConnSalva As New ADODB.Connection
+        Dim RS As New ADODB.Recordset
         Try
-            Dim ConnSalva As New ADODB.Connection
 
             ConnSalva.ConnectionString = loading.stringa_connect_db
             ConnSalva.Open()
-            Dim RS As New ADODB.Recordset
             ' Gets the row with the highest numeroprotocollo in the given year. The next number is
             ' that value plus one. For example, if the year's highest is 41, this returns 42.
             RS.Open("Select TOP 1 * From doc where annoprotocollo =" & anno & " ORDER BY numeroprotocollo DESC", ConnSalva, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
@@ -303,6 +303,9 @@ Partial Public Class principale
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+        Finally
+            If RS.State <> ADODB.ObjectStateEnum.adStateClosed Then RS.Close()
+            If ConnSalva.State <> ADODB.ObjectStateEnum.adStateClosed Then ConnSalva.Close()
         End Try
 
         Return ritorna
@@ -313,11 +316,11 @@ Partial Public Class principale
         ' Stays 0 when no document has this id, the year field is empty, or the database cannot be
         ' opened.
         Dim ritorna As Integer
+        Dim ConnSalva As New ADODB.Connection
+        Dim RS As New ADODB.Recordset
         Try
-            Dim ConnSalva As New ADODB.Connection
             ConnSalva.ConnectionString = loading.stringa_connect_db
             ConnSalva.Open()
-            Dim RS As New ADODB.Recordset
             RS.Open("Select * From doc where id =" & id, ConnSalva, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Try
                 ' If no row matches, reading the field throws. The inner catch swallows it, and
@@ -328,6 +331,9 @@ Partial Public Class principale
             RS.Close()
             ConnSalva.Close()
         Catch ex As Exception
+        Finally
+            If RS.State <> ADODB.ObjectStateEnum.adStateClosed Then RS.Close()
+            If ConnSalva.State <> ADODB.ObjectStateEnum.adStateClosed Then ConnSalva.Close()
         End Try
 
         Return ritorna
