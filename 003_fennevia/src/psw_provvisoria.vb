@@ -46,9 +46,10 @@ Public Class psw_provvisoria
             Dim sec_password As Object = loading.MD5(id_provvisorio.Text)
             sec_password = Mid(loading.SHA1(sec_password), 1, 10)
             If psw.Text = sec_password Then
+                'imposto la variabile contenente la connessione al database
+                Dim DBatt As New ADODB.Connection
+                Dim rs1att As New ADODB.Recordset
                 Try
-                    'imposto la variabile contenente la connessione al database
-                    Dim DBatt As New ADODB.Connection
                     DBatt.ConnectionString = loading.stringa_connect_db
                     Try
                         DBatt.Open()
@@ -56,7 +57,6 @@ Public Class psw_provvisoria
                         MessageBox.Show("Connessione non stabilita")
                     End Try
                     'resetto la password amministrativa ad admin
-                    Dim rs1att As New ADODB.Recordset
                     Dim sqlatt As String
                     Dim sec_password1 As Object = loading.MD5("admin")
                     sec_password1 = loading.SHA1(sec_password1)
@@ -74,6 +74,16 @@ Public Class psw_provvisoria
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim & "", True)
                     loading.ScriviLogErroreData("  ***  ", False)
+                    If rs1att.State = ADODB.ObjectStateEnum.adStateOpen Then
+                        If rs1att.EditMode <> ADODB.EditModeEnum.adEditNone Then rs1att.CancelUpdate()
+                        rs1att.Close()
+                    End If
+                    If DBatt.State = ADODB.ObjectStateEnum.adStateOpen Then DBatt.Close()
+                    msg_show.Dispose()
+                    msg_show.titolo.Text = "Errore."
+                    msg_show.testo.Text = "La password amministrativa non è stata reimpostata"
+                    msg_show.icona = "errore"
+                    msg_show.ShowDialog()
                 End Try
             Else
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore password al reset password provvisoria ", True)
