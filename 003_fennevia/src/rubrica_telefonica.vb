@@ -134,6 +134,8 @@ prosegui_apertura:
         loading.ordina_listview(ListView1, e)
     End Sub
     Sub caricarubrica()
+        Dim conn_db As New ADODB.Connection
+        Dim rs_db As New ADODB.Recordset
         Try
             attendere.Show()
             '### RIMUOVE ELEMENTI LISTVIEW
@@ -143,7 +145,7 @@ prosegui_apertura:
             Dim grupAa As New ListViewGroup("A/B/C/D/E")
             Dim grupBb As New ListViewGroup("F/G/H/I/J/K/L/M")
             Dim grupCc As New ListViewGroup("N/O/P/Q/R/S/T")
-            Dim grupDd As New ListViewGroup("U/V/W/Y/Z")
+            Dim grupDd As New ListViewGroup("U/V/W/X/Y/Z")
             Dim grupEe As New ListViewGroup("0 a 9")
             Dim grupFf As New ListViewGroup("VARI")
             '####CRESCENTE
@@ -169,8 +171,6 @@ prosegui_apertura:
 
 
             '### CARICA ELEMENTI DI RUBRICA  ##################
-            Dim conn_db As New ADODB.Connection
-            Dim rs_db As New ADODB.Recordset
             conn_db.ConnectionString = loading.stringa_connect_db
             conn_db.Open()
             Dim query As String
@@ -245,6 +245,7 @@ prosegui_apertura:
                 ElseIf nominativo(0).ToString.ToUpper = "U" Or
                 nominativo(0).ToString.ToUpper = "V" Or
                 nominativo(0).ToString.ToUpper = "W" Or
+                nominativo(0).ToString.ToUpper = "X" Or
                 nominativo(0).ToString.ToUpper = "Y" Or
                 nominativo(0).ToString.ToUpper = "Z" Then
                     grupDd.Items.Add(item)
@@ -297,6 +298,8 @@ prosegui_apertura:
         Finally
             ' The Finally closes the wait form on both the success and the error path.
             attendere.Close()
+            If rs_db.State = ObjectStateEnum.adStateOpen Then rs_db.Close()
+            If conn_db.State = ObjectStateEnum.adStateOpen Then conn_db.Close()
         End Try
 
     End Sub
@@ -349,11 +352,11 @@ prosegui_apertura:
         If msg_show.no = 1 Then Exit Sub
 
         If msg_show.si = 1 Then
+            Dim conn_db As New ADODB.Connection
+            Dim rs_db As New ADODB.Recordset
             Try
-                Dim conn_db As New ADODB.Connection
                 conn_db.ConnectionString = loading.stringa_connect_db
                 conn_db.Open()
-                Dim rs_db As New ADODB.Recordset
                 ' The id goes through CInt, so only an integer is placed into the SQL text.
                 rs_db.Open("Select * From rubrica_email where id = " & CInt(ListView1.SelectedItems(0).SubItems(2).Text), conn_db, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                 rs_db.Delete(ADODB.AffectEnum.adAffectCurrent)
@@ -379,6 +382,9 @@ prosegui_apertura:
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
 
+            Finally
+                If rs_db.State = ObjectStateEnum.adStateOpen Then rs_db.Close()
+                If conn_db.State = ObjectStateEnum.adStateOpen Then conn_db.Close()
             End Try
         End If
     End Sub
@@ -513,6 +519,7 @@ prosegui_apertura:
         loading.Pausa(9000)
 
         '### PDF
+        Dim fs As FileStream = Nothing
         Try
 
             ' Nine columns, one for each list column except the hidden id.
@@ -552,7 +559,7 @@ prosegui_apertura:
             Next
 
             Dim document As New Document(PageSize.A4, 100, 100, 25, 25)
-            Dim fs As New FileStream(loading.percorsodoc.Text & "\temp\" & loading.rimuovicaratterinonvalidi(Environment.UserName) & "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
+            fs = New FileStream(loading.percorsodoc.Text & "\temp\" & loading.rimuovicaratterinonvalidi(Environment.UserName) & "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             Dim write As PdfWriter = PdfWriter.GetInstance(document, fs)
             document.Open()
 
@@ -612,6 +619,8 @@ prosegui_apertura:
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
+        Finally
+            If fs IsNot Nothing Then fs.Dispose()
         End Try
     End Sub
     Private Sub ButtonItem1_Click(sender As Object, e As EventArgs) Handles ButtonItem1.Click
