@@ -16,8 +16,8 @@ Public Class rubrina_nuovo_contatto
             Exit Sub
         End If
 
+        Dim conn As New ADODB.Connection
         Try
-            Dim conn As New ADODB.Connection
 
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
@@ -104,6 +104,9 @@ Public Class rubrina_nuovo_contatto
         Catch ex As Exception
             ' On any failure the message and stack trace are logged between "***" markers and
             ' shown in gestione_errore, and the form closes, so the typed input is lost.
+            If conn.State <> ObjectStateEnum.adStateClosed Then
+                conn.Close()
+            End If
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
@@ -199,11 +202,13 @@ Public Class rubrina_nuovo_contatto
     ''' Assigning Text raises TextChanged, so the Save state is re-checked as well.
     ''' </summary>
     Private Sub cap_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cap.KeyPress
-        cap.Text = EstraiNumeri(cap.Text)
+        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
+        If cap.Text <> EstraiNumeri(cap.Text) Then cap.Text = EstraiNumeri(cap.Text) : cap.SelectionStart = cap.Text.Length
     End Sub
 
     Private Sub fax_KeyPress(sender As Object, e As KeyPressEventArgs) Handles fax.KeyPress
-        fax.Text = EstraiNumeri(fax.Text)
+        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
+        If fax.Text <> EstraiNumeri(fax.Text) Then fax.Text = EstraiNumeri(fax.Text) : fax.SelectionStart = fax.Text.Length
     End Sub
 
     Private Sub fax_TextChanged(sender As Object, e As EventArgs) Handles fax.TextChanged
@@ -239,11 +244,13 @@ Public Class rubrina_nuovo_contatto
     End Sub
 
     Private Sub tel_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tel.KeyPress
-        tel.Text = EstraiNumeri(tel.Text)
+        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
+        If tel.Text <> EstraiNumeri(tel.Text) Then tel.Text = EstraiNumeri(tel.Text) : tel.SelectionStart = tel.Text.Length
     End Sub
 
     Private Sub cel_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cel.KeyPress
-        cel.Text = EstraiNumeri(cel.Text)
+        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
+        If cel.Text <> EstraiNumeri(cel.Text) Then cel.Text = EstraiNumeri(cel.Text) : cel.SelectionStart = cel.Text.Length
     End Sub
 
 End Class

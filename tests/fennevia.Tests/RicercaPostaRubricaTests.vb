@@ -712,6 +712,20 @@ Public Class RicercaPostaRubricaTests
     End Sub
 
     <Fact>
+    Public Sub Rubrica_il_telefono_digitato_tiene_solo_le_cifre_nel_loro_ordine()
+        ' Ogni tasto passa dal KeyPress del form; se non è scartato, la casella lo inserisce al cursore.
+        Dim contatto As New Global.fennevia.rubrina_nuovo_contatto()
+        Dim finestra As IntPtr = contatto.tel.Handle
+        For Each tasto As Char In "06a1234"
+            Dim e As New KeyPressEventArgs(tasto)
+            ArchivioDiProva.Esegui(contatto, "tel_KeyPress", contatto.tel, e)
+            If Not e.Handled Then contatto.tel.SelectedText = tasto
+        Next
+        Assert.Equal("061234", contatto.tel.Text)
+        contatto.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Rubrica_e_password_chiedono_il_diritto_e_un_nome_di_almeno_quattro_lettere()
         ' Un utente senza accesso_rubrica non apre la rubrica.
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
