@@ -37,6 +37,8 @@ Public Class splitfile1
 
         Dim pdfWriter As PdfWriter = Nothing
 
+        Dim outStream As FileStream = Nothing
+
         Dim cb As PdfContentByte = Nothing
 
         Dim newPage As PdfImportedPage = Nothing
@@ -62,7 +64,8 @@ Public Class splitfile1
                 'Instantiate the output file
                 doc = New Document(tmpCurrentReader.GetPageSizeWithRotation(1), 18, 18, 18, 18)
                 ' FileMode.Create overwrites an existing output file.
-                pdfWriter = PdfWriter.GetInstance(doc, New FileStream(outputPath, FileMode.Create))
+                outStream = New FileStream(outputPath, FileMode.Create)
+                pdfWriter = PdfWriter.GetInstance(doc, outStream)
 
                 With doc
 
@@ -125,6 +128,9 @@ Public Class splitfile1
 
                     End While
 
+                    pdfWriter.FreeReader(tmpCurrentReader)
+                    tmpCurrentReader.Close()
+
                     tmpCurrentPdfIndex += 1
 
                     ' The next reader is opened only while files remain, and its page count drives
@@ -147,6 +153,9 @@ Public Class splitfile1
             End If
 
         Catch ex As Exception
+
+            If tmpCurrentReader IsNot Nothing Then tmpCurrentReader.Close()
+            If outStream IsNot Nothing Then outStream.Close()
 
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
