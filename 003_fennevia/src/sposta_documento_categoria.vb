@@ -180,6 +180,8 @@ Public Class sposta_documento_categoria
 
     Sub caricafascicoli()
         combo_fascicoli.Items.Clear()
+        combo_sottofascicoli.Items.Clear()
+        combo_sottofascicoli.Enabled = False
         Dim connessione As New ADODB.Connection
         Dim rs As New ADODB.Recordset
         Try
@@ -290,6 +292,7 @@ Public Class sposta_documento_categoria
             msg_show.testo.Text = "L'utente non ha i permessi per accedere a questa funzione."
             msg_show.icona = "errore"
             msg_show.ShowDialog()
+            Me.Close()
             Exit Sub
         End If
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
@@ -397,6 +400,7 @@ Public Class sposta_documento_categoria
             combo_sottofascicoli.Text = rs.Fields("nomesottofascicolo").Value.ToString()
             rs.Close()
         End If
+        connessione.Close()
     End Sub
 
     ''' <summary>

@@ -427,6 +427,61 @@ Public Class DocumentoTests
     End Sub
 
     <Fact>
+    Public Sub Sposta_di_categoria_in_un_altra_sottocarpetta_non_tiene_il_sottofascicolo_di_prima()
+        ' Contratti > Fornitori > Pratica A > Atto 1, e la sottocarpetta Clienti accanto a Fornitori
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        Dim ids As New Dictionary(Of String, Integer)
+        For Each r As String() In {New String() {"carpette", "nomecarpetta", "Fornitori"}, New String() {"carpette", "nomecarpetta", "Clienti"},
+                                   New String() {"fascicolo", "nomefascicolo", "Pratica A"}, New String() {"sottofascicolo", "nomesottofascicolo", "Atto 1"}}
+            Dim rs As ADODB.Recordset = archivio.Apri(r(0))
+            rs.AddNew()
+            rs.Fields(r(1)).Value = r(2)
+            rs.Fields("icona").Value = "0"
+            If r(0) = "carpette" Then rs.Fields("categorie").Value = "Contratti" : rs.Fields("id_categoria").Value = id_carpetta
+            If r(0) = "fascicolo" Then rs.Fields("id_associato").Value = ids("Fornitori")
+            If r(0) = "sottofascicolo" Then rs.Fields("id_carpetta").Value = id_carpetta : rs.Fields("id_sottocarpetta").Value = ids("Fornitori") : rs.Fields("id_fascicolo").Value = ids("Pratica A")
+            rs.Update()
+            rs.Close()
+            rs = archivio.Apri("Select TOP 1 id From " & r(0) & " ORDER BY id DESC")
+            ids(r(2)) = CInt(rs.Fields("id").Value)
+            rs.Close()
+        Next
+        ' Scelto nella lista di Contratti prima di metterlo nel sottofascicolo (lì la lista non lo mostra)
+        seleziona(id)
+        Dim d As ADODB.Recordset = archivio.Apri("Select * From doc where id=" & id)
+        d.Fields("id_associato").Value = ids("Fornitori")
+        d.Fields("id_fascicolo").Value = ids("Pratica A")
+        d.Fields("id_sottofascicolo").Value = ids("Atto 1")
+        d.Update()
+        d.Close()
+
+        ' Il documento si apre al suo posto; l'utente sceglie l'altra sottocarpetta e salva.
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "SpostaDiCategoriaToolStripMenuItem_Click", principale.SpostaDiCategoriaToolStripMenuItem),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.sposta_documento_categoria)(
+                                          Function(s)
+                                              If s.combo_sottofascicoli.Text <> "Atto 1" Then Return False
+                                              s.combo_sottocarpetta.Text = "Clienti"
+                                              s.Button1.PerformClick()
+                                              Return True
+                                          End Function))
+        Assert.Equal(ids("Clienti"), CInt(campo(id, "id_associato")))
+        Assert.Equal(0, CInt(campo(id, "id_fascicolo")))
+        Assert.Equal(0, CInt(campo(id, "id_sottofascicolo")))
+    End Sub
+
+    <Fact>
+    Public Sub Sposta_di_categoria_senza_permesso_di_modifica_si_chiude_dopo_l_avviso()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        login.documenti_modifica = False
+        seleziona(id)
+        Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(principale, "SpostaDiCategoriaToolStripMenuItem_Click", principale.SpostaDiCategoriaToolStripMenuItem))
+        Assert.Contains(dialoghi, Function(d) d.Contains("L'utente non ha i permessi per accedere a questa funzione."))
+        ' Dopo l'avviso la finestra vuota non resta aperta (il suo Salva darebbe errore)
+        Assert.DoesNotContain(dialoghi, Function(d) d.StartsWith("Sposta documento di categoria"))
+        Assert.Equal(id_carpetta, CInt(campo(id, "id_carpetta")))
+    End Sub
+
+    <Fact>
     Public Sub Elimina_documento_toglie_riga_file_allegati_e_preferiti()
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
         File.WriteAllText(Path.Combine(archivio.cartella_documenti, "allegato.txt"), "nota")
