@@ -3,10 +3,10 @@ Public Class sposta_fascicolo_di_sottocarpetta
 
 
     Public Sub caricacat()
+        Dim cn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
 
         Try
-            Dim cn As ADODB.Connection
-            Dim rs As ADODB.Recordset
 
             rs = New ADODB.Recordset
 
@@ -49,6 +49,8 @@ Public Class sposta_fascicolo_di_sottocarpetta
 
         Catch ex As Exception
             attendere.Close()
+            If rs IsNot Nothing AndAlso rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ObjectStateEnum.adStateClosed Then cn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
@@ -170,13 +172,14 @@ Public Class sposta_fascicolo_di_sottocarpetta
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim cn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
         Try
-            Dim cn As ADODB.Connection
             cn = New ADODB.Connection
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
             Dim sSQL As String
-            Dim rs As New ADODB.Recordset
+            rs = New ADODB.Recordset
             Dim appo As inseriscidocumenti.ExtendComboBox
             appo = sottocarpetta.SelectedItem
             Dim appo1 As inseriscidocumenti.ExtendComboBox
@@ -234,6 +237,8 @@ Public Class sposta_fascicolo_di_sottocarpetta
             Me.Close()
             principale.aggiornatotalecontatorecategorie()
         Catch ex As Exception
+            If rs IsNot Nothing AndAlso rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ObjectStateEnum.adStateClosed Then cn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
