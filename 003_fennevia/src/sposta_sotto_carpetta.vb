@@ -1,7 +1,7 @@
 Public Class sposta_sotto_carpetta
     Sub caricacat()
+        Dim adoCon As New ADODB.Connection
         Try
-            Dim adoCon As New ADODB.Connection
             Dim adorecordset As New ADODB.Recordset
             Dim strsql As String
             adoCon.ConnectionString = loading.stringa_connect_db
@@ -34,6 +34,7 @@ Public Class sposta_sotto_carpetta
                 loading.ScriviLogErroreData("  ***  ", False)
             End Try
         Catch ex As Exception
+            If adoCon.State <> 0 Then adoCon.Close()
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
@@ -92,11 +93,11 @@ Public Class sposta_sotto_carpetta
     End Sub
 
     Private Sub ButtonX1_Click(sender As Object, e As EventArgs) Handles ButtonX1.Click
+        Dim adoCon As New ADODB.Connection
         Try
             ' Choosing the current category writes nothing, but the counters are still refreshed
             ' and the form still closes.
             If principale.appoggiocategoria <> carpette.Text Then
-                Dim adoCon As New ADODB.Connection
                 adoCon.ConnectionString = loading.stringa_connect_db
                 adoCon.Open()
                 Dim adorecordset As New ADODB.Recordset
@@ -139,6 +140,7 @@ Public Class sposta_sotto_carpetta
             principale.operazioneconclusa()
             Me.Close()
         Catch ex As Exception
+            If adoCon.State <> 0 Then adoCon.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
