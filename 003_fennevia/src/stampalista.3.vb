@@ -69,6 +69,7 @@ Partial Public Class stampalista
         Dim rs As New ADODB.Recordset
 
         conn.ConnectionString = loading.stringa_connect_db
+        Try
         conn.Open()
         Dim query = "Select * From categorie"
         ' Cursor type 1 is a keyset cursor and lock type 3 is optimistic locking in ADODB.
@@ -92,8 +93,12 @@ Partial Public Class stampalista
             ' loop still advances.
             rs.MoveNext()
         Loop
-        rs.Close()
-        conn.Close()
+        Catch ex As Exception
+            segnala_errore(ex)
+        Finally
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
+        End Try
 
     End Sub
 
