@@ -20,6 +20,8 @@ Partial Public Class stampalista
     ''' red, logged, and reported in a single message after the loop.
     ''' </summary>
     Private Sub ordinevisualizzazione()
+        Dim connessione As New ADODB.Connection()
+        Dim rs As New ADODB.Recordset
         Try
             Dim query_1 As String
 
@@ -33,9 +35,10 @@ Partial Public Class stampalista
 
 
             ' With fewer than 2 characters in the folder combo there is nothing to search. Nothing
-            ' has been disabled yet, so only the waiting form is closed.
+            ' has been disabled yet, so only the waiting screens are closed.
             If Len(combo_categorie.Text) < 2 Then
                 attendere.Close()
+                principale.chiudiattendere()
                 Exit Sub
             End If
             ' The loop checks stopciclo on every row and exits as soon as it becomes 1.
@@ -113,10 +116,8 @@ Partial Public Class stampalista
 
             attendere.Show()
 
-            Dim connessione As New ADODB.Connection()
             connessione.ConnectionString = loading.stringa_connect_db
             connessione.Open()
-            Dim rs As New ADODB.Recordset
             Dim strchecked As String
             strchecked = ""
             ' This fragment begins with "and", so it only works after a where clause. The
@@ -144,7 +145,7 @@ Partial Public Class stampalista
                     If categoriadovecarcare = "carpetta" And combo_categorie.Text <> "Tutte le carpette" Then
                         ' At folder level a row matches either as its own folder or through its
                         ' memo link.
-                        query_1 = "Select * From doc where (id_carpetta =" & idCarp & ") or (id_legame_memo =" & idCarp & ")" & " " & strchecked & " ORDER BY " & ordinecampo & " " & usaordine & ""
+                        query_1 = "Select * From doc where ((id_carpetta =" & idCarp & ") or (id_legame_memo =" & idCarp & "))" & " " & strchecked & " ORDER BY " & ordinecampo & " " & usaordine & ""
                     End If
             End Select
 
@@ -479,7 +480,10 @@ Partial Public Class stampalista
             combo_categorie.Enabled = True
             bt_ferma_ricerca.Visible = False
             ck_vis_allegati.Enabled = True
+            ck_promemoria.Enabled = True
             bt_cerca.Enabled = True
+            If (rs.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+            If (connessione.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then connessione.Close()
             loading.ScriviLogErroreData("  ***  ")
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)

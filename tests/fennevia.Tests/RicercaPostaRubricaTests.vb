@@ -298,6 +298,17 @@ Public Class RicercaPostaRubricaTests
             Assert.Contains("Estratto conto", testo)
             Assert.Contains("Mutuo casa", testo)
             Assert.Contains("Documenti Totali : 00000002", testo)
+
+            ' Una sola carpetta e "solo quelli con promemoria attivo": il documento senza
+            ' promemoria non è in lista.
+            Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc where descrizione='Mutuo casa'")
+            rs.Fields("ricorda").Value = True
+            rs.Update()
+            rs.Close()
+            f.combo_categorie.Text = "Banca"
+            f.ck_promemoria.Checked = True
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_salva_Click", f.bt_cerca)))
+            Assert.Equal({"Mutuo casa"}, testi(f.ListView1, 1))
         Finally
             f.Close()
         End Try
