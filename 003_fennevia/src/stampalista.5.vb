@@ -18,6 +18,7 @@ Partial Public Class stampalista
         Dim query As String
         connessione.ConnectionString = loading.stringa_connect_db
         connessione.Open()
+        Try
         query = "Select * From allegati where id_documento =" & id
 
         ' 1 and 3 are the ADO keyset cursor and optimistic lock values.
@@ -65,8 +66,10 @@ Partial Public Class stampalista
             Next
             rs_allegato.MoveNext()
         Loop
-        rs_allegato.Close()
-        connessione.Close()
+        Finally
+            If rs_allegato.State = ADODB.ObjectStateEnum.adStateOpen Then rs_allegato.Close()
+            connessione.Close()
+        End Try
     End Sub
 
     Private Sub ordinaper_SelectedIndexChanged(sender As Object, e As EventArgs)
@@ -234,6 +237,7 @@ Partial Public Class stampalista
             Dim bwriter As iTextSharp.text.pdf.PdfWriter
             ' FileShare.None keeps other processes out of the file until the document is closed.
             Dim fstream As New FileStream(loading.percorsodoc.Text & "\stampa.pdf", System.IO.FileMode.Create, System.IO.FileAccess.Write, System.IO.FileShare.None)
+            Try
             bwriter = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, fstream)
             ' The table is only held in memory until now. Content can be added to the document
             ' only after Open.
@@ -272,6 +276,15 @@ Partial Public Class stampalista
             doc.Add(iTextSharp.text.Chunk.NEWLINE)
             doc.Add(pdftable)
             doc.Close()
+            Finally
+                If doc.IsOpen() Then
+                    Try
+                        doc.Close()
+                    Catch
+                    End Try
+                End If
+                fstream.Close()
+            End Try
             ' The PDF library leaves the file stream open on Close, so the copy, the mail or the
             ' next export would find stampa.pdf locked.
             fstream.Close()
