@@ -195,6 +195,9 @@ Aspetta:        If Not File.Exists(SaveFileDialog1.FileName.ToString) Then GoTo 
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+            ' Only a folder that no longer exists (a red row) has no password: its document still
+            ' opens, so that it can be linked to another folder.
+            If listacarpette.ContainsKey(CInt(ListView1.SelectedItems(0).SubItems(11).Text)) Then Return
         End Try
         ' Sub-item 8 picks the viewer: "Memo" opens visualizzamemo, anything else opens
         ' visualizza.
