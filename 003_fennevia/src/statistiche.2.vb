@@ -115,6 +115,7 @@ Partial Public Class statistiche
             email_entrata.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
 
             oadoRs.Close()
+            oadoCn.Close()
 
         Catch ex As Exception
             ' Each total has its own Try, so a failure here leaves only this box unchanged and the
@@ -128,8 +129,8 @@ Partial Public Class statistiche
         End Try
     End Sub
     Private Sub totale_rubrica()
+        Dim oadoCn As New ADODB.Connection
         Try
-            Dim oadoCn As New ADODB.Connection
             Dim oadoRs As New ADODB.Recordset
             oadoCn.ConnectionString = loading.stringa_connect_db
             oadoCn.Open()
@@ -137,7 +138,9 @@ Partial Public Class statistiche
             oadoRs.Open(cSQL, oadoCn, 1, 3)
             tot_num_rubrica.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
             oadoRs.Close()
+            oadoCn.Close()
         Catch ex As Exception
+            If oadoCn.State <> 0 Then oadoCn.Close()
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
@@ -178,6 +181,7 @@ Partial Public Class statistiche
             oadoRs.Open(cSQL, oadoCn, 1, 3)
             tot_password.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
             oadoRs.Close()
+            oadoCn.Close()
 
         Catch ex As Exception
             attendere.Close()
@@ -198,6 +202,7 @@ Partial Public Class statistiche
             oadoRs.Open(cSQL, oadoCn, 1, 3)
             tot_preferiti.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
             oadoRs.Close()
+            oadoCn.Close()
 
         Catch ex As Exception
             attendere.Close()
