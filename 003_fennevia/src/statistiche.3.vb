@@ -7,9 +7,9 @@ Partial Public Class statistiche
     ''' counts from one connection. Each count comes from RecordCount on a keyset cursor.
     ''' </summary>
     Private Sub calcola()
+        Dim cn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
         Try
-            Dim cn As ADODB.Connection
-            Dim rs As ADODB.Recordset
             Dim sSQLx As String
 
             cn = New ADODB.ConnectionClass
@@ -179,7 +179,7 @@ Partial Public Class statistiche
             Catch ex As Exception
             End Try
 
-            rs.Close()
+            If rs.State <> 0 Then rs.Close()
             cn.Close()
 
             lista_estensioni.Enabled = True
@@ -197,15 +197,17 @@ Partial Public Class statistiche
             gestione_errore.ShowDialog()
         Finally
             ' Runs on success and on error alike, so the wait form is always closed.
+            If rs IsNot Nothing AndAlso rs.State <> 0 Then rs.Close()
+            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
             caricaestensioni()
             attendere.Close()
         End Try
     End Sub
 
     Private Sub totale_carpette_sottocarpette_fascicoli()
+        Dim cn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
         Try
-            Dim cn As ADODB.Connection
-            Dim rs As ADODB.Recordset
             Dim sSQLx As String
 
             cn = New ADODB.ConnectionClass
@@ -253,6 +255,8 @@ Partial Public Class statistiche
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
+            If rs IsNot Nothing AndAlso rs.State <> 0 Then rs.Close()
+            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
             attendere.Close()
         End Try
     End Sub
