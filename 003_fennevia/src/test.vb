@@ -13,14 +13,17 @@ Public Class test
         myNameSpace = myOlApp.GetNamespace("Mapi")
         ' The inbox is the default one of the current MAPI profile.
         itms = myNameSpace.GetDefaultFolder(Microsoft.Office.Interop.Outlook.OlDefaultFolders.olFolderInbox).Items
-        Console.WriteLine("Total : " & itms.ToString)
-        ' Every inbox item is cast to MailItem.
-        For Each msg In itms
-            Console.WriteLine(msg.CreationTime)
-            Console.WriteLine(msg.SenderName)
-            Console.WriteLine(msg.Subject)
-            Console.WriteLine(msg.Attachments.Count)
-            Console.WriteLine("--------------------------------------------------")
+        Console.WriteLine("Total : " & itms.Count.ToString)
+        ' Only inbox items that are mail items are cast to MailItem.
+        For Each itm As Object In itms
+            If TypeOf itm Is Microsoft.Office.Interop.Outlook.MailItem Then
+                msg = CType(itm, Microsoft.Office.Interop.Outlook.MailItem)
+                Console.WriteLine(msg.CreationTime)
+                Console.WriteLine(msg.SenderName)
+                Console.WriteLine(msg.Subject)
+                Console.WriteLine(msg.Attachments.Count)
+                Console.WriteLine("--------------------------------------------------")
+            End If
         Next
         itms = Nothing
     End Sub
