@@ -21,11 +21,11 @@ Public Class verifica_mancanza_documenti
     ''' </summary>
     Sub caricadadb()
 
+        Dim cn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
+
         Try
             attendere.Show()
-
-            Dim cn As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
 
             ' The Jet 4.0 OLE DB provider is 32-bit only, so this needs a 32-bit process.
             cn.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & loading.percorsodatabase.Text & ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
@@ -169,6 +169,9 @@ Public Class verifica_mancanza_documenti
             loading.ScriviLogErroreData("  - Errore : " & ex.Message, 1)
             loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, 1)
             loading.ScriviLogErroreData("  ***  ", 0)
+        Finally
+            If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn.State <> ObjectStateEnum.adStateClosed Then cn.Close()
         End Try
 
     End Sub
@@ -192,6 +195,9 @@ Public Class verifica_mancanza_documenti
         End Try
 
         loading.Pausa(9000)
+
+        Dim pagina As Document = Nothing
+        Dim stream As FileStream = Nothing
 
         Try
 
@@ -235,9 +241,9 @@ Public Class verifica_mancanza_documenti
             Next
 
             ' A4 page with 100pt left and right margins and 25pt top and bottom.
-            Dim pagina = New Document(PageSize.A4, 100.0F, 100.0F, 25.0F, 25.0F)
+            pagina = New Document(PageSize.A4, 100.0F, 100.0F, 25.0F, 25.0F)
 
-            Dim stream As New FileStream(loading.percorsodoc.Text & "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
+            stream = New FileStream(loading.percorsodoc.Text & "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             PdfWriter.GetInstance(pagina, stream)
 
             pagina.Open()
@@ -286,6 +292,13 @@ Public Class verifica_mancanza_documenti
             loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, 1)
             loading.ScriviLogErroreData("  ***  ", 0)
         Finally
+            If pagina IsNot Nothing AndAlso pagina.IsOpen() Then
+                Try
+                    pagina.Close()
+                Catch
+                End Try
+            End If
+            If stream IsNot Nothing Then stream.Dispose()
             attendere.Close()
         End Try
 
