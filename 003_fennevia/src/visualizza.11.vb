@@ -289,6 +289,7 @@ Partial Public Class visualizza
                             printDialog.Document.Print()
                         End If
                     Catch ex As Exception
+                        segnala_errore(ex)
                     End Try
                 End If
             End Using
@@ -472,7 +473,9 @@ Partial Public Class visualizza
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         Finally
-            cmd_documento.Close()
+            If (cmd_documento.State And ADODB.ObjectStateEnum.adStateOpen) <> 0 Then
+                cmd_documento.Close()
+            End If
             db.Close()
         End Try
         ' Refreshes the favourites list if it is open, so it shows the change straight away.
