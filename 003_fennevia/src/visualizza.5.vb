@@ -98,6 +98,7 @@ Partial Public Class visualizza
                     Dim rs As Recordset = New RecordsetClass()
                     conn.ConnectionString = loading.stringa_connect_db
                     conn.Open()
+                    Try
                     ' CLng makes sure only a number is concatenated into the query; a non-numeric
                     ' id throws before the query runs.
                     rs.Open("Select * From doc where id =" & CLng(organigramma.idfile), conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -106,8 +107,10 @@ Partial Public Class visualizza
                     principale.nomeallegatomail = loading.percorsodoc.Text & "\" & rs.Fields("documento").Value
                     url = loading.percorsodoc.Text & "\" & rs.Fields("documento").Value
 
-                    rs.Close()
-                    conn.Close()
+                    Finally
+                        If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+                        conn.Close()
+                    End Try
 
                 Case "fascicoli"
                     url = loading.percorsodoc.Text & "\" & visualizza_fascicoli.ListView1.SelectedItems(0).SubItems(1).Text
@@ -145,6 +148,7 @@ Partial Public Class visualizza
                     Dim rs As Recordset = New RecordsetClass()
                     conn.ConnectionString = loading.stringa_connect_db
                     conn.Open()
+                    Try
                     ' CInt limits the id to the Int32 range, unlike the CLng used by the other
                     ' cases.
                     rs.Open("Select * From doc where id =" & CInt(principale.appoggio_idcarpetta), conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -158,8 +162,10 @@ Partial Public Class visualizza
                     url = loading.percorsodoc.Text & "\" & rs.Fields("documento").Value
                     principale.nomeallegatomail = rs.Fields("documento").Value
 
-                    rs.Close()
-                    conn.Close()
+                    Finally
+                        If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+                        conn.Close()
+                    End Try
 
                 Case "lista_promemoria"
 
@@ -167,6 +173,7 @@ Partial Public Class visualizza
                     Dim rs As Recordset = New RecordsetClass()
                     conn.ConnectionString = loading.stringa_connect_db
                     conn.Open()
+                    Try
                     rs.Open("Select * From doc where id =" & CLng(lista_promemoria.idrichiedente), conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
                     idappoggio = rs.Fields("id").Value
                     Dim idcarpetta As Integer = rs.Fields("id_carpetta").Value.ToString
@@ -176,14 +183,17 @@ Partial Public Class visualizza
                     url = loading.percorsodoc.Text & "\" & rs.Fields("documento").Value
                     principale.nomeallegatomail = rs.Fields("documento").Value
 
-                    rs.Close()
-                    conn.Close()
+                    Finally
+                        If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+                        conn.Close()
+                    End Try
                 Case "cronologia"
 
                     Dim conn As Connection = New ConnectionClass()
                     Dim rs As Recordset = New RecordsetClass()
                     conn.ConnectionString = loading.stringa_connect_db
                     conn.Open()
+                    Try
                     ' Only the first matching history row is read. If there are no rows, reading
                     ' Fields at EOF throws.
                     rs.Open("Select * From doc_logmodifiche where id_doc =" & CLng(idcronologia), conn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
@@ -200,8 +210,10 @@ Partial Public Class visualizza
                     url = loading.percorsodoc.Text & "\" & rs.Fields("documento").Value
                     principale.nomeallegatomail = rs.Fields("documento").Value
 
-                    rs.Close()
-                    conn.Close()
+                    Finally
+                        If (rs.State And ObjectStateEnum.adStateOpen) <> 0 Then rs.Close()
+                        conn.Close()
+                    End Try
                     ' History entries are shown with the data panel disabled.
                     PanelEx1.Enabled = False
                 Case "insert"
