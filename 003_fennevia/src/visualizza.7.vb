@@ -79,6 +79,7 @@ Partial Public Class visualizza
         Dim lConnection As New ADODB.Connection
         lConnection.ConnectionString = loading.stringa_connect_db
         lConnection.Open()
+        Try
         Dim lRecordSet As New ADODB.Recordset
         lRecordSet.Open("INSERT INTO doc_logmodifiche select * FROM doc WHERE id =" & id, lConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         loading.pausa(9000)
@@ -89,7 +90,9 @@ Partial Public Class visualizza
         lRecordSet.Fields("id_doc").Value = CInt(idappoggio)
         lRecordSet.Update()
         lRecordSet.Close()
-        lConnection.Close()
+        Finally
+            lConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -100,7 +103,8 @@ Partial Public Class visualizza
         ' Built before the Try, from the record id and the first document's name, e.g. id 42 and
         ' "scan.pdf" give "ID42-scan.pdf". It names the merged file and is used again in Finally
         ' to reload the viewer.
-        Dim risposta As Object = "ID" & idappoggio & "-" & lista_documenti.Items(0).SubItems(1).Text
+        Dim risposta As Object = "ID" & idappoggio & "-" & If(lista_documenti.Items.Count > 0, lista_documenti.Items(0).SubItems(1).Text, "")
+        Dim lConnection As ADODB.Connection = Nothing
 
         Try
             ' Or does not short-circuit, so all three checks run. A save needs at least one
@@ -150,7 +154,7 @@ Partial Public Class visualizza
 
             '<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<< MODIFICO IL RECORD >>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>>
 
-            Dim lConnection As New ADODB.Connection
+            lConnection = New ADODB.Connection
             lConnection.ConnectionString = loading.stringa_connect_db
             lConnection.Open()
 
@@ -222,6 +226,9 @@ Partial Public Class visualizza
                 ' Blocks until the stamped copy exists, so the MD5 below is taken from the written
                 ' file. Nothing else ends the wait.
                 Do Until File.Exists(loading.percorsodoc.Text & "\" & lista_documenti.Items(0).SubItems(1).Text.Replace(".pdf", "") & "timbro.pdf")
+                Loop
+                Do While lista_documenti.Items(0).SubItems.Count < 5
+                    lista_documenti.Items(0).SubItems.Add("")
                 Loop
                 lista_documenti.Items(0).SubItems(4).Text = principale.CreateMD5StringFromFile(loading.percorsodoc.Text & "\" & lista_documenti.Items(0).SubItems(1).Text.Replace(".pdf", "") & "timbro.pdf").ToString
                 ' Renames the row to the stamped copy, so the record below stores the stamped file
@@ -307,6 +314,9 @@ Partial Public Class visualizza
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
+            If lConnection IsNot Nothing AndAlso lConnection.State <> ADODB.ObjectStateEnum.adStateClosed Then
+                lConnection.Close()
+            End If
             ' Restarts the recent-items refresh whether or not the save succeeded.
             principale.aggiorna_recenti.Start()
 
