@@ -97,10 +97,10 @@ Partial Public Class visualizza
     End Sub
 
     Public Sub verificaemailinviate(id As Integer)
+        Dim conn As ADODB.Connection = Nothing
         Try
 
 
-            Dim conn As ADODB.Connection
             Dim rs As ADODB.Recordset
 
             conn = New ADODB.Connection
@@ -129,6 +129,8 @@ Partial Public Class visualizza
 
         Catch ex As Exception
 
+        Finally
+            If conn IsNot Nothing AndAlso conn.State <> 0 Then conn.Close()
         End Try
     End Sub
     Public Sub verificamodifiche(id As Integer)
@@ -243,7 +245,7 @@ Partial Public Class visualizza
             file = CStr(Math.Round((file / 1024 / 1024) / 1024, 2)) & ""
             tipo1 = " GB"
 
-        ElseIf file >= 1048576 And file < 1073741824 Then
+        ElseIf file >= 1048576 And file <= 1073741824 Then
 
             file = CStr(Math.Round(file / 1024 / 1024, 2)) & ""
             tipo1 = " MB"
@@ -370,6 +372,8 @@ Partial Public Class visualizza
 
 
                 Dim o As ListViewItem
+                Dim inStream As FileStream = Nothing
+                Dim outStream As FileStream = Nothing
 
                 Try
 
@@ -387,8 +391,6 @@ Partial Public Class visualizza
                     ' value hands the copy to Windows with its own progress and confirmation
                     ' dialogs.
                     If principale.trasfermento_file_windows = 0 Then
-                        Dim inStream As FileStream
-                        Dim outStream As FileStream
                         inStream = New FileStream(percorsointerno, FileMode.Open)
                         outStream = New FileStream(nomefileout, FileMode.Create)
 
@@ -418,10 +420,13 @@ Partial Public Class visualizza
                     End If
 
 
+                Catch ex As OperationCanceledException
+                    Exit Sub
                 Catch ex As Exception
-
+                    Throw
                 Finally
-
+                    If outStream IsNot Nothing Then outStream.Close()
+                    If inStream IsNot Nothing Then inStream.Close()
                     ProgressBar1.Visible = False
                     ProgressBar1.Value = 0
                 End Try
