@@ -13,11 +13,13 @@ Public Class visualizza_cronologia
         Me.Text = Replace(Me.Text, " - v." & System.Diagnostics.FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, "")
 
         'riempimento lista corrispondenze
+        Dim ConnessionePOP As ADODB.Connection = Nothing
+        Dim CorrezioneCop As ADODB.Recordset = Nothing
         Try
-            Dim ConnessionePOP As New ADODB.Connection
+            ConnessionePOP = New ADODB.Connection
             ConnessionePOP.ConnectionString = loading.stringa_connect_db
             ConnessionePOP.Open()
-            Dim CorrezioneCop As New ADODB.Recordset
+            CorrezioneCop = New ADODB.Recordset
 
             'CREO CONNESSIONE
             CorrezioneCop.Open("Select * From doc_logmodifiche where id=" & idappoggio & " ORDER BY data_modifica DESC ", ConnessionePOP, 1, 3)
@@ -38,6 +40,8 @@ Public Class visualizza_cronologia
         Catch exception As Exception
             ' After a failed query, the list keeps any rows already added and the title setup
             ' below still runs.
+            If CorrezioneCop IsNot Nothing AndAlso CorrezioneCop.State <> ADODB.ObjectStateEnum.adStateClosed Then CorrezioneCop.Close()
+            If ConnessionePOP IsNot Nothing AndAlso ConnessionePOP.State <> ADODB.ObjectStateEnum.adStateClosed Then ConnessionePOP.Close()
             MsgBox(exception.Message)
         End Try
 
