@@ -21,11 +21,11 @@ Public Class visualizza_email_entrata
         Me.DoubleBuffered = True
         Me.TopMost = True
         Me.Icon = principale.Icon
+        Dim Connection As New ADODB.Connection
+        Dim Recordset_user As New ADODB.Recordset
         Try
-            Dim Connection As New ADODB.Connection
             Connection.ConnectionString = loading.stringa_connect_db
             Connection.Open()
-            Dim Recordset_user As New ADODB.Recordset
             Recordset_user.Open("Select * From protocollo_email_entrata where numero_protocollo = " & CInt(principale.ListView1.SelectedItems.Item(0).Text), Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             id.Text = Recordset_user.Fields("numero_protocollo").Value
@@ -57,6 +57,9 @@ Public Class visualizza_email_entrata
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+        Finally
+            If (Recordset_user.State And CInt(ADODB.ObjectStateEnum.adStateOpen)) <> 0 Then Recordset_user.Close()
+            If (Connection.State And CInt(ADODB.ObjectStateEnum.adStateOpen)) <> 0 Then Connection.Close()
         End Try
         Me.TopMost = False
 
@@ -76,12 +79,7 @@ Public Class visualizza_email_entrata
         inizio = -1
         fine = -1
         messag = messag.Replace("=" & vbCrLf, "")
-        For ii = 1 To 255
-            Testochr = Hex(ii)
-            If Len(Testochr) = 1 Then Testochr = "0" & Testochr
-            Testochr = "=" & Testochr
-            messag = messag.Replace(Testochr, Chr(ii))
-        Next ii
+        messag = System.Text.RegularExpressions.Regex.Replace(messag, "=(?!00)([0-9A-F]{2})", Function(m) Chr(Convert.ToInt32(m.Groups(1).Value, 16)))
 
         inizio = LCase(messag).IndexOf("<html")
         If inizio > -1 Then
@@ -93,8 +91,6 @@ Public Class visualizza_email_entrata
     End Sub
     Private Sub bt_stampa_Click(sender As Object, e As EventArgs) Handles bt_stampa.Click
         wb1.ShowPrintDialog()
-        wb1.Print()
-        wb1.Print()
     End Sub
 
     Private Sub bt_chiudi_Click(sender As Object, e As EventArgs)
