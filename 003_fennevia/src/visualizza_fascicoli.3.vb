@@ -178,10 +178,9 @@ Partial Public Class visualizza_fascicoli
         ordinamento1.Text = principale.ordinamento1.Text
 
 
-        ' Formatting and then assigning back keeps only the date part. The string is parsed again
-        ' under the current culture.
-        ordina_data_da.Value = Format(visualizza_sottocarpette.ordina_data_da.Value, "dd/MM/yyyy")
-        ordina_data_a.Value = Format(visualizza_sottocarpette.ordina_data_a.Value, "dd/MM/yyyy")
+        ' Taking the Date part keeps only the date, independent of the current culture.
+        ordina_data_da.Value = visualizza_sottocarpette.ordina_data_da.Value.Date
+        ordina_data_a.Value = visualizza_sottocarpette.ordina_data_a.Value.Date
 
 
         ' The subfolder name and ID must already be set before this point, because the title below
