@@ -39,6 +39,9 @@ Partial Public Class visualizza_fascicoli
     ''' </summary>
     Sub caricadocumenti()
 
+        Dim connessione As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
+
         Try
 
 
@@ -51,8 +54,6 @@ Partial Public Class visualizza_fascicoli
             Dim righe As ListViewItem
 
 
-            Dim connessione As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
             Dim sqls As String
 
 
@@ -69,7 +70,8 @@ Partial Public Class visualizza_fascicoli
                 gestione_errore.testo.Text = ex.Message.ToString
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
-                rs.Close()
+                If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+                Exit Sub
 
             End Try
 
@@ -150,7 +152,7 @@ Partial Public Class visualizza_fascicoli
             sqls = "Select * From sottofascicolo where id_fascicolo=" & CInt(principale.flag_aggiungifascicolo_idassociato) & " ORDER BY nomesottofascicolo " & principale.ordinaper1
             rs.Open(sqls, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
-            Dim nomeicona As String
+            Dim nomeicona As Object
 
             Do While Not rs.EOF
 
@@ -422,7 +424,7 @@ vaialdocnormale:
 
                     ' If the file is missing, iconafile stays Nothing and & turns it into an empty
                     ' string, so captions that show the size end with an empty line.
-                    Dim iconafile As Object
+                    Dim iconafile As Object = Nothing
                     If Not (String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                         If (System.IO.File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                             Dim infofile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value)
@@ -639,7 +641,7 @@ vaialprossimomemo:
                 If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(rs.Fields("data").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(rs.Fields("data").Value), "dd/MM/yyyy")) Then
 
 
-                    Dim iconafile As Object
+                    Dim iconafile As Object = Nothing
                     If Not (String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                         If (System.IO.File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                             Dim infofile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value)
@@ -704,7 +706,7 @@ vaialprossimomemo:
                         GoTo vaialprossimo
                     End If
                     ' Grouping below uses the first character of descrizione, not of the composed
-                    ' caption. An empty descrizione makes Chars(0) throw and ends the load.
+                    ' caption. An empty descrizione is grouped under VARI.
                     Dim valorex As String = rs.Fields("descrizione").Value
                     Dim mioDescrizione As String = ""
                     ' Same caption layouts as for memos.
@@ -763,7 +765,7 @@ vaialprossimomemo:
 
                     If loading.vis_categorie.Text = 0 Then
                         Dim primacat As Char
-                        primacat = valorex.Chars(0)
+                        primacat = If(String.IsNullOrEmpty(valorex), " "c, valorex.Chars(0))
                         Dim primacategoria As String = primacat.ToString.ToUpper
                         ' Documents use the six letter ranges of the group headers. X has no case
                         ' and falls to Case Else with the non-letters.
@@ -878,7 +880,7 @@ vaialprossimomemo:
 
                             Case Else
                                 Dim primac As Char
-                                primac = valorex.Chars(0)
+                                primac = primacat
                                 ' A leading digit goes to "0 a 9"; anything else goes to VARI.
                                 If (IsNumeric(primac.ToString)) Then
 
@@ -911,6 +913,7 @@ vaialprossimo:
 
             ElseIf principale.visuale_list.Text = "Visualizza icone a elenco" Then
                 ' Only the title column is visible; the other four have width 0.
+                ListView1.Columns.Clear()
                 ListView1.Columns.Add("Titolo del documento", 500, HorizontalAlignment.Left)
                 ListView1.Columns.Add("Nome del file", 0, HorizontalAlignment.Left)
                 ListView1.Columns.Add("Nome del file", 0, HorizontalAlignment.Left)
@@ -931,6 +934,8 @@ vaialprossimo:
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If connessione.State <> ADODB.ObjectStateEnum.adStateClosed Then connessione.Close()
         End Try
     End Sub
 

@@ -247,6 +247,12 @@ Public Class ContenitoriTests
         Dim vf As Global.fennevia.visualizza_fascicoli = Forms.visualizza_fascicoli
         Assert.True(vf.Visible)
         Assert.Equal({"Preventivo"}, ArchivioDiProva.Voci(vf.ListView1).Where(Function(t) t <> "").ToArray())
+
+        ' Un documento senza titolo (il primo in ordine di nome) va nel gruppo VARI e non ferma il caricamento.
+        Dim id_senza_titolo As Integer = documento("", "Contratti", id_carpetta, id_sotto, id)
+        senza_errori(Sub() vf.caricadocumenti())
+        Assert.Equal({"Preventivo"}, ArchivioDiProva.Voci(vf.ListView1).Where(Function(t) t <> "").ToArray())
+        Assert.Equal("VARI", vf.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.SubItems.Count > 5 AndAlso i.SubItems(5).Text = CStr(id_senza_titolo)).Group.Header)
     End Sub
 
     <Fact>
