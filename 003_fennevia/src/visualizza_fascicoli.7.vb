@@ -41,6 +41,7 @@ Partial Public Class visualizza_fascicoli
                 End Try
                 Dim rs As ADODB.Recordset
                 rs = New ADODB.Recordset
+                Try
                 ' Cursor type 1 and lock type 3 are the ADO keyset and optimistic values, which
                 ' give the updatable recordset the field writes below need. SubItems(5) holds the
                 ' document id. Non-numeric text makes CInt throw into the outer Catch.
@@ -71,8 +72,10 @@ Partial Public Class visualizza_fascicoli
                 principale.operazioneconclusa()
                 contatore()
 
-                rs.Close()
-                cn.Close()
+                Finally
+                    If rs.State <> 0 Then rs.Close()
+                    If cn.State <> 0 Then cn.Close()
+                End Try
             End If
             Exit Sub
         Catch ex As Exception
@@ -173,6 +176,7 @@ Partial Public Class visualizza_fascicoli
                         MessageBox.Show("Errore : " + exstr.Message.ToString)
                     End Try
                     Dim rs As New ADODB.Recordset
+                    Try
                     rs.Open("Select * From sottofascicolo where CInt(id) = " & CInt(ListView1.SelectedItems(0).SubItems(3).Text), cn, 1, 3)
                     rs.Delete()
                     rs.Close()
@@ -217,6 +221,10 @@ Partial Public Class visualizza_fascicoli
                     System.Threading.Thread.Sleep(0)
                     cn.Close()
                     principale.operazioneconclusa()
+                    Finally
+                        If rs.State <> 0 Then rs.Close()
+                        If cn.State <> 0 Then cn.Close()
+                    End Try
                 Catch ex As Exception
                     loading.ScriviLogErroreData("  ***  ", False)
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -329,11 +337,8 @@ Partial Public Class visualizza_fascicoli
         visualizzamemo.creahtml(nome)
         loading.Pausa(9000)
         gestione_mail.Dispose()
-        ' Returns only once the converted file exists in the temp folder. The UI thread is held
-        ' here until then, and the form cannot repaint.
-        Do
-
-        Loop Until (System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nome & ".pdf") = True)
+        ' creahtml has already reported a failed PDF: there is nothing to send.
+        If System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nome & ".pdf") = False Then visualizzamemo.Close() : Exit Sub
 
         visualizzamemo.Close()
 
@@ -342,10 +347,12 @@ Partial Public Class visualizza_fascicoli
         ' example, id 42 with protocol 7 gives "memo_id_42-proto_7_<year>-<time>.pdf".
         nomerif = "memo_id_" & ListView1.SelectedItems(0).SubItems(5).Text & "-proto_" & principale.ritornanumeroprotocollo(CInt(ListView1.SelectedItems(0).SubItems(5).Text)) & "_" & principale.ritornaannoprotocollo(CInt(ListView1.SelectedItems(0).SubItems(5).Text)) & "-" & Now.ToString.Replace("/", "_").Replace(":", "_") & ".pdf"
         Try
-            ' A failed move is ignored. The wait below then depends on the renamed file appearing
-            ' anyway.
+            ' A failed move is reported and the mail is not prepared, because the renamed file
+            ' would never appear for the wait below.
             System.IO.File.Move(loading.percorsodoc.Text & "\temp\" & nome & ".pdf", loading.percorsodoc.Text & "\" & nomerif)
         Catch ex As Exception
+            segnala_errore(ex)
+            Exit Sub
         End Try
         Do
 
