@@ -45,13 +45,12 @@ Partial Public Class visualizza_sottocarpette
 
 
             If msg_show.si = 1 Then
+                Dim Connection As New ADODB.Connection()
                 Try
 
-                    Dim Connection As New ADODB.Connection()
                     Connection.ConnectionString = loading.stringa_connect_db
                     Try
-                        ' On failure the message is shown and execution goes on. The Open below
-                        ' then fails on the closed connection and reaches the outer Catch.
+                        ' On failure the message is shown and the deletion stops here.
                         Connection.Open()
                     Catch ex As Exception
 
@@ -60,17 +59,13 @@ Partial Public Class visualizza_sottocarpette
                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                         loading.ScriviLogErroreData("  ***  ", False)
                         MessageBox.Show("Errore : " & ex.Message.ToString())
+                        Exit Sub
                     End Try
                     'attraverso l'ado recordset apro la connessione verso una determinata tabella
                     Dim Recordset As New ADODB.Recordset()
                     ' Cursor type 1 and lock type 3 are ADO's keyset cursor and optimistic
-                    ' locking, which the Delete calls need. The case file row goes first, so its
-                    ' documents and subfolders are removed only after it is gone. If no row
-                    ' matches, Delete raises and the outer Catch logs it before any document is
-                    ' touched.
-                    Recordset.Open("Select * From fascicolo where CInt(id) = " & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, 1, 3)
-                    Recordset.Delete()
-                    Recordset.Close()
+                    ' locking, which the Delete calls need. The case file row goes last, so it
+                    ' is removed only after its documents and subfolders are gone.
 
                     System.Threading.Thread.Sleep(0)
 
@@ -111,6 +106,9 @@ Partial Public Class visualizza_sottocarpette
                         Recordset.MoveNext()
                     End While
                     Recordset.Close()
+                    Recordset.Open("Select * From fascicolo where CInt(id) = " & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, 1, 3)
+                    Recordset.Delete()
+                    Recordset.Close()
 
                     ' SubItems(1) is read before the row is removed on the next line, because
                     ' SelectedItems(0) no longer points to it afterwards.
@@ -122,6 +120,7 @@ Partial Public Class visualizza_sottocarpette
                     Connection.Close()
                     principale.operazioneconclusa()
                 Catch ex As Exception
+                    If Connection.State <> ADODB.ObjectStateEnum.adStateClosed Then Connection.Close()
                     loading.ScriviLogErroreData("  ***  ", False)
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore : " & ex.Message, True)
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
@@ -213,10 +212,9 @@ Partial Public Class visualizza_sottocarpette
         visualizzamemo.creahtml(html_pdf)
         loading.Pausa(9000)
         gestione_mail.Dispose()
-        ' The temp file name is html_pdf with a second ".pdf" appended. The loop's only exit is
-        ' the file appearing.
-        Do Until System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & html_pdf & ".pdf")
-        Loop
+        ' The temp file name is html_pdf with a second ".pdf" appended. creahtml has already
+        ' reported a failed PDF: there is nothing to send.
+        If Not System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & html_pdf & ".pdf") Then visualizzamemo.Close() : Exit Sub
         visualizzamemo.Close()
         ' The final name joins the document id, its protocol number and year, and the same kind of
         ' timestamp.
@@ -224,10 +222,11 @@ Partial Public Class visualizza_sottocarpette
         Try
             System.IO.File.Move(loading.percorsodoc.Text & "\temp\" & html_pdf & ".pdf", loading.percorsodoc.Text & "\" & nomefile)
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
-        ' A failed Move is swallowed above, so this waits until the renamed file exists.
+        ' A failed Move ends the handler above, so this waits until the renamed file exists.
         Do Until System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomefile)
         Loop
         ' The mail form is given the moved file, not the temp one.
