@@ -105,6 +105,7 @@ Partial Public Class visualizza_sottofascicoli
 
         conne.ConnectionString = loading.stringa_connect_db
         conne.Open()
+        Try
         Dim strs5 As String
         ' Documents are counted by sub-folder id alone, and any row in the 'Memo' category is left
         ' out.
@@ -122,6 +123,10 @@ Partial Public Class visualizza_sottofascicoli
         rs5.Open(strs5, conne, 1, 3)
         txt_memo.Text = "Memo ( " & rs5.RecordCount.ToString("D5") & " )"
         rs5.Close()
+        Finally
+            If rs5.State <> ObjectStateEnum.adStateClosed Then rs5.Close()
+            conne.Close()
+        End Try
     End Sub
 
     ''' <summary>
