@@ -158,10 +158,10 @@ Partial Public Class visualizza_sottofascicoli
         ordinamento1.Text = principale.ordinamento1.Text
 
 
-        ' The date filters copy the range from visualizza_sottocarpette. The text round trip keeps
-        ' only the date part.
-        ordina_data_da.Value = Format(visualizza_sottocarpette.ordina_data_da.Value, "dd/MM/yyyy")
-        ordina_data_a.Value = Format(visualizza_sottocarpette.ordina_data_a.Value, "dd/MM/yyyy")
+        ' The date filters copy the range from visualizza_sottocarpette. Only the date part is
+        ' kept.
+        ordina_data_da.Value = visualizza_sottocarpette.ordina_data_da.Value.Date
+        ordina_data_a.Value = visualizza_sottocarpette.ordina_data_a.Value.Date
 
 
         ' Documents are loaded only after the sort and date controls are filled.
