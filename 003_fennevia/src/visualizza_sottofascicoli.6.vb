@@ -15,12 +15,14 @@ Partial Public Class visualizza_sottofascicoli
     ''' date and highlight filters before the view mode is applied.
     ''' </summary>
     Sub caricadocumenti()
+        Dim conn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
         Try
             ListView1.Items.Clear()
 
             Dim item1 As ListViewItem
-            Dim conn As New ADODB.Connection()
-            Dim rs As ADODB.Recordset = New ADODB.Recordset
+            conn = New ADODB.Connection()
+            rs = New ADODB.Recordset
             Dim mySQL As String
 
             Try
@@ -40,7 +42,8 @@ Partial Public Class visualizza_sottofascicoli
                 My.Forms.gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
                 My.Forms.gestione_errore.ShowDialog()
-                rs.Close()
+                If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+                Exit Sub
 
             End Try
 
@@ -127,7 +130,7 @@ Partial Public Class visualizza_sottofascicoli
 
                     ' dimensione stays Nothing when the file is missing, and concatenated with &
                     ' it adds an empty line to the caption.
-                    Dim dimensione As Object
+                    Dim dimensione As Object = Nothing
                     Dim estensione As Object
                     If Not String.IsNullOrEmpty(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
                         If File.Exists(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
@@ -311,7 +314,7 @@ Partial Public Class visualizza_sottofascicoli
 
                 If CDate(Format(Me.ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(rs("data").Value), "dd/MM/yyyy")) And CDate(Format(Me.ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(rs("data").Value), "dd/MM/yyyy")) Then
 
-                    Dim dimensione As Object
+                    Dim dimensione As Object = Nothing
                     If Not String.IsNullOrEmpty(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
                         If File.Exists(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
                             Dim lFileSize4 As FileInfo = My.Computer.FileSystem.GetFileInfo(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value)
@@ -429,7 +432,7 @@ Partial Public Class visualizza_sottofascicoli
 
 
                     If My.Forms.loading.vis_categorie.Text = 0 Then
-                        Dim lettera As Char = nome(0)
+                        Dim lettera As Char = If(nome.Length > 0, nome(0), " "c)
                         Dim testo As String = lettera.ToString.ToUpper
                         ' The uppercased first letter picks the group. X and accented letters have
                         ' no case and fall to Case Else.
@@ -492,7 +495,7 @@ Partial Public Class visualizza_sottofascicoli
 
                             Case Else
 
-                                Dim lettera1 As Char = nome(0)
+                                Dim lettera1 As Char = lettera
                                 ' IsNumeric on a single character sends digits 0 to 9 to "0 a 9".
                                 ' Anything else goes to VARI.
                                 If IsNumeric(lettera1.ToString) Then
@@ -517,6 +520,7 @@ Partial Public Class visualizza_sottofascicoli
             ElseIf My.Forms.principale.visuale_list.Text = "Visualizza icone a elenco" Then
                 ' Only the title column is visible, at 500 pixels. The others have width 0 and
                 ' stay hidden.
+                ListView1.Columns.Clear()
                 ListView1.Columns.Add("Titolo del documento", 500, HorizontalAlignment.Left)
                 ListView1.Columns.Add("Nome del file", 0, HorizontalAlignment.Left)
                 ListView1.Columns.Add("Nome del file", 0, HorizontalAlignment.Left)
@@ -527,6 +531,8 @@ Partial Public Class visualizza_sottofascicoli
             End If
 
         Catch ex As Exception
+            If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If conn IsNot Nothing AndAlso conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
             ' Any error in the load is logged with the user name and a stack trace with spaces
             ' removed. The wait form is then closed and the error shown in a modal dialog.
             My.Forms.loading.ScriviLogErroreData("  ***  ", False)
