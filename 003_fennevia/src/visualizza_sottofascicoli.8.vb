@@ -87,9 +87,11 @@ Partial Public Class visualizza_sottofascicoli
                     gestione_errore.testo.Text = ex.Message.ToString
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
+                    Exit Sub
 
                 End Try
                 Dim rs2 As New ADODB.Recordset
+                Try
                 ' Cursor type 1 (keyset) and lock type 3 (optimistic) allow the row to be updated
                 ' in place. CInt throws if the id text is not numeric.
                 rs2.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), connessione2, 1, 3)
@@ -121,6 +123,10 @@ Partial Public Class visualizza_sottofascicoli
                 contatore()
                 rs2.Close()
                 connessione2.Close()
+                Finally
+                    If rs2.State <> 0 Then rs2.Close()
+                    If connessione2.State <> 0 Then connessione2.Close()
+                End Try
 
             End If
 
@@ -179,19 +185,20 @@ Partial Public Class visualizza_sottofascicoli
         visualizzamemo.creahtml(htmlverifica)
         loading.Pausa(9000)
         gestione_mail.Dispose()
-        ' creahtml's output gets ".pdf" appended to a name that already ends in ".pdf". This loop
-        ' spins on the UI thread until that file exists, with no time limit.
-        Do Until File.Exists(loading.percorsodoc.Text & "\temp\" & htmlverifica & ".pdf")
-        Loop
+        ' creahtml's output gets ".pdf" appended to a name that already ends in ".pdf". A failed
+        ' PDF has already been reported by creahtml: there is nothing to send.
+        If Not File.Exists(loading.percorsodoc.Text & "\temp\" & htmlverifica & ".pdf") Then visualizzamemo.Close() : Exit Sub
         visualizzamemo.Close()
         ' The final name holds the document id, its protocol number and year, and a timestamp, so
         ' repeated sends do not collide.
         Dim nomefilecopiato = "memo_id_" & ListView1.SelectedItems(0).SubItems(5).Text & "-proto_" & principale.ritornanumeroprotocollo(ListView1.SelectedItems(0).SubItems(5).Text) & "_" & principale.ritornaannoprotocollo(ListView1.SelectedItems(0).SubItems(5).Text) & "-" & (Now.ToString).Replace("/", "_").Replace(":", "_") & ".pdf"
         Try
-            ' A failed move is ignored; the loop below then waits for the destination file.
+            ' A failed move shows the message and stops; otherwise the loop below waits for the destination file.
             System.IO.File.Move(loading.percorsodoc.Text & "\temp\" & htmlverifica & ".pdf", loading.percorsodoc.Text & "\" & nomefilecopiato)
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         Do Until File.Exists(loading.percorsodoc.Text & "\" & nomefilecopiato)
         Loop
