@@ -100,6 +100,8 @@ Partial Public Class visualizzamemo
 #End Region
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim conn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
             ' Save is rejected only when both title and note have at most one character. A single
             ' character counts as empty.
@@ -114,8 +116,6 @@ Partial Public Class visualizzamemo
                 Exit Sub
             End If
 
-            Dim conn As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
             Dim c_memo As Integer
@@ -212,6 +212,9 @@ Partial Public Class visualizzamemo
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+        Finally
+            ' Closing the connection also closes its open recordset.
+            If conn.State <> 0 Then conn.Close()
         End Try
 
     End Sub
@@ -229,6 +232,7 @@ Partial Public Class visualizzamemo
 
         End Try
         loading.Pausa(9000)
+        Dim fileotto As FileStream = Nothing
         Try
             Dim pdftable As New PdfPTable(7)
             pdftable.WidthPercentage = 100
@@ -262,7 +266,7 @@ Partial Public Class visualizzamemo
             Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 100.0F, 100.0F, 25.0F, 25.0F)
             ' FileMode.Create overwrites an existing file, so the delete above only matters when
             ' it succeeds. FileShare.None makes this line throw if another process holds the file.
-            Dim fileotto As New FileStream(loading.percorsodoc.Text + "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
+            fileotto = New FileStream(loading.percorsodoc.Text + "\stampa.pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             Dim scriviotto = PdfWriter.GetInstance(documento, fileotto)
             documento.Open()
 
@@ -308,6 +312,7 @@ Partial Public Class visualizzamemo
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
+            If fileotto IsNot Nothing Then fileotto.Close()
             attendere.Close()
         End Try
 
@@ -333,6 +338,7 @@ Partial Public Class visualizzamemo
         End Try
         loading.Pausa(9000)
         Dim disco As String
+        Dim fileotto As FileStream = Nothing
         Try
             disco = Application.StartupPath.Substring(0, 3)
             Dim appoggio = disco.Split("\")
@@ -342,7 +348,7 @@ Partial Public Class visualizzamemo
             nota = Regex.Replace(nota, "<", "").ToString
             nota = Regex.Replace(nota, ">", "").ToString
             Dim documento = New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 100.0F, 100.0F, 25.0F, 25.0F)
-            Dim fileotto = New FileStream(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf", FileMode.Create, FileAccess.Write, FileShare.None)
+            fileotto = New FileStream(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             Dim scriviotto = PdfWriter.GetInstance(documento, fileotto)
             documento.Open()
 
@@ -408,7 +414,9 @@ Partial Public Class visualizzamemo
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+            Return
         Finally
+            If fileotto IsNot Nothing Then fileotto.Close()
             attendere.Close()
         End Try
 
@@ -423,11 +431,11 @@ Partial Public Class visualizzamemo
 
         nomefile = "memo_stampa_" & Now.ToString.Replace("/", "_").Replace(":", "_") & ".pdf"
         creahtml(nomefile)
-        Do While IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf") = False
-        Loop
 
         'stampa
         Try
+            ' creahtml has already reported a failed PDF: there is nothing to print.
+            If IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf") = False Then Exit Try
             Dim printer As String
             Dim dlgr As PrintDialog = New PrintDialog
             Dim result As DialogResult = dlgr.ShowDialog()
@@ -486,8 +494,8 @@ Partial Public Class visualizzamemo
         loading.Pausa(9000)
 
         gestione_mail.Dispose()
-        Do While IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf") = False
-        Loop
+        ' creahtml has already reported a failed PDF: there is nothing to send.
+        If IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf") = False Then Exit Sub
         ' The final name combines id, protocol number, protocol year and the same timestamp
         ' pattern. File.Move throws if the target already exists, and this method has no Catch.
         Dim nomedefinitivo = "memo_id_" & id_allegato & "-proto_" & principale.ritornanumeroprotocollo(CInt(id_allegato)) & "_" & principale.ritornaannoprotocollo(CInt(id_allegato)) & "-" & Now.ToString.Replace("/", "_").Replace(":", "_") & ".pdf"
