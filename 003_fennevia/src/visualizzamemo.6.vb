@@ -40,12 +40,9 @@ Partial Public Class visualizzamemo
         ' contain them, e.g. "10:30:00" becomes "10_30_00".
         Dim nome_file As String = "memo_stampa_" & Now.ToString.Replace("/", "_").Replace(":", "_") & ".pdf"
         creahtml(nome_file)
-        ' Waits until the exported file appears in the temp folder under loading.percorsodoc; the
-        ' window does not respond meanwhile.
-        Do
-            If IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nome_file & ".pdf") Then Exit Do
-        Loop
         Try
+            ' creahtml has already reported a failed PDF: there is nothing to save.
+            If IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nome_file & ".pdf") = False Then Exit Try
             SaveFileDialog1.Filter = "Salva File (*.Pdf)|*.pdf"
             SaveFileDialog1.FileName = ""
             If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -78,8 +75,8 @@ Partial Public Class visualizzamemo
 
 
     Sub verificapreferiti(id As Integer)
+        Dim conn As New ADODB.Connection
         Try
-            Dim conn As New ADODB.Connection
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
             Dim rs As New ADODB.Recordset
@@ -103,6 +100,8 @@ Partial Public Class visualizzamemo
             conn.Close()
         Catch ex As Exception
 
+        Finally
+            If conn.State <> 0 Then conn.Close()
         End Try
     End Sub
 
@@ -144,11 +143,14 @@ Partial Public Class visualizzamemo
         ShowPlaceholderText()
     End Sub
 
+    Private menu_note As ContextMenuStrip
     Private Sub richTextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles note_file.MouseDown
         If e.Button = MouseButtons.Right Then
             ' A new menu is built on every right-click, so Paste appears only while the clipboard
             ' holds text.
+            If menu_note IsNot Nothing Then menu_note.Dispose()
             Dim contextMenu As New ContextMenuStrip
+            menu_note = contextMenu
 
             ' Aggiungi l'opzione "Copia" al ContextMenuStrip
             Dim copyMenuItem As New ToolStripMenuItem("Copia")
@@ -220,6 +222,7 @@ Partial Public Class visualizzamemo
             End If
         Else
             ResetTextColor()
+            totalOccurrences = 0
         End If
         txt_tot_cerca.Text = "Trovati (" & totalOccurrences & ")"
     End Sub
