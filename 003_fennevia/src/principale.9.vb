@@ -13,6 +13,8 @@ Partial Public Class principale
     Public Sub visualizzadocumenti()
 
         Dim item As ListViewItem
+        Dim cn As ADODB.Connection = Nothing
+        Dim rs As ADODB.Recordset = Nothing
 
         Try
 
@@ -22,8 +24,8 @@ Partial Public Class principale
 
             appoggionomegruppo = "Carpette"
 
-            Dim cn As New ADODB.Connection
-            Dim rs As New ADODB.Recordset
+            cn = New ADODB.Connection
+            rs = New ADODB.Recordset
             Dim sql As String
 
 
@@ -200,8 +202,8 @@ Partial Public Class principale
 
                 Catch ex As Exception
 
-                    ' Every failed connection attempt waits in loading.Pausa, closes the wait
-                    ' window and then re-runs the whole method from the top.
+                    ' Every failed connection attempt waits in loading.Pausa. Up to the 29th, it then
+                    ' closes the wait window and re-runs the whole method from the top.
                     loading.Pausa(900000000000000000)
                     controlloerrore = controlloerrore + 1
                     ' Only the failure that brings the counter to exactly 30 is logged and shown,
@@ -415,7 +417,7 @@ Partial Public Class principale
                         ' listed base icons are swapped for their paired variants, for example 0
                         ' becomes 50, 2 becomes 51 and 34 becomes 68. Values not listed keep their
                         ' icon.
-                        If Len(rs.Fields("psw").Value.ToString()) > 1 Then
+                        If Len(rs.Fields("psw").Value.ToString()) > 1 AndAlso IsNumeric(vettore_icona) Then
                             If vettore_icona = 0 Then
                                 vettore_icona = 50
                             End If
@@ -549,6 +551,7 @@ Partial Public Class principale
                                     "U",
                                     "V",
                                     "W",
+                                    "X",
                                     "Y",
                                     "Z"
                                         groupeQ.Items.Add(item)
@@ -623,7 +626,7 @@ Partial Public Class principale
                         ' relies on a culture that reads the day first.
                         If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CType(rs.Fields("data").Value, Date), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CType(rs.Fields("data").Value, Date), "dd/MM/yyyy")) Then
 
-                            Dim dimensione As Object
+                            Dim dimensione As Object = Nothing
                             If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) Then
                                 If File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) Then
 
@@ -743,6 +746,7 @@ Partial Public Class principale
                                     "U",
                                     "V",
                                     "W",
+                                    "X",
                                     "Y",
                                     "Z"
                                         groupQ.Items.Add(item)
@@ -785,7 +789,7 @@ Partial Public Class principale
                 Dim groupHH As New ListViewGroup("H/I/J/K/L")
                 Dim groupMM As New ListViewGroup("M/N/O/P/Q")
                 Dim groupRR As New ListViewGroup("R/S/T")
-                Dim groupUU As New ListViewGroup("U/V/W/Y/Z")
+                Dim groupUU As New ListViewGroup("U/V/W/X/Y/Z")
                 Dim groupNN As New ListViewGroup("0 a 9")
                 Dim groupVARI As New ListViewGroup("VARI")
 
@@ -846,7 +850,7 @@ Partial Public Class principale
                             controllocaricamento = controllocaricamento + 1
 
 
-                            Dim dimensione As Object
+                            Dim dimensione As Object = Nothing
                             If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) Then
                                 If File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) Then
 
@@ -1025,6 +1029,7 @@ Partial Public Class principale
                                     Case "U",
                                     "V",
                                     "W",
+                                    "X",
                                     "Y",
                                     "Z"
                                         groupUU.Items.Add(item)
@@ -1079,6 +1084,8 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  ***  ", False)
             Exit Sub
         Finally
+            If rs IsNot Nothing AndAlso rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ObjectStateEnum.adStateClosed Then cn.Close()
             attendere.Close()
         End Try
 

@@ -310,6 +310,16 @@ Public Class AvvioTests
     Public Sub Un_clic_sulla_carpetta_ne_mostra_i_documenti_e_lista_carpette_torna_indietro()
         Dim id_carpetta As Integer = nuova_carpetta("Contratti")
         nuovo_documento("Contratto di affitto", "Contratti", id_carpetta)
+        ' Una sottocarpetta con password e un'icona sua (un file di icon\categorie) non ferma l'elenco
+        Dim rs As ADODB.Recordset = archivio.Apri("carpette")
+        rs.AddNew()
+        rs.Fields("nomecarpetta").Value = "Riservati"
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("id_categoria").Value = id_carpetta
+        rs.Fields("icona").Value = "fatture.png"
+        rs.Fields("psw").Value = ArchivioDiProva.Caricamento.Crypt("segreta")
+        rs.Update()
+        rs.Close()
         Dim p As Global.fennevia.principale = principale_aperto()
         Assert.Contains("Contratti", ArchivioDiProva.Voci(p.ListView1))
         Assert.DoesNotContain("Memo", ArchivioDiProva.Voci(p.ListView1))
@@ -318,6 +328,7 @@ Public Class AvvioTests
         p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "Contratti").Selected = True
         ArchivioDiProva.ConDialoghiChiusi(Sub() p.ListView1a_MouseClick(p.ListView1, clic))
         Assert.Equal("Contratti", p.appoggiocategoria)
+        Assert.Contains("Riservati", ArchivioDiProva.Voci(p.ListView1))
         Assert.Contains("Contratto di affitto", ArchivioDiProva.Voci(p.ListView1))
 
         p.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "LISTA CARPETTE").Selected = True
