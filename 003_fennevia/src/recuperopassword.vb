@@ -63,7 +63,7 @@ Public Class recuperopassword
             '' password connessione per reset
             Dim password_connessione As String = loading.SHA1(loading.MD5(loading.id_installazione & "||" & id_utente & Now.Day & Now.Year))
             password_connessione = password_connessione.Substring(0, 20).Replace("-", "")
-            Dim password_visualizzazione As String = password_connessione.Substring(0, password_connessione.Length - 2) & "**"
+            Dim password_visualizzazione As String = New String("*"c, password_connessione.Length)
             Dim email_visualizzazione As String = email_utente.Substring(0, email_utente.Length - 7) & "*******"
             Dim risultato As Integer = MsgBox("LA TUA PASSWORD PROVVISORIA E' STATA GENERATA. " & vbLf & vbLf & "CONFERMI L'INVIO DELLA PASSWORD PROVVISORIA " & vbLf & vbLf & password_visualizzazione & vbLf & vbLf & " A: " & email_visualizzazione & " ?", MsgBoxStyle.YesNoCancel)
             If risultato = MsgBoxResult.Yes Then
@@ -116,6 +116,9 @@ Public Class recuperopassword
                     Me.Close()
                 Catch ex As Exception
                     MsgBox("Errore durante l'invio della mail: " & ex.Message)
+                Finally
+                    smtpserver.Dispose()
+                    message.Dispose()
                 End Try
 
             End If

@@ -673,16 +673,26 @@ Public Class AvvioTests
             avvia()
             Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
             accesso.txt_idutente.Text = "Amministratore"
+            Dim conferma As String = ""
             Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(
                 Sub() ArchivioDiProva.Esegui(accesso, "bt_recupero_LinkClicked", accesso.bt_recupero, New LinkLabelLinkClickedEventArgs(Nothing)),
                 risposta("recuperopassword", Sub(d)
                                                  ArchivioDiProva.Esegui(d, "ButtonX1_Click", Nothing)
                                                  If Not d.IsDisposed Then d.Close()
-                                             End Sub))
+                                             End Sub),
+                New ArchivioDiProva.Passo With {.Riconosci = Function(f) f.GetType().Name = "MessageBoxForm",
+                                                .Fai = Function(f)
+                                                           ' Il testo della MsgBox di Mono, che la disegna senza controlli
+                                                           conferma = CStr(f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f))
+                                                           f.AcceptButton.PerformClick()
+                                                           Return True
+                                                       End Function})
             ' La conferma dell'invio (Sì) e l'avviso finale (OK) sono MsgBox
             Assert.Equal(3, dialoghi.Count)
             Assert.Single(posta.Messaggi())
             Assert.Contains("amministratore@esempio.it", posta.Messaggi()(0))
+            ' La password di servizio va solo per e-mail: sulla conferma al suo posto solo asterischi
+            Assert.Matches("CONFERMI L'INVIO DELLA PASSWORD PROVVISORIA \n\n\*+\n\n", conferma)
         End Using
     End Sub
 End Class
