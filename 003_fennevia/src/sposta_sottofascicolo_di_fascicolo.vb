@@ -70,6 +70,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
         combo_sottocarpetta.Items.Clear()
         combo_fascicoli.Items.Clear()
         combo_fascicoli.Enabled = False
+        Button1.Enabled = False
         Dim cn As New ADODB.Connection
         Dim rs As New ADODB.Recordset
         Try
@@ -126,6 +127,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
     End Sub
     Public Sub caricafascicoli()
         combo_fascicoli.Items.Clear()
+        Button1.Enabled = False
         Dim cn As New ADODB.Connection
         Dim rs As New ADODB.Recordset
         Try
@@ -216,6 +218,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
             combo_fascicoli.Items.Clear()
             principale.flag_aggiungicarpetta_idassociato = "0"
             principale.flag_aggiungisottofascicolo_idassociato = "0"
+            Button1.Enabled = False
             Exit Sub
         End If
 
@@ -239,11 +242,11 @@ Public Class sposta_sottofascicolo_di_fascicolo
         caricafascicoli()
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim cn As New ADODB.Connection
+        Dim rs As New ADODB.Recordset
         Try
-            Dim cn As New ADODB.Connection
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
-            Dim rs As New ADODB.Recordset
             Dim selezionata_sottocarpetta As inseriscidocumenti.ExtendComboBox
             Dim selezionatacat As inseriscidocumenti.ExtendComboBox
             Dim selezionato_fascicolo As inseriscidocumenti.ExtendComboBox
@@ -287,6 +290,8 @@ Public Class sposta_sottofascicolo_di_fascicolo
             Me.Close()
             principale.aggiornatotalecontatorecategorie()
         Catch ex As Exception
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
@@ -307,6 +312,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
 
     Private Sub combo_fascicoli_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo_fascicoli.SelectedIndexChanged
         If combo_fascicoli.Text = " " Then
+            Button1.Enabled = False
             principale.flag_aggiungifascicolo_idassociato = "0"
             principale.flag_aggiungisottofascicolo_idassociato = "0"
             Exit Sub
