@@ -229,10 +229,10 @@ Partial Public Class visualizza
     End Sub
 
     Sub caricacat()
+        Dim connection As ADODB.Connection = Nothing
+        Dim recordset As ADODB.Recordset = Nothing
         Try
-            Dim connection As ADODB.Connection
             connection = New ADODB.Connection
-            Dim recordset As ADODB.Recordset
             recordset = New ADODB.Recordset
             Dim strsql As String
             ' apro il database ADO-------------------------------------------------------
@@ -298,6 +298,12 @@ Partial Public Class visualizza
             gestione_errore.testo.Text = ex.Message.ToString
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
+        Finally
+            Try
+                If recordset IsNot Nothing AndAlso recordset.State = ObjectStateEnum.adStateOpen Then recordset.Close()
+                If connection IsNot Nothing AndAlso connection.State = ObjectStateEnum.adStateOpen Then connection.Close()
+            Catch
+            End Try
         End Try
     End Sub
     Sub caricasottocarpette()
@@ -346,11 +352,12 @@ Partial Public Class visualizza
             Exit Sub
         End Try
 
-        ' A successful open resets the shared counter, so the 30-failure threshold always counts
-        ' from the last success.
+        ' A successful open resets the shared counter, so the 30-failure threshold counts from
+        ' the last success or the last shown error.
         controlloerrore = 0
 
 
+        Try
         Dim d As inseriscidocumenti.ExtendComboBox
         d = combo_carpette.SelectedItem
 
@@ -369,9 +376,11 @@ Partial Public Class visualizza
         Else
             combo_sottocarpetta.Enabled = False
         End If
-        ' chiudo il database--------------------------------------------------
-        recordset.Close()
-        connection.Close()
+        Finally
+            ' chiudo il database--------------------------------------------------
+            If recordset.State = ObjectStateEnum.adStateOpen Then recordset.Close()
+            connection.Close()
+        End Try
     End Sub
 
 
@@ -569,11 +578,15 @@ Partial Public Class visualizza
         ShowPlaceholderText()
     End Sub
 
+    Private menuNoteCorrente As ContextMenuStrip
+
     Private Sub richTextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles note_file.MouseDown
         If e.Button = MouseButtons.Right Then
             ' A new menu is built on every right-click. Copy is always offered, even with nothing
             ' selected.
             Dim menu As New ContextMenuStrip()
+            If menuNoteCorrente IsNot Nothing Then menuNoteCorrente.Dispose()
+            menuNoteCorrente = menu
 
             ' Crea il menu con l'opzione "Copia"
             Dim copyMenuItem As New ToolStripMenuItem("Copia")
