@@ -62,8 +62,10 @@ Partial Public Class visualizza
                         Exit Sub
                     Else
                         If msg_show.si = 1 Then
+                            Dim cn As ADODB.Connection = Nothing
+                            Dim Rst As ADODB.RecordsetClass = Nothing
                             Try
-                                Dim cn As ADODB.Connection = New ADODB.ConnectionClass
+                                cn = New ADODB.ConnectionClass
                                 cn.ConnectionString = loading.stringa_connect_db
                                 cn.Open()
                                 Dim percorsoDaEliminare As String = lista_allegati.SelectedItems(0).SubItems(1).Text
@@ -73,7 +75,7 @@ Partial Public Class visualizza
                                 ' ADO needs a positive parameter size, so an empty path still gets
                                 ' size 1. A 40-character stored name gives size 40.
                                 cmd.Parameters.Append(cmd.CreateParameter("percorso_allegato", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(percorsoDaEliminare)), percorsoDaEliminare))
-                                Dim Rst As New ADODB.RecordsetClass
+                                Rst = New ADODB.RecordsetClass
                                 ' Cursor type 1 (adOpenKeyset) and lock type 3 (adLockOptimistic)
                                 ' give an updatable recordset, which Rst.Delete needs. Every row
                                 ' with this path is deleted, so duplicates all go.
@@ -107,6 +109,9 @@ Partial Public Class visualizza
                                 gestione_errore.testo.Text = ex.Message.ToString
                                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                                 gestione_errore.ShowDialog()
+                            Finally
+                                If Rst IsNot Nothing AndAlso Rst.State <> 0 Then Rst.Close()
+                                If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
                             End Try
                         End If
                     End If
@@ -122,7 +127,6 @@ Partial Public Class visualizza
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End Try
-            lista_allegati.SelectedItems(0).Remove()
         Catch ex As Exception
 
         End Try
@@ -237,14 +241,14 @@ Partial Public Class visualizza
                 ' dialogs.
                 If principale.trasfermento_file_windows = 0 Then
 
-                    Dim org As New FileStream(percorsofile, FileMode.Open)
-                    Dim dist As New FileStream(loading.percorsodoc.Text & "\" & nomeallegato, FileMode.Create)
+                    Using org As New FileStream(percorsofile, FileMode.Open, FileAccess.Read)
+                    Using dist As New FileStream(loading.percorsodoc.Text & "\" & nomeallegato, FileMode.Create)
 
-                    ' The loop runs while Position < Length - 1, so len is at least 1 inside it
+                    ' The loop runs while Position < Length, so len is at least 1 inside it
                     ' and the percentage never divides by zero. For a 10,240-byte file len is
-                    ' 10,239, and after the first 1,024-byte read the bar shows 1024 / 10239 *
-                    ' 100, about 10.
-                    Dim len As Long = org.Length - 1
+                    ' 10,240, and after the first 1,024-byte read the bar shows 1024 / 10240 *
+                    ' 100, that is 10.
+                    Dim len As Long = org.Length
                     Dim buffer(4096) As Byte, nChunkLen As Integer
 
                     While org.Position < len
@@ -258,6 +262,8 @@ Partial Public Class visualizza
                     dist.Flush()
                     dist.Close()
                     org.Close()
+                    End Using
+                    End Using
 
                 Else
 
@@ -273,7 +279,7 @@ Partial Public Class visualizza
             Catch ex As OperationCanceledException
                 Exit Sub
             Catch ex As Exception
-
+                Throw
             Finally
                 Me.ProgressBar1.Visible = False
                 Me.ProgressBar1.Value = 0

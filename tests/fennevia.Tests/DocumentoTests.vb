@@ -329,17 +329,21 @@ Public Class DocumentoTests
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
         Dim sorgente As String = Path.Combine(archivio.cartella, "planimetria.pdf")
         crea_pdf(sorgente, 1)
-        Dim v As Global.fennevia.visualizza = apri(id)
-        Try
-            ' In modifica: Allegati > "Aggiungi file", il nome del file come titolo (Invio = Si), poi Salva
-            ArchivioDiProva.ConDialoghiChiusi(Sub()
-                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
-                                                  ArchivioDiProva.Esegui(v, "agg_file_Click", v.fileallegato1)
-                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
-                                              End Sub, ArchivioDiProva.SceltaFile(sorgente))
-        Finally
-            v.Dispose()
-        End Try
+        Dim v As Global.fennevia.visualizza
+        ' In modifica: Allegati > "Aggiungi file", il nome del file come titolo (Invio = Si), poi Salva
+        Dim aggiungi = Sub(file As String)
+                           v = apri(id)
+                           Try
+                               ArchivioDiProva.ConDialoghiChiusi(Sub()
+                                                                     ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                                                     ArchivioDiProva.Esegui(v, "agg_file_Click", v.fileallegato1)
+                                                                     ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                                                 End Sub, ArchivioDiProva.SceltaFile(file))
+                           Finally
+                               v.Dispose()
+                           End Try
+                       End Sub
+        aggiungi(sorgente)
         Dim rs As ADODB.Recordset = archivio.Apri("Select * From allegati where id_documento=" & id)
         Assert.False(rs.EOF)
         Dim nome As String = rs.Fields("percorso_allegato").Value.ToString
@@ -367,6 +371,15 @@ Public Class DocumentoTests
             v.Dispose()
         End Try
         Assert.Equal(0, archivio.Conta("Select * From allegati where id_documento=" & id))
+
+        ' Un blocco da 1024 byte e uno in più: la copia a blocchi porta anche l'ultimo
+        Dim nota As String = Path.Combine(archivio.cartella, "nota.txt")
+        File.WriteAllText(nota, New String("a"c, 1024) & "Z")
+        aggiungi(nota)
+        rs = archivio.Apri("Select * From allegati where id_documento=" & id)
+        nome = rs.Fields("percorso_allegato").Value.ToString
+        rs.Close()
+        Assert.Equal(File.ReadAllBytes(nota), File.ReadAllBytes(Path.Combine(archivio.cartella_documenti, nome)))
     End Sub
 
     <Fact>
