@@ -9,14 +9,14 @@ Partial Class visualizza_sottocarpette
     ''' text; document rows must also pass the date range and highlight filters.
     ''' </summary>
     Sub caricadocumenti()
+        Dim Cn As New ADODB.Connection
+        Dim Rs As New ADODB.Recordset
         Try
             ' Items and groups are both cleared so that calling this again rebuilds the view
             ' instead of adding to it.
             ListView1.Items.Clear()
             ListView1.Groups.Clear()
             Dim lvtList As ListViewItem
-            Dim Cn As New ADODB.Connection
-            Dim Rs As New ADODB.Recordset
             Dim sql As String
             Try
                 With Cn
@@ -237,10 +237,12 @@ Partial Class visualizza_sottocarpette
                     ' day still passes. Parsing with CDate uses the current culture, so this needs
                     ' a day-first date format.
                     If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) Then
+                        imageSizeString = ""
                         If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
                             If File.Exists(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
                                 Dim fileReader As System.IO.FileInfo
                                 fileReader = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & .Fields("documento").Value)
+                                imageSizeString = loading.ritornadimensione(fileReader.Length, 1)
                             End If
                         End If
                         ' Sleep(0) only gives up the rest of the time slice. It does not process
@@ -337,6 +339,7 @@ Partial Class visualizza_sottocarpette
                         Continue While
                     End If
                     If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) Then
+                        imageSizeString = ""
                         If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
                             If File.Exists(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
                                 Dim fileReader As System.IO.FileInfo
@@ -464,6 +467,7 @@ Partial Class visualizza_sottocarpette
             ElseIf principale.visuale_list.Text = "Visualizza icone a elenco" Then
                 ' In Details mode only the title column is visible. The other columns have width
                 ' 0, so they exist but are hidden.
+                ListView1.Columns.Clear()
                 ListView1.Columns.Add("Titolo del documento", 500, HorizontalAlignment.Left)
                 ListView1.Columns.Add("Nome del file", 0, HorizontalAlignment.Left)
                 ListView1.Columns.Add("Nome del file", 0, HorizontalAlignment.Left)
@@ -477,6 +481,8 @@ Partial Class visualizza_sottocarpette
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
+            If Rs.State <> 0 Then Rs.Close()
+            If Cn.State <> 0 Then Cn.Close()
             attendere.Close()
             gestione_errore.Dispose()
             gestione_errore.testo.Text = ex.Message.ToString

@@ -215,6 +215,25 @@ Public Class ContenitoriTests
     End Sub
 
     <Fact>
+    Public Sub Vista_della_sottocarpetta_mostra_la_dimensione_di_ogni_documento()
+        Dim id_carpetta As Integer = carpetta("Contratti")
+        Dim id_sotto As Integer = sottocarpetta("Anno 2024", id_carpetta, "Contratti")
+        documento("Fattura gennaio", "Contratti", id_carpetta, id_sotto)
+        documento("Fattura marzo", "Contratti", id_carpetta, id_sotto)
+        ' Il file del secondo documento manca: la sua didascalia non ha dimensione.
+        File.Delete(Path.Combine(archivio.cartella_documenti, "Fattura_marzo.pdf"))
+        ArchivioDiProva.Caricamento.visulizzatitolodeidocumenti = "1"
+        senza_errori(
+            Sub()
+                apri_carpetta("Contratti")
+                clic_tessera("Anno 2024")
+            End Sub)
+        Dim dimensioni As Dictionary(Of String, String) = Forms.visualizza_sottocarpette.ListView1.Items.Cast(Of ListViewItem)().ToDictionary(Function(i) i.Text.Split(ChrW(10))(0), Function(i) i.Text.Split(ChrW(10))(2))
+        Assert.Equal(ArchivioDiProva.Caricamento.ritornadimensione(4, 1), dimensioni("Fattura gennaio"))
+        Assert.Equal("", dimensioni("Fattura marzo"))
+    End Sub
+
+    <Fact>
     Public Sub Crea_fascicolo_dalla_vista_della_sottocarpetta_e_la_sua_vista_mostra_i_suoi_documenti()
         Dim id_carpetta As Integer = carpetta("Contratti")
         Dim id_sotto As Integer = sottocarpetta("Anno 2024", id_carpetta, "Contratti")
