@@ -20,10 +20,10 @@ Partial Public Class visualizzamemo
     Inherits System.Windows.Forms.Form
 
     Private Sub load()
+        Dim c As New Connection
+        Dim rs As New Recordset
         Try
 
-            caricacat()
-            Dim c As New Connection
             ' Each failed open closes the wait form and calls load() again, until the 30th failure
             ' in a row shows the error dialog and stops the retries.
             Try : c.ConnectionString = loading.stringa_connect_db : c.Open() : Catch ex As Exception
@@ -41,7 +41,9 @@ Partial Public Class visualizzamemo
                 attendere.Close() : If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
                 load() : Exit Sub
             End Try
-            Dim rs As New Recordset
+            ' Loaded only once the connection has opened: caricacat's own retries share and reset
+            ' controlloerrore, so before the open they would keep the count above from reaching 30.
+            caricacat()
 
             ' Each calling page supplies the id differently, most from a column of its selected
             ' list row. If no row is selected, SelectedItems(0) throws and the outer Catch reports
@@ -90,6 +92,8 @@ Partial Public Class visualizzamemo
                 msg_show.testo.Text = "La memo che stai cercando non è stata trovata." & Chr(10) & "La memo è stata eliminata o spostata."
                 msg_show.icona = "errore"
                 msg_show.ShowDialog()
+                rs.Close()
+                c.Close()
                 Close()
                 Exit Sub
             End If
@@ -165,6 +169,8 @@ Partial Public Class visualizzamemo
             End If
 
         Catch ex As Exception
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
+            If c.State = ObjectStateEnum.adStateOpen Then c.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
@@ -182,8 +188,8 @@ Partial Public Class visualizzamemo
     ''' visibility.
     ''' </summary>
     Sub verificamodifiche(id As Integer)
+        Dim c As New Connection
         Try
-            Dim c As New Connection
             c.ConnectionString = loading.stringa_connect_db : c.Open()
             Dim rs As New Recordset
             rs.Open("Select * From doc_logmodifiche where id=" & id & " ORDER BY data_modifica DESC", c, 1, 3)
@@ -202,6 +208,7 @@ Partial Public Class visualizzamemo
             rs.Close()
             c.Close()
         Catch ex As Exception
+            If c.State = ObjectStateEnum.adStateOpen Then c.Close()
         End Try
     End Sub
 
@@ -220,8 +227,8 @@ Partial Public Class visualizzamemo
     ''' Shows the sent-mail button only when send_mail has a row for this document.
     ''' </summary>
     Sub verificaemailinviate(id As Integer)
+        Dim c As New Connection
         Try
-            Dim c As New Connection
             c.ConnectionString = loading.stringa_connect_db : c.Open()
             Dim rs As New Recordset
             rs.Open("Select * From send_mail where id_documento =" & id, c, 1, 3)
@@ -236,6 +243,7 @@ Partial Public Class visualizzamemo
             rs.Close()
             c.Close()
         Catch ex As Exception
+            If c.State = ObjectStateEnum.adStateOpen Then c.Close()
         End Try
     End Sub
 
@@ -278,7 +286,7 @@ Partial Public Class visualizzamemo
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
-            rs.Close()
+            If rs.State = ObjectStateEnum.adStateOpen Then rs.Close()
             c.Close()
         End Try
 

@@ -361,4 +361,27 @@ Public Class MemoPromemoriaTests
         Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() apri_memo(id + 100).Dispose())
         Assert.Contains(dialoghi, Function(t) t.Contains("La memo che stai cercando non è stata trovata"))
     End Sub
+
+    <Fact>
+    Public Sub Memo_con_archivio_irraggiungibile_avvisa_una_volta_e_smette()
+        Dim id As Integer = aggiungi_memo("Memo", "Note della memo", "")
+        ' L'archivio non si apre (cartella di rete staccata): dopo i tentativi un solo avviso. Se i
+        ' tentativi non smettono, l'archivio torna dopo 5 secondi e l'attesa finisce comunque.
+        Dim l As Global.fennevia.loading = ArchivioDiProva.Caricamento
+        l.stringa_connect_db = archivio.connessione.Replace("fennevia.dan", "staccata\fennevia.dan")
+        Dim ritorno As New Windows.Forms.Timer With {.Interval = 5000}
+        AddHandler ritorno.Tick, Sub()
+                                     ritorno.Stop()
+                                     l.stringa_connect_db = archivio.connessione
+                                 End Sub
+        Dim dialoghi As List(Of String)
+        Try
+            ritorno.Start()
+            dialoghi = ArchivioDiProva.ConDialoghiChiusi(Sub() apri_memo(id).Dispose())
+        Finally
+            ritorno.Dispose()
+            l.stringa_connect_db = archivio.connessione
+        End Try
+        Assert.Single(dialoghi)
+    End Sub
 End Class
