@@ -327,7 +327,7 @@ Partial Public Class visualizzamemo
 
             attendere.Close()
             If controlloerrore >= 30 Then controlloerrore = 0 : Exit Sub
-            caricafascicoli()
+            caricasottofascicoli()
             Exit Sub
         End Try
         controlloerrore = 0
@@ -397,7 +397,7 @@ Partial Public Class visualizzamemo
 
 
         Dim appoggio As inseriscidocumenti.ExtendComboBox
-        appoggio = combo_carpetta.SelectedItem
+        appoggio = combo_sottocarpetta.SelectedItem
         ' The dossier id is reset whenever the sub-folder changes, so a dossier from the earlier
         ' sub-folder is not kept.
         principale.flag_aggiungifascicolo_idassociato = "0"
@@ -408,7 +408,7 @@ Partial Public Class visualizzamemo
 
         Dim query_carica As String
 
-        query_carica = "Select * From carpette where id_categoria=" & appoggio.Value
+        query_carica = "Select * From carpette where id=" & appoggio.Value
         db_query.Open(query_carica, connesioni_query, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         ' After this loop the value holds the id of the last row read. If no rows match, it keeps
         ' its previous value.
@@ -518,6 +518,8 @@ Partial Public Class visualizzamemo
         db_query.Open(comando_query, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
 
         principale.flag_aggiungisottofascicolo_idassociato = db_query.Fields("id").Value
+        db_query.Close()
+        connesioni_query.Close()
     End Sub
     Private Sub ButtonX3_Click(sender As Object, e As EventArgs) Handles ButtonX3.Click
         ' Follow-up work runs only when principale reports the deletion succeeded. Otherwise the
