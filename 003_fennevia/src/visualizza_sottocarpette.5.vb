@@ -129,10 +129,9 @@ Partial Public Class visualizza_sottocarpette
         ordinamento1.Items.Add("Crescente")
         ordinamento1.Items.Add("Decrescente")
         ordinamento1.Text = principale.ordinamento1.Text
-        ' Formatting to a date string and converting back drops the time of day. The string is
-        ' parsed with the current culture.
-        ordina_data_da.Value = Format(principale.ordina_data_da.Value, "dd/MM/yyyy")
-        ordina_data_a.Value = Format(principale.ordina_data_a.Value, "dd/MM/yyyy")
+        ' Taking the Date part drops the time of day, independent of the current culture.
+        ordina_data_da.Value = principale.ordina_data_da.Value.Date
+        ordina_data_a.Value = principale.ordina_data_a.Value.Date
         ' Documents load before the Try, so an error while loading them is not logged or shown
         ' here.
         caricadocumenti()

@@ -620,6 +620,25 @@ Public Class ContenitoriTests
     End Sub
 
     <Fact>
+    Public Sub La_vista_della_sottocarpetta_prende_il_periodo_di_principale_anche_con_le_date_mese_giorno()
+        Dim id_carpetta As Integer = carpetta("Contratti")
+        sottocarpetta("Anno 2024", id_carpetta, "Contratti")
+        apri_carpetta("Contratti")
+        ' Il 4 marzo, su un computer che legge prima il mese, non deve diventare il 3 aprile.
+        principale.ordina_data_da.Value = New Date(2024, 3, 4)
+        Dim cultura = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            senza_errori(Sub() clic_tessera("Anno 2024"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = cultura
+        End Try
+        Dim v As Global.fennevia.visualizza_sottocarpette = Forms.visualizza_sottocarpette
+        Assert.Equal(New Date(2024, 3, 4), v.ordina_data_da.Value)
+        Assert.Equal(New Date(2030, 12, 31), v.ordina_data_a.Value)
+    End Sub
+
+    <Fact>
     Public Sub Converti_sottocarpetta_in_carpetta_ricostruisce_fascicoli_e_sottofascicoli()
         Dim id As Integer = carpetta("Contratti")
         Dim id_sotto As Integer = sottocarpetta("Fornitori", id, "Contratti")
