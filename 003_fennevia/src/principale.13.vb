@@ -254,8 +254,8 @@ Partial Public Class principale
     End Sub
 
     Private Sub KryptonLabel7_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles KryptonLabel7.MouseClick
-        ' Formatting Now drops the time, so the upper bound becomes today at midnight.
-        ordina_data_a.Value = Format(Now, "dd/MM/yyyy")
+        ' Taking the Date part of Now drops the time, so the upper bound becomes today at midnight.
+        ordina_data_a.Value = Now.Date
 
         If ordinamento.SelectedIndex = 0 Then
             ordinaper = "descrizione"
@@ -581,7 +581,7 @@ Partial Public Class principale
                 ordinaper1 = "Desc"
             End If
 
-            ordina_data_a.Value = Format(Now, "dd/MM/yyyy")
+            ordina_data_a.Value = Now.Date
             If ordinamento.SelectedIndex = 0 Then
                 ordinaper = "descrizione"
             End If
