@@ -65,8 +65,8 @@ Public Class cronologia_modifiche_doc
         titolo_form.ForeColor = Color.White
 
         '*** Dichiaro i Periodi 
-        ordina_data_da.Value = Format(Now.AddDays(-180), "dd/MM/yyyy")
-        ordina_data_a.Value = Format(Now, "dd/MM/yyyy")
+        ordina_data_da.Value = Now.AddDays(-180).Date
+        ordina_data_a.Value = Now.Date
 
         '*** Lancio la procedura.
         Call lancia()
