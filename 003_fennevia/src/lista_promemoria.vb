@@ -35,7 +35,7 @@ Public Class lista_promemoria
         ordina_data_da.Value = CDate("01/01/2001")
         ' The time is dropped, so "to" starts at midnight today. The day-only comparison in lista
         ' still includes all of today.
-        ordina_data_a.Value = CDate(Format(Now, "dd/MM/yyyy"))
+        ordina_data_a.Value = Now.Date
 
 
         loading.Pausa(0)
