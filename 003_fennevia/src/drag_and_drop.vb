@@ -174,20 +174,20 @@ Public Class drag_and_drop
                             If System.IO.File.Exists(Str) = True Then
                                 Dim myfile As System.IO.FileInfo
                                 myfile = New System.IO.FileInfo(Str)
-                                inseriscidocumenti.txt_data.Value = Format(myfile.CreationTime, "dd/MM/yyyy HH:mm")
+                                inseriscidocumenti.txt_data.Value = myfile.CreationTime
                             End If
                         Catch ex As Exception
 
                         End Try
                     End If
                     ' This runs after the creation-date step, so with both options on the
-                    ' last-change time wins. Both keep only minutes; seconds are dropped.
+                    ' last-change time wins.
                     If inseriscidocumenti.ck_ultimamodifica.Checked = True Then
                         Try
                             If System.IO.File.Exists(Str) = True Then
                                 Dim myfile2 As System.IO.FileInfo
                                 myfile2 = New System.IO.FileInfo(Str)
-                                inseriscidocumenti.txt_data.Value = Format(myfile2.LastWriteTime, "dd/MM/yyyy HH:mm")
+                                inseriscidocumenti.txt_data.Value = myfile2.LastWriteTime
                             End If
                         Catch ex As Exception
 
