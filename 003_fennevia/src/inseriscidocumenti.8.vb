@@ -463,7 +463,7 @@ Partial Public Class inseriscidocumenti
             Try
                 If File.Exists(apridialog) = True Then
                     Dim fileinformazioni As New IO.FileInfo(apridialog)
-                    txt_data.Value = Format(CDate(fileinformazioni.CreationTime), "dd/MM/yyyy HH:mm")
+                    txt_data.Value = fileinformazioni.CreationTime
                 End If
             Catch ex As Exception
 
@@ -475,7 +475,7 @@ Partial Public Class inseriscidocumenti
             Try
                 If File.Exists(apridialog) = True Then
                     Dim fileinformazioni As New IO.FileInfo(apridialog)
-                    txt_data.Value = Format(CDate(fileinformazioni.LastWriteTime), "dd/MM/yyyy HH:mm")
+                    txt_data.Value = fileinformazioni.LastWriteTime
                 End If
             Catch ex As Exception
 
