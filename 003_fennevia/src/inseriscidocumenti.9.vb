@@ -526,9 +526,7 @@ Partial Public Class inseriscidocumenti
             FileName.Text = ""
 
 
-            ' Format yields a string that is converted back to a date with the current culture.
-            ' Seconds are dropped: 14:07:39 becomes 14:07.
-            txt_data.Value = Format(Now, "dd/MM/yyyy HH:mm")
+            txt_data.Value = Now
 
             For jj = 0 To lista_documenti_da_salvare.Items.Count - 1
                 lista_documenti_da_salvare.Items(jj).SubItems(0).ForeColor = Color.White
