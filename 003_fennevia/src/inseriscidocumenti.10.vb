@@ -137,7 +137,7 @@ Partial Public Class inseriscidocumenti
                     ' attachment count is refreshed.
                     Exit Sub
                 Catch ex As Exception
-
+                    Throw
                 End Try
 
             Finally
