@@ -363,10 +363,13 @@ Attesa_doc:
     Private Sub note_file_Leave(sender As Object, e As EventArgs) Handles testo.Leave
         ShowPlaceholderText()
     End Sub
+    Private menu_testo As ContextMenuStrip
     Private Sub richTextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles testo.MouseDown
         If e.Button = MouseButtons.Right Then
             ' Creare un menu contestuale
+            If menu_testo IsNot Nothing Then menu_testo.Dispose()
             Dim contextMenu As New ContextMenuStrip()
+            menu_testo = contextMenu
 
             ' Aggiungere l'opzione "Copia"
             Dim copyMenuItem As New ToolStripMenuItem("Copia")
