@@ -515,8 +515,8 @@ Public Class lista_preferiti
 
             Try
                 ' Column 11 holds the folder id. A returned password longer than one character
-                ' blocks opening. If the check itself throws, the error is shown and execution
-                ' continues to open the item.
+                ' blocks opening. If the check itself throws, the error is shown and nothing
+                ' opens.
                 If Len(principale.restituiscipasswordcarpetta(ListView1.SelectedItems(0).SubItems(11).Text)) > 1 Then
                     ' Same pattern: a fresh default instance of msg_show for each message.
                     msg_show.Dispose()
@@ -536,6 +536,7 @@ Public Class lista_preferiti
                 gestione_errore.testo.Text = ex.Message.ToString
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
+                Exit Sub
             End Try
 
 
