@@ -522,7 +522,7 @@ Public Class aggiungi_email_entrata_outlook
         If dimesionedelfile > 1073741824 Then
             dimesionedelfile = "" & Math.Round((((dimesionedelfile / 1024) / 1024) / 1024), 2)
             uscita = " GB"
-        ElseIf dimesionedelfile >= 1048576 And dimesionedelfile < 1073741824 Then
+        ElseIf dimesionedelfile >= 1048576 And dimesionedelfile <= 1073741824 Then
             dimesionedelfile = "" & Math.Round(((dimesionedelfile / 1024) / 1024), 2)
             uscita = " MB"
         Else
