@@ -207,7 +207,7 @@ Public Class Archivio_Password
 			Dim gruppoA As New ListViewGroup("A/B/C/D/E")
 			Dim gruppoB As New ListViewGroup("F/G/H/I/J/K/L/M")
 			Dim gruppoC As New ListViewGroup("N/O/P/Q/R/S/T")
-			Dim gruppoD As New ListViewGroup("U/V/W/Y/Z")
+			Dim gruppoD As New ListViewGroup("U/V/W/X/Y/Z")
 			Dim gruppoE As New ListViewGroup("0 a 9")
 			Dim gruppoF As New ListViewGroup("VARI")
 
@@ -271,16 +271,15 @@ Public Class Archivio_Password
 				' Either ends the load in the Catch, leaving only the rows read so far.
 				Dim iniziale As String = rs.Fields("titolo").Value
 
-				' Grouping uses only the first character of titolo, upper-cased. X is in no letter
-				' group, so titles starting with X go to VARI, as do accented letters and symbols.
-				' Digits go to "0 a 9".
+				' Grouping uses only the first character of titolo, upper-cased. Titles starting
+				' with accented letters or symbols go to VARI. Digits go to "0 a 9".
 				If iniziale(0).ToString.ToUpper = "A" Or iniziale(0).ToString.ToUpper = "B" Or iniziale(0).ToString.ToUpper = "C" Or iniziale(0).ToString.ToUpper = "D" Or iniziale(0).ToString.ToUpper = "E" Then
 					gruppoA.Items.Add(lista_elemento)
 				ElseIf iniziale(0).ToString.ToUpper = "F" Or iniziale(0).ToString.ToUpper = "G" Or iniziale(0).ToString.ToUpper = "H" Or iniziale(0).ToString.ToUpper = "I" Or iniziale(0).ToString.ToUpper = "J" Or iniziale(0).ToString.ToUpper = "K" Or iniziale(0).ToString.ToUpper = "L" Or iniziale(0).ToString.ToUpper = "M" Then
 					gruppoB.Items.Add(lista_elemento)
 				ElseIf iniziale(0).ToString.ToUpper = "N" Or iniziale(0).ToString.ToUpper = "O" Or iniziale(0).ToString.ToUpper = "P" Or iniziale(0).ToString.ToUpper = "Q" Or iniziale(0).ToString.ToUpper = "R" Or iniziale(0).ToString.ToUpper = "S" Or iniziale(0).ToString.ToUpper = "T" Then
 					gruppoC.Items.Add(lista_elemento)
-				ElseIf iniziale(0).ToString.ToUpper = "U" Or iniziale(0).ToString.ToUpper = "V" Or iniziale(0).ToString.ToUpper = "W" Or iniziale(0).ToString.ToUpper = "Y" Or iniziale(0).ToString.ToUpper = "Z" Then
+				ElseIf iniziale(0).ToString.ToUpper = "U" Or iniziale(0).ToString.ToUpper = "V" Or iniziale(0).ToString.ToUpper = "W" Or iniziale(0).ToString.ToUpper = "X" Or iniziale(0).ToString.ToUpper = "Y" Or iniziale(0).ToString.ToUpper = "Z" Then
 					gruppoD.Items.Add(lista_elemento)
 				ElseIf IsNumeric(iniziale(0).ToString) = True Then
 					gruppoE.Items.Add(lista_elemento)
