@@ -308,7 +308,7 @@ Public Class Modifica_Carpetta
         Dim icongroup3 = New ListViewGroup("H/I/J/K/L")
         Dim icongroup4 = New ListViewGroup("M/N/O/P/Q")
         Dim icongroup5 = New ListViewGroup("R/S/T")
-        Dim icongroup6 = New ListViewGroup("U/V/W/Y/Z")
+        Dim icongroup6 = New ListViewGroup("U/V/W/X/Y/Z")
         Dim icongroup7 = New ListViewGroup("0 a 9")
         Dim icongroup8 = New ListViewGroup("VARI")
         list_icone.Groups.Add(icongroup1)
@@ -330,8 +330,7 @@ Public Class Modifica_Carpetta
             Dim fsent As String = fi.Name
             itemserack = list_icone.Items.Add(fi.Name, fi.Name)
             itemserack.SubItems.Add(fi.Name)
-            ' Files are grouped by the upper-cased first letter. X has no case of its own, so
-            ' "x.png" goes to VARI.
+            ' Files are grouped by the upper-cased first letter.
             Select Case fsent(0).ToString.ToUpper
                 Case "A"
                     icongroup1.Items.Add(itemserack)
@@ -378,6 +377,8 @@ Public Class Modifica_Carpetta
                 Case "V"
                     icongroup6.Items.Add(itemserack)
                 Case "W"
+                    icongroup6.Items.Add(itemserack)
+                Case "X"
                     icongroup6.Items.Add(itemserack)
                 Case "Y"
                     icongroup6.Items.Add(itemserack)
