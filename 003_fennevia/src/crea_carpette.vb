@@ -420,7 +420,7 @@ Public Class crea_carpette
         Dim Nuovo_Gruppo_H As New ListViewGroup("H/I/J/K/L")
         Dim Nuovo_Gruppo_m As New ListViewGroup("M/N/O/P/Q")
         Dim Nuovo_Gruppo_r As New ListViewGroup("R/S/T")
-        Dim Nuovo_Gruppo_u As New ListViewGroup("U/V/W/Y/Z")
+        Dim Nuovo_Gruppo_u As New ListViewGroup("U/V/W/X/Y/Z")
         Dim Nuovo_Gruppo_numero As New ListViewGroup("0 a 9")
         Dim Nuovo_Gruppo_vari As New ListViewGroup("VARI")
 
@@ -453,9 +453,8 @@ Public Class crea_carpette
             r = Me.list_icone.Items.Add(filec.Name, filec.Name)
             r.SubItems.Add(filec.Name)
 
-            ' Files are grouped by the upper-cased first character of the name. "X" has no Case,
-            ' so a name such as "xray.png" lands in VARI together with any other non-letter,
-            ' non-digit start.
+            ' Files are grouped by the upper-cased first character of the name. A name with any
+            ' other non-letter, non-digit start lands in VARI.
             Select Case estensione(0).ToString.ToUpper
 
                 Case "A", "B", "C"
@@ -478,7 +477,7 @@ Public Class crea_carpette
 
                     Nuovo_Gruppo_r.Items.Add(r)
 
-                Case "U", "V", "W", "Y", "Z"
+                Case "U", "V", "W", "X", "Y", "Z"
 
                     Nuovo_Gruppo_u.Items.Add(r)
 
