@@ -542,7 +542,7 @@ Public Class crea_fascicolo
         Dim Gruppo3 As New ListViewGroup("H/I/J/K/L")
         Dim Gruppo4 As New ListViewGroup("M/N/O/P/Q")
         Dim Gruppo5 As New ListViewGroup("R/S/T")
-        Dim Gruppo6 As New ListViewGroup("U/V/W/Y/Z")
+        Dim Gruppo6 As New ListViewGroup("U/V/W/X/Y/Z")
         Dim Gruppo7 As New ListViewGroup("0 a 9")
         Dim Gruppo8 As New ListViewGroup("VARI")
         list_icone.Groups.Add(Gruppo1)
@@ -567,8 +567,7 @@ Public Class crea_fascicolo
             item = list_icone.Items.Add(file.Name, file.Name)
             item.SubItems.Add(file.Name)
             ' Files are grouped by their first letter, ignoring case: "banca.png" goes to A/B/C, a
-            ' name starting with a digit goes to "0 a 9", and anything else, including X, goes to
-            ' VARI.
+            ' name starting with a digit goes to "0 a 9", and anything else goes to VARI.
             compare = strFileSize.Chars(0).ToString.ToUpper
             Select Case compare
                 Case "A"
@@ -616,6 +615,8 @@ Public Class crea_fascicolo
                 Case "V"
                     Gruppo6.Items.Add(item)
                 Case "W"
+                    Gruppo6.Items.Add(item)
+                Case "X"
                     Gruppo6.Items.Add(item)
                 Case "Y"
                     Gruppo6.Items.Add(item)
