@@ -157,7 +157,7 @@ Public Class crea_sottocarpetta
         Dim groupC = New ListViewGroup("H/I/J/K/L")
         Dim groupD = New ListViewGroup("M/N/O/P/Q")
         Dim groupE = New ListViewGroup("R/S/T")
-        Dim groupF = New ListViewGroup("U/V/W/Y/Z")
+        Dim groupF = New ListViewGroup("U/V/W/X/Y/Z")
         Dim groupG = New ListViewGroup("0 a 9")
         Dim groupH = New ListViewGroup("VARI")
         list_icone.Groups.Add(groupA)
@@ -182,8 +182,8 @@ Public Class crea_sottocarpetta
             ' Subitem 1 repeats it, because salva_Click stores subitem 1 as the icon.
             Particular_Image = list_icone.Items.Add(fi.Name, fi.Name)
             Particular_Image.SubItems.Add(fi.Name)
-            ' Groups go by the uppercased first character of the file name. X is in no letter
-            ' case, so names starting with X fall to VARI, like any other non-digit.
+            ' Groups go by the uppercased first character of the file name. Names starting with
+            ' any other non-digit fall to VARI.
             appo = st(0).ToString.ToUpper
 
             Select Case appo
@@ -198,7 +198,7 @@ Public Class crea_sottocarpetta
                     groupD.Items.Add(Particular_Image)
                 Case "R", "S", "T"
                     groupE.Items.Add(Particular_Image)
-                Case "U", "V", "W", "Y", "Z"
+                Case "U", "V", "W", "X", "Y", "Z"
                     groupF.Items.Add(Particular_Image)
 
                 Case Else
