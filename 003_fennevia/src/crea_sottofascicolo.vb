@@ -565,7 +565,7 @@ Public Class crea_sottofascicolo
 		Dim mLvwGroup3 As New ListViewGroup("H/I/J/K/L")
 		Dim mLvwGroup4 As New ListViewGroup("M/N/O/P/Q")
 		Dim mLvwGroup5 As New ListViewGroup("R/S/T")
-		Dim mLvwGroup6 As New ListViewGroup("U/V/W/Y/Z")
+		Dim mLvwGroup6 As New ListViewGroup("U/V/W/X/Y/Z")
 		Dim mLvwGroup7 As New ListViewGroup("0 a 9")
 		Dim mLvwGroup8 As New ListViewGroup("VARI")
 
@@ -593,8 +593,8 @@ Public Class crea_sottofascicolo
 			mAuxString = mK.Name
 			lstItem1 = list_icone.Items.Add(mK.Name, mK.Name)
 			lstItem1.SubItems.Add(mK.Name)
-			' Icons are grouped by the first letter of the file name. Letters not listed, such as
-			' X, and non-digit characters go to "VARI"; a leading digit goes to "0 a 9".
+			' Icons are grouped by the first letter of the file name. Letters not listed and
+			' non-digit characters go to "VARI"; a leading digit goes to "0 a 9".
 			Select Case mAuxString.Chars(0).ToString.ToUpper
 				Case "A", "B", "C"
 					mLvwGroup1.Items.Add(lstItem1)
@@ -606,7 +606,7 @@ Public Class crea_sottofascicolo
 					mLvwGroup4.Items.Add(lstItem1)
 				Case "R", "S", "T"
 					mLvwGroup5.Items.Add(lstItem1)
-				Case "U", "V", "W", "Y", "Z"
+				Case "U", "V", "W", "X", "Y", "Z"
 					mLvwGroup6.Items.Add(lstItem1)
 				Case Else
 					If (IsNumeric(mAuxString.Chars(0).ToString) = True) Then
