@@ -23,7 +23,7 @@ Public Class gestione_gruppi
             Dim group4 As New ListViewGroup("A/B/C/D/E")
             Dim group1 As New ListViewGroup("F/G/H/I/J/K/L/M")
             Dim group2 As New ListViewGroup("N/O/P/Q/R/S/T")
-            Dim group3 As New ListViewGroup("U/V/W/Y/Z")
+            Dim group3 As New ListViewGroup("U/V/W/X/Y/Z")
             Dim group5 As New ListViewGroup("0 a 9")
             Dim group9 As New ListViewGroup("VARI")
             ' Any value other than "Crescente" puts the headings in reverse order, with VARI
@@ -77,7 +77,7 @@ Public Class gestione_gruppi
                     group1.Items.Add(mitem)
                 ElseIf a(0).ToString().ToUpper() = "N" Or a(0).ToString().ToUpper() = "O" Or a(0).ToString().ToUpper() = "P" Or a(0).ToString().ToUpper() = "Q" Or a(0).ToString().ToUpper() = "R" Or a(0).ToString().ToUpper() = "S" Or a(0).ToString().ToUpper() = "T" Then
                     group2.Items.Add(mitem)
-                ElseIf a(0).ToString().ToUpper() = "U" Or a(0).ToString().ToUpper() = "V" Or a(0).ToString().ToUpper() = "W" Or a(0).ToString().ToUpper() = "Y" Or a(0).ToString().ToUpper() = "Z" Then
+                ElseIf a(0).ToString().ToUpper() = "U" Or a(0).ToString().ToUpper() = "V" Or a(0).ToString().ToUpper() = "W" Or a(0).ToString().ToUpper() = "X" Or a(0).ToString().ToUpper() = "Y" Or a(0).ToString().ToUpper() = "Z" Then
                     group3.Items.Add(mitem)
                 ElseIf IsNumeric(a(0).ToString()) Then
                     group5.Items.Add(mitem)
