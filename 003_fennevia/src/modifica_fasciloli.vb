@@ -313,7 +313,7 @@ Public Class modifica_fasciloli
         Dim groupH As New ListViewGroup("H/I/J/K/L")
         Dim groupM As New ListViewGroup("M/N/O/P/Q")
         Dim groupR As New ListViewGroup("R/S/T")
-        Dim groupU As New ListViewGroup("U/V/W/Y/Z")
+        Dim groupU As New ListViewGroup("U/V/W/X/Y/Z")
         Dim group0a9 As New ListViewGroup("0 a 9")
         Dim groupaltri As New ListViewGroup("VARI")
 
@@ -356,9 +356,7 @@ Public Class modifica_fasciloli
                 Case "R", "S", "T"
 
                     groupR.Items.Add(lvi)
-                ' "X" is not listed, so names starting with X fall into VARI, as do any other
-                ' non-letter, non-digit names.
-                Case "U", "V", "W", "Y", "Z"
+                Case "U", "V", "W", "X", "Y", "Z"
 
                     groupU.Items.Add(lvi)
 
