@@ -317,7 +317,7 @@ Public Class modifica_sottocarpetta
         Dim aGroup3 As New ListViewGroup("H/I/J/K/L")
         Dim aGroup4 As New ListViewGroup("M/N/O/P/Q")
         Dim aGroup5 As New ListViewGroup("R/S/T")
-        Dim aGroup6 As New ListViewGroup("U/V/W/Y/Z")
+        Dim aGroup6 As New ListViewGroup("U/V/W/X/Y/Z")
 
         Dim aGroup8 As New ListViewGroup("0 a 9")
         Dim aGroup7 As New ListViewGroup("VARI")
@@ -343,8 +343,8 @@ Public Class modifica_sottocarpetta
             Dim itm As ListViewItem = list_icone.Items.Add(dirfiletrovato.Name, dirfiletrovato.Name)
             itm.SubItems.Add(dirfiletrovato.Name)
 
-            ' Items are grouped by the first letter of the file name. "X" is not listed, so it
-            ' falls to "VARI" along with other non-digit characters.
+            ' Items are grouped by the first letter of the file name. Other non-digit characters
+            ' fall to "VARI".
             Select Case prova.Chars(0).ToString.ToUpper
                 Case "A", "B", "C"
                     aGroup1.Items.Add(itm)
@@ -356,7 +356,7 @@ Public Class modifica_sottocarpetta
                     aGroup4.Items.Add(itm)
                 Case "R", "S", "T"
                     aGroup5.Items.Add(itm)
-                Case "U", "V", "W", "Y", "Z"
+                Case "U", "V", "W", "X", "Y", "Z"
                     aGroup6.Items.Add(itm)
 
                 Case Else
