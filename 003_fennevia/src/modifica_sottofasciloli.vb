@@ -326,7 +326,7 @@ Public Class modifica_sottofasciloli
         Dim categoria3 As ListViewGroup = New ListViewGroup("H/I/J/K/L")
         Dim categoria4 As ListViewGroup = New ListViewGroup("M/N/O/P/Q")
         Dim categoria5 As ListViewGroup = New ListViewGroup("R/S/T")
-        Dim categoria6 As ListViewGroup = New ListViewGroup("U/V/W/Y/Z")
+        Dim categoria6 As ListViewGroup = New ListViewGroup("U/V/W/X/Y/Z")
         Dim categoria7 As ListViewGroup = New ListViewGroup("0 a 9")
         Dim categoria8 As ListViewGroup = New ListViewGroup("VARI")
         list_icone.Groups.Add(categoria1)
@@ -350,8 +350,8 @@ Public Class modifica_sottofasciloli
             itemx.SubItems.Add(fi.Name)
 
 
-            ' Files are grouped by their first character. Names starting with X, or with anything
-            ' that is neither a listed letter nor a digit, go to VARI.
+            ' Files are grouped by their first character. Names starting with anything that is
+            ' neither a listed letter nor a digit go to VARI.
             Select Case nome(0).ToString.ToUpper
                 Case "A", "B", "C"
                     categoria1.Items.Add(itemx)
@@ -363,7 +363,7 @@ Public Class modifica_sottofasciloli
                     categoria4.Items.Add(itemx)
                 Case "R", "S", "T"
                     categoria5.Items.Add(itemx)
-                Case "U", "V", "W", "Y", "Z"
+                Case "U", "V", "W", "X", "Y", "Z"
                     categoria6.Items.Add(itemx)
                 Case Else
                     If IsNumeric(nome(0).ToString) Then
