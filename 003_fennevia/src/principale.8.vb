@@ -116,7 +116,7 @@ Partial Public Class principale
             Dim grp3 As New ListViewGroup("H/I/J/K/L")
             Dim grp4 As New ListViewGroup("M/N/O/P/Q")
             Dim grp5 As New ListViewGroup("R/S/T")
-            Dim grp6 As New ListViewGroup("U/V/W/Y/Z")
+            Dim grp6 As New ListViewGroup("U/V/W/X/Y/Z")
             Dim grp8 As New ListViewGroup("0 a 9")
             Dim grp9 As New ListViewGroup("VARI")
 
@@ -298,7 +298,7 @@ Partial Public Class principale
                                     Case "R", "S", "T"
                                         grp5.Items.Add(item)
 
-                                    Case "U", "V", "W", "Y", "Z"
+                                    Case "U", "V", "W", "X", "Y", "Z"
                                         grp6.Items.Add(item)
 
                                     Case Else
