@@ -298,9 +298,8 @@ Partial Public Class principale
         nomefinale = "memo_id_" & ListView1.SelectedItems(0).SubItems(3).Text & "-proto_" & ritornanumeroprotocollo(ListView1.SelectedItems(0).SubItems(3).Text) & "_" & ritornaannoprotocollo(ListView1.SelectedItems(0).SubItems(3).Text) & "-" & Now.ToString.Replace("/", "_").Replace(":", "_") & ".pdf"
 
         gestione_mail.Dispose()
-		Do While Not System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefilememo & ".pdf")
-
-		Loop
+		' creahtml has already reported a failed PDF: there is nothing to send.
+		If Not System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefilememo & ".pdf") Then visualizzamemo.Close() : Return
 		visualizzamemo.Close()
 		Try
             ' A failed move is logged and ends the export; otherwise the loop that follows waits
