@@ -304,12 +304,12 @@ Public Class aggiornamento
             ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             ScriviLogErroreData("  ***  ", False)
             DevComponents.DotNetBar.MessageBoxEx.EnableGlass = False
-            DevComponents.DotNetBar.MessageBoxEx.Show("Errore : " & ex.Message.ToString, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            DevComponents.DotNetBar.MessageBoxEx.Show("Errore : " & ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub
     Sub chiudi_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
         End If
         If e.KeyChar = "{" Then
@@ -331,7 +331,7 @@ Public Class aggiornamento
         Dim Valore As String
         Dim L As Integer = RetVal.Length
         GetPrivateProfileString(Section, Key, NullStr, RetVal, L, Application.StartupPath + "\impostazioni.ini")
-        Valore = Trim$(RetVal.ToString)
+        Valore = Trim$(RetVal)
         Return Valore
     End Function
     Public Function leggiupdate(Section As String, ByVal Key As String) As String
@@ -340,7 +340,7 @@ Public Class aggiornamento
         Dim Valore As String
         Dim L As Integer = RetVal.Length
         GetPrivateProfileString(Section, Key, NullStr, RetVal, L, Application.StartupPath + "\update.dll")
-        Valore = Trim$(RetVal.ToString)
+        Valore = Trim$(RetVal)
         Return Valore
     End Function
     Public Function ReadIniData2(Section As String, ByVal Key As String) As String
@@ -349,7 +349,7 @@ Public Class aggiornamento
         Dim Valore As String
         Dim L As Integer = RetVal.Length
         GetPrivateProfileString(Section, Key, NullStr, RetVal, L, Application.StartupPath + "\System.invio.dll")
-        Valore = Trim$(RetVal.ToString)
+        Valore = Trim$(RetVal)
         Return Valore
 
     End Function
@@ -359,7 +359,7 @@ Public Class aggiornamento
         Dim Valore As String
         Dim L As Integer = RetVal.Length
         GetPrivateProfileString(Section, Key, NullStr, RetVal, L, Application.StartupPath + "\aggiornamento.ini")
-        Valore = Trim$(RetVal.ToString)
+        Valore = Trim$(RetVal)
         Return Valore
 
     End Function
@@ -500,22 +500,22 @@ Public Class aggiornamento
                 Else
                     Fase = aa2(I)
                 End If
-                Dim pippo = New UserControl1
+                Dim riga = New UserControl1
                 Dim descrizione As String = ""
 
                 Dim elementi = Fase.Split("-")
                 For b As Integer = 0 To elementi.Length - 1
                     If Len(elementi(b)) > 2 Then descrizione += SistemaRiga(elementi(b), 60) + vbLf
                 Next
-                pippo.Dock = DockStyle.Top
+                riga.Dock = DockStyle.Top
 
-                pippo.lb_versione.Text = Modulo
-                pippo.lb_descrizione.Text = descrizione
+                riga.lb_versione.Text = Modulo
+                riga.lb_descrizione.Text = descrizione
                 If RowIndex = 0 Then
-                    pippo.lb_descrizione.ForeColor = Color.Black
-                    pippo.lb_versione.ForeColor = Color.Black
+                    riga.lb_descrizione.ForeColor = Color.Black
+                    riga.lb_versione.ForeColor = Color.Black
 
-                    pippo.GunaLinePanel1.BackColor = Color.FloralWhite
+                    riga.GunaLinePanel1.BackColor = Color.FloralWhite
                     RowIndex = 1
                 End If
 
@@ -523,34 +523,34 @@ Public Class aggiornamento
                     Dim gr = Me.CreateGraphics()
                     Dim dpi As Integer
 
-                    dpi = (pippo.lb_descrizione.Font.Size / 75) * gr.DpiX
+                    dpi = (riga.lb_descrizione.Font.Size / 75) * gr.DpiX
                     gr.Dispose()
 
                     Dim numcaratteri_permiterow As Integer
-                    numcaratteri_permiterow = pippo.lb_descrizione.Width / dpi
+                    numcaratteri_permiterow = riga.lb_descrizione.Width / dpi
 
                     Dim numerialtezza As Long
 
-                    numerialtezza = pippo.lb_descrizione.Height / numcaratteri_permiterow
+                    numerialtezza = riga.lb_descrizione.Height / numcaratteri_permiterow
 
-                    pippo.lb_descrizione.Height = numerialtezza * dpi
+                    riga.lb_descrizione.Height = numerialtezza * dpi
 
                     Dim newSize As Integer = 0
 
-                    newSize = pippo.lb_descrizione.Height + 40
+                    newSize = riga.lb_descrizione.Height + 40
 
-                    pippo.Size = New Size(667, newSize)
+                    riga.Size = New Size(667, newSize)
 
                 Catch ex As Exception
 
                 End Try
-                pippo.lb_descrizione.Width = Size.Width - 100
+                riga.lb_descrizione.Width = Size.Width - 100
 
                 Pausa(0)
 
-                pippo.lb_descrizione.Top = pippo.lb_descrizione.Parent.Height \ 2 - pippo.lb_descrizione.Height \ 2
+                riga.lb_descrizione.Top = riga.lb_descrizione.Parent.Height \ 2 - riga.lb_descrizione.Height \ 2
 
-                pn_list.Controls.Add(pippo)
+                pn_list.Controls.Add(riga)
 
             End If
 
@@ -589,13 +589,13 @@ Public Class aggiornamento
         Catch ex As Exception
 
         End Try
-        StyleManager1.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(Color.White, Color.FromArgb(ReadIniData("ColoreForm", "coloreuno").ToString, ReadIniData("ColoreForm", "coloredue").ToString, ReadIniData("ColoreForm", "coloretre").ToString))
+        StyleManager1.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(Color.White, Color.FromArgb(ReadIniData("ColoreForm", "coloreuno"), ReadIniData("ColoreForm", "coloredue"), ReadIniData("ColoreForm", "coloretre")))
 
-        Panel_button.BackColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno").ToString, ReadIniData("ColoreForm", "coloredue").ToString, ReadIniData("ColoreForm", "coloretre").ToString)
+        Panel_button.BackColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno"), ReadIniData("ColoreForm", "coloredue"), ReadIniData("ColoreForm", "coloretre"))
 
 
-        ProgressBarX1.ProgressMaxColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno").ToString, ReadIniData("ColoreForm", "coloredue").ToString, ReadIniData("ColoreForm", "coloretre").ToString)
-        ProgressBarX1.ProgressMinColor = Color.FromArgb(CInt(ReadIniData("ColoreForm", "coloreuno").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloredue").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloretre").ToString) + 55)
+        ProgressBarX1.ProgressMaxColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno"), ReadIniData("ColoreForm", "coloredue"), ReadIniData("ColoreForm", "coloretre"))
+        ProgressBarX1.ProgressMinColor = Color.FromArgb(CInt(ReadIniData("ColoreForm", "coloreuno")) + 55, CInt(ReadIniData("ColoreForm", "coloredue")) + 55, CInt(ReadIniData("ColoreForm", "coloretre")) + 55)
 
 
         If ProcessiPerNome("FenneviaAgg", My.Computer.Name).Length > 1 Then
@@ -649,7 +649,7 @@ Public Class aggiornamento
 
             aggiorna.Focus()
             TopMost = False
-            aggiorna.OnHovercolor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno").ToString + 35, ReadIniData("ColoreForm", "coloredue").ToString + 35, CInt(ReadIniData("ColoreForm", "coloretre").ToString) + 35)
+            aggiorna.OnHovercolor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno") + 35, ReadIniData("ColoreForm", "coloredue") + 35, CInt(ReadIniData("ColoreForm", "coloretre")) + 35)
 
 
             Try
@@ -681,7 +681,7 @@ Public Class aggiornamento
             ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             ScriviLogErroreData("  ***  ", False)
             DevComponents.DotNetBar.MessageBoxEx.EnableGlass = False
-            DevComponents.DotNetBar.MessageBoxEx.Show("Errore : " & ex.Message.ToString, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            DevComponents.DotNetBar.MessageBoxEx.Show("Errore : " & ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
 
@@ -735,7 +735,7 @@ Public Class aggiornamento
             ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             ScriviLogErroreData("  ***  ", False)
             DevComponents.DotNetBar.MessageBoxEx.EnableGlass = False
-            DevComponents.DotNetBar.MessageBoxEx.Show("Errore : " & ex.Message.ToString, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            DevComponents.DotNetBar.MessageBoxEx.Show("Errore : " & ex.Message, "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
     End Sub

@@ -82,14 +82,14 @@ Public Class Form1
         ProgressBar1.Animated = True
         ProgressBar1.Value = 0
         'settanto il colore al metro
-        styleManager1.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(Color.White, Color.FromArgb(CByte(CInt(ReadIniData("ColoreForm", "coloreuno").ToString)), CByte(CInt(ReadIniData("ColoreForm", "coloredue").ToString)), CByte(CInt(ReadIniData("ColoreForm", "coloretre").ToString))))
+        styleManager1.MetroColorParameters = New DevComponents.DotNetBar.Metro.ColorTables.MetroColorGeneratorParameters(Color.White, Color.FromArgb(CByte(CInt(ReadIniData("ColoreForm", "coloreuno"))), CByte(CInt(ReadIniData("ColoreForm", "coloredue"))), CByte(CInt(ReadIniData("ColoreForm", "coloretre")))))
 
-        ProgressBar2.ProgressMaxColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno").ToString, ReadIniData("ColoreForm", "coloredue").ToString, ReadIniData("ColoreForm", "coloretre").ToString)
+        ProgressBar2.ProgressMaxColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno"), ReadIniData("ColoreForm", "coloredue"), ReadIniData("ColoreForm", "coloretre"))
         ' The lighter end adds 55 to each component, so the ini values must be at most 200 or
         ' FromArgb throws. Example: 62, 133, 143 gives 117, 188, 198.
-        ProgressBar2.ProgressMinColor = Color.FromArgb(CInt(ReadIniData("ColoreForm", "coloreuno").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloredue").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloretre").ToString) + 55)
-        ProgressBar1.ProgressMaxColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno").ToString, ReadIniData("ColoreForm", "coloredue").ToString, ReadIniData("ColoreForm", "coloretre").ToString)
-        ProgressBar1.ProgressMinColor = Color.FromArgb(CInt(ReadIniData("ColoreForm", "coloreuno").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloredue").ToString) + 55, CInt(ReadIniData("ColoreForm", "coloretre").ToString) + 55)
+        ProgressBar2.ProgressMinColor = Color.FromArgb(CInt(ReadIniData("ColoreForm", "coloreuno")) + 55, CInt(ReadIniData("ColoreForm", "coloredue")) + 55, CInt(ReadIniData("ColoreForm", "coloretre")) + 55)
+        ProgressBar1.ProgressMaxColor = Color.FromArgb(ReadIniData("ColoreForm", "coloreuno"), ReadIniData("ColoreForm", "coloredue"), ReadIniData("ColoreForm", "coloretre"))
+        ProgressBar1.ProgressMinColor = Color.FromArgb(CInt(ReadIniData("ColoreForm", "coloreuno")) + 55, CInt(ReadIniData("ColoreForm", "coloredue")) + 55, CInt(ReadIniData("ColoreForm", "coloretre")) + 55)
         Try
             ' Windows file names cannot contain ':', so the timestamp becomes all dashes here
             ' before step 38 builds the backup names from it, giving names such as
@@ -158,7 +158,7 @@ Public Class Form1
             ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             ScriviLogErroreData("  ***  ", False)
             MessageBoxEx.EnableGlass = False
-            MessageBoxEx.Show("Errore : " & ex.Message.ToString, "Errore",
+            MessageBoxEx.Show("Errore : " & ex.Message, "Errore",
                              MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             Guna.UI.Lib.GraphicsHelper.ShadowForm(Me)
@@ -199,13 +199,13 @@ Public Class Form1
         Dim lLength As Integer = sValue.Length
         Dim sDefault As String = ""
         Dim lReturnedLength As Long = GetPrivateProfileString(Section, Key, sDefault, sValue, lLength, Application.StartupPath & "\impostazioni.ini")
-        ReadIniData = Trim(sValue.ToString)
+        ReadIniData = Trim(sValue)
     End Function
     Public Function WriteIniData(ByVal Section As String, ByVal Key As String, ByVal Value As String) As String
         Dim sValue As String = Space(1024)
         WritePrivateProfileString(Section, Key, Value, Application.StartupPath & "\impostazioni.ini")
         ' This always returns an empty string.
-        WriteIniData = Trim(sValue.ToString)
+        WriteIniData = Trim(sValue)
     End Function
 
 
@@ -287,7 +287,7 @@ Public Class Form1
             ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             ScriviLogErroreData("  ***  ", False)
             MessageBoxEx.EnableGlass = False
-            MessageBoxEx.Show("Errore : " & ex.Message.ToString, "Errore",
+            MessageBoxEx.Show("Errore : " & ex.Message, "Errore",
                              MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try
@@ -319,7 +319,7 @@ Public Class Form1
             ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             ScriviLogErroreData("  ***  ", False)
             MessageBoxEx.EnableGlass = False
-            MessageBoxEx.Show("Errore : " & ex.Message.ToString, "Errore",
+            MessageBoxEx.Show("Errore : " & ex.Message, "Errore",
                              MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
 
@@ -744,7 +744,7 @@ Public Class Form1
                         cn4.Open()
 
                         strSQL4 = "Select * From backup ORDER BY id DESC"
-                        rs4.Open(strSQL4, cn4, 1, 3)
+                        rs4.Open(strSQL4, cn4, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                         Do While Not (rs4.EOF = True)
                             Reccounter += +1
                             ' An empty or non-numeric setting makes CInt throw here. The exception
@@ -873,7 +873,7 @@ Public Class Form1
             ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             ScriviLogErroreData("  ***  ", False)
             MessageBoxEx.EnableGlass = False
-            MessageBoxEx.Show("Errore : " & ex.Message.ToString, "Errore",
+            MessageBoxEx.Show("Errore : " & ex.Message, "Errore",
                              MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
