@@ -42,7 +42,7 @@ Namespace ADODB
             Return file
         End Function
 
-        ' [Percorsi] di impostazioni.ini accanto al programma, come in loading.4.vb
+        ' [Percorsi] di impostazioni.ini accanto al programma, come in loading.passi_avvio.vb
         Private Shared Function CartellaDatabase() As String
             Dim base = AppDomain.CurrentDomain.BaseDirectory
             Dim ini = Path.Combine(base, "impostazioni.ini")

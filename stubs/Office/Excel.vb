@@ -90,9 +90,9 @@ Namespace Microsoft.Office.Interop.Excel
                 _fogli.Add(foglio)
             Else
                 Dim foglio As New Worksheet("Foglio1")
-                Dim righe() As String = Testo.TestoSemplice(b).Replace(vbCrLf, vbLf).Split(ChrW(10))
+                Dim righe() As String = Testo.TestoSemplice(b).Replace(vbCrLf, vbLf).Split(ControlChars.Lf)
                 For r As Integer = 0 To righe.Length - 1
-                    Dim celle() As String = righe(r).Split(ChrW(9))
+                    Dim celle() As String = righe(r).Split(ControlChars.Tab)
                     For c As Integer = 0 To celle.Length - 1
                         If celle(c) <> "" Then foglio.Valori(Tuple.Create(r + 1, c + 1)) = celle(c)
                     Next

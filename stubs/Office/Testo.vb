@@ -73,9 +73,9 @@ Friend Module Testo
         ElseIf EOle(b) Then
             righe.AddRange(TestoBinario(b))
         ElseIf b.Length > 5 AndAlso Encoding.ASCII.GetString(b, 0, 5) = "{\rtf" Then
-            righe.AddRange(TestoRtf(Encoding.GetEncoding(1252).GetString(b)).Split(ChrW(10)))
+            righe.AddRange(TestoRtf(Encoding.GetEncoding(1252).GetString(b)).Split(ControlChars.Lf))
         Else
-            righe.AddRange(TestoSemplice(b).Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(ChrW(10)))
+            righe.AddRange(TestoSemplice(b).Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(ControlChars.Lf))
         End If
         Return righe
     End Function

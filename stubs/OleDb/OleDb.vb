@@ -74,7 +74,7 @@ Namespace Global.System.Data.OleDb
             Return Global.ADODB.JetSqlite.Esegui(Connection.Percorso, CommandText)
         End Function
 
-        ''' <summary>Il comando resta utilizzabile (loading.4.vb lo riusa dopo Dispose).</summary>
+        ''' <summary>Il comando resta utilizzabile (loading.passi_avvio.vb lo riusa dopo Dispose).</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
         End Sub
     End Class

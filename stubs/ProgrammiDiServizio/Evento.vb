@@ -102,7 +102,7 @@ Public Class Agenda
         Return mancano <> 0 OrElse Format(adesso, "HH:mm") >= Format(scadenza, "HH:mm")
     End Function
 
-    ''' <summary>La stringa di connessione che loading.4.vb costruisce dalle impostazioni (la password di SQL Server resta cifrata: il sostituto di ADODB non la usa).</summary>
+    ''' <summary>La stringa di connessione che loading.passi_avvio.vb costruisce dalle impostazioni (la password di SQL Server resta cifrata: il sostituto di ADODB non la usa).</summary>
     Private Shared Function connessione() As String
         If LeggiIni("Percorsi", "db_sql") = "1" Then
             Return "Provider=sqloledb; Data Source=" & LeggiIni("DatabaseSql", "NomeIstanza") & "; Initial Catalog=" & LeggiIni("DatabaseSql", "NomeDb") & "; User Id=" & LeggiIni("DatabaseSql", "username") & ";"

@@ -12,7 +12,7 @@
 '   dell'assistenza, il backup via FTP e il servizio di backup all'avvio del sistema, servizi del
 '   produttore che qui non si possono avere: terminano subito senza collegarsi a nulla.
 ' Qui anche la parte comune a tutti: le cartelle dell'archivio che impostazioni.ini accanto al programma
-' indica in [Percorsi], lette come le legge l'avvio del programma principale (loading.4.vb), la riga di
+' indica in [Percorsi], lette come le legge l'avvio del programma principale (loading.passi_avvio.vb), la riga di
 ' log come la scrive il programma, la chiusura e il riavvio del programma principale.
 Imports System.Threading
 Imports Mono.Data.Sqlite

@@ -24,7 +24,7 @@ Public Module Processi
     Private Function NomeProgramma(ByVal p As Process) As String
         Try
             If Not p.ProcessName.StartsWith("mono", StringComparison.OrdinalIgnoreCase) Then Return p.ProcessName
-            For Each argomento As String In File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ChrW(0))
+            For Each argomento As String In File.ReadAllText("/proc/" & p.Id & "/cmdline").Split(ControlChars.NullChar)
                 If argomento.EndsWith(".exe", StringComparison.OrdinalIgnoreCase) Then Return Path.GetFileNameWithoutExtension(argomento.Replace("\"c, "/"c))
             Next
         Catch ex As Exception

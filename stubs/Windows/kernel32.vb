@@ -104,7 +104,7 @@ Public Module kernel32
             codifica = New UnicodeEncoding(True, True) : salta = 2
         End If
         Dim testo As String = codifica.GetString(bytes, salta, bytes.Length - salta)
-        righe.AddRange(testo.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(ChrW(10)))
+        righe.AddRange(testo.Replace(vbCrLf, vbLf).Replace(vbCr, vbLf).Split(ControlChars.Lf))
         If righe.Count > 0 AndAlso righe(righe.Count - 1) = "" Then righe.RemoveAt(righe.Count - 1)
         Return righe
     End Function

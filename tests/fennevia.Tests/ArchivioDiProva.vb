@@ -29,7 +29,7 @@ Public Class ArchivioDiProva
         Caricamento.stringa_connect_db = connessione
         Caricamento.percorsodatabase.Text = copia_db
         Caricamento.percorsodoc.Text = cartella_documenti
-        ' Come li legge l'avvio (loading.4.vb) dalle impostazioni predefinite.
+        ' Come li legge l'avvio (loading.passi_avvio.vb) dalle impostazioni predefinite.
         Caricamento.vis_categorie.Text = "0"
         Caricamento.vis_categorie_carpette.Text = "0"
     End Sub
@@ -251,7 +251,7 @@ Public Class ArchivioDiProva
 
     ''' <summary>Le voci della lista, ognuna con la sua prima riga (sotto il titolo di un documento c'è il protocollo).</summary>
     Public Shared Function Voci(ByVal lista As ListView) As List(Of String)
-        Return lista.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(ChrW(10))(0)).ToList()
+        Return lista.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text.Split(ControlChars.Lf)(0)).ToList()
     End Function
 
     ''' <summary>Quante righe dà la query.</summary>

@@ -178,7 +178,7 @@ Public Class AvvioTests
         Return id
     End Function
 
-    ' --- M1 avvio ------------------------------------------------------------------------------
+    ' --- avvio ---------------------------------------------------------------------------------
 
     <Fact>
     Public Sub L_avvio_da_una_cartella_nuova_arriva_al_login_con_l_archivio_aperto()
@@ -212,7 +212,7 @@ Public Class AvvioTests
         Assert.DoesNotContain(righe_log().Skip(log_prima), Function(r) r.Contains("Errore"))
     End Sub
 
-    ' --- M2 doppia apertura --------------------------------------------------------------------
+    ' --- doppia apertura -----------------------------------------------------------------------
 
     <Fact>
     Public Sub Con_il_programma_gia_aperto_l_avvio_lo_dice_e_Chiudi_il_programma_ne_termina_le_istanze()
@@ -235,7 +235,7 @@ Public Class AvvioTests
         End Try
     End Sub
 
-    ' --- M3 accesso e cambio utente -------------------------------------------------------------
+    ' --- accesso e cambio utente ----------------------------------------------------------------
 
     <Fact>
     Public Sub L_accesso_apre_la_principale_con_l_utente_e_la_barra_di_attivazione()
@@ -272,7 +272,7 @@ Public Class AvvioTests
         Next
     End Sub
 
-    ' --- M4 immagine del profilo ----------------------------------------------------------------
+    ' --- immagine del profilo -------------------------------------------------------------------
 
     <Fact>
     Public Sub La_nuova_immagine_del_profilo_e_salvata_e_registrata_per_l_utente()
@@ -304,7 +304,7 @@ Public Class AvvioTests
         End Try
     End Sub
 
-    ' --- M5, M6 esplorare l'archivio e filtrare -------------------------------------------------
+    ' --- esplorare l'archivio e filtrare --------------------------------------------------------
 
     <Fact>
     Public Sub Un_clic_sulla_carpetta_ne_mostra_i_documenti_e_lista_carpette_torna_indietro()
@@ -343,12 +343,12 @@ Public Class AvvioTests
         nuova_carpetta("Fatture")
         Dim p As Global.fennevia.principale = principale_aperto()
         p.BunifuTextBox1.Text = "FATT"
-        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(Chr(13))))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(p, "BunifuTextBox1_KeyPress", p.BunifuTextBox1, New KeyPressEventArgs(ControlChars.Cr)))
         Assert.Contains("Fatture", ArchivioDiProva.Voci(p.ListView1))
         Assert.DoesNotContain("Contratti", ArchivioDiProva.Voci(p.ListView1))
     End Sub
 
-    ' --- M7 aspetto della lista ------------------------------------------------------------------
+    ' --- aspetto della lista ---------------------------------------------------------------------
 
     <Fact>
     Public Sub La_visuale_scelta_per_la_lista_resta_nelle_impostazioni()
@@ -367,7 +367,7 @@ Public Class AvvioTests
         Assert.False(p.ck_titolo7.Checked)
     End Sub
 
-    ' --- M8 documenti recenti -------------------------------------------------------------------
+    ' --- documenti recenti ----------------------------------------------------------------------
 
     <Fact>
     Public Sub I_documenti_recenti_sono_nel_menu_con_cio_che_serve_ad_aprirli()
@@ -381,7 +381,7 @@ Public Class AvvioTests
         Assert.Equal(id & "|Contratti|" & id_carpetta & "|Contratto di affitto.pdf", CStr(voce.Tag))
     End Sub
 
-    ' --- M9 scorciatoia sul desktop -------------------------------------------------------------
+    ' --- scorciatoia sul desktop ----------------------------------------------------------------
 
     <Fact>
     Public Sub La_scorciatoia_di_una_carpetta_apre_la_carpetta_all_avvio()
@@ -403,7 +403,7 @@ Public Class AvvioTests
         End Try
     End Sub
 
-    ' --- M10 uscita ----------------------------------------------------------------------------
+    ' --- uscita --------------------------------------------------------------------------------
 
     <Fact>
     Public Sub Alla_chiusura_No_lascia_il_programma_aperto()
@@ -417,7 +417,7 @@ Public Class AvvioTests
         Assert.Contains("Backup e Chiudi", dialoghi(0))
     End Sub
 
-    ' --- M86, M87 impostazioni e utenti ---------------------------------------------------------
+    ' --- impostazioni e utenti ------------------------------------------------------------------
 
     <Fact>
     Public Sub Le_impostazioni_si_aprono_dalla_principale_con_F1()
@@ -449,7 +449,7 @@ Public Class AvvioTests
         rs.Close()
     End Sub
 
-    ' --- M88, M90, M96 licenza e informazioni ---------------------------------------------------
+    ' --- licenza e informazioni -----------------------------------------------------------------
 
     <Fact>
     Public Sub Un_codice_di_attivazione_sbagliato_e_rifiutato_senza_registrare_la_licenza()
@@ -566,7 +566,7 @@ Public Class AvvioTests
         Assert.Contains(CStr(ArchivioDiProva.Caricamento.id_installazione), dialoghi(0))
     End Sub
 
-    ' --- M89, M95 donazione e sito web ----------------------------------------------------------
+    ' --- donazione e sito web -------------------------------------------------------------------
 
     <Fact>
     Public Sub Il_sito_web_e_facebook_si_aprono_nel_browser()
@@ -604,7 +604,7 @@ Public Class AvvioTests
         End Using
     End Sub
 
-    ' --- M91, M92, M93 assistenza, segnalazione d'errore, recupero password ---------------------
+    ' --- assistenza, segnalazione d'errore, recupero password -----------------------------------
 
     <Fact>
     Public Sub Il_modulo_per_l_assistenza_arriva_al_server_di_posta()

@@ -329,7 +329,7 @@ Public Class BackupAggiornamentoTests
         Dim log As String = Path.Combine(Application.StartupPath, "error.log")
         Dim righe_log As Integer = If(File.Exists(log), File.ReadAllLines(log).Length, 0)
 
-        ' M80 dalla scheda Manutenzione. Qui il programma principale non gira (e chiusura_programma.exe non è
+        ' La compattazione dalla scheda Manutenzione. Qui il programma principale non gira (e chiusura_programma.exe non è
         ' accanto ai test): compatta.exe compatta subito e riavvia fennevia.exe, che il test chiude.
         Dim p As Global.fennevia.principale = Global.fennevia.My.MyProject.Forms.principale
         Dim riavviato As Boolean = False

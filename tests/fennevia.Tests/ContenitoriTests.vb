@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' Lavori sui contenitori (jobs M49-M59): carpette, sottocarpette, fascicoli e sottofascicoli
+''' Lavori sui contenitori: carpette, sottocarpette, fascicoli e sottofascicoli
 ''' creati, modificati, eliminati, convertiti, spostati, protetti e raggruppati con i form del
 ''' programma, le tessere di principale, le tre viste visualizza_sottocarpette /
 ''' visualizza_fascicoli / visualizza_sottofascicoli e l'organigramma, sulla copia fresca
@@ -25,7 +25,7 @@ Public Class ContenitoriTests
     End Property
 
     ''' <summary>
-    ''' Come dopo l'avvio con l'Amministratore: i titoli dei documenti come li legge loading.4.vb
+    ''' Come dopo l'avvio con l'Amministratore: i titoli dei documenti come li legge loading.passi_avvio.vb
     ''' (7 se impostazioni.ini non li dice), l'ordinamento e i filtri di principale.
     ''' </summary>
     Public Sub New()
@@ -129,7 +129,7 @@ Public Class ContenitoriTests
         ' Senza handle la ListView di Mono non ha elementi selezionati.
         Dim maniglia As IntPtr = lista.Handle
         For Each i As ListViewItem In lista.Items
-            i.Selected = (i.Text.Split(ChrW(10))(0) = testo)
+            i.Selected = (i.Text.Split(ControlChars.Lf)(0) = testo)
         Next
         Assert.True(lista.SelectedItems.Count = 1, testo & " in: " & String.Join("|", ArchivioDiProva.Voci(lista)))
     End Sub
@@ -159,7 +159,7 @@ Public Class ContenitoriTests
         Next
     End Sub
 
-    ' --- M49-M52 creazione dei contenitori e le loro viste -----------------------------------
+    ' --- creazione dei contenitori e le loro viste -------------------------------------------
 
     <Fact>
     Public Sub Crea_carpetta_dalla_barra_diventa_una_tessera_di_principale()
@@ -228,7 +228,7 @@ Public Class ContenitoriTests
                 apri_carpetta("Contratti")
                 clic_tessera("Anno 2024")
             End Sub)
-        Dim dimensioni As Dictionary(Of String, String) = Forms.visualizza_sottocarpette.ListView1.Items.Cast(Of ListViewItem)().ToDictionary(Function(i) i.Text.Split(ChrW(10))(0), Function(i) i.Text.Split(ChrW(10))(2))
+        Dim dimensioni As Dictionary(Of String, String) = Forms.visualizza_sottocarpette.ListView1.Items.Cast(Of ListViewItem)().ToDictionary(Function(i) i.Text.Split(ControlChars.Lf)(0), Function(i) i.Text.Split(ControlChars.Lf)(2))
         Assert.Equal(ArchivioDiProva.Caricamento.ritornadimensione(4, 1), dimensioni("Fattura gennaio"))
         Assert.Equal("", dimensioni("Fattura marzo"))
     End Sub
@@ -313,7 +313,7 @@ Public Class ContenitoriTests
         Assert.Equal({"Fattura marzo"}, ArchivioDiProva.Voci(vs.ListView1).Where(Function(t) t <> "").ToArray())
     End Sub
 
-    ' --- M53-M56 modifica, eliminazione, conversione, spostamento --------------------------
+    ' --- modifica, eliminazione, conversione, spostamento ----------------------------------
 
     <Fact>
     Public Sub Modifica_carpetta_rinomina_la_tessera_le_sue_sottocarpette_e_i_suoi_documenti()
@@ -431,7 +431,7 @@ Public Class ContenitoriTests
         Assert.DoesNotContain("Anno 2024", ArchivioDiProva.Voci(principale.ListView1))
     End Sub
 
-    ' --- M57 password, M58 gruppi, M59 organigramma -----------------------------------------
+    ' --- password, gruppi, organigramma -----------------------------------------------------
 
     <Fact>
     Public Sub Carpetta_con_password_si_apre_solo_con_la_password_giusta()

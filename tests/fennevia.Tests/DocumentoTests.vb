@@ -5,7 +5,7 @@ Imports Xunit
 Imports iTextSharp.text.pdf
 
 ''' <summary>
-''' Lavori su un documento dell'archivio (M25-M41): il visualizzatore visualizza e il menu
+''' Lavori su un documento dell'archivio: il visualizzatore visualizza e il menu
 ''' men_documenti di principale, sulla copia fresca dell'archivio spedito. I documenti si creano
 ''' come li lascia l'inserimento: una riga di doc e il suo file nella cartella documenti.
 ''' </summary>
@@ -24,7 +24,7 @@ Public Class DocumentoTests
     Private ReadOnly id_carpetta As Integer
 
     ''' <summary>
-    ''' Come dopo l'avvio con l'Amministratore (i valori che loading.4.vb legge o scrive se mancano)
+    ''' Come dopo l'avvio con l'Amministratore (i valori che loading.passi_avvio.vb legge o scrive se mancano)
     ''' e con la carpetta Contratti aperta in principale.
     ''' </summary>
     Public Sub New()

@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' La finestra Impostazioni salva le scelte dove l'avvio (loading.4.vb) le rilegge, e la casella
+''' La finestra Impostazioni salva le scelte dove l'avvio (loading.passi_avvio.vb) le rilegge, e la casella
 ''' Preferiti di visualizza aggiunge e toglie la riga di preferiti.
 ''' </summary>
 <Collection("database")>
@@ -30,7 +30,7 @@ Public Class ImpostazioniTests
 
     <Fact>
     Public Sub Le_impostazioni_salvate_sono_quelle_che_l_avvio_rilegge()
-        ' Sezioni e chiavi come le legge loading.4.vb (passi 3, 21 e seguenti) e loading.8.vb.
+        ' Sezioni e chiavi come le legge loading.passi_avvio.vb (passi 3, 21 e seguenti) e loading.caricamento_hash_timer.vb.
         ricorda("Addon", "percorsodropbox")
         ricorda("Addon", "percorso_onedrive")
         ricorda("Addon", "percorso_googledrive")
@@ -115,7 +115,7 @@ Public Class ImpostazioniTests
     End Sub
 
     <Fact>
-    Public Sub M48_Il_servizio_promemoria_attivato_avvia_l_agenda_accanto_al_programma()
+    Public Sub Il_servizio_promemoria_attivato_avvia_l_agenda_accanto_al_programma()
         ricorda("Generale", "avvioagenda")
         Dim collegamento As String = IO.Path.Combine(Application.StartupPath, "Gestione Eventi.lnk")
         Dim gia_avviati As Integer() = ProcessiPerNome("evento").Select(Function(p) p.Id).ToArray()

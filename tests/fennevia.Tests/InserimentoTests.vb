@@ -140,7 +140,7 @@ Public Class InserimentoTests
     ' --- lavori ------------------------------------------------------------------------------
 
     <Fact>
-    Public Sub M11_Nuovo_Documento_con_pdf_docx_e_xls_diventano_righe_di_doc_coi_loro_file_protocollati()
+    Public Sub Nuovo_Documento_con_pdf_docx_e_xls_diventano_righe_di_doc_coi_loro_file_protocollati()
         Dim id_carpetta As Integer = crea_carpetta("Contratti")
         Dim docx As String = Path.Combine(file_di_prova, "contratto.docx")
         File.WriteAllBytes(docx, Convert.FromBase64String(DOCX_MINIMO))
@@ -177,7 +177,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M12_Word_ed_Excel_importati_in_piu_pagine_diventano_pdf_col_loro_testo()
+    Public Sub Word_ed_Excel_importati_in_piu_pagine_diventano_pdf_col_loro_testo()
         ' Come "Aggiungi da File" di inseriscipiudocumenti: il file va convertito in temp\<nome>.pdf.
         Dim docx As String = Path.Combine(file_di_prova, "contratto.docx")
         File.WriteAllBytes(docx, Convert.FromBase64String(DOCX_MINIMO))
@@ -193,7 +193,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M13_Scansione_con_naps2_diventa_un_documento_pdf_della_pagina_acquisita()
+    Public Sub Scansione_con_naps2_diventa_un_documento_pdf_della_pagina_acquisita()
         crea_carpetta("Contratti")
         Dim pagine As String = Path.Combine(archivio.cartella, "scanner")
         Directory.CreateDirectory(pagine)
@@ -212,7 +212,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M14_Una_copertina_col_qrcode_compila_titolo_note_e_promemoria_dalla_tabella_qrcode()
+    Public Sub Una_copertina_col_qrcode_compila_titolo_note_e_promemoria_dalla_tabella_qrcode()
         Dim id_carpetta As Integer = crea_carpetta("Fatture")
         crea_carpetta("Altro")
         Dim qr As New Global.fennevia.inserisci_e_genera_qrcode()
@@ -241,7 +241,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M15_Una_email_di_outlook_archiviata_diventa_un_documento_col_suo_allegato()
+    Public Sub Una_email_di_outlook_archiviata_diventa_un_documento_col_suo_allegato()
         crea_carpetta("Corrispondenza")
         Dim posta As String = Path.Combine(archivio.cartella, "posta")
         Directory.CreateDirectory(posta)
@@ -288,7 +288,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M17_Piu_pagine_unisce_i_file_in_un_solo_pdf_che_torna_nel_documento()
+    Public Sub Piu_pagine_unisce_i_file_in_un_solo_pdf_che_torna_nel_documento()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         Dim piu As Global.fennevia.inseriscipiudocumenti = Global.fennevia.My.MyProject.Forms.inseriscipiudocumenti
@@ -324,7 +324,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M18_File_rilasciati_sul_drag_and_drop_diventano_documenti_col_titolo_del_file()
+    Public Sub File_rilasciati_sul_drag_and_drop_diventano_documenti_col_titolo_del_file()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         f.ck_titolo.Checked = True
@@ -340,7 +340,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M18_La_guida_del_drag_and_drop_si_apre_finche_non_si_chiede_di_non_rivederla()
+    Public Sub La_guida_del_drag_and_drop_si_apre_finche_non_si_chiede_di_non_rivederla()
         Dim ini As String = Application.StartupPath & "\impostazioni.ini"
         ArchivioDiProva.Caricamento.scrivi_ini(ini, "generale", "guida_drag", 0)
         Dim f As New Global.fennevia.drag_and_drop()
@@ -363,7 +363,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M19_Gli_allegati_del_documento_diventano_righe_di_allegati_coi_file_rinominati()
+    Public Sub Gli_allegati_del_documento_diventano_righe_di_allegati_coi_file_rinominati()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("contratto.pdf", "Contratto"))
@@ -390,7 +390,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M20_Il_promemoria_del_nuovo_documento_si_salva_con_la_riga()
+    Public Sub Il_promemoria_del_nuovo_documento_si_salva_con_la_riga()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("bollo.pdf", "Bollo"))
@@ -409,7 +409,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M20_Scadenza_dalla_barra_fa_un_evento_da_ricordare()
+    Public Sub Scadenza_dalla_barra_fa_un_evento_da_ricordare()
         crea_carpetta("Contratti")
         ' L'agenda risulta già attiva: "Scadenza" non la propone.
         Dim agenda As String = Path.Combine(Application.StartupPath, "Gestione Eventi.lnk")
@@ -446,7 +446,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M21_Il_timbro_protocollo_si_imprime_sul_pdf_archiviato()
+    Public Sub Il_timbro_protocollo_si_imprime_sul_pdf_archiviato()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         scegli_file(f, crea_pdf("ordine.pdf", "Ordine"))
@@ -466,7 +466,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M21_Il_timbro_col_carattere_WINANSI_si_imprime_dentro_la_prima_pagina()
+    Public Sub Il_timbro_col_carattere_WINANSI_si_imprime_dentro_la_prima_pagina()
         ArchivioDiProva.Caricamento.scrivi_ini(Application.StartupPath & "\impostazioni.ini", "pdf", "impostazioniimprimi", "8|nero|WINANSI")
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
@@ -488,7 +488,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M22_Salva_con_report_crea_il_pdf_del_report_con_la_carpetta_e_l_id_di_ogni_documento()
+    Public Sub Salva_con_report_crea_il_pdf_del_report_con_la_carpetta_e_l_id_di_ogni_documento()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         Dim titoli As String() = {"Ricevuta affitto", "Ricevuta luce", "Ricevuta gas"}
@@ -544,7 +544,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M23_Il_riepilogo_dopo_il_salvataggio_elenca_il_protocollo_assegnato()
+    Public Sub Il_riepilogo_dopo_il_salvataggio_elenca_il_protocollo_assegnato()
         crea_carpetta("Contratti")
         Dim f = apri_nuovo_documento()
         f.ComboBoxItem1.Text = "Visualizza schermata riepilogo dopo il Salvataggio"
@@ -561,7 +561,7 @@ Public Class InserimentoTests
     End Sub
 
     <Fact>
-    Public Sub M24_Nuova_Memo_diventa_una_riga_memo_legata_alla_carpetta()
+    Public Sub Nuova_Memo_diventa_una_riga_memo_legata_alla_carpetta()
         Dim id_carpetta As Integer = crea_carpetta("Contratti")
         Dim rs As ADODB.Recordset = archivio.Apri("Select * From categorie where categorie='Memo'")
         Dim id_memo As Integer = CInt(rs.Fields("id").Value)

@@ -17,7 +17,7 @@ Public Class MemoPromemoriaTests
     ''' <summary>
     ''' Come dopo l'avvio: loading tiene il percorso dell'archivio (le righe della lista promemoria
     ''' lo usano) e le viste lette da impostazioni.ini (principale le usa per ricaricare le liste,
-    ''' coi titoli delle tessere come li legge loading.4.vb: 7 se impostazioni.ini non li dice).
+    ''' coi titoli delle tessere come li legge loading.passi_avvio.vb: 7 se impostazioni.ini non li dice).
     ''' </summary>
     Public Sub New()
         Dim l As Global.fennevia.loading = ArchivioDiProva.Caricamento

@@ -20,7 +20,7 @@ Public Class RicercaPostaRubricaTests
 
     Public Sub New()
         ' Come dopo l'avvio: principale conosce la sua cartella, l'ini ha la chiave della guida
-        ' alla ricerca (loading.4.vb la scrive se manca; 1: la guida non si apre), i titoli dei
+        ' alla ricerca (loading.passi_avvio.vb la scrive se manca; 1: la guida non si apre), i titoli dei
         ' documenti trovati hanno il formato predefinito (7).
         Global.fennevia.My.MyProject.Forms.principale.patch_avvioapplicazione = Application.StartupPath
         ArchivioDiProva.Caricamento.visulizzatitolodeidocumenti = "7"

@@ -1,6 +1,6 @@
 -- Archivio iniziale fennevia.dan (SQLite), al posto del database Access (Jet 4.0).
 -- Tutte le 28 tabelle con ogni colonna che il programma legge o scrive, comprese quelle che
--- il controllo all'avvio (loading.4.vb, passo 29) cerca, e le righe di cui l'avvio ha bisogno.
+-- il controllo all'avvio (loading.passi_avvio.vb, passo 29) cerca, e le righe di cui l'avvio ha bisogno.
 -- Tipi: Memo e Text di Access -> TEXT (confronti e ordinamenti senza maiuscole, come Jet),
 -- Long/Int -> INT, Sì/No -> YESNO (mai Null), Data/ora -> DATETIME (testo ISO),
 -- Contatore -> INTEGER PRIMARY KEY AUTOINCREMENT.
@@ -191,7 +191,7 @@ CREATE TABLE impostazioni (
   loginattiva TEXT COLLATE NOCASE
 );
 
--- i diritti sono testo ("True"/"False"), come nel CREATE TABLE di loading.4.vb
+-- i diritti sono testo ("True"/"False"), come nel CREATE TABLE di loading.passi_avvio.vb
 CREATE TABLE utenti (
   id INTEGER PRIMARY KEY AUTOINCREMENT,
   nome TEXT COLLATE NOCASE,
@@ -346,7 +346,7 @@ CREATE TABLE protocollo_anno (
 -- righe iniziali
 
 -- 1: login attivo, SHA1(MD5("Abilitalogin")); 2: modifica eventi spenta, SHA1(MD5("disablededitevento"))
--- (MD5 e SHA1 di loading.8.vb)
+-- (MD5 e SHA1 di loading.caricamento_hash_timer.vb)
 INSERT INTO impostazioni (id, loginattiva) VALUES
   (1, 'f3-f8-65-57-11f8-65-57-11-8165-57-11-81-c357-11-81-c3-de11-81-c3-de-9f81-c3-de-9f-aec3-de-9f-ae-0ade-9f-ae-0a-3b9f-ae-0a-3b-4bae-0a-3b-4b-9c0a-3b-4b-9c-ac3b-4b-9c-ac-044b-9c-ac-04-34'),
   (2, '44-e1-67-2b-84e1-67-2b-84-ad67-2b-84-ad-f22b-84-ad-f2-5684-ad-f2-56-5fad-f2-56-5f-36f2-56-5f-36-9856-5f-36-98-785f-36-98-78-a336-98-78-a3-2f98-78-a3-2f-3778-a3-2f-37-ffa3-2f-37-ff-be');
@@ -357,7 +357,7 @@ INSERT INTO categorie (categorie, icona, psw, id_gruppo) VALUES
   ('Memo', '20', '', 0),
   ('Archivio E-mail', '37', '', 0);
 
--- Amministratore, password "admin": SHA1(MD5("admin")) come in loading.4.vb
+-- Amministratore, password "admin": SHA1(MD5("admin")) come in loading.passi_avvio.vb
 INSERT INTO utenti (nome, cognome, nomeutente, password_utente, email_untente,
   raccoglitori_inserisci, raccoglitori_modifica, raccoglitori_elimina,
   documenti_inserisci, documenti_modifica, documenti_elimina,
@@ -374,13 +374,13 @@ INSERT INTO attivazione (id, codiceattivazione, id_postazione) VALUES
   (1, '', ''),
   (2, 'f0-10-88-03-9310-88-03-93-d188-03-93-d1-0003-93-d1-00-6d93-d1-00-6d-51d1-00-6d-51-d400-6d-51-d4-d56d-51-d4-d5-aa51-d4-d5-aa-3dd4-d5-aa-3d-99d5-aa-3d-99-c0aa-3d-99-c0-9e3d-99-c0-9e-3d', '');
 
--- posta in uscita spenta (porta 25), come la crea loading.4.vb
+-- posta in uscita spenta (porta 25), come la crea loading.passi_avvio.vb
 INSERT INTO parametri_posta_uscita (id, porta, protezione, attiva) VALUES (1, 25, 0, 0);
 
 -- partner non attivo: i dati restano vuoti
 INSERT INTO partner (id, data, attiva) VALUES (1, datetime('now', 'localtime'), 0);
 
--- codice casuale di questa installazione + "_" + data, come in loading.4.vb
+-- codice casuale di questa installazione + "_" + data, come in loading.passi_avvio.vb
 INSERT INTO codiceidentificativo (id, codice) VALUES
   (1, lower(hex(randomblob(23))) || '_' || strftime('%d_%m_%Y %H_%M_%S', 'now', 'localtime'));
 
