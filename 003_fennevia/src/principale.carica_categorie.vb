@@ -90,7 +90,7 @@ Partial Public Class principale
                     ' Disposing the default form instance makes the next access create a fresh
                     ' one, so text from an earlier error is not carried over.
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
 
@@ -152,7 +152,7 @@ Partial Public Class principale
             Dim stringaprincipale As String = "Select * From categorie where (categorie='Eventi da ricordare') ORDER BY categorie Asc"
 
 
-            rs.Open(stringaprincipale, conn, 1, 3)
+            rs.Open(stringaprincipale, conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
 
             Dim gg = rs.Fields("id").Value
@@ -163,7 +163,7 @@ Partial Public Class principale
 
             stringaprincipale = "Select * From categorie where (categorie='Memo') ORDER BY categorie Asc"
 
-            rs.Open(stringaprincipale, conn, 1, 3)
+            rs.Open(stringaprincipale, conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             gg = rs.Fields("id").Value
 
             rs.Close()
@@ -178,7 +178,7 @@ Partial Public Class principale
 
             stringaprincipale = "Select * From categorie ORDER BY categorie " & ordineverificato
 
-            rs.Open(stringaprincipale, conn, 1, 3)
+            rs.Open(stringaprincipale, conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
             Dim valore As String
 
@@ -352,7 +352,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally

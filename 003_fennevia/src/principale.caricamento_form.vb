@@ -289,7 +289,7 @@ Partial Public Class principale
             ' Disposing the default form instance makes the next access create a fresh one, so no
             ' text from an earlier error remains. The same pattern is used for the dialogs below.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -350,7 +350,7 @@ Partial Public Class principale
                 ' "-scorciatoia_documento|42" sets appoggio_idcarpetta to 42. A memo argument also
                 ' passes the check above, because it starts with the same text, so for it this
                 ' block and the next one both run.
-                Dim pper As New ArrayList(loading.argomentostring.ToString.Split("|"c))
+                Dim pper As New ArrayList(loading.argomentostring.Split("|"c))
 
                 ' Zero or negative ids are ignored. An argument with no "|" or a non-numeric id
                 ' throws here, outside the inner Try.
@@ -372,7 +372,7 @@ Partial Public Class principale
             If loading.argomentostring.IndexOf("-scorciatoia_documento_memo") = 0 Then
                 ' Same format as above: item 1 after splitting on "|" is the id, and it must be
                 ' positive.
-                Dim pper As New ArrayList(loading.argomentostring.ToString.Split("|"c))
+                Dim pper As New ArrayList(loading.argomentostring.Split("|"c))
 
                 If CInt(pper.Item(1).ToString) > 0 Then
                     Try

@@ -287,7 +287,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
             attendere.Close()
@@ -412,7 +412,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
             attendere.Close()
@@ -484,7 +484,7 @@ Partial Public Class principale
 
                 ' The source is the stored file name in column 1 under percorsodoc. The suggested
                 ' target name comes from column 5.
-                Microsoft.VisualBasic.FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text, SaveFileDialog1.FileName.ToString, UIOption.AllDialogs)
+                Microsoft.VisualBasic.FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & ListView1.SelectedItems(0).SubItems(1).Text, SaveFileDialog1.FileName, UIOption.AllDialogs)
                 Call operazioneconclusa()
             End If
         Catch ex As Exception
@@ -496,7 +496,7 @@ Partial Public Class principale
             msg_show.titolo.Text = "Errore sul file."
             ' Every exception in this handler shows the same cannot-overwrite message, whatever
             ' its cause.
-            msg_show.testo.Text = "Il file " & System.IO.Path.GetFileName(SaveFileDialog1.FileName.ToString).ToString & " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " & System.IO.Path.GetFileName(SaveFileDialog1.FileName) & " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()

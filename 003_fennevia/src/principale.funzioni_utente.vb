@@ -19,9 +19,8 @@ Partial Public Class principale
         Connect_db.Open()
         loading.Pausa(9000)
         Dim rs As New ADODB.Recordset
-        ' Cursor type 1 and lock type 3 are the ADODB keyset cursor and optimistic lock. Only the
-        ' settings row with id 1 is read.
-        rs.Open("impostazioni WHERE id=1", Connect_db, 1, 3)
+        ' Only the settings row with id 1 is read.
+        rs.Open("impostazioni WHERE id=1", Connect_db, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' The stored value is compared against loading.SHA1(loading.MD5("disabledlogin")). A match
         ' means login at startup is disabled, and then the profile picture cannot be changed or
         ' reset.
@@ -72,7 +71,7 @@ Partial Public Class principale
                 query.ActiveConnection = Connect_db
                 query.CommandText = "Select * From utenti Where nomeutente=?"
                 query.Parameters.Append(query.CreateParameter("nomeutente", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, login.txt_idutente.Text))
-                rs.Open(query, , 1, 3)
+                rs.Open(query, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 rs.Fields("icona").Value = login.icona
                 rs.Update()
                 loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  icona aggiornata per l'utente " & login.txt_idutente.Text, True)
@@ -175,7 +174,7 @@ Partial Public Class principale
                             query.ActiveConnection = Connect_db
                             query.CommandText = "Select * From utenti Where nomeutente=?"
                             query.Parameters.Append(query.CreateParameter("nomeutente", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, 255, login.txt_idutente.Text))
-                            rs.Open(query, , 1, 3)
+                            rs.Open(query, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                             rs.Fields("icona").Value = percorso_file_completo
                             rs.Update()
                             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  icona aggiornata per l'utente " & login.txt_idutente.Text, True)
@@ -195,7 +194,7 @@ Partial Public Class principale
                         loading.ScriviLogErroreData("  ***  ", False)
 
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                         gestione_errore.ShowDialog()
 
@@ -218,7 +217,7 @@ Partial Public Class principale
     Private Sub BunifuTextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles BunifuTextBox1.KeyPress
         ' richiamato con invio, va cercato il testo digitato nel campo ricerca
 
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = ControlChars.Cr Then
 
             ' The extra button is shown while either search box holds text.
             If Len(text_cerca.Text) > 0 Or Len(BunifuTextBox1.Text) > 0 Then Button3.Visible = True Else Button3.Visible = False

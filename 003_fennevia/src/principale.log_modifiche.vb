@@ -263,17 +263,17 @@ Partial Public Class principale
     ''' The hash is SHA-512, so the result is 128 hex characters for the 64-byte digest.
     ''' </summary>
     Shared Function CreateMD5StringFromFile(ByVal file_name As String)
-        loading.Alert(System.IO.Path.GetFileName(file_name).ToString, "Leggo HASH MD5 del file", frmAlert.alertTypeEnum.Info)
+        loading.Alert(System.IO.Path.GetFileName(file_name), "Leggo HASH MD5 del file", frmAlert.alertTypeEnum.Info)
         loading.Pausa(0)
 
-        Dim md5_obj As System.Security.Cryptography.SHA512 = System.Security.Cryptography.SHA512.Create()
+        Dim sha512_obj As System.Security.Cryptography.SHA512 = System.Security.Cryptography.SHA512.Create()
         Dim rd_stream As System.IO.FileStream
         rd_stream = System.IO.File.OpenRead(file_name)
         Dim result As String
         Try
             rd_stream.Position = 0
 
-            result = GetStringFromHash(md5_obj.ComputeHash(rd_stream))
+            result = GetStringFromHash(sha512_obj.ComputeHash(rd_stream))
         Finally
             rd_stream.Close()
         End Try

@@ -87,7 +87,7 @@ Partial Public Class principale
     End Sub
 
     Private Sub text_cerca_KeyPress(sender As Object, e As KeyPressEventArgs) Handles text_cerca.KeyPress
-        If e.KeyChar = ChrW(13) Then
+        If e.KeyChar = ControlChars.Cr Then
             ' Button3 is shown when either search box has text, and the search is started either
             ' way.
             If Len(text_cerca.Text) > 0 Or Len(BunifuTextBox1.Text) > 0 Then
@@ -131,7 +131,7 @@ Partial Public Class principale
             salvalogmodificaallegati(id, "si")
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
-            com.Open("Select * From allegati where id_documento=" & id, conn, 1, 3)
+            com.Open("Select * From allegati where id_documento=" & id, conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             Do While (Not com.EOF)
                 loading.Alert("Elimino l'allegato  e lo sposto nel cestino.", com.Fields("titoloallegato").Value, frmAlert.alertTypeEnum.Info)     ' <=== modificato 09-04-2018
                 Try
@@ -236,7 +236,7 @@ Partial Public Class principale
 
 
                             gestione_errore.Dispose()
-                            gestione_errore.testo.Text = ex.Message.ToString
+                            gestione_errore.testo.Text = ex.Message
                             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                             gestione_errore.ShowDialog()
                             Exit Sub
@@ -251,7 +251,7 @@ Partial Public Class principale
                         ' it through id_legame_memo. Cursor type 1 (keyset) with lock type 3
                         ' (optimistic) lets each row be deleted in place while the loop walks the
                         ' set.
-                        com1.Open("Select * From doc where id_carpetta=" & CInt(idcarpetta) & "or id_legame_memo=" & CInt(idcarpetta), conn, 1, 3)
+                        com1.Open("Select * From doc where id_carpetta=" & CInt(idcarpetta) & "or id_legame_memo=" & CInt(idcarpetta), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                         Do While (Not com1.EOF)
                             ' Sleep(0) gives up the rest of the time slice on each pass of the
                             ' loop.
@@ -295,7 +295,7 @@ Partial Public Class principale
                         ' fascicolo.id_associato is a subfolder id), then subfolders, then
                         ' sottofascicoli. The category row itself is removed last. Each name is
                         ' logged before Delete, while the field can still be read.
-                        com1.Open("Select * From fascicolo where id_associato in (Select id From carpette where id_categoria=" & CInt(idcarpetta) & ")", conn, 1, 3)
+                        com1.Open("Select * From fascicolo where id_associato in (Select id From carpette where id_categoria=" & CInt(idcarpetta) & ")", conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                         Do While (Not com1.EOF)
                             loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Elimato Fascicolo " & "'" & com1.Fields("nomefascicolo").Value & "' ", True)
                             com1.Delete()
@@ -303,7 +303,7 @@ Partial Public Class principale
                         Loop
                         com1.Close()
 
-                        com1.Open("Select * From carpette where id_categoria= " & CInt(idcarpetta), conn, 1, 3)
+                        com1.Open("Select * From carpette where id_categoria= " & CInt(idcarpetta), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
                         Do While (Not com1.EOF)
@@ -314,7 +314,7 @@ Partial Public Class principale
                         Loop
                         com1.Close()
 
-                        com1.Open("Select * From sottofascicolo where id_carpetta=" & CInt(idcarpetta), conn, 1, 3)
+                        com1.Open("Select * From sottofascicolo where id_carpetta=" & CInt(idcarpetta), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                         Do While (Not com1.EOF)
                             loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Elimato Sottofascicolo " & "'" & com1.Fields("nomesottofascicolo").Value & "' ", True)
                             com1.Delete()
@@ -324,7 +324,7 @@ Partial Public Class principale
 
                         ' Expects exactly one category row for this id; its name is read for the
                         ' log before it is removed.
-                        com1.Open("Select * From categorie where id= " & CInt(idcarpetta), conn, 1, 3)
+                        com1.Open("Select * From categorie where id= " & CInt(idcarpetta), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                         loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Elimata Carpetta " & "'" & com1.Fields("categorie").Value & "' ", True)
                         com1.Delete()
                         com1.Close()
@@ -340,7 +340,7 @@ Partial Public Class principale
                         loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)     ' <=== modificato 09-04-2018
                         loading.ScriviLogErroreData("  ***  ", False)
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                         gestione_errore.ShowDialog()
 
@@ -368,7 +368,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)     ' <=== modificato 09-04-2018
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -398,7 +398,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & Me.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)     ' <=== modificato 09-04-2018
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -431,7 +431,7 @@ Partial Public Class principale
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
             myquery = "Select * From allegati where id_documento =" & id
-            com.Open(myquery, conn, 1, 3)
+            com.Open(myquery, conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             Do While Not com.EOF
 
                 ' RecordCount is available with the keyset cursor. With three attachments the

@@ -192,32 +192,31 @@ Partial Public Class principale
 
 
     Private Sub ListView1_KeyDown(sender As Object, e As KeyEventArgs) Handles ListView1.KeyDown
-        ' Key codes 112, 113, 114, 115 and 121 are F1, F2, F3, F4 and F10. Each is marked handled
-        ' so the list does not process the key as well.
-        If e.KeyValue = 112 Then
+        ' Each of these keys is marked handled so the list does not process it as well.
+        If e.KeyValue = Keys.F1 Then
             e.Handled = True
             impostazioni.Dispose()
             impostazioni.tabella_principale.BringToFront()
             impostazioni.ShowDialog()
         End If
-        If e.KeyValue = 113 Then
+        If e.KeyValue = Keys.F2 Then
             e.Handled = True
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  App aggiornamento avviato ", True)
             Process.Start(IO.Path.Combine(Application.StartupPath, "aggiorna.exe"))
         End If
-        If e.KeyValue = 114 Then
+        If e.KeyValue = Keys.F3 Then
             e.Handled = True
             stampalista.Dispose()
             stampalista.ShowDialog()
         End If
-        If e.KeyValue = 115 Then
+        If e.KeyValue = Keys.F4 Then
             e.Handled = True
             percorsi_software.Dispose()
             ' The paths dialog is opened with flagchiusura set to "no" on a fresh instance.
             percorsi_software.flagchiusura = "no"
             percorsi_software.ShowDialog()
         End If
-        If e.KeyValue = 121 Then
+        If e.KeyValue = Keys.F10 Then
             e.Handled = True
             gestione_utenti.Dispose()
             gestione_utenti.ShowDialog()

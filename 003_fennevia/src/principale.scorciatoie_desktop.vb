@@ -127,7 +127,7 @@ Partial Public Class principale
         If loading.argomentostring.IndexOf("-scorciatoia_documento_memo") = 0 Then
             ' A document argument has the form "-scorciatoia_documento_memo:|57". Split gives
             ' "-scorciatoia_documento_memo:" and "57", so mystore(1) is the document id.
-            Dim mystore As New ArrayList(loading.argomentostring.ToString.Split("|"))
+            Dim mystore As New ArrayList(loading.argomentostring.Split("|"))
 
 
             If CInt((mystore(1).ToString())) > 0 Then
@@ -209,7 +209,7 @@ Partial Public Class principale
                     loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString()
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                     gestione_errore.ShowDialog()
                 End Try
@@ -219,7 +219,7 @@ Partial Public Class principale
             Try
                 If loading.argomentostring.IndexOf("-scorciatoia_documento") = 0 Then
 
-                    Dim mystore As New ArrayList(loading.argomentostring.ToString.Split("|"))
+                    Dim mystore As New ArrayList(loading.argomentostring.Split("|"))
 
                     If CInt((mystore(1).ToString())) > 0 Then
                         Dim id_carpe = 0
@@ -291,7 +291,7 @@ Partial Public Class principale
                             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                             loading.ScriviLogErroreData("  ***  ", False)
                             gestione_errore.Dispose()
-                            gestione_errore.testo.Text = ex.Message.ToString()
+                            gestione_errore.testo.Text = ex.Message
                             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                             gestione_errore.ShowDialog()
                         End Try
@@ -309,7 +309,7 @@ Partial Public Class principale
                 loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString()
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
                 Exit Sub
@@ -321,7 +321,7 @@ Partial Public Class principale
                 ' ids, then an empty string. A 0 skips that level. Any argument with fewer than
                 ' five fields throws on indexing, and the outer empty Catch ends the rest
                 ' silently.
-                Dim mystore As New ArrayList(loading.argomentostring.ToString.Split("|"))
+                Dim mystore As New ArrayList(loading.argomentostring.Split("|"))
 
 
                 ' A folder id of 0 skips only the folder step. The subfolder, fascicolo and
@@ -388,7 +388,7 @@ Partial Public Class principale
                             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                             loading.ScriviLogErroreData("  ***  ", False)
                             gestione_errore.Dispose()
-                            gestione_errore.testo.Text = ex.Message.ToString()
+                            gestione_errore.testo.Text = ex.Message
                             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                             gestione_errore.ShowDialog()
                         End Try
@@ -405,7 +405,7 @@ Partial Public Class principale
                         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                         loading.ScriviLogErroreData("  ***  ", False)
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString()
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                         gestione_errore.ShowDialog()
                     End Try

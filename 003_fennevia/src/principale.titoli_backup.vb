@@ -146,7 +146,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -236,7 +236,7 @@ Partial Public Class principale
                 ps.StartInfo.Verb = "PrintTo"
                 ' The quotes keep a printer name that contains spaces together as a single PrintTo
                 ' argument.
-                ps.StartInfo.Arguments = Chr(34) & NomeStampante & Chr(34)
+                ps.StartInfo.Arguments = ControlChars.Quote & NomeStampante & ControlChars.Quote
                 ps.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 ps.StartInfo.UseShellExecute = True
                 ps.StartInfo.CreateNoWindow = True
@@ -251,7 +251,7 @@ Partial Public Class principale
             loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -466,7 +466,7 @@ Partial Public Class principale
 				loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 				loading.ScriviLogErroreData("  ***  ", False)
 				gestione_errore.Dispose()
-				gestione_errore.testo.Text = ex.Message.ToString
+				gestione_errore.testo.Text = ex.Message
 				gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 				gestione_errore.ShowDialog()
 			Finally

@@ -49,7 +49,7 @@ Partial Public Class principale
                 If inseriscidocumenti.ck_titolo.Checked = True Then
                     ' Strips these characters from the title, e.g. "Fattura #12 & co" becomes
                     ' "Fattura 12  co".
-                    inseriscidocumenti.titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(scheda).ToString.Replace("""", "").Replace("~", "").Replace("?", "").Replace("^", "").Replace("{", "").Replace("=", "").Replace("!", "").Replace("$", "").Replace("%", "").Replace("£", "").Replace("#", "").Replace("&", "")
+                    inseriscidocumenti.titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(scheda).Replace("""", "").Replace("~", "").Replace("?", "").Replace("^", "").Replace("{", "").Replace("=", "").Replace("!", "").Replace("$", "").Replace("%", "").Replace("£", "").Replace("#", "").Replace("&", "")
                 End If
                 ' A non-empty FileName means an earlier file was already loaded, so the alert
                 ' reports a replacement.
@@ -72,18 +72,18 @@ Partial Public Class principale
         Dim risu As String = ""
         Dim cn As Connection = Nothing
         Try
-            Dim TRIGGER_ As Recordset
+            Dim rspreferiti As Recordset
             cn = New Connection
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
-            TRIGGER_ = New Recordset
+            rspreferiti = New Recordset
             ' The id is an Int32, so only digits and a minus sign reach the query.
-            TRIGGER_.Open("Select * From preferiti where id_documento =" & iddi, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
+            rspreferiti.Open("Select * From preferiti where id_documento =" & iddi, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             Try
 
                 ' A keyset cursor is opened so that RecordCount gives the real row count rather
                 ' than -1.
-                If TRIGGER_.RecordCount >= 1 Then
+                If rspreferiti.RecordCount >= 1 Then
 
                     risu = "True"
                 Else
@@ -95,7 +95,7 @@ Partial Public Class principale
             End Try
 
 
-            TRIGGER_.Close()
+            rspreferiti.Close()
             cn.Close()
         Catch ex As Exception
             If cn IsNot Nothing AndAlso cn.State = ObjectStateEnum.adStateOpen Then cn.Close()

@@ -217,7 +217,7 @@ Partial Public Class principale
                         loading.ScriviLogErroreData("  ***  ", False)
 
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                         gestione_errore.ShowDialog()
 
@@ -308,7 +308,7 @@ Partial Public Class principale
                         loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                         loading.ScriviLogErroreData("  ***  ", False)
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                         gestione_errore.ShowDialog()
                         Exit Sub
@@ -689,7 +689,7 @@ Partial Public Class principale
                             End If
 
 
-                            item = ListView1.Items.Add(CType(appoggio_descrizione, String), vettore_icona)
+                            item = ListView1.Items.Add(appoggio_descrizione, vettore_icona)
 
                             If rs.Fields("in_rilievo").Value = True Then
                                 item.Font = Font_in_rilievo
@@ -978,7 +978,7 @@ Partial Public Class principale
                             End If
 
 
-                            item = ListView1.Items.Add(CType(appoggio_descrizione, String), vettore_icona)
+                            item = ListView1.Items.Add(appoggio_descrizione, vettore_icona)
 
                             If rs.Fields("in_rilievo").Value = True Then
                                 item.Font = Font_in_rilievo
