@@ -41,7 +41,7 @@ Partial Public Class inseriscidocumenti
             If ControlloFileAperto(FileName.Text) = True Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore sul file."
-                msg_show.testo.Text = "Il file " & Path.GetFileName(FileName.Text).ToString & " risulta aperto da un'altra applicazione e non può essere caricato fin quando non verra' chiuso."
+                msg_show.testo.Text = "Il file " & Path.GetFileName(FileName.Text) & " risulta aperto da un'altra applicazione e non può essere caricato fin quando non verra' chiuso."
                 msg_show.icona = "autoclose"
                 msg_show.contatorechiusura = 10
                 msg_show.ShowDialog()
@@ -292,7 +292,7 @@ Partial Public Class inseriscidocumenti
                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                         loading.ScriviLogErroreData("  ***  ", False)
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                         gestione_errore.ShowDialog()
                         Exit Sub
@@ -541,7 +541,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
 

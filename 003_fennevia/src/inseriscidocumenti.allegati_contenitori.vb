@@ -36,7 +36,7 @@ Partial Public Class inseriscidocumenti
             ' Disposing the default instance first means the next access builds a fresh dialog, so
             ' no text from an earlier error remains.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = (ex.StackTrace.Replace(" ", "")).Trim
             gestione_errore.ShowDialog()
         End Try
@@ -83,9 +83,8 @@ Partial Public Class inseriscidocumenti
                     loading.Pausa(900)
 
 
-                    Dim barra As DevComponents.DotNetBar.Controls.ProgressBarX = barra_scorrevole
 
-                    With barra
+                    With barra_scorrevole
                         .Minimum = 0
                         .Maximum = 100
                         .Value = .Minimum
@@ -186,7 +185,7 @@ Partial Public Class inseriscidocumenti
             If Len(titololista) < 1 Then titololista = nomefileallegato
             ' Column 0 holds the display title and column 1 the stored file name. Opening and
             ' deleting use column 1, so renaming the title never touches the file.
-            lista_allegati.Items.Add(titololista.ToString(), estensione).SubItems.Add(nomefileallegato)
+            lista_allegati.Items.Add(titololista, estensione).SubItems.Add(nomefileallegato)
             While File.Exists(loading.percorsodoc.Text & "\" & nomefileallegato) = False
                 loading.Pausa(900)    'FINCHE' I FILE NON SONO COPIATI ATTENDO
             End While
@@ -198,7 +197,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + (ex.StackTrace.Replace(" ", "")).Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = (ex.StackTrace.Replace(" ", "")).Trim
             gestione_errore.ShowDialog()
 
@@ -252,7 +251,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + (ex.StackTrace.Replace(" ", "")).Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = (ex.StackTrace.Replace(" ", "")).Trim
             gestione_errore.ShowDialog()
         End Try
@@ -283,7 +282,7 @@ Partial Public Class inseriscidocumenti
 
             ' Listed characters are removed here, not replaced with spaces. For example,
             ' "Fattura#12!.pdf" becomes "Fattura12".
-            If ck_titolo.Checked = True Then titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(file_conv_pdf.FileName).ToString.Replace("""", "").Replace("~", "").Replace("?", "").Replace("^", "").Replace("{", "").Replace("=", "").Replace("!", "").Replace("$", "").Replace("%", "").Replace("£", "").Replace("#", "").Replace("&", "")
+            If ck_titolo.Checked = True Then titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(file_conv_pdf.FileName).Replace("""", "").Replace("~", "").Replace("?", "").Replace("^", "").Replace("{", "").Replace("=", "").Replace("!", "").Replace("$", "").Replace("%", "").Replace("£", "").Replace("#", "").Replace("&", "")
             attivaconversioneinpdfperalcunifile = "si"
             loading.Pausa(90)
             FileName.Text = file_conv_pdf.FileName
@@ -326,7 +325,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + (ex.StackTrace.Replace(" ", "")).Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = (ex.StackTrace.Replace(" ", "")).Trim
             gestione_errore.ShowDialog()
         End Try
@@ -337,7 +336,7 @@ Partial Public Class inseriscidocumenti
 
     End Sub
 
-    Private Sub ButtonItem6_Click_3(sender As Object, e As EventArgs) Handles bt_email.Click
+    Private Sub bt_email_Click(sender As Object, e As EventArgs) Handles bt_email.Click
 
         ' Email import needs a folder. After one is created, the folder list is reloaded but
         ' import is not started.
@@ -527,7 +526,7 @@ Partial Public Class inseriscidocumenti
         combo_sottofascicoli.Enabled = False
     End Sub
 
-    Private Sub ButtonItem3_Click(sender As Object, e As EventArgs) Handles bt_creasottocarpette.Click
+    Private Sub bt_creasottocarpette_Click(sender As Object, e As EventArgs) Handles bt_creasottocarpette.Click
 
 
         crea_sottocarpetta.Dispose()
@@ -543,7 +542,7 @@ Partial Public Class inseriscidocumenti
         combo_fascicoli.Enabled = False
     End Sub
 
-    Private Sub ButtonItem4_Click(sender As Object, e As EventArgs) Handles bt_creafascicoli.Click
+    Private Sub bt_creafascicoli_Click(sender As Object, e As EventArgs) Handles bt_creafascicoli.Click
 
         crea_fascicolo.Dispose()
         crea_fascicolo.ShowDialog()
@@ -556,7 +555,7 @@ Partial Public Class inseriscidocumenti
 
     End Sub
 
-    Private Sub ButtonItem5_Click(sender As Object, e As EventArgs) Handles bt_crea_sottofascicolo.Click
+    Private Sub bt_crea_sottofascicolo_Click(sender As Object, e As EventArgs) Handles bt_crea_sottofascicolo.Click
         crea_sottofascicolo.Dispose()
         crea_sottofascicolo.page = "form_inseriscidocumenti"
         crea_sottofascicolo.ShowDialog()
@@ -569,7 +568,7 @@ Partial Public Class inseriscidocumenti
 
     End Sub
 
-    Private Sub ck_principale_Click(sender As Object, e As EventArgs) Handles ck_documenti.Click
+    Private Sub ck_documenti_Click(sender As Object, e As EventArgs) Handles ck_documenti.Click
         bt_opzioni.Checked = False
         If ck_documenti.Checked = True Then
 
@@ -578,7 +577,7 @@ Partial Public Class inseriscidocumenti
         End If
     End Sub
 
-    Private Sub ck_cloud_Click(sender As Object, e As EventArgs) Handles ck_promemoria.Click
+    Private Sub ck_promemoria_Click(sender As Object, e As EventArgs) Handles ck_promemoria.Click
         bt_opzioni.Checked = False
         If ck_promemoria.Checked = True Then
 

@@ -341,7 +341,7 @@ Partial Public Class inseriscidocumenti
 
     End Sub
 
-    Private Sub ListView1_MouseClick(sender As Object, e As MouseEventArgs) Handles lista_documenti_da_salvare.MouseClick
+    Private Sub lista_documenti_da_salvare_MouseClick(sender As Object, e As MouseEventArgs) Handles lista_documenti_da_salvare.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Dim locazionemouse As Point = New Point
             locazionemouse.X = MousePosition.X
@@ -363,7 +363,7 @@ Partial Public Class inseriscidocumenti
     End Sub
 
 
-    Private Sub ListView1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles lista_documenti_da_salvare.MouseDoubleClick
+    Private Sub lista_documenti_da_salvare_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles lista_documenti_da_salvare.MouseDoubleClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
 
@@ -384,7 +384,7 @@ Partial Public Class inseriscidocumenti
             Catch ex As Exception
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
                 gestione_errore.ShowDialog()
@@ -427,7 +427,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
             gestione_errore.ShowDialog()

@@ -67,7 +67,7 @@ Partial Public Class inseriscidocumenti
             ' Column 14 holds attachments as "name&&file|name&&file|…". Pieces of length 0 or 1,
             ' such as the empty piece after a trailing "|", are skipped. aalle(0) is the shown
             ' name and aalle(1) is a file name under percorsodoc.
-            Dim allegati = New ArrayList(lista_documenti_da_salvare.SelectedItems(0).SubItems(14).Text.ToString.Split("|"))
+            Dim allegati = New ArrayList(lista_documenti_da_salvare.SelectedItems(0).SubItems(14).Text.Split("|"))
             Dim elemento As Integer = 0
             For Each pp As String In allegati
                 If Len(pp) > 1 Then
@@ -76,9 +76,9 @@ Partial Public Class inseriscidocumenti
                     loading.Pausa(9000)
 
                     Dim iconaogget As Icon = System.Drawing.SystemIcons.WinLogo
-                    iconaogget = Icon.ExtractAssociatedIcon(loading.percorsodoc.Text + "\" + aalle(1).ToString)
+                    iconaogget = Icon.ExtractAssociatedIcon(loading.percorsodoc.Text + "\" + aalle(1))
                     mImageList.Images.Add(pp, iconaogget)
-                    lista_allegati.Items.Add(aalle(0).ToString(), pp).SubItems.Add(aalle(1).ToString)
+                    lista_allegati.Items.Add(aalle(0), pp).SubItems.Add(aalle(1))
                     elemento = elemento + 1
                 End If
             Next
@@ -164,14 +164,14 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
 
     End Sub
 
-    Private Sub inseriscipiudocumenti_Click(sender As Object, e As EventArgs) Handles ins_piu_doc.Click
+    Private Sub ins_piu_doc_Click(sender As Object, e As EventArgs) Handles ins_piu_doc.Click
         Try
             ' The flag is set before validation, so it stays "si" even when a check below exits.
             ' importfile sets it back to "no".
@@ -235,7 +235,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -257,14 +257,14 @@ Partial Public Class inseriscidocumenti
 
     End Sub
 
-    Private Sub ListView1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles lista_documenti_da_salvare.KeyPress
+    Private Sub lista_documenti_da_salvare_KeyPress(sender As Object, e As KeyPressEventArgs) Handles lista_documenti_da_salvare.KeyPress
         ' The "." character, not the Delete key, removes the selected queued entry.
         If e.KeyChar = "."c Then
             cancellaelemento()
         End If
     End Sub
 
-    Private Sub ComboBox1_SelectedIndexChanged_1(sender As Object, e As EventArgs) Handles combo_carpetta.SelectedIndexChanged
+    Private Sub combo_carpetta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo_carpetta.SelectedIndexChanged
         caricasottocarpette()
 
     End Sub
@@ -272,9 +272,9 @@ Partial Public Class inseriscidocumenti
 
 
 
-    Private Sub sottocarpetta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo_sottocarpetta.SelectedIndexChanged
-        Dim akf As ExtendComboBox
-        Dim wa As ExtendComboBox
+    Private Sub combo_sottocarpetta_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo_sottocarpetta.SelectedIndexChanged
+        Dim itemcarpetta As ExtendComboBox
+        Dim itemsottocarpetta As ExtendComboBox
         ' A single space is the "none" entry. Choosing it resets all lower-level ids to "0" and
         ' empties and disables the lower combos.
         If combo_sottocarpetta.Text = " " Then
@@ -291,11 +291,11 @@ Partial Public Class inseriscidocumenti
             Exit Sub
         End If
 
-        akf = combo_carpetta.SelectedItem
-        wa = combo_sottocarpetta.SelectedItem
+        itemcarpetta = combo_carpetta.SelectedItem
+        itemsottocarpetta = combo_sottocarpetta.SelectedItem
         ' The id is stored before caricafascicoli runs, so the reload happens after the new
         ' selection is recorded.
-        principale.flag_aggiungicarpetta_idassociato = wa.Value
+        principale.flag_aggiungicarpetta_idassociato = itemsottocarpetta.Value
         caricafascicoli()
     End Sub
 
@@ -304,7 +304,7 @@ Partial Public Class inseriscidocumenti
     End Sub
 
     Private Sub combo_fascicoli_SelectedIndexChanged(sender As Object, e As EventArgs) Handles combo_fascicoli.SelectedIndexChanged
-        Dim aa As ExtendComboBox
+        Dim itemfascicolo As ExtendComboBox
         ' The same single-space "none" rule applies one level down: only the sottofascicolo level
         ' is reset.
         If combo_fascicoli.Text = " " Then
@@ -316,15 +316,15 @@ Partial Public Class inseriscidocumenti
             Exit Sub
         End If
 
-        aa = combo_fascicoli.SelectedItem
-        principale.flag_aggiungifascicolo_idassociato = aa.Value
+        itemfascicolo = combo_fascicoli.SelectedItem
+        principale.flag_aggiungifascicolo_idassociato = itemfascicolo.Value
         caricasottofascicoli()
     End Sub
 
-    Private Sub testo_KeyPress(sender As Object, e As KeyPressEventArgs) Handles testo_promemoria.KeyPress
+    Private Sub testo_promemoria_KeyPress(sender As Object, e As KeyPressEventArgs) Handles testo_promemoria.KeyPress
         loading.controllo_inserimento(e)
     End Sub
-    Private Sub testo_TextChanged(sender As Object, e As EventArgs) Handles testo_promemoria.TextChanged
+    Private Sub testo_promemoria_TextChanged(sender As Object, e As EventArgs) Handles testo_promemoria.TextChanged
         disabilatasti()
     End Sub
 
@@ -374,7 +374,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -389,9 +389,9 @@ Partial Public Class inseriscidocumenti
     ''' lock held by another process or any other I/O error. A missing file returns False.
     ''' </summary>
     Function ControlloFileAperto(ByVal nomefile As String) As Boolean
-        Dim bb As Boolean
+        Dim fileaperto As Boolean
 
-        bb = False
+        fileaperto = False
         Try
 
             If File.Exists(nomefile) Then
@@ -399,12 +399,12 @@ Partial Public Class inseriscidocumenti
                 objReader.Close()
                 objReader.Dispose()
             End If
-            bb = False
+            fileaperto = False
         Catch
-            bb = True
+            fileaperto = True
         End Try
 
-        Return bb
+        Return fileaperto
     End Function
 
     Sub importfile(ByVal filter As String)
@@ -455,7 +455,7 @@ Partial Public Class inseriscidocumenti
         If ck_titolo.Checked = True Then
             ' Each listed character becomes a space, except "£", which is removed. For example,
             ' "a/b?c" becomes "a b c".
-            titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(apridialog).ToString.Replace(Chr(34), " ").Replace(Chr(126), " ").Replace(Chr(63), " ").Replace("^", " ").Replace("{", " ").Replace("=", " ").Replace("!", " ").Replace("$", " ").Replace("%", " ").Replace("£", "").Replace("#", " ").Replace("&", " ").Replace("/", " ").Replace(Chr(92), " ").Replace("'", " ")
+            titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(apridialog).Replace(Chr(34), " ").Replace(Chr(126), " ").Replace(Chr(63), " ").Replace("^", " ").Replace("{", " ").Replace("=", " ").Replace("!", " ").Replace("$", " ").Replace("%", " ").Replace("£", "").Replace("#", " ").Replace("&", " ").Replace("/", " ").Replace(Chr(92), " ").Replace("'", " ")
         End If
         ' Any failure while reading the file date is ignored, and txt_data keeps its previous
         ' value.
@@ -495,7 +495,7 @@ Partial Public Class inseriscidocumenti
         disabilatasti()
     End Sub
 
-    Private Sub ButtonItem8_Click(sender As Object, e As EventArgs) Handles bt_ins_file.Click
+    Private Sub bt_ins_file_Click(sender As Object, e As EventArgs) Handles bt_ins_file.Click
         importfile("tutti")
     End Sub
 
@@ -512,7 +512,7 @@ Partial Public Class inseriscidocumenti
         loading.scrivi_ini(Application.StartupPath + "\impostazioni.ini", "Inserisci_Documenti", "ck_titolo", CStr(ck_titolo.Checked))
     End Sub
 
-    Private Sub note_file_KeyPress(sender As Object, e As KeyPressEventArgs) Handles note_del_documento.KeyPress
+    Private Sub note_del_documento_KeyPress(sender As Object, e As KeyPressEventArgs) Handles note_del_documento.KeyPress
         loading.controllo_inserimento(e)
     End Sub
 
@@ -534,19 +534,19 @@ Partial Public Class inseriscidocumenti
         Else
 
             If apri_zip_rar.ShowDialog() = DialogResult.OK Then
-                Dim fff As Long = My.Computer.FileSystem.GetFileInfo(apri_zip_rar.FileName).Length
-                Dim dd As String = loading.dimensioni_max_zip_import.Text
+                Dim dimensionefile As Long = My.Computer.FileSystem.GetFileInfo(apri_zip_rar.FileName).Length
+                Dim dimensionemassima As String = loading.dimensioni_max_zip_import.Text
                 ' Bytes are turned into KB, then stored back into a Long, which rounds to a whole
                 ' number. For example, 3,145,728 bytes gives 3072 KB, and 1,000 bytes gives 0.98,
                 ' stored as 1.
-                fff = CStr(Math.Round(fff / 1024, 2))
-                ' dd is text, so it is converted to a number for this comparison, and a
+                dimensionefile = CStr(Math.Round(dimensionefile / 1024, 2))
+                ' dimensionemassima is text, so it is converted to a number for this comparison, and a
                 ' non-numeric limit throws. The limit is in KB: with "2048", a 3072 KB file is
                 ' rejected.
-                If fff > dd Then
+                If dimensionefile > dimensionemassima Then
                     msg_show.Dispose()
                     msg_show.titolo.Text = "File troppo grande per poter essere importato."
-                    msg_show.testo.Text = "Il file risulta di dimensioni troppo grande." + vbCrLf + vbCrLf + "Dimensioni massime per file " + dd + " Kb" + vbCrLf + vbCrLf + "Dimensioni del file selezionato " + CStr(fff) + " Kb"
+                    msg_show.testo.Text = "Il file risulta di dimensioni troppo grande." + vbCrLf + vbCrLf + "Dimensioni massime per file " + dimensionemassima + " Kb" + vbCrLf + vbCrLf + "Dimensioni del file selezionato " + CStr(dimensionefile) + " Kb"
                     msg_show.icona = "errore"
                     msg_show.ShowDialog()
                     Exit Sub
@@ -555,7 +555,7 @@ Partial Public Class inseriscidocumenti
                     If ck_titolo.Checked = True Then
                         ' Unlike importfile, the characters are removed rather than replaced with
                         ' a space, and "/", "\" and "'" are kept.
-                        titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(apri_zip_rar.FileName).ToString.Replace(Chr(34), "").Replace(Chr(126), "").Replace(Chr(63), "").Replace("^", "").Replace("{", "").Replace("=", "").Replace("!", "").Replace("$", "").Replace("%", "").Replace("£", "").Replace("#", "").Replace("&", "")
+                        titolo_documento.Text = System.IO.Path.GetFileNameWithoutExtension(apri_zip_rar.FileName).Replace(Chr(34), "").Replace(Chr(126), "").Replace(Chr(63), "").Replace("^", "").Replace("{", "").Replace("=", "").Replace("!", "").Replace("$", "").Replace("%", "").Replace("£", "").Replace("#", "").Replace("&", "")
                     End If
 
 
@@ -580,10 +580,10 @@ Partial Public Class inseriscidocumenti
 
             Exit Sub
         End If
-        Dim qq As ExtendComboBox
+        Dim itemsottofascicolo As ExtendComboBox
 
-        qq = combo_sottofascicoli.SelectedItem
-        principale.flag_aggiungisottofascicolo_idassociato = qq.Value
+        itemsottofascicolo = combo_sottofascicoli.SelectedItem
+        principale.flag_aggiungisottofascicolo_idassociato = itemsottofascicolo.Value
     End Sub
 
     Private Sub ButtonItem6_Click_1(sender As Object, e As EventArgs)

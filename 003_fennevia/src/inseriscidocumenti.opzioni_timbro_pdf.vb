@@ -149,7 +149,7 @@ Partial Public Class inseriscidocumenti
         End Try
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles data_ora.Tick
+    Private Sub data_ora_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles data_ora.Tick
         ' "/" in a custom format is replaced by the current culture's date separator. "HH" gives a
         ' 24-hour clock.
         txt_data_ora.Text = DateTime.Now.ToString("dd/MM/yyyy HH:mm:ss")
@@ -165,7 +165,7 @@ Partial Public Class inseriscidocumenti
     ''' ck_entrata and ck_uscita share this rule, and changing either one updates the email button.
     ''' Email is enabled only for incoming documents.
     ''' </summary>
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ck_uscita.CheckedChanged
+    Private Sub ck_uscita_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ck_uscita.CheckedChanged
 
         If ck_entrata.Checked Then
             bt_email.Enabled = True
@@ -175,7 +175,7 @@ Partial Public Class inseriscidocumenti
 
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ck_entrata.CheckedChanged
+    Private Sub ck_entrata_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ck_entrata.CheckedChanged
 
         If ck_entrata.Checked Then
             bt_email.Enabled = True
@@ -240,7 +240,7 @@ Partial Public Class inseriscidocumenti
     ''' Opening the options panel unchecks both section buttons. Closing it returns to the documents
     ''' section.
     ''' </summary>
-    Private Sub ButtonItem2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_opzioni.Click
+    Private Sub bt_opzioni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bt_opzioni.Click
         If bt_opzioni.Checked = True Then
             ck_documenti.Checked = False
             ck_promemoria.Checked = False
@@ -428,7 +428,7 @@ Partial Public Class inseriscidocumenti
                 ' Disposing the default instance makes the next reference create a fresh dialog,
                 ' so text left from an earlier error is not shown.
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End Try

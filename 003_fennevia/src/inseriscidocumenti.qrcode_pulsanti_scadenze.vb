@@ -38,17 +38,17 @@ Partial Public Class inseriscidocumenti
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                     Exit Sub
                 End Try
                 Try
                     Dim Rs As New ADODB.Recordset
-                    ' Cursor type 1 (keyset) with lock type 3 (optimistic) makes RecordCount
+                    ' A keyset cursor with optimistic locking makes RecordCount
                     ' return the real row count. A forward-only cursor would report -1 and never
                     ' pass the zero test below.
-                    Rs.Open("qrcode where id=" & id_qrgenerato, connessione, 1, 3)
+                    Rs.Open("qrcode where id=" & id_qrgenerato, connessione, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                     ' An unknown id closes the recordset and the connection before leaving, and
                     ' the form keeps its current values.
                     If Rs.RecordCount = 0 Then
@@ -117,7 +117,7 @@ Partial Public Class inseriscidocumenti
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                     Exit Sub
@@ -157,7 +157,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -207,16 +207,16 @@ Partial Public Class inseriscidocumenti
         disabilatasti()
     End Sub
 
-    Private Sub ComboBox1_DropDownClosed(sender As Object, e As EventArgs) Handles combo_carpetta.DropDownClosed
+    Private Sub combo_carpetta_DropDownClosed(sender As Object, e As EventArgs) Handles combo_carpetta.DropDownClosed
         controlloevento()
 
         disabilatasti()
     End Sub
 
-    Private Sub nome_KeyPress1(sender As Object, e As KeyPressEventArgs) Handles titolo_documento.KeyPress
+    Private Sub titolo_documento_KeyPress(sender As Object, e As KeyPressEventArgs) Handles titolo_documento.KeyPress
         loading.controllo_inserimento(e)
     End Sub
-    Private Sub nome_TextChanged(sender As Object, e As EventArgs) Handles titolo_documento.TextChanged
+    Private Sub titolo_documento_TextChanged(sender As Object, e As EventArgs) Handles titolo_documento.TextChanged
         disabilatasti()
     End Sub
 
@@ -405,7 +405,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -459,7 +459,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -53,19 +53,19 @@ Partial Public Class inseriscidocumenti
             ' 16.3% and each 1200 column about 12.2%.
             Dim larghezze1 As Single() = {1000, 1600, 1600, 1600, 1600, 1200, 1200}
             tabella.SetWidths(larghezze1)
-            tabella.HorizontalAlignment = 1
+            tabella.HorizontalAlignment = Element.ALIGN_CENTER
 
-            Dim ft7rosso = FontFactory.GetFont("Arial", 8, iTextSharp.text.Font.BOLD)
+            Dim ftintestazione = FontFactory.GetFont("Arial", 8, iTextSharp.text.Font.BOLD)
             ' PdfPTable fills cells left to right and wraps every seven. The seven headers here
             ' must match the seven AddCell calls per row below in count and order, or every later
             ' cell shifts column.
-            tabella.AddCell(New Phrase("ID", ft7rosso))
-            tabella.AddCell(New Phrase("Titolo", ft7rosso))
-            tabella.AddCell(New Phrase("Scadenza", ft7rosso))
-            tabella.AddCell(New Phrase("Memo", ft7rosso))
-            tabella.AddCell(New Phrase("Contenitore", ft7rosso))
-            tabella.AddCell(New Phrase("Allegati", ft7rosso))
-            tabella.AddCell(New Phrase("Data Documento", ft7rosso))
+            tabella.AddCell(New Phrase("ID", ftintestazione))
+            tabella.AddCell(New Phrase("Titolo", ftintestazione))
+            tabella.AddCell(New Phrase("Scadenza", ftintestazione))
+            tabella.AddCell(New Phrase("Memo", ftintestazione))
+            tabella.AddCell(New Phrase("Contenitore", ftintestazione))
+            tabella.AddCell(New Phrase("Allegati", ftintestazione))
+            tabella.AddCell(New Phrase("Data Documento", ftintestazione))
             Dim FT7 = FontFactory.GetFont("Arial", 7, iTextSharp.text.Font.NORMAL)
 
 
@@ -204,7 +204,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -237,7 +237,7 @@ Partial Public Class inseriscidocumenti
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End If
@@ -289,7 +289,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

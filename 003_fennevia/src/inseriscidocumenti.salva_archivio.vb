@@ -77,7 +77,7 @@ Partial Public Class inseriscidocumenti
                     loading.ScriviLogErroreData("  ***  ", False)
 
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                     controlloerrore = 0
@@ -100,7 +100,7 @@ Partial Public Class inseriscidocumenti
             Dim leggi As Recordset = New RecordsetClass
             Dim psw As String = ""
             Dim x As String = ""
-            Dim lupin As String = ""
+            Dim nuovonomeallegato As String = ""
 
             Try
             rs.Open("doc", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
@@ -207,11 +207,11 @@ Partial Public Class inseriscidocumenti
                 leggi.Close()
 
                 Try
-                    If Len(lista_documenti_da_salvare.Items(conta).SubItems(14).Text.ToString) > 2 Then
+                    If Len(lista_documenti_da_salvare.Items(conta).SubItems(14).Text) > 2 Then
                         rs1.Open("Select * From allegati", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                         ' Attachments are "|"-separated entries, each in the form
                         ' "title&&filename". Entries of one character or less are skipped.
-                        Dim elencoallegati As New ArrayList(lista_documenti_da_salvare.Items(conta).SubItems(14).Text.ToString.Split("|"))
+                        Dim elencoallegati As New ArrayList(lista_documenti_da_salvare.Items(conta).SubItems(14).Text.Split("|"))
                         Dim cont As Integer = 0
 
                         For Each testo As String In elencoallegati
@@ -222,22 +222,22 @@ Partial Public Class inseriscidocumenti
 
                                 rs1.AddNew()
                                 rs1.Fields("id_documento").Value = nprot
-                                rs1.Fields("titoloallegato").Value = filename(0).ToString
+                                rs1.Fields("titoloallegato").Value = filename(0)
                                 Try
                                     ' Example: nprot 42, number 7, title "Invoice March", file
                                     ' scan.pdf gives "ID42-prot.7_" & Year(Now) &
                                     ' "-Invoice_March_scan.pdf".
-                                    lupin = "ID" & nprot & "-prot." & principale.ritornaultimonumeroprograssivoprotocollo(Year(Now)) & "_" & Year(Now) & "-" & loading.rimuovicaratterinonvalidi(filename(0).ToString).replace(" ", "_") & "_" & filename(1).ToString
+                                    nuovonomeallegato = "ID" & nprot & "-prot." & principale.ritornaultimonumeroprograssivoprotocollo(Year(Now)) & "_" & Year(Now) & "-" & loading.rimuovicaratterinonvalidi(filename(0)).replace(" ", "_") & "_" & filename(1)
 
 
                                     My.Computer.FileSystem.RenameFile(loading.percorsodoc.Text &
-                                     "\" & filename(1).ToString, lupin)
+                                     "\" & filename(1), nuovonomeallegato)
 
 
-                                    rs1.Fields("percorso_allegato").Value = lupin
-                                    rs1.Fields("documento_md5").Value = principale.CreateMD5StringFromFile(loading.percorsodoc.Text & "\" & lupin)
+                                    rs1.Fields("percorso_allegato").Value = nuovonomeallegato
+                                    rs1.Fields("documento_md5").Value = principale.CreateMD5StringFromFile(loading.percorsodoc.Text & "\" & nuovonomeallegato)
                                 Catch ex As Exception
-                                    rs1.Fields("percorso_allegato").Value = filename(1).ToString
+                                    rs1.Fields("percorso_allegato").Value = filename(1)
                                 End Try
 
                                 rs1.Update()
@@ -256,8 +256,8 @@ Partial Public Class inseriscidocumenti
                 leggi.Open(cmdid, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
                 ' Takes the file name from the row just added, before stamping may change it.
-                Dim lafacciamoda_the_saint As String = rs.Fields("documento").Value.ToString
-                x = lafacciamoda_the_saint
+                Dim nomefiledocumento As String = rs.Fields("documento").Value.ToString
+                x = nomefiledocumento
 
                 autosave_cloud(nprot)
 
@@ -265,18 +265,18 @@ Partial Public Class inseriscidocumenti
                     ' Stamping applies only to PDFs whose column 26 reads "True". The stamped copy
                     ' is written beside the original with a "timbro" suffix, and the record then
                     ' points at that copy.
-                    If Path.GetExtension(loading.percorsodoc.Text & "\" & lafacciamoda_the_saint).ToLower = ".pdf" And lista_documenti_da_salvare.Items(conta).SubItems(26).Text = "True" Then
+                    If Path.GetExtension(loading.percorsodoc.Text & "\" & nomefiledocumento).ToLower = ".pdf" And lista_documenti_da_salvare.Items(conta).SubItems(26).Text = "True" Then
                         Dim n_prot As Object = principale.ritornaultimonumeroprograssivoprotocollo(Year(Now)) & "/" & Year(Now)
                         loading.Alert("IMPRIMO PROTOCOLLO.", "Doc.Num." & nprot & " -N.Prot. " & n_prot, frmAlert.alertTypeEnum.Info)
                         loading.Pausa(0)
-                        scrivisupdf(loading.percorsodoc.Text & "\" & lafacciamoda_the_saint, loading.percorsodoc.Text & "\" & lafacciamoda_the_saint.Replace(".pdf", "") & "timbro.pdf", "Doc.Num." & nprot & " -N.Prot. " & n_prot & " - " & lista_documenti_da_salvare.Items(conta).SubItems(6).Text)
+                        scrivisupdf(loading.percorsodoc.Text & "\" & nomefiledocumento, loading.percorsodoc.Text & "\" & nomefiledocumento.Replace(".pdf", "") & "timbro.pdf", "Doc.Num." & nprot & " -N.Prot. " & n_prot & " - " & lista_documenti_da_salvare.Items(conta).SubItems(6).Text)
 
                         ' Blocks until the stamped copy exists on disk, because the name is
                         ' switched to that copy and renamed below.
                         Do
-                        Loop While Not System.IO.File.Exists(loading.percorsodoc.Text & "\" & lafacciamoda_the_saint.Replace(".pdf", "") & "timbro.pdf")
+                        Loop While Not System.IO.File.Exists(loading.percorsodoc.Text & "\" & nomefiledocumento.Replace(".pdf", "") & "timbro.pdf")
 
-                        lafacciamoda_the_saint = lafacciamoda_the_saint.Replace(".pdf", "") & "timbro.pdf"
+                        nomefiledocumento = nomefiledocumento.Replace(".pdf", "") & "timbro.pdf"
 
                         loading.Pausa(0)
                     End If
@@ -285,11 +285,11 @@ Partial Public Class inseriscidocumenti
                     ' ritornaultimonumeroprograssivoprotocollo separately, so they match only if
                     ' that number does not change between the calls. Example: nprot 42, number 7,
                     ' file report.pdf gives "ID42-prot.7_" & Year(Now) & "-report.pdf".
-                    x = "ID" & nprot & "-prot." & principale.ritornaultimonumeroprograssivoprotocollo(Year(Now)) & "_" & Year(Now) & "-" & lafacciamoda_the_saint
+                    x = "ID" & nprot & "-prot." & principale.ritornaultimonumeroprograssivoprotocollo(Year(Now)) & "_" & Year(Now) & "-" & nomefiledocumento
 
 
                     My.Computer.FileSystem.RenameFile(loading.percorsodoc.Text &
-                    "\" & lafacciamoda_the_saint, x)
+                    "\" & nomefiledocumento, x)
 
                     leggi.Fields("documento").Value = x
                     ' The row keeps its saved name, by which the report finds its own ID.
@@ -389,7 +389,7 @@ Partial Public Class inseriscidocumenti
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

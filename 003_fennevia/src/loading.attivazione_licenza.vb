@@ -323,14 +323,14 @@ Partial Public Class loading
     End Sub
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             X = System.Windows.Forms.Cursor.Position.X - Me.Left
             Y = System.Windows.Forms.Cursor.Position.Y - Me.Top
         End If
     End Sub
 
     Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
-        If Z Then
+        If trascinamento Then
             Me.Top = System.Windows.Forms.Cursor.Position.Y - Y
             Me.Left = System.Windows.Forms.Cursor.Position.X - X
         End If
@@ -338,7 +338,7 @@ Partial Public Class loading
     End Sub
 
     Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
-        Z = False
+        trascinamento = False
     End Sub
     Public Sub caricaparametridipostadafile()
 

@@ -18,9 +18,9 @@ Partial Public Class loading
 
 
             Dim sql As String = "Select * From doc"
-            ' Cursor type 1 (keyset) and lock type 3 (optimistic) make RecordCount give the real
+            ' A keyset cursor with optimistic locking makes RecordCount give the real
             ' row count. A forward-only cursor would report -1.
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
             tot_doc = Recordset.RecordCount
@@ -29,41 +29,41 @@ Partial Public Class loading
             ' codiceidentificativo unchanged and the counts below still run.
             Try
                 sql = "Select * From codiceidentificativo where id=1"
-                Recordset.Open(sql, Connection, 1, 3)
+                Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 codiceidentificativo = Recordset.Fields("codice").Value
                 Recordset.Close()
             Catch ex As Exception
-                If Recordset.State <> 0 Then Recordset.Close()
+                If Recordset.State <> ADODB.ObjectStateEnum.adStateClosed Then Recordset.Close()
 
             End Try
 
 
             sql = "Select * From doc where ricorda=True"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             prom_attivi = Recordset.RecordCount
             Recordset.Close()
 
 
             sql = "Select * From doc where categorie='Eventi da ricordare'"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_prom = Recordset.RecordCount
             Recordset.Close()
 
 
             sql = "Select * From doc where categorie='Memo'"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_memo = Recordset.RecordCount
             Recordset.Close()
 
 
             sql = "Select * From allegati"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_allegati = Recordset.RecordCount
             Recordset.Close()
 
 
             sql = "Select * From qrcode"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_qrcode = Recordset.RecordCount
             Recordset.Close()
 
@@ -75,7 +75,7 @@ Partial Public Class loading
             ScriviLogErroreData("  - Errore : " + ex.Message, True)
             ScriviLogErroreData("  - Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             ScriviLogErroreData("  ***  ", False)
-            If Connection.State <> 0 Then Connection.Close()
+            If Connection.State <> ADODB.ObjectStateEnum.adStateClosed Then Connection.Close()
         Finally
             ' The loaders run as a chain through Finally: calcola, then caricacategorie, then
             ' caricaestensioni, then inviomail. Each step runs even when the one before it failed,
@@ -118,7 +118,7 @@ Partial Public Class loading
             ' Reminder and memo rows are left out of the document extensions, while every
             ' attachment row is counted below.
             Dim sql As String = "Select * From doc Where (Not (categorie ='Eventi da ricordare') and not(categorie='Memo'))"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             While Recordset.EOF = False
                 Pausa(20)
@@ -142,7 +142,7 @@ Partial Public Class loading
             Recordset.Close()
 
             sql = "Select * From allegati"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             While Recordset.EOF = False
                 Pausa(20)
@@ -181,56 +181,56 @@ Partial Public Class loading
             ' total_doc here holds the number of category rows other than the two reserved
             ' categories, not the number of documents.
             Dim sql As String = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             total_doc = Recordset.RecordCount
             Recordset.Close()
 
             sql = "Select * From carpette"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             total_sottocarpette = Recordset.RecordCount
             Recordset.Close()
 
             sql = "Select * From fascicolo"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             total_fascicoli = Recordset.RecordCount
             Recordset.Close()
 
             sql = "Select * From sottofascicolo"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             total_sottofascicoli = Recordset.RecordCount
             Recordset.Close()
 
             sql = "Select * From protocollo_email_entrata"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             total_email_entrata = Recordset.RecordCount
             Recordset.Close()
 
             sql = "Select * From protocollo_email_uscita"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             total_total_email_uscita = Recordset.RecordCount
             Recordset.Close()
             sql = "Select * From rubrica_email"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_rubrica = Recordset.RecordCount
             Recordset.Close()
             sql = "Select * From gestione_password"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_password = Recordset.RecordCount
             Recordset.Close()
             ' Rows whose email link has no more than one character are not counted.
             sql = "Select * From doc where len(legame_di_riferimento_con_email)>1"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             tot_import_email = Recordset.RecordCount
             Recordset.Close()
             sql = "Select * From gruppo_contenitori"
-            Recordset.Open(sql, Connection, 1, 3)
+            Recordset.Open(sql, Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             tot_gruppi_contenitori = Recordset.RecordCount
             Recordset.Close()
@@ -241,7 +241,7 @@ Partial Public Class loading
             ScriviLogErroreData("  - Errore : " + ex.Message, True)
             ScriviLogErroreData("  - Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             ScriviLogErroreData("  ***  ", False)
-            If Connection.State <> 0 Then Connection.Close()
+            If Connection.State <> ADODB.ObjectStateEnum.adStateClosed Then Connection.Close()
         Finally
             caricaestensioni()
         End Try
@@ -341,7 +341,7 @@ Partial Public Class loading
 
     Private Sub GunaPanel1_MouseDown(sender As Object, e As MouseEventArgs)
         If e.Button = MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             ' This stores the cursor's offset from the form's top-left corner. MouseMove keeps
             ' that offset fixed so the form follows the pointer.
             X = Cursor.Position.X - Left
@@ -350,14 +350,14 @@ Partial Public Class loading
     End Sub
 
     Private Sub GunaPanel1_MouseMove(sender As Object, e As MouseEventArgs)
-        If Z Then
+        If trascinamento Then
             Top = Cursor.Position.Y - Y
             Left = Cursor.Position.X - X
         End If
     End Sub
 
     Private Sub GunaPanel1_MouseUp(sender As Object, e As MouseEventArgs)
-        Z = False
+        trascinamento = False
     End Sub
     Function VerificaFormAperto(ByVal nomeForm As String) As Boolean
         For Each appForm As Form In Application.OpenForms

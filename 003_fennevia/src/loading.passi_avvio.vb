@@ -343,7 +343,7 @@ Partial Public Class loading
                     ScriviLogErroreData("  ***  ", False)
 
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try
@@ -355,7 +355,7 @@ Partial Public Class loading
                 ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             Finally
@@ -775,7 +775,7 @@ Partial Public Class loading
                 ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
 
@@ -887,7 +887,7 @@ Partial Public Class loading
                 ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
 

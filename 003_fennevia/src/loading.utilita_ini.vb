@@ -195,7 +195,7 @@ Partial Public Class loading
 			ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 			ScriviLogErroreData("  ***  ", Nothing)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 			gestione_errore.ShowDialog()
 		Finally

@@ -164,7 +164,7 @@ Partial Public Class loading
     ''' hold at least nSize characters. The return value is the number of characters copied, without
     ''' the terminating null.
     ''' </summary>
-    Private Z As Boolean
+    Private trascinamento As Boolean
     Private X As Integer
     Private Y As Integer
 

@@ -15,7 +15,7 @@ Partial Public Class statistiche
             Dim cSQL As String
             ' Rows in the two excluded categories are left out of the extension tally.
             cSQL = "Select * From doc Where (Not (categorie ='Eventi da ricordare') and not(categorie='Memo'))"
-            oadoRs.Open(cSQL, oadoCn, 1, 3)
+            oadoRs.Open(cSQL, oadoCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While oadoRs.EOF = False
                 loading.Pausa(20)
                 Try
@@ -40,7 +40,7 @@ Partial Public Class statistiche
             ' Attachment paths go into the same dictionary, so each count covers both documents
             ' and attachments.
             cSQL = "Select * From allegati"
-            oadoRs.Open(cSQL, oadoCn, 1, 3)
+            oadoRs.Open(cSQL, oadoCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While oadoRs.EOF = False
                 loading.Pausa(20)
                 Try
@@ -67,7 +67,7 @@ Partial Public Class statistiche
 
         End Try
     End Sub
-    Private Sub about_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub statistiche_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.DoubleBuffered = True
         ' Setting TopMost on and then off brings the window to the front once without keeping it
@@ -109,7 +109,7 @@ Partial Public Class statistiche
             oadoCn.ConnectionString = loading.stringa_connect_db
             oadoCn.Open()
             Dim cSQL As String = "Select COUNT(*) as TotalRecords From protocollo_email_entrata"
-            oadoRs.Open(cSQL, oadoCn, 1, 3)
+            oadoRs.Open(cSQL, oadoCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' D8 pads the count to eight digits, so 42 shows as "00000042". Larger counts print in
             ' full.
             email_entrata.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
@@ -135,12 +135,12 @@ Partial Public Class statistiche
             oadoCn.ConnectionString = loading.stringa_connect_db
             oadoCn.Open()
             Dim cSQL As String = "Select COUNT(*) as TotalRecords From rubrica_email"
-            oadoRs.Open(cSQL, oadoCn, 1, 3)
+            oadoRs.Open(cSQL, oadoCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_num_rubrica.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
             oadoRs.Close()
             oadoCn.Close()
         Catch ex As Exception
-            If oadoCn.State <> 0 Then oadoCn.Close()
+            If oadoCn.State <> ADODB.ObjectStateEnum.adStateClosed Then oadoCn.Close()
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
@@ -157,9 +157,9 @@ Partial Public Class statistiche
             ' All matching rows are fetched so RecordCount can be used instead of COUNT(*). A NULL
             ' reference gives a NULL length, so such rows are not counted.
             Dim cSQL As String = "Select * From doc where len(legame_di_riferimento_con_email)>0"
-            ' Cursor type 1 is a keyset cursor, which lets RecordCount report the real row count.
+            ' A keyset cursor lets RecordCount report the real row count.
             ' A forward-only cursor would give -1 here.
-            oadoRs.Open(cSQL, oadoCn, 1, 3)
+            oadoRs.Open(cSQL, oadoCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_doc_da_email.Text = oadoRs.RecordCount.ToString("D8")
             oadoRs.Close()
             oadoCn.Close()
@@ -178,7 +178,7 @@ Partial Public Class statistiche
             oadoCn.ConnectionString = loading.stringa_connect_db
             oadoCn.Open()
             Dim cSQL As String = "Select COUNT(*) as TotalRecords From gestione_password"
-            oadoRs.Open(cSQL, oadoCn, 1, 3)
+            oadoRs.Open(cSQL, oadoCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_password.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
             oadoRs.Close()
             oadoCn.Close()
@@ -199,7 +199,7 @@ Partial Public Class statistiche
             oadoCn.ConnectionString = loading.stringa_connect_db
             oadoCn.Open()
             Dim cSQL As String = "Select COUNT(*) as TotalRecords From preferiti"
-            oadoRs.Open(cSQL, oadoCn, 1, 3)
+            oadoRs.Open(cSQL, oadoCn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_preferiti.Text = CType(oadoRs.Fields("TotalRecords").Value, Integer).ToString("D8")
             oadoRs.Close()
             oadoCn.Close()

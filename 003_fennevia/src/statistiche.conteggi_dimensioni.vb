@@ -21,10 +21,10 @@ Partial Public Class statistiche
             ' Reminder and memo categories are left out here, so their files never appear in the
             ' extension counts.
             sSQLx = "Select * From doc where (not(categorie='Eventi da ricordare') and not(categorie='Memo'))"
-            ' Cursor type 1 (keyset) and lock type 3 (optimistic). A keyset cursor gives a real
+            ' A keyset cursor with optimistic locking. A keyset cursor gives a real
             ' RecordCount, which the counts below depend on; a forward-only cursor would report
             ' -1.
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While rs.EOF = False
                 loading.Pausa(20)
                 ' One item per row goes into both lists. lista_estensioni is reduced to unique
@@ -37,7 +37,7 @@ Partial Public Class statistiche
             rs.Close()
 
             sSQLx = "Select * From allegati"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While rs.EOF = False
                 loading.Pausa(20)
                 lista_estensioni.Items.Add("Estensione File " & Path.GetExtension(rs.Fields("percorso_allegato").Value.ToString).ToLower).SubItems.Add(0)
@@ -94,7 +94,7 @@ Partial Public Class statistiche
 
             ' This total includes the reminder and memo rows that the extension query leaves out.
             sSQLx = "Select * From doc"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_doc.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
@@ -106,13 +106,13 @@ Partial Public Class statistiche
                 sSQLx = "Select * From doc where in_rilievo=True"
             End If
 
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_doc_rilievo.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
 
             sSQLx = "Select * From qrcode"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_qrcode.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
@@ -123,29 +123,29 @@ Partial Public Class statistiche
                 sSQLx = "Select * From doc where ricorda=True"
             End If
 
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             prom_attivi.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
 
             sSQLx = "Select * From doc where categorie='Eventi da ricordare'"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_prom.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
 
             sSQLx = "Select * From doc where categorie='Memo'"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_memo.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
             sSQLx = "Select * From send_mail"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             total_total_email_uscita = rs.RecordCount
             rs.Close()
 
             sSQLx = "Select * From allegati"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_allegati.Text = rs.RecordCount.ToString("D8")
             loading.Pausa(0)
 
@@ -156,7 +156,7 @@ Partial Public Class statistiche
             rs.Close()
 
             sSQLx = "Select * From gruppo_contenitori"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             ' The D8 string is converted back to a number because tot_gruppi is an Integer, e.g.
             ' "00000004" becomes 4.
@@ -170,7 +170,7 @@ Partial Public Class statistiche
                 ' Sorting descending with TOP 1 returns the highest protocol number of the current
                 ' year. With no rows the text becomes "0/" followed by the year. If the query
                 ' fails, the error is swallowed and the text stays unchanged.
-                rs.Open("Select TOP 1 * From doc where annoprotocollo =" & Year(Now) & " ORDER BY numeroprotocollo DESC", cn, 1, 3)
+                rs.Open("Select TOP 1 * From doc where annoprotocollo =" & Year(Now) & " ORDER BY numeroprotocollo DESC", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 If rs.RecordCount >= 1 Then
                     txt_ultimo_prot.Text = CInt(rs.Fields("numeroprotocollo").Value.ToString) & "/" & Year(Now)
                 Else
@@ -179,7 +179,7 @@ Partial Public Class statistiche
             Catch ex As Exception
             End Try
 
-            If rs.State <> 0 Then rs.Close()
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
             cn.Close()
 
             lista_estensioni.Enabled = True
@@ -192,13 +192,13 @@ Partial Public Class statistiche
             ' Disposing the default form instance first means the next access gets a fresh form,
             ' so ShowDialog does not reuse a disposed window.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
             ' Runs on success and on error alike, so the wait form is always closed.
-            If rs IsNot Nothing AndAlso rs.State <> 0 Then rs.Close()
-            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
+            If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
             caricaestensioni()
             attendere.Close()
         End Try
@@ -219,22 +219,22 @@ Partial Public Class statistiche
             ' Excludes the same two special categories as the document query, so they are not
             ' counted as folders.
             sSQLx = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_carpette.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
             sSQLx = "Select * From carpette"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_sottocarpette.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
             sSQLx = "Select * From fascicolo"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_fascicoli.Text = rs.RecordCount.ToString("D8")
             rs.Close()
 
             sSQLx = "Select * From sottofascicolo"
-            rs.Open(sSQLx, cn, 1, 3)
+            rs.Open(sSQLx, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             tot_sottofascicoli.Text = rs.RecordCount.ToString("D8")
 
 
@@ -251,12 +251,12 @@ Partial Public Class statistiche
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
-            If rs IsNot Nothing AndAlso rs.State <> 0 Then rs.Close()
-            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
+            If rs IsNot Nothing AndAlso rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
             attendere.Close()
         End Try
     End Sub

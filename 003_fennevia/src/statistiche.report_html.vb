@@ -181,7 +181,7 @@ Partial Public Class statistiche
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
 
@@ -192,7 +192,7 @@ Partial Public Class statistiche
     ''' <summary>
     ''' creafile catches and reports its own errors, so none reach this handler.
     ''' </summary>
-    Private Sub bt_login_Click(sender As Object, e As EventArgs) Handles bt_crea_report.Click
+    Private Sub bt_crea_report_Click(sender As Object, e As EventArgs) Handles bt_crea_report.Click
 
         loading.Pausa(9000)
         creafile()
