@@ -22,7 +22,7 @@ Partial Public Class stampalista
         query = "Select * From allegati where id_documento =" & id
 
         ' 1 and 3 are the ADO keyset cursor and optimistic lock values.
-        rs_allegato.Open(query, connessione, 1, 3)
+        rs_allegato.Open(query, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs_allegato.EOF
             Dim itemx As ListViewItem
             Dim estensione As String
@@ -135,8 +135,8 @@ Partial Public Class stampalista
             For i As Integer = 0 To ListView1.Items.Count - 1
                 Dim titolodoc As String = ListView1.Items(i).SubItems(1).Text
                 ' Angle brackets are removed from the title so it cannot add tags to the page.
-                titolodoc = Regex.Replace(titolodoc, "<", "").ToString
-                titolodoc = Regex.Replace(titolodoc, ">", "").ToString
+                titolodoc = Regex.Replace(titolodoc, "<", "")
+                titolodoc = Regex.Replace(titolodoc, ">", "")
                 writer.WriteLine("<tr>")
                 writer.WriteLine("<td width='100' bgcolor='#E2E2E2' height='24'><p align='center'><p align='center'>" & ListView1.Items(i).SubItems(0).Text & "</td>")
                 writer.WriteLine("<td width='254' height='24'>" & titolodoc & "</td>")
@@ -167,7 +167,7 @@ Partial Public Class stampalista
             ' Disposing the default form instance makes the next access create a fresh dialog, so
             ' no text from an earlier error remains.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -202,8 +202,8 @@ Partial Public Class stampalista
             ' stay equal to the 8 columns given to PdfPTable.
             Dim fl As Single() = New Single() {600, 1600, 1600, 1600, 1600, 1600, 850, 850}
             pdftable.SetWidths(fl)
-            ' 1 centers the table, as it centers the image and paragraphs below.
-            pdftable.HorizontalAlignment = 1
+            ' ALIGN_CENTER centers the table, as it centers the image and paragraphs below.
+            pdftable.HorizontalAlignment = iTextSharp.text.Element.ALIGN_CENTER
             Dim fontcolonna As iTextSharp.text.Font = iTextSharp.text.FontFactory.GetFont("Arial", 8, iTextSharp.text.Font.BOLD)
             pdftable.AddCell(New iTextSharp.text.Phrase("N.Doc", fontcolonna))
             pdftable.AddCell(New iTextSharp.text.Phrase("Nome Documento", fontcolonna))
@@ -218,8 +218,8 @@ Partial Public Class stampalista
             fontriga.Color = iTextSharp.text.BaseColor.DarkGray
             For i As Integer = 0 To ListView1.Items.Count - 1
                 Dim titolodoc As String = ListView1.Items(i).SubItems(1).Text
-                titolodoc = Regex.Replace(titolodoc, "<", "").ToString
-                titolodoc = Regex.Replace(titolodoc, ">", "").ToString
+                titolodoc = Regex.Replace(titolodoc, "<", "")
+                titolodoc = Regex.Replace(titolodoc, ">", "")
                 ' The first cell joins the item text with SubItems(10), e.g. "00042 - prot.123".
                 ' Every row in the list needs at least 11 sub-items to reach index 10.
                 pdftable.AddCell(New iTextSharp.text.Phrase(ListView1.Items(i).SubItems(0).Text & " - prot." & ListView1.Items(i).SubItems(10).Text, fontriga))
@@ -247,29 +247,29 @@ Partial Public Class stampalista
             ' The logo is the program's own, as in the other list exports: the remote one of the
             ' vendor's site can't be reached, and the export stopped on it.
             img = iTextSharp.text.Image.GetInstance(Application.StartupPath & "\icon\icone_grandi\icon_fennevia.png")
-            img.Alignment = 1
+            img.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             ' 50 percent halves the logo on both axes.
             img.ScalePercent(50)
             doc.Add(img)
 
 
-            Dim tilolo As New iTextSharp.text.Paragraph("REPORT DOCUMENTI")
-            tilolo.Alignment = 1
-            doc.Add(tilolo)
+            Dim titolo As New iTextSharp.text.Paragraph("REPORT DOCUMENTI")
+            titolo.Alignment = iTextSharp.text.Element.ALIGN_CENTER
+            doc.Add(titolo)
             Dim sottotitolo As New iTextSharp.text.Paragraph("Fennevia Software Documentale")
-            sottotitolo.Alignment = 1
+            sottotitolo.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             sottotitolo.Font.Size = 7
             doc.Add(sottotitolo)
             Dim versionedoc As New iTextSharp.text.Paragraph("Versione " & FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion)
-            versionedoc.Alignment = 1
+            versionedoc.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             versionedoc.Font.Size = 7
             doc.Add(versionedoc)
             Dim totale_doc As New iTextSharp.text.Paragraph("Documenti Totali : " & totale_item.Text)
-            totale_doc.Alignment = 1
+            totale_doc.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             totale_doc.Font.Size = 7
             doc.Add(totale_doc)
             Dim dataoggi As New iTextSharp.text.Paragraph(FormatDateTime(Now, DateFormat.ShortDate))
-            dataoggi.Alignment = 1
+            dataoggi.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             dataoggi.Font.Size = 5
             doc.Add(dataoggi)
             ' The blank line separates the header block from the table.
@@ -297,7 +297,7 @@ Partial Public Class stampalista
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally

@@ -72,8 +72,7 @@ Partial Public Class stampalista
         Try
         conn.Open()
         Dim query = "Select * From categorie"
-        ' Cursor type 1 is a keyset cursor and lock type 3 is optimistic locking in ADODB.
-        rs.Open(query, conn, 1, 3)
+        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         Do Until rs.EOF
             Try
@@ -112,7 +111,7 @@ Partial Public Class stampalista
         conn.ConnectionString = loading.stringa_connect_db
         conn.Open()
         Dim query = "Select * From carpette"
-        rs.Open(query, conn, 1, 3)
+        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         Do Until rs.EOF
             Try
@@ -142,7 +141,7 @@ Partial Public Class stampalista
         conn.ConnectionString = loading.stringa_connect_db
         conn.Open()
         Dim query = "Select * From fascicolo"
-        rs.Open(query, conn, 1, 3)
+        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
         Do Until rs.EOF
@@ -173,7 +172,7 @@ Partial Public Class stampalista
         conn.ConnectionString = loading.stringa_connect_db
         conn.Open()
         Dim query = "Select * From sottofascicolo"
-        rs.Open(query, conn, 1, 3)
+        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         Do Until rs.EOF
             Try

@@ -18,7 +18,7 @@ Partial Public Class stampalista
             sql = "Select * From categorie ORDER BY categorie Asc"
             ' Cursor type 1 (keyset) and lock type 3 (optimistic). A keyset cursor reports a real
             ' RecordCount, which the loaders below rely on.
-            SC.Open(sql, CN, 1, 3)
+            SC.Open(sql, CN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not SC.EOF
                 Dim item As New inseriscidocumenti.ExtendComboBox(SC.Fields("id").Value, SC.Fields("categorie").Value)
                 combo_categorie.Items.Add(item)
@@ -52,7 +52,7 @@ Partial Public Class stampalista
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -126,7 +126,7 @@ Partial Public Class stampalista
                 ' Disposing the default instance first makes the next reference to gestione_errore
                 ' create a fresh dialog, so the old texts do not carry over.
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End If
@@ -144,7 +144,7 @@ Partial Public Class stampalista
         Dim Cella As inseriscidocumenti.ExtendComboBox = combo_categorie.SelectedItem
 
         sql = "Select * From carpette where id_categoria=" & Cella.Value
-        SC.Open(sql, CN, 1, 3)
+        SC.Open(sql, CN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' Index 0 is always a blank " " entry with id 0. It stands for "no choice" and is what the
         ' change handlers test for.
         combo_sottocarpetta.Items.Add(New inseriscidocumenti.ExtendComboBox(0, " "))
@@ -188,7 +188,7 @@ Partial Public Class stampalista
                 loading.ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End If
@@ -208,7 +208,7 @@ Partial Public Class stampalista
         ' id_associato is passed through cint so it compares numerically with the sub-folder id.
         ' The newest files come first.
         sql = "Select * From fascicolo where cint(id_associato)=" & Cella.Value & " ORDER BY id Desc"
-        SC.Open(sql, CN, 1, 3)
+        SC.Open(sql, CN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' The blank entry is added, but no index is selected here, so the previous file selection
         ' is dropped by the Clear above.
         combo_fascicoli.Items.Add(New inseriscidocumenti.ExtendComboBox(0, " "))
@@ -245,7 +245,7 @@ Partial Public Class stampalista
                 loading.ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End If
@@ -264,7 +264,7 @@ Partial Public Class stampalista
 
         ' Sub-files belong to the selected file and are listed newest id first.
         sql = "Select * From sottofascicolo where id_fascicolo=" & Cella.Value & " ORDER BY id Desc"
-        SC.Open(sql, CN, 1, 3)
+        SC.Open(sql, CN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         combo_sottofascicoli.Items.Add(New inseriscidocumenti.ExtendComboBox(0, " "))
         While Not SC.EOF
 

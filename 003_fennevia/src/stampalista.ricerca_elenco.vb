@@ -149,7 +149,7 @@ Partial Public Class stampalista
                     End If
             End Select
 
-            Dim datazero As String = CStr(0)
+            Dim chiaveicona As String = CStr(0)
             Dim contospecial As Integer = 0
             Dim nomecarpetta As String = ""
             Dim colore As Integer = 0
@@ -209,40 +209,40 @@ Partial Public Class stampalista
                     test = conta
 
                     Try
-                        ' datazero becomes the image key: the lower-cased extension, so
+                        ' chiaveicona becomes the image key: the lower-cased extension, so
                         ' "Report.PDF" gives ".pdf". Memo and event rows override it with a fixed
                         ' key.
-                        datazero = Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower
+                        chiaveicona = Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower
 
                         'gestione memo in modo separato
                         If rs.Fields("categorie").Value = "Memo" Then
-                            datazero = ".memo"
-                            If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
+                            chiaveicona = ".memo"
+                            If principale.mImageList.Images.ContainsKey(chiaveicona) = False Then
+                                principale.mImageList.Images.Add(chiaveicona, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
                             End If
                         End If
 
                         'gestione eventi da ricordare in modo separato
                         If rs.Fields("categorie").Value = "Eventi da ricordare" Then
-                            datazero = ".eventi"
-                            If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
+                            chiaveicona = ".eventi"
+                            If principale.mImageList.Images.ContainsKey(chiaveicona) = False Then
+                                principale.mImageList.Images.Add(chiaveicona, ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
                             End If
                         End If
 
                         ' Icons go into the shared image list once per key, from
                         ' icon\icons\<ext>.png, or the generic image if that file is absent. Any
-                        ' failure is swallowed and the row is still added with datazero as its
+                        ' failure is swallowed and the row is still added with chiaveicona as its
                         ' key.
                         If principale.mImageList.Images.ContainsKey(Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString)) = False Then
                             'gestione icone che non sono associati ad estensioni in modo specifico
                             If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png") Then
-                                If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                    principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                                If principale.mImageList.Images.ContainsKey(chiaveicona) = False Then
+                                    principale.mImageList.Images.Add(chiaveicona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
                                 End If
                             Else
-                                If principale.mImageList.Images.ContainsKey(datazero) = False Then
-                                    principale.mImageList.Images.Add(datazero, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
+                                If principale.mImageList.Images.ContainsKey(chiaveicona) = False Then
+                                    principale.mImageList.Images.Add(chiaveicona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & "estensionenonpresente.png"))
                                 End If
                             End If
 
@@ -252,7 +252,7 @@ Partial Public Class stampalista
                     End Try
 
                     ' The item text is the id padded to 5 digits, so 42 shows as "00042".
-                    Dim item2 As ListViewItem = ListView1.Items.Add(CInt(rs.Fields("id").Value).ToString("D5"), datazero)
+                    Dim item2 As ListViewItem = ListView1.Items.Add(CInt(rs.Fields("id").Value).ToString("D5"), chiaveicona)
 
                     ' Subitems must be added in column order. Each category block below adds
                     ' exactly one subitem on both its success and its Catch path, so later columns
@@ -268,11 +268,11 @@ Partial Public Class stampalista
                             'testo controllo
 
                             If Len(rs.Fields("id_legame_memo").Value.ToString) > 0 Then
-                                item2.SubItems.Add(listacarpette(rs.Fields("id_legame_memo").Value).ToString)
-                                nomecarpetta = listacarpette(rs.Fields("id_legame_memo").Value).ToString
+                                item2.SubItems.Add(listacarpette(rs.Fields("id_legame_memo").Value))
+                                nomecarpetta = listacarpette(rs.Fields("id_legame_memo").Value)
                             Else
-                                item2.SubItems.Add(listacarpette(rs.Fields("id_carpetta").Value).ToString)
-                                nomecarpetta = listacarpette(rs.Fields("id_carpetta").Value).ToString
+                                item2.SubItems.Add(listacarpette(rs.Fields("id_carpetta").Value))
+                                nomecarpetta = listacarpette(rs.Fields("id_carpetta").Value)
                             End If
 
                         Else
@@ -300,7 +300,7 @@ Partial Public Class stampalista
                     Try
                         If CInt(rs.Fields("id_associato").Value.ToString) <> 0 Then
                             'testo controllo
-                            item2.SubItems.Add(listasottocarpette(rs.Fields("id_associato").Value).ToString)
+                            item2.SubItems.Add(listasottocarpette(rs.Fields("id_associato").Value))
                         Else
                             item2.SubItems.Add("")
                         End If
@@ -320,7 +320,7 @@ Partial Public Class stampalista
                     Try
                         If CInt(rs.Fields("id_fascicolo").Value.ToString) <> 0 Then
                             'testo controllo
-                            item2.SubItems.Add(listafascicolo(rs.Fields("id_fascicolo").Value).ToString)
+                            item2.SubItems.Add(listafascicolo(rs.Fields("id_fascicolo").Value))
                         Else
                             item2.SubItems.Add("")
                         End If
@@ -339,7 +339,7 @@ Partial Public Class stampalista
                     Try
                         If CInt(rs.Fields("id_sottofascicolo").Value.ToString) <> 0 Then
                             'testo controllo
-                            item2.SubItems.Add(listasottofascicolo(rs.Fields("id_sottofascicolo").Value).ToString)
+                            item2.SubItems.Add(listasottofascicolo(rs.Fields("id_sottofascicolo").Value))
                         Else
                             item2.SubItems.Add("")
                         End If
@@ -489,7 +489,7 @@ Partial Public Class stampalista
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ")
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try

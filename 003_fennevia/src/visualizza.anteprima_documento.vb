@@ -279,7 +279,7 @@ Partial Public Class visualizza
             attendere.Close()
             ' This compares the Italian system message text. On other languages the generic error
             ' dialog is shown.
-            If ex.Message.ToString = "Nessuna applicazione associata al file specificato per questa operazione" Then
+            If ex.Message = "Nessuna applicazione associata al file specificato per questa operazione" Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore sull'associazione del file."
                 msg_show.testo.Text = "Al file non risulta associata nessuna applicazione per poterla aprire."
@@ -288,7 +288,7 @@ Partial Public Class visualizza
             Else
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End If

@@ -269,7 +269,7 @@ Partial Public Class visualizza
             ' Same as msg_show: disposing gives a fresh default instance before the error text is
             ' filled in.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -232,7 +232,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -445,7 +445,7 @@ Partial Public Class visualizza
             ' Cursor 1 (keyset) and lock 3 (optimistic) give a real RecordCount and allow Delete,
             ' AddNew and Update. A forward-only cursor would report -1. CInt throws here if
             ' idappoggio is not numeric, and the Catch below handles it.
-            cmd_documento.Open("Select * From preferiti where id_documento =" & CInt(idappoggio), db, 1, 3)
+            cmd_documento.Open("Select * From preferiti where id_documento =" & CInt(idappoggio), db, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             If cmd_documento.RecordCount >= 1 Then
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & " ha eliminato dai preferiti il documento  '" & titolo.Text & "' ", True)
                 ' Delete removes only the current record, which is the first one found.
@@ -459,7 +459,7 @@ Partial Public Class visualizza
                     cmd_documento.Fields("data").Value = Now()
                     cmd_documento.Update()
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & " ha aggiunto ai preferiti il documento  '" & titolo.Text & "' ", True)
-                    BunifuToolTip1.SetToolTip(ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(Now(), "dd/MM/yyyy HH:mm").ToString)
+                    BunifuToolTip1.SetToolTip(ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(Now(), "dd/MM/yyyy HH:mm"))
                 End If
             End If
 
@@ -469,7 +469,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         Finally

@@ -79,7 +79,7 @@ Partial Public Class visualizza
                                 ' Cursor type 1 (adOpenKeyset) and lock type 3 (adLockOptimistic)
                                 ' give an updatable recordset, which Rst.Delete needs. Every row
                                 ' with this path is deleted, so duplicates all go.
-                                Rst.Open(cmd, , 1, 3)
+                                Rst.Open(cmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                                 Do While Rst.EOF = False
                                     ' 1 is adAffectCurrent: only the current record is deleted
                                     ' before moving on.
@@ -106,12 +106,12 @@ Partial Public Class visualizza
                                 loading.ScriviLogErroreData("  ***  ", False)
 
                                 gestione_errore.Dispose()
-                                gestione_errore.testo.Text = ex.Message.ToString
+                                gestione_errore.testo.Text = ex.Message
                                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                                 gestione_errore.ShowDialog()
                             Finally
-                                If Rst IsNot Nothing AndAlso Rst.State <> 0 Then Rst.Close()
-                                If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
+                                If Rst IsNot Nothing AndAlso Rst.State <> ADODB.ObjectStateEnum.adStateClosed Then Rst.Close()
+                                If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
                             End Try
                         End If
                     End If
@@ -123,7 +123,7 @@ Partial Public Class visualizza
                 loading.ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End Try
@@ -354,7 +354,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -416,7 +416,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -436,7 +436,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -26,7 +26,7 @@ Partial Public Class visualizza
                 ' Disposing first makes the next access build a new default instance, so no text
                 ' from an earlier error carries over.
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -327,7 +327,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -359,7 +359,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  ***  ", False)
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore sul file."
-            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName.ToString).ToString & " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName) & " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()

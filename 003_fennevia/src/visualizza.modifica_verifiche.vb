@@ -110,7 +110,7 @@ Partial Public Class visualizza
 
             ' Cursor type 1 with lock type 3 makes RecordCount report the real row count, which
             ' the check below relies on.
-            rs.Open("Select * From send_mail where id_documento =" & id, conn, 1, 3)
+            rs.Open("Select * From send_mail where id_documento =" & id, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             Try
                 ' If reading fails the button keeps whatever visibility it had.
@@ -130,7 +130,7 @@ Partial Public Class visualizza
         Catch ex As Exception
 
         Finally
-            If conn IsNot Nothing AndAlso conn.State <> 0 Then conn.Close()
+            If conn IsNot Nothing AndAlso conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
         End Try
     End Sub
     Public Sub verificamodifiche(id As Integer)
@@ -143,14 +143,14 @@ Partial Public Class visualizza
             conn.Open()
             rs = New ADODB.Recordset
 
-            rs.Open("Select * From doc_logmodifiche where id=" & id, conn, 1, 3)
+            rs.Open("Select * From doc_logmodifiche where id=" & id, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             Try
                 If rs.RecordCount >= 1 Then
 
                     bt_cronologia.Visible = True
                     ' Uses the first row the query returns.
-                    BunifuToolTip1.SetToolTip(bt_cronologia, "Ultima modifica " & Format(rs.Fields("data_modifica").Value, "dd/MM/yyyy HH:mm").ToString & " da " & rs.Fields("autore_modifica").Value.ToString)
+                    BunifuToolTip1.SetToolTip(bt_cronologia, "Ultima modifica " & Format(rs.Fields("data_modifica").Value, "dd/MM/yyyy HH:mm") & " da " & rs.Fields("autore_modifica").Value.ToString)
                 Else
                     bt_cronologia.Visible = False
                 End If
@@ -174,13 +174,13 @@ Partial Public Class visualizza
             conn.Open()
             rs = New ADODB.Recordset
 
-            rs.Open("Select * From preferiti where id_documento =" & id, conn, 1, 3)
+            rs.Open("Select * From preferiti where id_documento =" & id, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             Try
                 If rs.RecordCount >= 1 Then
                     ck_preferiti.Checked = True
 
-                    BunifuToolTip1.SetToolTip(ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm").ToString)
+                    BunifuToolTip1.SetToolTip(ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm"))
                 Else
                     ck_preferiti.Checked = False
                 End If
@@ -486,7 +486,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = (ex.StackTrace.Replace(" ", "").Trim)
             gestione_errore.ShowDialog()
         End Try
@@ -529,7 +529,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = (ex.StackTrace.Replace(" ", "").Trim)
             gestione_errore.ShowDialog()
         End Try
@@ -561,8 +561,8 @@ Partial Public Class visualizza
         Else
             ' Every other item must be an ExtendComboBox, whose Value becomes the id for the
             ' filing level.
-            Dim aa As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
-            principale.flag_aggiungicarpetta_idassociato = aa.Value
+            Dim voce As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
+            principale.flag_aggiungicarpetta_idassociato = voce.Value
             ' Reloads the next level from the chosen id, so the cascade runs carpetta,
             ' sottocarpetta, fascicolo, sottofascicolo.
             caricafascicoli()
@@ -579,8 +579,8 @@ Partial Public Class visualizza
             principale.flag_aggiungisottofascicolo_idassociato = "0"
 
         Else
-            Dim aa As inseriscidocumenti.ExtendComboBox = combo_fascicoli.SelectedItem
-            principale.flag_aggiungifascicolo_idassociato = aa.Value
+            Dim voce As inseriscidocumenti.ExtendComboBox = combo_fascicoli.SelectedItem
+            principale.flag_aggiungifascicolo_idassociato = voce.Value
             caricasottofascicoli()
         End If
 
@@ -596,8 +596,8 @@ Partial Public Class visualizza
             principale.flag_aggiungisottofascicolo_idassociato = "0"
 
         Else
-            Dim aa As inseriscidocumenti.ExtendComboBox = combo_sottofascicoli.SelectedItem
-            principale.flag_aggiungisottofascicolo_idassociato = aa.Value
+            Dim voce As inseriscidocumenti.ExtendComboBox = combo_sottofascicoli.SelectedItem
+            principale.flag_aggiungisottofascicolo_idassociato = voce.Value
         End If
 
     End Sub

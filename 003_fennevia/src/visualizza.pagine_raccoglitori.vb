@@ -133,7 +133,7 @@ Partial Public Class visualizza
                 End If
             Catch ex As Exception
                 'se viene lanciata questa eccezione, allora non esiste l'associazione del file per poterlo aprire...
-                If ex.Message.ToString = "Nessuna applicazione associata al file specificato per questa operazione" Then
+                If ex.Message = "Nessuna applicazione associata al file specificato per questa operazione" Then
                     msg_show.Dispose()
                     msg_show.titolo.Text = "Errore sull'associazione del file."
                     msg_show.testo.Text = "Al file non risulta associata nessuna applicazione per poterla aprire."
@@ -142,7 +142,7 @@ Partial Public Class visualizza
                 Else
                     'in casi rari va benissimo qui il messaggio e il dettaglio errore
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     ' The stack trace is shown with every space removed.
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                     gestione_errore.ShowDialog()
@@ -295,7 +295,7 @@ Partial Public Class visualizza
             'in casi rari va benissimo qui il messaggio e il dettaglio errore
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         Finally
@@ -342,7 +342,7 @@ Partial Public Class visualizza
                 'in casi rari va benissimo qui il messaggio e il dettaglio errore
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -409,7 +409,7 @@ Partial Public Class visualizza
                 'in casi rari va benissimo qui il messaggio e il dettaglio errore
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -474,7 +474,7 @@ Partial Public Class visualizza
                 'in casi rari va benissimo qui il messaggio e il dettaglio errore
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If

@@ -103,7 +103,7 @@ Partial Public Class visualizza
         ' Built before the Try, from the record id and the first document's name, e.g. id 42 and
         ' "scan.pdf" give "ID42-scan.pdf". It names the merged file and is used again in Finally
         ' to reload the viewer.
-        Dim risposta As Object = "ID" & idappoggio & "-" & If(lista_documenti.Items.Count > 0, lista_documenti.Items(0).SubItems(1).Text, "")
+        Dim nomefileunito As Object = "ID" & idappoggio & "-" & If(lista_documenti.Items.Count > 0, lista_documenti.Items(0).SubItems(1).Text, "")
         Dim lConnection As ADODB.Connection = Nothing
 
         Try
@@ -134,7 +134,7 @@ Partial Public Class visualizza
                     array(c) = lista_documenti.Items.Item(c).Text
                 Next
                 loading.pausa(9000)
-                Dim filepdf As String = p & risposta
+                Dim filepdf As String = p & nomefileunito
                 If inseriscipiudocumenti.MergePdfFiles(array, filepdf) = False Then
 
                     attendere.Close()
@@ -148,7 +148,7 @@ Partial Public Class visualizza
 
                 loading.pausa(90000)
                 lista_documenti.Items.Clear()
-                lista_documenti.Items.Add(loading.percorsodoc.Text & "\" & risposta).SubItems.Add(risposta)
+                lista_documenti.Items.Add(loading.percorsodoc.Text & "\" & nomefileunito).SubItems.Add(nomefileunito)
             End If
             loading.pausa(90000)
 
@@ -310,7 +310,7 @@ Partial Public Class visualizza
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -322,8 +322,8 @@ Partial Public Class visualizza
 
             ' Runs on failure too; this extension check is case-sensitive, unlike the one before
             ' stamping.
-            If Path.GetExtension(loading.percorsodoc.Text & "\" & risposta) = ".pdf" And IO.File.Exists(loading.percorsodoc.Text & "\" & risposta) = True Then
-                lettorepdf.Document = OpenDocument(loading.percorsodoc.Text & "\" & risposta)
+            If Path.GetExtension(loading.percorsodoc.Text & "\" & nomefileunito) = ".pdf" And IO.File.Exists(loading.percorsodoc.Text & "\" & nomefileunito) = True Then
+                lettorepdf.Document = OpenDocument(loading.percorsodoc.Text & "\" & nomefileunito)
             End If
             attendere.Close()
         End Try

@@ -13,35 +13,35 @@ Public Class visualizza_cronologia
         Me.Text = Replace(Me.Text, " - v." & System.Diagnostics.FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion, "")
 
         'riempimento lista corrispondenze
-        Dim ConnessionePOP As ADODB.Connection = Nothing
-        Dim CorrezioneCop As ADODB.Recordset = Nothing
+        Dim connessione As ADODB.Connection = Nothing
+        Dim modifiche As ADODB.Recordset = Nothing
         Try
-            ConnessionePOP = New ADODB.Connection
-            ConnessionePOP.ConnectionString = loading.stringa_connect_db
-            ConnessionePOP.Open()
-            CorrezioneCop = New ADODB.Recordset
+            connessione = New ADODB.Connection
+            connessione.ConnectionString = loading.stringa_connect_db
+            connessione.Open()
+            modifiche = New ADODB.Recordset
 
             'CREO CONNESSIONE
-            CorrezioneCop.Open("Select * From doc_logmodifiche where id=" & idappoggio & " ORDER BY data_modifica DESC ", ConnessionePOP, 1, 3)
-            While Not CorrezioneCop.EOF
+            modifiche.Open("Select * From doc_logmodifiche where id=" & idappoggio & " ORDER BY data_modifica DESC ", connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+            While Not modifiche.EOF
 
-                With lista_cronologia.Items.Add(CorrezioneCop.Fields("data_modifica").Value.ToString)
-                    .SubItems.Add(CorrezioneCop.Fields("autore_modifica").Value.ToString)
+                With lista_cronologia.Items.Add(modifiche.Fields("data_modifica").Value.ToString)
+                    .SubItems.Add(modifiche.Fields("autore_modifica").Value.ToString)
                     ' The record id goes in a third subitem that has no column header, so it stays
                     ' hidden; the double-click handler reads it back from SubItems(2).
-                    .SubItems.Add(CorrezioneCop.Fields("id_doc").Value.ToString)
+                    .SubItems.Add(modifiche.Fields("id_doc").Value.ToString)
 
                 End With
-                CorrezioneCop.MoveNext()
+                modifiche.MoveNext()
             End While
-            CorrezioneCop.Close()
-            ConnessionePOP.Close()
+            modifiche.Close()
+            connessione.Close()
 
         Catch exception As Exception
             ' After a failed query, the list keeps any rows already added and the title setup
             ' below still runs.
-            If CorrezioneCop IsNot Nothing AndAlso CorrezioneCop.State <> ADODB.ObjectStateEnum.adStateClosed Then CorrezioneCop.Close()
-            If ConnessionePOP IsNot Nothing AndAlso ConnessionePOP.State <> ADODB.ObjectStateEnum.adStateClosed Then ConnessionePOP.Close()
+            If modifiche IsNot Nothing AndAlso modifiche.State <> ADODB.ObjectStateEnum.adStateClosed Then modifiche.Close()
+            If connessione IsNot Nothing AndAlso connessione.State <> ADODB.ObjectStateEnum.adStateClosed Then connessione.Close()
             MsgBox(exception.Message)
         End Try
 

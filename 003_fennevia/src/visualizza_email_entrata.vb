@@ -54,7 +54,7 @@ Public Class visualizza_email_entrata
 
             gestione_errore.Dispose()
 
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally

@@ -67,7 +67,7 @@ Partial Public Class visualizza_fascicoli
                 loading.ScriviLogErroreData("  ***  ", False)
                 attendere.Close()
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
                 If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
@@ -83,28 +83,28 @@ Partial Public Class visualizza_fascicoli
             Dim u_v_w_y_z As New ListViewGroup("U/V/W/Y/Z")
             Dim zeronove As New ListViewGroup("0 a 9")
             Dim vari As New ListViewGroup("VARI")
-            Dim a_b_c_sottofascicolo As New ListViewGroup("SOTTOFASCICOLI A - H")
-            Dim d_e_f_g_sottofascicolo As New ListViewGroup("SOTTOFASCICOLI I - P")
-            Dim h_i_j_k_l_sottofascicolo As New ListViewGroup("SOTTOFASCICOLI Q - Z")
-            Dim vari_sottofascicolo As New ListViewGroup("SOTTOFASCICOLI VARI E NUMERI")
+            Dim sottofascicoli_a_h As New ListViewGroup("SOTTOFASCICOLI A - H")
+            Dim sottofascicoli_i_p As New ListViewGroup("SOTTOFASCICOLI I - P")
+            Dim sottofascicoli_q_z As New ListViewGroup("SOTTOFASCICOLI Q - Z")
+            Dim sottofascicoli_vari As New ListViewGroup("SOTTOFASCICOLI VARI E NUMERI")
 
             ' Sub-file and memo groups exist only when vis_categorie is 0. They are added first so
             ' they precede the document groups, and only the document groups follow ordinamento1.
             If loading.vis_categorie.Text = 0 Then
-                ListView1.Groups.Add(a_b_c_sottofascicolo)
-                ListView1.Groups.Add(d_e_f_g_sottofascicolo)
-                ListView1.Groups.Add(h_i_j_k_l_sottofascicolo)
-                ListView1.Groups.Add(vari_sottofascicolo)
+                ListView1.Groups.Add(sottofascicoli_a_h)
+                ListView1.Groups.Add(sottofascicoli_i_p)
+                ListView1.Groups.Add(sottofascicoli_q_z)
+                ListView1.Groups.Add(sottofascicoli_vari)
 
             End If
-            Dim a_b_c_memo As New ListViewGroup("MEMO (Collegate al Fascicolo) A - L")
-            Dim d_e_f_g_memo As New ListViewGroup("MEMO (Collegate al Fascicolo) M - Z")
+            Dim memo_a_l As New ListViewGroup("MEMO (Collegate al Fascicolo) A - L")
+            Dim memo_m_z As New ListViewGroup("MEMO (Collegate al Fascicolo) M - Z")
 
-            Dim vari_memo As New ListViewGroup("MEMO (Collegate al Fascicolo) VARI E NUMERI")
+            Dim memo_vari As New ListViewGroup("MEMO (Collegate al Fascicolo) VARI E NUMERI")
             If loading.vis_categorie.Text = 0 Then
-                ListView1.Groups.Add(a_b_c_memo)
-                ListView1.Groups.Add(d_e_f_g_memo)
-                ListView1.Groups.Add(vari_memo)
+                ListView1.Groups.Add(memo_a_l)
+                ListView1.Groups.Add(memo_m_z)
+                ListView1.Groups.Add(memo_vari)
 
             End If
 
@@ -246,120 +246,119 @@ Partial Public Class visualizza_fascicoli
                         ' Catch.
                         primacat = (rs.Fields("nomesottofascicolo").Value).ToString.Chars(0)
                         Dim primacategoria As String = primacat.ToString.ToUpper
-                        ' Sub-files split as A–H, I–P and Q–Z, following the group headers rather
-                        ' than the variable names. X has no case and, like digits and other
+                        ' Sub-files split as A–H, I–P and Q–Z. X has no case and, like digits and other
                         ' characters, goes to the VARI group.
                         Select Case primacategoria
                             Case "A"
 
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
                             Case "B"
 
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
                             Case "C"
 
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
                             Case "D"
 
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
                             Case "E"
 
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
                             Case "F"
 
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
 
                             Case "G"
 
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
                             Case "H"
-                                a_b_c_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_a_h.Items.Add(righe)
 
 
                             Case "I"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "J"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "K"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "L"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "M"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "N"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "O"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "P"
 
 
-                                d_e_f_g_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_i_p.Items.Add(righe)
                             Case "Q"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
 
 
                             Case "R"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
 
 
                             Case "S"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
 
 
                             Case "T"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
 
 
                             Case "U"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
                             Case "V"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
 
 
                             Case "W"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
                             Case "Y"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
 
 
                             Case "Z"
 
 
-                                h_i_j_k_l_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_q_z.Items.Add(righe)
 
 
                             Case Else
-                                vari_sottofascicolo.Items.Add(righe)
+                                sottofascicoli_vari.Items.Add(righe)
                         End Select
                     End If
 
@@ -422,13 +421,13 @@ vaialdocnormale:
                 If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(rs.Fields("data").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(rs.Fields("data").Value), "dd/MM/yyyy")) Then
 
 
-                    ' If the file is missing, iconafile stays Nothing and & turns it into an empty
+                    ' If the file is missing, dimensione stays Nothing and & turns it into an empty
                     ' string, so captions that show the size end with an empty line.
-                    Dim iconafile As Object = Nothing
+                    Dim dimensione As Object = Nothing
                     If Not (String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                         If (System.IO.File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                             Dim infofile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value)
-                            iconafile = loading.ritornadimensione(infofile.Length, 1)
+                            dimensione = loading.ritornadimensione(infofile.Length, 1)
                         End If
                     End If
                     ' Sleep(0) gives up the rest of the time slice to other ready threads.
@@ -461,10 +460,10 @@ vaialdocnormale:
 
                         Case 1
 
-                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & iconafile
+                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & dimensione
 
                         Case 2
-                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & Chr(10) & iconafile
+                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & Chr(10) & dimensione
 
                         Case 3
                             mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & Chr(10) & rs.Fields("data").Value
@@ -476,7 +475,7 @@ vaialdocnormale:
                         Case 5
 
 
-                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & "Prot. " & (rs.Fields("numeroprotocollo").Value).ToString & "/" & (rs.Fields("annoprotocollo").Value).ToString & Chr(10) & iconafile
+                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & "Prot. " & (rs.Fields("numeroprotocollo").Value).ToString & "/" & (rs.Fields("annoprotocollo").Value).ToString & Chr(10) & dimensione
 
                         Case 6
 
@@ -519,89 +518,89 @@ vaialdocnormale:
                         Dim primacat As Char
                         primacat = (rs.Fields("descrizione").Value).ToString.Chars(0)
                         Dim primacategoria As String = primacat.ToString.ToUpper
-                        ' Memos split A–L and M–Z. X, digits and other characters go to vari_memo.
+                        ' Memos split A–L and M–Z. X, digits and other characters go to memo_vari.
                         Select Case primacategoria
                             Case "A"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "B"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "C"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "D"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "E"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "F"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
 
                             Case "G"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "H"
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
 
 
                             Case "I"
 
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "J"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "K"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "L"
 
-                                a_b_c_memo.Items.Add(righe)
+                                memo_a_l.Items.Add(righe)
                             Case "M"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "N"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "O"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "P"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "Q"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "R"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "S"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "T"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "U"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "V"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "W"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "Y"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
                             Case "Z"
 
-                                d_e_f_g_memo.Items.Add(righe)
+                                memo_m_z.Items.Add(righe)
 
                             Case Else
-                                vari_memo.Items.Add(righe)
+                                memo_vari.Items.Add(righe)
                         End Select
                     End If
                 End If
@@ -641,11 +640,11 @@ vaialprossimomemo:
                 If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(rs.Fields("data").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(rs.Fields("data").Value), "dd/MM/yyyy")) Then
 
 
-                    Dim iconafile As Object = Nothing
+                    Dim dimensione As Object = Nothing
                     If Not (String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                         If (System.IO.File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True) Then
                             Dim infofile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value)
-                            iconafile = loading.ritornadimensione(infofile.Length, 1)
+                            dimensione = loading.ritornadimensione(infofile.Length, 1)
                         End If
                     End If
                     ' Declared without a type on purpose: an Integer picks the index overload of
@@ -714,10 +713,10 @@ vaialprossimomemo:
 
                         Case 1
 
-                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & iconafile
+                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & dimensione
 
                         Case 2
-                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & Chr(10) & iconafile
+                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & Chr(10) & dimensione
 
                         Case 3
                             mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & Chr(10) & rs.Fields("data").Value
@@ -729,7 +728,7 @@ vaialprossimomemo:
                         Case 5
 
 
-                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & "Prot. " & (rs.Fields("numeroprotocollo").Value).ToString & "/" & (rs.Fields("annoprotocollo").Value).ToString & Chr(10) & iconafile
+                            mioDescrizione = rs.Fields("descrizione").Value & Chr(10) & rs.Fields("data").Value & Chr(10) & "Prot. " & (rs.Fields("numeroprotocollo").Value).ToString & "/" & (rs.Fields("annoprotocollo").Value).ToString & Chr(10) & dimensione
 
                         Case 6
 
@@ -879,10 +878,8 @@ vaialprossimomemo:
 
 
                             Case Else
-                                Dim primac As Char
-                                primac = primacat
                                 ' A leading digit goes to "0 a 9"; anything else goes to VARI.
-                                If (IsNumeric(primac.ToString)) Then
+                                If (IsNumeric(primacat.ToString)) Then
 
                                     zeronove.Items.Add(righe)
 
@@ -931,7 +928,7 @@ vaialprossimo:
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
             If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()

@@ -29,8 +29,7 @@ Partial Public Class visualizza_fascicoli
 
         Dim sSQL As String = "Select * From gruppo_contenitori where legame_gruppo ='Fascicoli' ORDER BY nomegruppo Asc"
 
-        ' 1 and 3 are the ADODB keyset cursor and optimistic lock values.
-        rs.Open(sSQL, cn, 1, 3)
+        rs.Open(sSQL, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         'Ciclo ogni record dei gruppi di contenitori
         Do While Not rs.EOF

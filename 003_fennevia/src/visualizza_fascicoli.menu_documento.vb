@@ -166,7 +166,7 @@ Partial Public Class visualizza_fascicoli
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -241,7 +241,7 @@ Partial Public Class visualizza_fascicoli
 
                 ' AllDialogs shows the Windows progress and overwrite prompts. Cancelling one
                 ' throws, so a cancel also lands in the "cannot be overwritten" message below.
-                FileIO.FileSystem.CopyFile(loading.percorsodoc.Text + "\" + principale.nomeallegatomail, SaveFileDialog1.FileName.ToString, FileIO.UIOption.AllDialogs)
+                FileIO.FileSystem.CopyFile(loading.percorsodoc.Text + "\" + principale.nomeallegatomail, SaveFileDialog1.FileName, FileIO.UIOption.AllDialogs)
                 principale.operazioneconclusa()
             End If
         Catch ex As Exception
@@ -251,7 +251,7 @@ Partial Public Class visualizza_fascicoli
             loading.ScriviLogErroreData("  ***  ", False)
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore sul file."
-            msg_show.testo.Text = "Il file " + System.IO.Path.GetFileName(SaveFileDialog1.FileName.ToString).ToString + " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " + System.IO.Path.GetFileName(SaveFileDialog1.FileName) + " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()
@@ -373,7 +373,7 @@ Partial Public Class visualizza_fascicoli
                 Catch ex As Exception
 
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString()
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
 
@@ -417,7 +417,7 @@ Partial Public Class visualizza_fascicoli
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

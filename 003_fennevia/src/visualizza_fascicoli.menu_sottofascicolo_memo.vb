@@ -35,17 +35,17 @@ Partial Public Class visualizza_fascicoli
                     cn.Open()
                 Catch exstr As Exception
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = exstr.Message.ToString
+                    gestione_errore.testo.Text = exstr.Message
                     gestione_errore.testo1.Text = exstr.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try
                 Dim rs As ADODB.Recordset
                 rs = New ADODB.Recordset
                 Try
-                ' Cursor type 1 and lock type 3 are the ADO keyset and optimistic values, which
-                ' give the updatable recordset the field writes below need. SubItems(5) holds the
-                ' document id. Non-numeric text makes CInt throw into the outer Catch.
-                rs.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), cn, 1, 3)
+                ' The ADO keyset cursor and optimistic lock give the updatable recordset the field
+                ' writes below need. SubItems(5) holds the document id. Non-numeric text makes CInt
+                ' throw into the outer Catch.
+                rs.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 ' Setting both links to "0" detaches the document, which then shows in the main
                 ' carpetta, as the confirmation message says.
                 rs.Fields("id_fascicolo").Value = "0"
@@ -73,8 +73,8 @@ Partial Public Class visualizza_fascicoli
                 contatore()
 
                 Finally
-                    If rs.State <> 0 Then rs.Close()
-                    If cn.State <> 0 Then cn.Close()
+                    If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+                    If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
                 End Try
             End If
             Exit Sub
@@ -85,7 +85,7 @@ Partial Public Class visualizza_fascicoli
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -173,16 +173,16 @@ Partial Public Class visualizza_fascicoli
                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & exstr.Message, True)
                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & exstr.StackTrace.Replace(" ", "").Trim, True)
                         loading.ScriviLogErroreData("  ***  ", False)
-                        MessageBox.Show("Errore : " + exstr.Message.ToString)
+                        MessageBox.Show("Errore : " + exstr.Message)
                     End Try
                     Dim rs As New ADODB.Recordset
                     Try
-                    rs.Open("Select * From sottofascicolo where CInt(id) = " & CInt(ListView1.SelectedItems(0).SubItems(3).Text), cn, 1, 3)
+                    rs.Open("Select * From sottofascicolo where CInt(id) = " & CInt(ListView1.SelectedItems(0).SubItems(3).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     rs.Delete()
                     rs.Close()
 
                     System.Threading.Thread.Sleep(0)
-                    rs.Open("Select * From doc where CInt(id_sottofascicolo)  = " & CInt(ListView1.SelectedItems(0).SubItems(3).Text), cn, 1, 3)
+                    rs.Open("Select * From doc where CInt(id_sottofascicolo)  = " & CInt(ListView1.SelectedItems(0).SubItems(3).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
                     While rs.EOF = False
                         If File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) Then
@@ -222,8 +222,8 @@ Partial Public Class visualizza_fascicoli
                     cn.Close()
                     principale.operazioneconclusa()
                     Finally
-                        If rs.State <> 0 Then rs.Close()
-                        If cn.State <> 0 Then cn.Close()
+                        If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+                        If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
                     End Try
                 Catch ex As Exception
                     loading.ScriviLogErroreData("  ***  ", False)
@@ -232,7 +232,7 @@ Partial Public Class visualizza_fascicoli
                     loading.ScriviLogErroreData("  ***  ", False)
 
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try
@@ -246,7 +246,7 @@ Partial Public Class visualizza_fascicoli
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

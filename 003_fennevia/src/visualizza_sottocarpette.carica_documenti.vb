@@ -34,7 +34,7 @@ Partial Class visualizza_sottocarpette
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End If
@@ -44,56 +44,56 @@ Partial Class visualizza_sottocarpette
                 Exit Sub
             End Try
 
-            Dim flvgTori As New ListViewGroup("FASCICOLI A - H")
-            Dim flvgDaA As New ListViewGroup("FASCICOLI I - P")
-            Dim flvgDall As New ListViewGroup("FASCICOLI Q - Z")
-            Dim flvgSden As New ListViewGroup("FASCICOLI VARI E NUMERI")
+            Dim fascicoli_a_h As New ListViewGroup("FASCICOLI A - H")
+            Dim fascicoli_i_p As New ListViewGroup("FASCICOLI I - P")
+            Dim fascicoli_q_z As New ListViewGroup("FASCICOLI Q - Z")
+            Dim fascicoli_vari As New ListViewGroup("FASCICOLI VARI E NUMERI")
             ' The dossier groups are only added to the view when vis_categorie is 0, but they are
             ' created either way because the dossier loop refers to them.
             If loading.vis_categorie.Text = 0 Then
-                ListView1.Groups.Add(flvgTori)
-                ListView1.Groups.Add(flvgDaA)
-                ListView1.Groups.Add(flvgDall)
-                ListView1.Groups.Add(flvgSden)
+                ListView1.Groups.Add(fascicoli_a_h)
+                ListView1.Groups.Add(fascicoli_i_p)
+                ListView1.Groups.Add(fascicoli_q_z)
+                ListView1.Groups.Add(fascicoli_vari)
             End If
 
-            Dim memoAB As New ListViewGroup("MEMO (Collegate alla Sottocarpetta) A - L")
-            Dim memoDAL As New ListViewGroup("MEMO (Collegate alla Sottocarpetta) M - Z")
-            Dim memoSDEN As New ListViewGroup("MEMO (Collegate alla Sottocarpetta) VARI E NUMERI")
+            Dim memo_a_l As New ListViewGroup("MEMO (Collegate alla Sottocarpetta) A - L")
+            Dim memo_m_z As New ListViewGroup("MEMO (Collegate alla Sottocarpetta) M - Z")
+            Dim memo_vari As New ListViewGroup("MEMO (Collegate alla Sottocarpetta) VARI E NUMERI")
             If loading.vis_categorie.Text = 0 Then
-                ListView1.Groups.Add(memoAB)
-                ListView1.Groups.Add(memoDAL)
-                ListView1.Groups.Add(memoSDEN)
+                ListView1.Groups.Add(memo_a_l)
+                ListView1.Groups.Add(memo_m_z)
+                ListView1.Groups.Add(memo_vari)
             End If
 
-            Dim doca As New ListViewGroup("A/B/C")
-            Dim docb As New ListViewGroup("D/E/F/G")
-            Dim docc As New ListViewGroup("H/I/J/K/L")
-            Dim docd As New ListViewGroup("M/N/O/P/Q")
-            Dim doce As New ListViewGroup("R/S/T")
-            Dim docf As New ListViewGroup("U/V/W/Y/Z")
-            Dim docg As New ListViewGroup("0 a 9")
-            Dim doch As New ListViewGroup("VARI")
+            Dim a_b_c As New ListViewGroup("A/B/C")
+            Dim d_e_f_g As New ListViewGroup("D/E/F/G")
+            Dim h_i_j_k_l As New ListViewGroup("H/I/J/K/L")
+            Dim m_n_o_p_q As New ListViewGroup("M/N/O/P/Q")
+            Dim r_s_t As New ListViewGroup("R/S/T")
+            Dim u_v_w_y_z As New ListViewGroup("U/V/W/Y/Z")
+            Dim zeronove As New ListViewGroup("0 a 9")
+            Dim vari As New ListViewGroup("VARI")
             ' Groups show in the order they are added, so "Crescente" gives A/B/C first and VARI
             ' last, and any other value reverses that order.
             If ordinamento1.Text = "Crescente" Then
-                ListView1.Groups.Add(doca)
-                ListView1.Groups.Add(docb)
-                ListView1.Groups.Add(docc)
-                ListView1.Groups.Add(docd)
-                ListView1.Groups.Add(doce)
-                ListView1.Groups.Add(docf)
-                ListView1.Groups.Add(docg)
-                ListView1.Groups.Add(doch)
+                ListView1.Groups.Add(a_b_c)
+                ListView1.Groups.Add(d_e_f_g)
+                ListView1.Groups.Add(h_i_j_k_l)
+                ListView1.Groups.Add(m_n_o_p_q)
+                ListView1.Groups.Add(r_s_t)
+                ListView1.Groups.Add(u_v_w_y_z)
+                ListView1.Groups.Add(zeronove)
+                ListView1.Groups.Add(vari)
             Else
-                ListView1.Groups.Add(doch)
-                ListView1.Groups.Add(docg)
-                ListView1.Groups.Add(docf)
-                ListView1.Groups.Add(doce)
-                ListView1.Groups.Add(docd)
-                ListView1.Groups.Add(docc)
-                ListView1.Groups.Add(docb)
-                ListView1.Groups.Add(doca)
+                ListView1.Groups.Add(vari)
+                ListView1.Groups.Add(zeronove)
+                ListView1.Groups.Add(u_v_w_y_z)
+                ListView1.Groups.Add(r_s_t)
+                ListView1.Groups.Add(m_n_o_p_q)
+                ListView1.Groups.Add(h_i_j_k_l)
+                ListView1.Groups.Add(d_e_f_g)
+                ListView1.Groups.Add(a_b_c)
             End If
             ' Runs before the dossier loop, which reads listagruppi by id_gruppo.
             restituiscilistagruppi()
@@ -106,12 +106,10 @@ Partial Class visualizza_sottocarpette
             ' handler catches that.
             sql = "Select * From fascicolo where cint(id_associato)= '" & CInt(id_sottocarpetta) & "' ORDER BY " & "nomefascicolo" & " " & principale.ordinaper1
             With Rs
-                ' 1 and 3 are the ADO keyset cursor and optimistic lock. A keyset cursor reports a
-                ' real RecordCount, which the check after this loop relies on. A forward-only
-                ' cursor would give -1.
-                .Open(sql, Cn, 1, 3)
-                Dim percorso_docv As String
-                Dim lvgGroup As ListViewGroup
+                ' The ADO keyset cursor reports a real RecordCount, which the check after this
+                ' loop relies on. A forward-only cursor would give -1.
+                .Open(sql, Cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+                Dim nomeicona As String
                 While .EOF = False
                     If principale.pausa = 1 Then
                         If pausa = CInt(principale.pausaelementi.Replace(" Elementi", "")) Then
@@ -126,16 +124,16 @@ Partial Class visualizza_sottocarpette
                         .MoveNext()
                         Continue While
                     End If
-                    percorso_docv = ""
-                    percorso_docv = .Fields("icona").Value
+                    nomeicona = ""
+                    nomeicona = .Fields("icona").Value
                     ' The same key goes into both image lists so the item shows its icon in both
                     ' large and small view. ContainsKey stops a shared category icon from being
                     ' loaded once per dossier.
-                    If File.Exists(Application.StartupPath & "\icon\categorie\" & percorso_docv) Then
-                        If Not LargeImageList.Images.ContainsKey(percorso_docv) Then
+                    If File.Exists(Application.StartupPath & "\icon\categorie\" & nomeicona) Then
+                        If Not LargeImageList.Images.ContainsKey(nomeicona) Then
                             Try
-                                LargeImageList.Images.Add(percorso_docv, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & percorso_docv))
-                                SmallImageList.Images.Add(percorso_docv, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & percorso_docv))
+                                LargeImageList.Images.Add(nomeicona, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & nomeicona))
+                                SmallImageList.Images.Add(nomeicona, ImmagineDaFile(Application.StartupPath & "\icon\categorie\" & nomeicona))
                             Catch ex As Exception
                                 loading.ScriviLogErroreData("  ***  ", False)
                                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
@@ -143,17 +141,17 @@ Partial Class visualizza_sottocarpette
                                 loading.ScriviLogErroreData("  ***  ", False)
                                 ' If the image cannot be loaded, the row falls back to the image
                                 ' key "0".
-                                percorso_docv = 0
+                                nomeicona = 0
                             End Try
                         End If
                     Else
                         ' A missing icon file still works if that key was cached earlier;
                         ' otherwise the row falls back to key "0".
-                        If Not LargeImageList.Images.ContainsKey(percorso_docv) Then
-                            percorso_docv = 0
+                        If Not LargeImageList.Images.ContainsKey(nomeicona) Then
+                            nomeicona = 0
                         End If
                     End If
-                    lvtList = ListView1.Items.Add(.Fields("nomefascicolo").Value, percorso_docv)
+                    lvtList = ListView1.Items.Add(.Fields("nomefascicolo").Value, nomeicona)
                     ' The order of these Add calls sets the column index of each value for dossier
                     ' rows.
                     lvtList.SubItems.Add(.Fields("id_associato").Value)
@@ -181,13 +179,13 @@ Partial Class visualizza_sottocarpette
                             Dim c As Char = .Fields("nomefascicolo").Value.ToString().Chars(0)
                             Select Case (c.ToString()).ToUpper
                                 Case "A", "B", "C", "D", "E", "F", "G", "H"
-                                    flvgTori.Items.Add(lvtList)
+                                    fascicoli_a_h.Items.Add(lvtList)
                                 Case "I", "J", "K", "L", "M", "N", "O", "P"
-                                    flvgDaA.Items.Add(lvtList)
+                                    fascicoli_i_p.Items.Add(lvtList)
                                 Case "Q", "R", "S", "T", "U", "V", "W", "Y", "Z"
-                                    flvgDall.Items.Add(lvtList)
+                                    fascicoli_q_z.Items.Add(lvtList)
                                 Case Else
-                                    flvgSden.Items.Add(lvtList)
+                                    fascicoli_vari.Items.Add(lvtList)
                             End Select
                         End If
                     Else
@@ -208,17 +206,16 @@ Partial Class visualizza_sottocarpette
             End With
             Dim Strino_des As String
             Dim tipo_immagine As Object
-            Dim data As String
-            Dim imageSizeString As String
-            Dim immaginegtd As Bitmap
-            Dim font1 As Font
+            Dim didascalia As String
+            Dim dimensione As String
+            Dim fontrilievo As Font
             ' A single bold font is shared by every highlighted item.
-            font1 = New Drawing.Font(ListView1.Font, FontStyle.Bold)
+            fontrilievo = New Drawing.Font(ListView1.Font, FontStyle.Bold)
             ' Memo rows must belong to the current folder (appoggio_idcarpetta) and this
             ' subfolder, and sit in no dossier or sub-dossier.
             sql = "Select * From doc WHERE (id_legame_memo=" & CInt(principale.appoggio_idcarpetta) & " and cint(id_associato)= '" & CInt(id_sottocarpetta) & "' and cint(id_fascicolo)=0  and cint(id_sottofascicolo)=0) ORDER BY " & principale.ordinaper & " " & principale.ordinaper1
             With Rs
-                .Open(sql, Cn, 1, 3)
+                .Open(sql, Cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 While .EOF = False
                     If principale.pausa = 1 Then
                         If pausa = CInt(principale.pausaelementi.Replace(" Elementi", "")) Then
@@ -237,12 +234,12 @@ Partial Class visualizza_sottocarpette
                     ' day still passes. Parsing with CDate uses the current culture, so this needs
                     ' a day-first date format.
                     If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) Then
-                        imageSizeString = ""
+                        dimensione = ""
                         If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
                             If File.Exists(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
-                                Dim fileReader As System.IO.FileInfo
-                                fileReader = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & .Fields("documento").Value)
-                                imageSizeString = loading.ritornadimensione(fileReader.Length, 1)
+                                Dim infofile As System.IO.FileInfo
+                                infofile = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & .Fields("documento").Value)
+                                dimensione = loading.ritornadimensione(infofile.Length, 1)
                             End If
                         End If
                         ' Sleep(0) only gives up the rest of the time slice. It does not process
@@ -262,30 +259,30 @@ Partial Class visualizza_sottocarpette
                             tipo_immagine = 21
                         End If
                         Strino_des = .Fields("descrizione").Value
-                        data = ""
+                        didascalia = ""
                         ' Modes 1 to 7 choose the label lines, with Chr(10) as the line break;
-                        ' modes 5 to 7 add "Prot. number/year". Any other value leaves data empty,
+                        ' modes 5 to 7 add "Prot. number/year". Any other value leaves didascalia empty,
                         ' and the item is added with no text.
                         If loading.visulizzatitolodeidocumenti = 1 Then
-                            data = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & imageSizeString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & dimensione
                         ElseIf loading.visulizzatitolodeidocumenti = 2 Then
-                            data = .Fields("descrizione").Value & Chr(10) & Chr(10) & imageSizeString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & Chr(10) & dimensione
                         ElseIf loading.visulizzatitolodeidocumenti = 3 Then
-                            data = .Fields("descrizione").Value & Chr(10) & Chr(10) & .Fields("data").Value
+                            didascalia = .Fields("descrizione").Value & Chr(10) & Chr(10) & .Fields("data").Value
                         ElseIf loading.visulizzatitolodeidocumenti = 4 Then
-                            data = .Fields("descrizione").Value
+                            didascalia = .Fields("descrizione").Value
                         ElseIf loading.visulizzatitolodeidocumenti = 5 Then
-                            data = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString & Chr(10) & imageSizeString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString & Chr(10) & dimensione
                         ElseIf loading.visulizzatitolodeidocumenti = 6 Then
-                            data = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
                         ElseIf loading.visulizzatitolodeidocumenti = 7 Then
-                            data = .Fields("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
                         End If
                         ' tipo_immagine is an Object holding an Integer, so the late-bound Add
                         ' uses the image-index overload.
-                        lvtList = ListView1.Items.Add(data, tipo_immagine)
+                        lvtList = ListView1.Items.Add(didascalia, tipo_immagine)
                         If .Fields("in_rilievo").Value = True Then
-                            lvtList.Font = font1
+                            lvtList.Font = fontrilievo
                         End If
                         lvtList.SubItems.Add(.Fields("documento").Value)
 
@@ -309,11 +306,11 @@ Partial Class visualizza_sottocarpette
                             Dim c As Char = .Fields("descrizione").Value.ToString.Chars(0)
                             Select Case (c.ToString()).ToUpper
                                 Case "A", "B", "C", "D", "E", "F", "G", "H", "I", "J", "K", "L"
-                                    memoAB.Items.Add(lvtList)
+                                    memo_a_l.Items.Add(lvtList)
                                 Case "M", "N", "O", "P", "Q", "R", "S", "T", "U", "V", "W", "Y", "Z"
-                                    memoDAL.Items.Add(lvtList)
+                                    memo_m_z.Items.Add(lvtList)
                                 Case Else
-                                    memoSDEN.Items.Add(lvtList)
+                                    memo_vari.Items.Add(lvtList)
                             End Select
                         End If
                     End If
@@ -325,7 +322,7 @@ Partial Class visualizza_sottocarpette
             ' categorie is not 'Memo'.
             sql = "Select * From doc where not(categorie = 'Memo') and cint(id_associato)= '" & CInt(id_sottocarpetta) & "' and cint(id_fascicolo)=0 ORDER BY " & principale.ordinaper & " " & principale.ordinaper1
             With Rs
-                .Open(sql, Cn, 1, 3)
+                .Open(sql, Cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 While .EOF = False
                     If principale.pausa = 1 Then
                         If pausa = CInt(principale.pausaelementi.Replace(" Elementi", "")) Then
@@ -339,12 +336,12 @@ Partial Class visualizza_sottocarpette
                         Continue While
                     End If
                     If CDate(Format(ordina_data_da.Value, "dd/MM/yyyy")) <= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) And CDate(Format(ordina_data_a.Value, "dd/MM/yyyy")) >= CDate(Format(CDate(.Fields("data").Value), "dd/MM/yyyy")) Then
-                        imageSizeString = ""
+                        dimensione = ""
                         If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
                             If File.Exists(loading.percorsodoc.Text & "\" & .Fields("documento").Value) Then
-                                Dim fileReader As System.IO.FileInfo
-                                fileReader = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & .Fields("documento").Value)
-                                imageSizeString = loading.ritornadimensione(fileReader.Length, 1)
+                                Dim infofile As System.IO.FileInfo
+                                infofile = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & .Fields("documento").Value)
+                                dimensione = loading.ritornadimensione(infofile.Length, 1)
                             End If
                         End If
                         Dim imm_documento As Object
@@ -392,27 +389,27 @@ Partial Class visualizza_sottocarpette
                             Continue While
                         End If
                         Dim strn As String = .Fields("descrizione").Value
-                        data = ""
+                        didascalia = ""
                         If loading.visulizzatitolodeidocumenti = 1 Then
-                            data = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & imageSizeString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & dimensione
                         ElseIf loading.visulizzatitolodeidocumenti = 2 Then
-                            data = .Fields("descrizione").Value & Chr(10) & Chr(10) & imageSizeString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & Chr(10) & dimensione
                         ElseIf loading.visulizzatitolodeidocumenti = 3 Then
-                            data = .Fields("descrizione").Value & Chr(10) & Chr(10) & .Fields("data").Value
+                            didascalia = .Fields("descrizione").Value & Chr(10) & Chr(10) & .Fields("data").Value
                         ElseIf loading.visulizzatitolodeidocumenti = 4 Then
-                            data = .Fields("descrizione").Value
+                            didascalia = .Fields("descrizione").Value
                         ElseIf loading.visulizzatitolodeidocumenti = 5 Then
-                            data = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString & Chr(10) & imageSizeString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString & Chr(10) & dimensione
                         ElseIf loading.visulizzatitolodeidocumenti = 6 Then
-                            data = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & .Fields("data").Value & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
                         ElseIf loading.visulizzatitolodeidocumenti = 7 Then
-                            data = .Fields("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
+                            didascalia = .Fields("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & .Fields("numeroprotocollo").Value.ToString & "/" & .Fields("annoprotocollo").Value.ToString
                         End If
                         ' imm_documento is an Object, so the late-bound Add uses the index
                         ' overload for 4 or 5 and the key overload for an extension string.
-                        lvtList = ListView1.Items.Add(data, imm_documento)
+                        lvtList = ListView1.Items.Add(didascalia, imm_documento)
                         If .Fields("in_rilievo").Value = True Then
-                            lvtList.Font = font1
+                            lvtList.Font = fontrilievo
                         End If
                         lvtList.SubItems.Add(.Fields("documento").Value)
                         lvtList.SubItems.Add(.Fields("id_associato").Value)
@@ -431,23 +428,22 @@ Partial Class visualizza_sottocarpette
                             Dim c As Char = strn(0)
                             Select Case (c.ToString()).ToUpper
                                 Case "A", "B", "C"
-                                    doca.Items.Add(lvtList)
+                                    a_b_c.Items.Add(lvtList)
                                 Case "D", "E", "F", "G"
-                                    docb.Items.Add(lvtList)
+                                    d_e_f_g.Items.Add(lvtList)
                                 Case "H", "I", "J", "K", "L"
-                                    docc.Items.Add(lvtList)
+                                    h_i_j_k_l.Items.Add(lvtList)
                                 Case "M", "N", "O", "P", "Q"
-                                    docd.Items.Add(lvtList)
+                                    m_n_o_p_q.Items.Add(lvtList)
                                 Case "R", "S", "T"
-                                    doce.Items.Add(lvtList)
+                                    r_s_t.Items.Add(lvtList)
                                 Case "U", "V", "W", "Y", "Z"
-                                    docf.Items.Add(lvtList)
+                                    u_v_w_y_z.Items.Add(lvtList)
                                 Case Else
-                                    c = strn(0)
                                     If IsNumeric(c.ToString) Then
-                                        docg.Items.Add(lvtList)
+                                        zeronove.Items.Add(lvtList)
                                     Else
-                                        doch.Items.Add(lvtList)
+                                        vari.Items.Add(lvtList)
                                     End If
 
                             End Select
@@ -481,11 +477,11 @@ Partial Class visualizza_sottocarpette
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
-            If Rs.State <> 0 Then Rs.Close()
-            If Cn.State <> 0 Then Cn.Close()
+            If Rs.State <> ADODB.ObjectStateEnum.adStateClosed Then Rs.Close()
+            If Cn.State <> ADODB.ObjectStateEnum.adStateClosed Then Cn.Close()
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -9,7 +9,7 @@ Imports System.Drawing
 Partial Public Class visualizza_sottocarpette
     Inherits System.Windows.Forms.Form
 
-    Private Sub piupagine_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub visualizza_sottocarpette_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.TopMost = True
         ' Only screens wider than 1600 px resize the window, to a fixed fraction of the screen;
         ' narrower screens keep the designer size.
@@ -240,7 +240,7 @@ Partial Public Class visualizza_sottocarpette
             ' text from an earlier error is left.
             gestione_errore.Dispose()
 
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

@@ -36,8 +36,7 @@ Partial Public Class visualizza_sottocarpette
         End Try
     End Sub
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        ' Character 27 is Escape.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
@@ -51,10 +50,10 @@ Partial Public Class visualizza_sottocarpette
         ' Counts only loose documents of this subfolder, outside any dossier or subdossier, and
         ' excludes the Memo category, which has its own total below.
         sSQL1 = "Select * From doc where not(categorie = 'Memo') and cint(id_associato)= '" & CInt(id_sottocarpetta) & "' and cint(id_fascicolo)=0 and cint(id_sottofascicolo)=0 ORDER BY " & principale.ordinaper & " " & principale.ordinaper1 & ""
-        ' Cursor type 1 (keyset) is what makes RecordCount return the real row count; a
+        ' The keyset cursor is what makes RecordCount return the real row count; a
         ' forward-only cursor would report -1. CInt throws if id_sottocarpetta is empty or not
         ' numeric, so it must be set first.
-        RS1.Open(sSQL1, connessione2, 1, 3)
+        RS1.Open(sSQL1, connessione2, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' D5 pads to five digits, e.g. 42 shows "00042"; counts above 99999 just show more digits.
         txt_Doc.Text = "Documenti ( " & RS1.RecordCount.ToString("D5") & " )"
         RS1.Close()
@@ -62,12 +61,12 @@ Partial Public Class visualizza_sottocarpette
         ' Memos are matched by id_legame_memo against the current folder in principale, not by
         ' category.
         sSQL1 = "Select * From doc WHERE (id_legame_memo=" & CInt(principale.appoggio_idcarpetta) & " and cint(id_associato)= '" & CInt(id_sottocarpetta) & "' and cint(id_fascicolo)=0 and cint(id_sottofascicolo)=0  and cint(id_sottofascicolo)=0)"
-        RS1.Open(sSQL1, connessione2, 1, 3)
+        RS1.Open(sSQL1, connessione2, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         txt_memo.Text = "Memo ( " & RS1.RecordCount.ToString("D5") & " )"
         RS1.Close()
 
         sSQL1 = "Select * From fascicolo where cint(id_associato)= '" & CInt(id_sottocarpetta) & "'"
-        RS1.Open(sSQL1, connessione2, 1, 3)
+        RS1.Open(sSQL1, connessione2, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         txt_fasc.Text = "Fascicoli ( " & RS1.RecordCount.ToString("D5") & " )"
         RS1.Close()
         connessione2.Close()
@@ -83,7 +82,7 @@ Partial Public Class visualizza_sottocarpette
         connessione2.Open()
         Dim sSQL1 As String
         sSQL1 = "Select * From gruppo_contenitori where legame_gruppo ='SottoCarpette' ORDER BY nomegruppo Asc"
-        RS1.Open(sSQL1, connessione2, 1, 3)
+        RS1.Open(sSQL1, connessione2, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         While RS1.EOF <> True
             ' Skips ids already present, so a repeated id keeps its first name.

@@ -183,7 +183,7 @@ Partial Public Class visualizza_sottocarpette
                     connessione_db.Open()
                 Catch ex As Exception
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try
@@ -234,7 +234,7 @@ Partial Public Class visualizza_sottocarpette
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -263,7 +263,7 @@ Partial Public Class visualizza_sottocarpette
                 ' The source is the file last recorded in principale.nomeallegatomail, not column
                 ' 1 of the current row. With AllDialogs a cancelled overwrite throws, so any
                 ' failure here ends in the "cannot be overwritten" message.
-                FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & principale.nomeallegatomail, SaveFileDialog1.FileName.ToString, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
+                FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & principale.nomeallegatomail, SaveFileDialog1.FileName, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
                 principale.operazioneconclusa()
             End If
 
@@ -274,7 +274,7 @@ Partial Public Class visualizza_sottocarpette
             loading.ScriviLogErroreData("  ***  ", False)
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore sul file."
-            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName.ToString).ToString & " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName) & " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()
@@ -291,7 +291,7 @@ Partial Public Class visualizza_sottocarpette
             SaveFileDialog1.Filter = "Pdf Files (*.pdf*)|*.pdf"
             SaveFileDialog1.FileName = principale.nomeallegatomail
             If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & principale.nomeallegatomail, SaveFileDialog1.FileName.ToString, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
+                FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & principale.nomeallegatomail, SaveFileDialog1.FileName, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
                 principale.operazioneconclusa()
             End If
         Catch ex As Exception
@@ -300,7 +300,7 @@ Partial Public Class visualizza_sottocarpette
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -309,7 +309,7 @@ Partial Public Class visualizza_sottocarpette
     Private Sub EliminaPasswordToolStripMenuItem_Click(sender As Object, e As EventArgs)
 
     End Sub
-    Private Sub condividisuDropBoxToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles condividiconDropBoxToolStripMenuItem.Click
+    Private Sub condividiconDropBoxToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles condividiconDropBoxToolStripMenuItem.Click
 
         ' The document goes to the folder path held in the loading form for that cloud service.
         principale.condivididocumentosucloud(ListView1.SelectedItems(0).SubItems(5).Text, loading.percorsodropbox.Text, "si")
@@ -343,7 +343,7 @@ Partial Public Class visualizza_sottocarpette
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -355,7 +355,7 @@ Partial Public Class visualizza_sottocarpette
     Private Sub CloudPersonalizzatoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloudPersonalizzatoToolStripMenuItem.Click
         principale.condivididocumentosucloud(ListView1.SelectedItems(0).SubItems(5).Text, loading.percorso_personalizzato.Text, "si")
     End Sub
-    Private Sub SkyDriveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GoogleDriveToolStripMenuItem.Click
+    Private Sub GoogleDriveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GoogleDriveToolStripMenuItem.Click
         principale.condivididocumentosucloud(ListView1.SelectedItems(0).SubItems(5).Text, loading.percorso_googledrive.Text, "si")
     End Sub
     Private Sub ToolStripMenuItem2_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem2.Click
@@ -428,7 +428,7 @@ Partial Public Class visualizza_sottocarpette
         End If
 
     End Sub
-    Private Sub bt_add_Click(sender As Object, e As EventArgs) Handles aggiungi.Click
+    Private Sub aggiungi_Click(sender As Object, e As EventArgs) Handles aggiungi.Click
         Try
             inseriscidocumenti.Dispose()
             ' Documents added here belong to the subfolder only, so both dossier flags are 0.

@@ -58,18 +58,18 @@ Partial Public Class visualizza_sottocarpette
                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore : " & ex.Message, True)
                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                         loading.ScriviLogErroreData("  ***  ", False)
-                        MessageBox.Show("Errore : " & ex.Message.ToString())
+                        MessageBox.Show("Errore : " & ex.Message)
                         Exit Sub
                     End Try
                     'attraverso l'ado recordset apro la connessione verso una determinata tabella
                     Dim Recordset As New ADODB.Recordset()
-                    ' Cursor type 1 and lock type 3 are ADO's keyset cursor and optimistic
-                    ' locking, which the Delete calls need. The case file row goes last, so it
-                    ' is removed only after its documents and subfolders are gone.
+                    ' ADO's keyset cursor and optimistic locking are what the Delete calls need. The
+                    ' case file row goes last, so it is removed only after its documents and
+                    ' subfolders are gone.
 
                     System.Threading.Thread.Sleep(0)
 
-                    Recordset.Open("Select * From doc where CInt(id_fascicolo)  = " & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, 1, 3)
+                    Recordset.Open("Select * From doc where CInt(id_fascicolo)  = " & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
                     'passo al prossimo record del documento sempre se questo non è a fine file del recordset
                     While Recordset.EOF = False
@@ -99,14 +99,14 @@ Partial Public Class visualizza_sottocarpette
                         Recordset.MoveNext()
                     End While
                     Recordset.Close()
-                    Recordset.Open("Select * From sottofascicolo where id_fascicolo=" & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, 1, 3)
+                    Recordset.Open("Select * From sottofascicolo where id_fascicolo=" & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     While Recordset.EOF = False
                         Recordset.Delete()
 
                         Recordset.MoveNext()
                     End While
                     Recordset.Close()
-                    Recordset.Open("Select * From fascicolo where CInt(id) = " & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, 1, 3)
+                    Recordset.Open("Select * From fascicolo where CInt(id) = " & CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text), Connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     Recordset.Delete()
                     Recordset.Close()
 
@@ -126,7 +126,7 @@ Partial Public Class visualizza_sottocarpette
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
 
@@ -140,7 +140,7 @@ Partial Public Class visualizza_sottocarpette
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

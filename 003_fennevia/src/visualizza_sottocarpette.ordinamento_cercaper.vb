@@ -88,8 +88,8 @@ Partial Public Class visualizza_sottocarpette
         End If
     End Sub
     Private Sub BunifuTextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles BunifuTextBox1.KeyPress
-        ' Only Enter (character 13) starts a search. The list reloads before contatore runs.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then
+        ' Only Enter starts a search. The list reloads before contatore runs.
+        If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
             caricadocumenti()
             contatore()
         End If

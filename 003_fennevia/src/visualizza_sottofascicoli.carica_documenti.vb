@@ -38,7 +38,7 @@ Partial Public Class visualizza_sottofascicoli
                 ' gestione_errore on the next access, so the text boxes below are set on a new
                 ' form.
                 My.Forms.gestione_errore.Dispose()
-                My.Forms.gestione_errore.testo.Text = ex.Message.ToString
+                My.Forms.gestione_errore.testo.Text = ex.Message
                 My.Forms.gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
                 My.Forms.gestione_errore.ShowDialog()
@@ -47,50 +47,50 @@ Partial Public Class visualizza_sottofascicoli
 
             End Try
 
-            Dim grRicette As ListViewGroup = New ListViewGroup("MEMO (Collegate al Sottofascicolo) A - L")
-            Dim grRegimi As ListViewGroup = New ListViewGroup("MEMO (Collegate al Sottofascicolo) M - Z")
-            Dim grMEM As ListViewGroup = New ListViewGroup("MEMO (Collegate al Sottofascicolo) VARI E NUMERI")
+            Dim memo_a_l As ListViewGroup = New ListViewGroup("MEMO (Collegate al Sottofascicolo) A - L")
+            Dim memo_m_z As ListViewGroup = New ListViewGroup("MEMO (Collegate al Sottofascicolo) M - Z")
+            Dim memo_vari As ListViewGroup = New ListViewGroup("MEMO (Collegate al Sottofascicolo) VARI E NUMERI")
             If My.Forms.loading.vis_categorie.Text = 0 Then
-                ListView1.Groups.Add(grRicette)
-                ListView1.Groups.Add(grRegimi)
-                ListView1.Groups.Add(grMEM)
+                ListView1.Groups.Add(memo_a_l)
+                ListView1.Groups.Add(memo_m_z)
+                ListView1.Groups.Add(memo_vari)
             End If
 
-            Dim grAF As ListViewGroup = New ListViewGroup("A/B/C")
-            Dim grGL As ListViewGroup = New ListViewGroup("D/E/F/G")
-            Dim grMR As ListViewGroup = New ListViewGroup("H/I/J/K/L")
-            Dim grSZ As ListViewGroup = New ListViewGroup("M/N/O/P/Q")
-            Dim grNum As ListViewGroup = New ListViewGroup("R/S/T")
-            Dim grVari As ListViewGroup = New ListViewGroup("U/V/W/Y/Z")
-            Dim grNumbers As ListViewGroup = New ListViewGroup("0 a 9")
-            Dim grMisc As ListViewGroup = New ListViewGroup("VARI")
+            Dim a_b_c As ListViewGroup = New ListViewGroup("A/B/C")
+            Dim d_e_f_g As ListViewGroup = New ListViewGroup("D/E/F/G")
+            Dim h_i_j_k_l As ListViewGroup = New ListViewGroup("H/I/J/K/L")
+            Dim m_n_o_p_q As ListViewGroup = New ListViewGroup("M/N/O/P/Q")
+            Dim r_s_t As ListViewGroup = New ListViewGroup("R/S/T")
+            Dim u_v_w_y_z As ListViewGroup = New ListViewGroup("U/V/W/Y/Z")
+            Dim zeronove As ListViewGroup = New ListViewGroup("0 a 9")
+            Dim vari As ListViewGroup = New ListViewGroup("VARI")
 
             ' The ListView shows groups in the order they are added to Groups, so descending order
             ' puts VARI first and A/B/C last.
             If Me.ordinamento1.Text = "Crescente" Then
-                ListView1.Groups.Add(grAF)
-                ListView1.Groups.Add(grGL)
-                ListView1.Groups.Add(grMR)
-                ListView1.Groups.Add(grSZ)
-                ListView1.Groups.Add(grNum)
-                ListView1.Groups.Add(grVari)
-                ListView1.Groups.Add(grNumbers)
-                ListView1.Groups.Add(grMisc)
+                ListView1.Groups.Add(a_b_c)
+                ListView1.Groups.Add(d_e_f_g)
+                ListView1.Groups.Add(h_i_j_k_l)
+                ListView1.Groups.Add(m_n_o_p_q)
+                ListView1.Groups.Add(r_s_t)
+                ListView1.Groups.Add(u_v_w_y_z)
+                ListView1.Groups.Add(zeronove)
+                ListView1.Groups.Add(vari)
 
             Else
-                ListView1.Groups.Add(grMisc)
-                ListView1.Groups.Add(grNumbers)
-                ListView1.Groups.Add(grVari)
-                ListView1.Groups.Add(grNum)
-                ListView1.Groups.Add(grSZ)
-                ListView1.Groups.Add(grMR)
-                ListView1.Groups.Add(grGL)
-                ListView1.Groups.Add(grAF)
+                ListView1.Groups.Add(vari)
+                ListView1.Groups.Add(zeronove)
+                ListView1.Groups.Add(u_v_w_y_z)
+                ListView1.Groups.Add(r_s_t)
+                ListView1.Groups.Add(m_n_o_p_q)
+                ListView1.Groups.Add(h_i_j_k_l)
+                ListView1.Groups.Add(d_e_f_g)
+                ListView1.Groups.Add(a_b_c)
 
             End If
 
             ' One bold font is built per load and shared by all highlighted items.
-            Dim ellunbo As Font = New Font(ListView1.Font, FontStyle.Bold)
+            Dim fontrilievo As Font = New Font(ListView1.Font, FontStyle.Bold)
             ' conta1 is shared by both loops, so the pause batch carries over from memos into
             ' documents rather than restarting.
             Dim conta1 As Integer = 0
@@ -99,9 +99,8 @@ Partial Public Class visualizza_sottofascicoli
             mySQL = "Select * From doc WHERE ((id_legame_memo=" & CInt(My.Forms.principale.appoggio_idcarpetta) & ") and (id_fascicolo=" & CInt(My.Forms.principale.flag_aggiungifascicolo_idassociato) & ") and id_sottofascicolo=" & CInt(My.Forms.principale.flag_aggiungisottofascicolo_idassociato) & ") ORDER BY " & My.Forms.principale.ordinaper & " " & My.Forms.principale.ordinaper1
 
             ' The ids go through CInt, so a non-numeric id raises before the query runs. The ORDER
-            ' BY column and direction are taken from principale as they are. Cursor type 1 is
-            ' adOpenKeyset and lock type 3 is adLockOptimistic.
-            rs.Open(mySQL, conn, 1, 3)
+            ' BY column and direction are taken from principale as they are.
+            rs.Open(mySQL, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF = True
                 If My.Forms.principale.pausa = 1 Then
                     ' pausaelementi holds text like "50 Elementi", and stripping the suffix gives
@@ -131,11 +130,11 @@ Partial Public Class visualizza_sottofascicoli
                     ' dimensione stays Nothing when the file is missing, and concatenated with &
                     ' it adds an empty line to the caption.
                     Dim dimensione As Object = Nothing
-                    Dim estensione As Object
+                    Dim immaginedoc As Object
                     If Not String.IsNullOrEmpty(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
                         If File.Exists(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
-                            Dim lFileSize4 As FileInfo = My.Computer.FileSystem.GetFileInfo(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value)
-                            dimensione = My.Forms.loading.ritornadimensione(lFileSize4.Length, 1)
+                            Dim infofile As FileInfo = My.Computer.FileSystem.GetFileInfo(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value)
+                            dimensione = My.Forms.loading.ritornadimensione(infofile.Length, 1)
                         End If
 
                     End If
@@ -154,45 +153,45 @@ Partial Public Class visualizza_sottofascicoli
                     ' Memo rows use fixed image indexes: 23 when legame_memo has two or more
                     ' characters, 21 otherwise.
                     If Len(rs("legame_memo").Value) >= 2 Then
-                        estensione = 23
+                        immaginedoc = 23
                     Else
-                        estensione = 21
+                        immaginedoc = 21
                     End If
 
                     Dim nome As String = rs("descrizione").Value
-                    Dim testo_memo As String = ""
+                    Dim didascalia As String = ""
                     ' Modes 1 to 7 choose which lines appear under the title, and any other value
                     ' leaves the caption empty. Chr(10) separates the lines, and a double Chr(10)
                     ' leaves a blank one. In mode 5 a record with protocol number 15 shows "Prot.
                     ' 15/" followed by annoprotocollo.
                     If My.Forms.loading.visulizzatitolodeidocumenti = 1 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & dimensione
+                        didascalia = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & dimensione
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 2 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & Chr(10) & dimensione
+                        didascalia = rs("descrizione").Value & Chr(10) & Chr(10) & dimensione
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 3 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & Chr(10) & rs("data").Value
+                        didascalia = rs("descrizione").Value & Chr(10) & Chr(10) & rs("data").Value
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 4 Then
-                        testo_memo = rs("descrizione").Value
+                        didascalia = rs("descrizione").Value
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 5 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString & Chr(10) & dimensione
+                        didascalia = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString & Chr(10) & dimensione
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 6 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
+                        didascalia = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 7 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
+                        didascalia = rs("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
 
                     End If
 
-                    item1 = ListView1.Items.Add(testo_memo, estensione)
+                    item1 = ListView1.Items.Add(didascalia, immaginedoc)
 
 
                     If rs("in_rilievo").Value = True Then
-                        item1.Font = ellunbo
+                        item1.Font = fontrilievo
                     End If
 
                     ' With the caption as sub-item 0, these land at positions 1 to 11 (documento
@@ -227,65 +226,65 @@ Partial Public Class visualizza_sottofascicoli
                         Select Case testo
 
                             Case "A"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "B"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "C"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
 
 
                             Case "D"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "E"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "F"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "G"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
 
 
                             Case "H"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "I"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "J"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "K"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
                             Case "L"
-                                grRicette.Items.Add(item1)
+                                memo_a_l.Items.Add(item1)
 
                             Case "M"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "N"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "O"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "P"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "Q"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
 
                             Case "R"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "S"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "T"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
 
                             Case "U"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "V"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "W"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "Y"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
                             Case "Z"
-                                grRegimi.Items.Add(item1)
+                                memo_m_z.Items.Add(item1)
 
                             Case Else
-                                grMEM.Items.Add(item1)
+                                memo_vari.Items.Add(item1)
                         End Select
                     End If
 
@@ -297,7 +296,7 @@ Partial Public Class visualizza_sottofascicoli
             ' This query matches only id_sottofascicolo and excludes category 'Memo'. It does not
             ' filter on the folder or fascicolo ids.
             mySQL = "Select * From doc where not(categorie = 'Memo') and id_sottofascicolo=" & CInt(My.Forms.principale.flag_aggiungisottofascicolo_idassociato) & " ORDER BY " & My.Forms.principale.ordinaper & " " & My.Forms.principale.ordinaper1
-            rs.Open(mySQL, conn, 1, 3)
+            rs.Open(mySQL, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF = True
                 If My.Forms.principale.pausa = 1 Then
                     If conta1 = CInt(My.Forms.principale.pausaelementi.Replace(" Elementi", "")) Then
@@ -317,19 +316,19 @@ Partial Public Class visualizza_sottofascicoli
                     Dim dimensione As Object = Nothing
                     If Not String.IsNullOrEmpty(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
                         If File.Exists(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value) Then
-                            Dim lFileSize4 As FileInfo = My.Computer.FileSystem.GetFileInfo(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value)
-                            dimensione = My.Forms.loading.ritornadimensione(lFileSize4.Length, 1)
+                            Dim infofile As FileInfo = My.Computer.FileSystem.GetFileInfo(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value)
+                            dimensione = My.Forms.loading.ritornadimensione(infofile.Length, 1)
                         End If
 
                     End If
 
-                    Dim estensione As Object
+                    Dim immaginedoc As Object
                     ' PDFs use image index 5 when crypt is set and 4 otherwise. Any other
                     ' extension replaces this with a string key below.
                     If rs("crypt").Value = True Then
-                        estensione = 5
+                        immaginedoc = 5
                     Else
-                        estensione = 4
+                        immaginedoc = 4
                     End If
 
                     If Not Path.GetExtension(rs("documento").Value).ToLower = ".pdf" Then
@@ -337,7 +336,7 @@ Partial Public Class visualizza_sottofascicoli
                         ' icon file drops the dot: "docx.png" under icon\icons in the startup
                         ' folder. An extension with no matching file gets
                         ' estensionenonpresente.png under the same key.
-                        estensione = Path.GetExtension(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value).ToLower
+                        immaginedoc = Path.GetExtension(My.Forms.loading.percorsodoc.Text + "\" & rs("documento").Value).ToLower
                         If File.Exists(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png") Then
 
 
@@ -345,10 +344,10 @@ Partial Public Class visualizza_sottofascicoli
                             ' added to both lists together, or small-icon view would find no image
                             ' for it. Each extension's icon is read from disk once and reused for
                             ' later rows.
-                            If Not LargeImageList.Images.ContainsKey(estensione) Then
+                            If Not LargeImageList.Images.ContainsKey(immaginedoc) Then
                                 Try
-                                    LargeImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
-                                    SmallImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                    LargeImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
+                                    SmallImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath + "\icon\icons\" & Path.GetExtension(rs("documento").Value).ToLower.Replace(".", "") & ".png"))
                                 Catch ex As Exception
                                     ' If Image.FromFile fails on the extension's icon, the error
                                     ' is logged and the fallback icon is stored under the key
@@ -357,15 +356,15 @@ Partial Public Class visualizza_sottofascicoli
                                     My.Forms.loading.ScriviLogErroreData("  - Utente: " & My.Forms.principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
                                     My.Forms.loading.ScriviLogErroreData("  - Utente: " & My.Forms.principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                                     My.Forms.loading.ScriviLogErroreData("  ***  ", False)
-                                    LargeImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
-                                    SmallImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                    LargeImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                    SmallImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
                                 End Try
                             End If
 
                         Else
-                            If Not LargeImageList.Images.ContainsKey(estensione) Then
-                                LargeImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
-                                SmallImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                            If Not LargeImageList.Images.ContainsKey(immaginedoc) Then
+                                LargeImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
+                                SmallImageList.Images.Add(immaginedoc, ImmagineDaFile(Application.StartupPath + "\icon\icons\estensionenonpresente.png"))
                             End If
 
                         End If
@@ -379,38 +378,38 @@ Partial Public Class visualizza_sottofascicoli
                     End If
 
                     Dim nome As String = rs("descrizione").Value
-                    Dim testo_memo As String = ""
+                    Dim didascalia As String = ""
                     If My.Forms.loading.visulizzatitolodeidocumenti = 1 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & dimensione
+                        didascalia = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & dimensione
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 2 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & Chr(10) & dimensione
+                        didascalia = rs("descrizione").Value & Chr(10) & Chr(10) & dimensione
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 3 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & Chr(10) & rs("data").Value
+                        didascalia = rs("descrizione").Value & Chr(10) & Chr(10) & rs("data").Value
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 4 Then
-                        testo_memo = rs("descrizione").Value
+                        didascalia = rs("descrizione").Value
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 5 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString & Chr(10) & dimensione
+                        didascalia = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString & Chr(10) & dimensione
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 6 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
+                        didascalia = rs("descrizione").Value & Chr(10) & rs("data").Value & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
 
                     ElseIf My.Forms.loading.visulizzatitolodeidocumenti = 7 Then
-                        testo_memo = rs("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
+                        didascalia = rs("descrizione").Value & Chr(10) & Chr(10) & "Prot. " & rs("numeroprotocollo").Value.ToString & "/" & rs("annoprotocollo").Value.ToString
 
                     End If
 
-                    ' estensione is an Object holding either an Integer index (PDF) or a String
+                    ' immaginedoc is an Object holding either an Integer index (PDF) or a String
                     ' key (other types). The late-bound Add therefore picks the image-index
                     ' overload or the image-key overload at run time, and fixing its type to one
                     ' of them breaks the other case.
-                    item1 = ListView1.Items.Add(testo_memo, estensione)
+                    item1 = ListView1.Items.Add(didascalia, immaginedoc)
 
                     If rs("in_rilievo").Value = True Then
-                        item1.Font = ellunbo
+                        item1.Font = fontrilievo
                     End If
 
 
@@ -438,70 +437,69 @@ Partial Public Class visualizza_sottofascicoli
                         ' no case and fall to Case Else.
                         Select Case testo
                             Case "A"
-                                grAF.Items.Add(item1)
+                                a_b_c.Items.Add(item1)
                             Case "B"
-                                grAF.Items.Add(item1)
+                                a_b_c.Items.Add(item1)
                             Case "C"
-                                grAF.Items.Add(item1)
+                                a_b_c.Items.Add(item1)
 
                             Case "D"
-                                grGL.Items.Add(item1)
+                                d_e_f_g.Items.Add(item1)
                             Case "E"
-                                grGL.Items.Add(item1)
+                                d_e_f_g.Items.Add(item1)
                             Case "F"
-                                grGL.Items.Add(item1)
+                                d_e_f_g.Items.Add(item1)
                             Case "G"
-                                grGL.Items.Add(item1)
+                                d_e_f_g.Items.Add(item1)
 
                             Case "H"
-                                grMR.Items.Add(item1)
+                                h_i_j_k_l.Items.Add(item1)
                             Case "I"
-                                grMR.Items.Add(item1)
+                                h_i_j_k_l.Items.Add(item1)
                             Case "J"
-                                grMR.Items.Add(item1)
+                                h_i_j_k_l.Items.Add(item1)
                             Case "K"
-                                grMR.Items.Add(item1)
+                                h_i_j_k_l.Items.Add(item1)
                             Case "L"
-                                grMR.Items.Add(item1)
+                                h_i_j_k_l.Items.Add(item1)
 
                             Case "M"
-                                grSZ.Items.Add(item1)
+                                m_n_o_p_q.Items.Add(item1)
                             Case "N"
-                                grSZ.Items.Add(item1)
+                                m_n_o_p_q.Items.Add(item1)
                             Case "O"
-                                grSZ.Items.Add(item1)
+                                m_n_o_p_q.Items.Add(item1)
                             Case "P"
-                                grSZ.Items.Add(item1)
+                                m_n_o_p_q.Items.Add(item1)
                             Case "Q"
-                                grSZ.Items.Add(item1)
+                                m_n_o_p_q.Items.Add(item1)
 
                             Case "R"
-                                grNum.Items.Add(item1)
+                                r_s_t.Items.Add(item1)
                             Case "S"
-                                grNum.Items.Add(item1)
+                                r_s_t.Items.Add(item1)
                             Case "T"
-                                grNum.Items.Add(item1)
+                                r_s_t.Items.Add(item1)
 
                             Case "U"
-                                grVari.Items.Add(item1)
+                                u_v_w_y_z.Items.Add(item1)
                             Case "V"
-                                grVari.Items.Add(item1)
+                                u_v_w_y_z.Items.Add(item1)
                             Case "W"
-                                grVari.Items.Add(item1)
+                                u_v_w_y_z.Items.Add(item1)
                             Case "Y"
-                                grVari.Items.Add(item1)
+                                u_v_w_y_z.Items.Add(item1)
                             Case "Z"
-                                grVari.Items.Add(item1)
+                                u_v_w_y_z.Items.Add(item1)
 
                             Case Else
 
-                                Dim lettera1 As Char = lettera
                                 ' IsNumeric on a single character sends digits 0 to 9 to "0 a 9".
                                 ' Anything else goes to VARI.
-                                If IsNumeric(lettera1.ToString) Then
-                                    grNumbers.Items.Add(item1)
+                                If IsNumeric(lettera.ToString) Then
+                                    zeronove.Items.Add(item1)
                                 Else
-                                    grMisc.Items.Add(item1)
+                                    vari.Items.Add(item1)
                                 End If
 
                         End Select
@@ -541,7 +539,7 @@ Partial Public Class visualizza_sottofascicoli
             My.Forms.loading.ScriviLogErroreData("  ***  ", False)
             My.Forms.attendere.Close()
             My.Forms.gestione_errore.Dispose()
-            My.Forms.gestione_errore.testo.Text = ex.Message.ToString
+            My.Forms.gestione_errore.testo.Text = ex.Message
             My.Forms.gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
             My.Forms.gestione_errore.ShowDialog()

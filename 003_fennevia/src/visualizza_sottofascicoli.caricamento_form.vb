@@ -10,7 +10,7 @@ Imports fennevia.AdvancedSortableListView
 Partial Public Class visualizza_sottofascicoli
     Inherits System.Windows.Forms.Form
 
-    Private Sub visualizza_fascicoli_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub visualizza_sottofascicoli_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' On screens wider than 1600 px the window takes a share of the screen. For example, 1920
         ' x 1080 gives 1200 x about 831, and the window then moves 120 px left. Narrower screens

@@ -21,7 +21,7 @@ Partial Public Class visualizza_sottofascicoli
     End Sub
     Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         'premendo esc chiude la form
-        If e.KeyChar = ChrW(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             ' Closing raises FormClosed, where the form then hides and disposes itself.
             Me.Close()
         End If

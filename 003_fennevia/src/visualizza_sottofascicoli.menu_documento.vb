@@ -147,7 +147,7 @@ Partial Public Class visualizza_sottofascicoli
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -219,7 +219,7 @@ Partial Public Class visualizza_sottofascicoli
                 ' With AllDialogs, Windows shows its own copy progress and overwrite prompt.
                 ' Cancelling that dialog also throws, so it ends in the handler below, which
                 ' always reports an overwrite problem.
-                Microsoft.VisualBasic.FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & principale.nomeallegatomail, SaveFileDialog1.FileName.ToString, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
+                Microsoft.VisualBasic.FileIO.FileSystem.CopyFile(loading.percorsodoc.Text & "\" & principale.nomeallegatomail, SaveFileDialog1.FileName, Microsoft.VisualBasic.FileIO.UIOption.AllDialogs)
                 principale.operazioneconclusa()
             End If
         Catch ex As Exception
@@ -229,7 +229,7 @@ Partial Public Class visualizza_sottofascicoli
             loading.ScriviLogErroreData("  ***  ", False)
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore sul file."
-            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName.ToString).ToString & " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName) & " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()
@@ -297,8 +297,7 @@ Partial Public Class visualizza_sottofascicoli
         ' ADO rejects a zero size on a variable-length parameter, so the size is kept at 1 or more
         ' even for an empty file name.
         cmd.Parameters.Append(cmd.CreateParameter("documento", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, nomeDocumento.Length), nomeDocumento))
-        ' The 1 and 3 are adOpenKeyset and adLockOptimistic.
-        rec.Open(cmd, , 1, 3)
+        rec.Open(cmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' The stored password is decrypted and pre-filled, so the "eliminapsw" dialog opens with
         ' it already entered.
         proteggipdf.txt_password.Text = loading.Decrypt(rec.Fields("protezione").Value)
@@ -338,7 +337,7 @@ Partial Public Class visualizza_sottofascicoli
 
                 Catch ex As Exception
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try
@@ -346,7 +345,7 @@ Partial Public Class visualizza_sottofascicoli
                 Dim rec3 = New ADODB.Recordset
 
                 ' CInt limits what is concatenated into the SQL to an integer id.
-                rec3.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), conn, 1, 3)
+                rec3.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
                 ' Only the dossier and sub-dossier links are reset to 0, and id_associato is kept.
                 ' The document then falls back to the sub-folder list that caricadocumenti reloads
@@ -386,7 +385,7 @@ Partial Public Class visualizza_sottofascicoli
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -419,14 +418,14 @@ Partial Public Class visualizza_sottofascicoli
 
                 Catch ex As Exception
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try
 
                 Dim rec3 = New ADODB.Recordset
 
-                rec3.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), conn, 1, 3)
+                rec3.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
                 ' Unlike the sub-folder variant, id_associato is also cleared, so the document
                 ' moves up to the main folder instead of the sub-folder.
@@ -466,7 +465,7 @@ Partial Public Class visualizza_sottofascicoli
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

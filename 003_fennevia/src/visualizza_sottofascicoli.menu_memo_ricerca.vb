@@ -84,7 +84,7 @@ Partial Public Class visualizza_sottofascicoli
                     gestione_errore.Dispose()
 
 
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                     Exit Sub
@@ -92,9 +92,9 @@ Partial Public Class visualizza_sottofascicoli
                 End Try
                 Dim rs2 As New ADODB.Recordset
                 Try
-                ' Cursor type 1 (keyset) and lock type 3 (optimistic) allow the row to be updated
-                ' in place. CInt throws if the id text is not numeric.
-                rs2.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), connessione2, 1, 3)
+                ' The keyset cursor and optimistic lock allow the row to be updated in place. CInt
+                ' throws if the id text is not numeric.
+                rs2.Open("Select * From doc where id = " & CInt(ListView1.SelectedItems(0).SubItems(5).Text), connessione2, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
 
@@ -124,8 +124,8 @@ Partial Public Class visualizza_sottofascicoli
                 rs2.Close()
                 connessione2.Close()
                 Finally
-                    If rs2.State <> 0 Then rs2.Close()
-                    If connessione2.State <> 0 Then connessione2.Close()
+                    If rs2.State <> ADODB.ObjectStateEnum.adStateClosed Then rs2.Close()
+                    If connessione2.State <> ADODB.ObjectStateEnum.adStateClosed Then connessione2.Close()
                 End Try
 
             End If
@@ -140,7 +140,7 @@ Partial Public Class visualizza_sottofascicoli
             gestione_errore.Dispose()
 
 
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -339,7 +339,7 @@ Partial Public Class visualizza_sottofascicoli
     ''' tells the dialog where the search came from.
     ''' </summary>
     Private Sub text_cerca_KeyPress(sender As Object, e As KeyPressEventArgs) Handles text_cerca.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = Chr(Keys.Enter) Then
             cercadoc.Dispose()
             cercadoc.caricacarpette()
             cercadoc.combo_carpette.Text = nomesottocarpette

@@ -110,9 +110,9 @@ Partial Public Class visualizza_sottofascicoli
         ' Documents are counted by sub-folder id alone, and any row in the 'Memo' category is left
         ' out.
         strs5 = "Select * From doc where not(categorie = 'Memo') and id_sottofascicolo=" & CInt(principale.flag_aggiungisottofascicolo_idassociato) & ""
-        ' Cursor type 1 (keyset) and lock type 3 (optimistic) give a RecordCount; a forward-only
+        ' The keyset cursor gives a RecordCount; a forward-only
         ' cursor would report -1 instead of the real count.
-        rs5.Open(strs5, conne, 1, 3)
+        rs5.Open(strs5, conne, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' D5 pads the count to five digits, so 42 documents shows as "Documenti ( 00042 )".
         txt_Doc.Text = "Documenti ( " & rs5.RecordCount.ToString("D5") & " )"
         ' The same recordset is reused, so it has to be closed before it is opened again.
@@ -120,7 +120,7 @@ Partial Public Class visualizza_sottofascicoli
         ' Memos are counted only where the link id, the folder id and the sub-folder id all match,
         ' so this count is narrower than the document count.
         strs5 = "Select * From doc WHERE ((id_legame_memo=" & CInt(principale.appoggio_idcarpetta) & ") and (id_fascicolo=" & CInt(principale.flag_aggiungifascicolo_idassociato) & ") and id_sottofascicolo=" & CInt(principale.flag_aggiungisottofascicolo_idassociato) & ")"
-        rs5.Open(strs5, conne, 1, 3)
+        rs5.Open(strs5, conne, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         txt_memo.Text = "Memo ( " & rs5.RecordCount.ToString("D5") & " )"
         rs5.Close()
         Finally

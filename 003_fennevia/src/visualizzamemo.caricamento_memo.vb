@@ -34,7 +34,7 @@ Partial Public Class visualizzamemo
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End If
@@ -79,9 +79,9 @@ Partial Public Class visualizzamemo
             ' From the history page, the fields come from the first matching row of the
             ' modification log, looked up by document id, not from doc.
             If page = "cronologia" Then
-                rs.Open("Select * From doc_logmodifiche where id_doc = " & id_item, c, 1, 3)
+                rs.Open("Select * From doc_logmodifiche where id_doc = " & id_item, c, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Else
-                rs.Open("Select * From doc where id = " & id_item, c, 1, 3)
+                rs.Open("Select * From doc where id = " & id_item, c, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             End If
 
             ' When no record is found, the message is shown and the form closes before any field
@@ -150,7 +150,7 @@ Partial Public Class visualizzamemo
             End Try
 
             ' For example: "Inserito in data : 03/02/2020 14:05 - Numero di Protocollo : 15/7".
-            txt_autore_data_prot.Text = "Inserito in data : " & Format(rs.Fields("data_inserimento").Value, "dd/MM/yyyy HH:mm").ToString & " - Numero di Protocollo : " & rs.Fields("numeroprotocollo").Value.ToString & "/" & rs.Fields("annoprotocollo").Value.ToString
+            txt_autore_data_prot.Text = "Inserito in data : " & Format(rs.Fields("data_inserimento").Value, "dd/MM/yyyy HH:mm") & " - Numero di Protocollo : " & rs.Fields("numeroprotocollo").Value.ToString & "/" & rs.Fields("annoprotocollo").Value.ToString
 
             rs.Close()
             c.Close()
@@ -176,7 +176,7 @@ Partial Public Class visualizzamemo
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -192,12 +192,12 @@ Partial Public Class visualizzamemo
         Try
             c.ConnectionString = loading.stringa_connect_db : c.Open()
             Dim rs As New Recordset
-            rs.Open("Select * From doc_logmodifiche where id=" & id & " ORDER BY data_modifica DESC", c, 1, 3)
+            rs.Open("Select * From doc_logmodifiche where id=" & id & " ORDER BY data_modifica DESC", c, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Try
                 If rs.RecordCount >= 1 Then
                     Me.bt_cronologia.Visible = True
                     Try
-                        Me.BunifuToolTip1.SetToolTip(Me.bt_cronologia, "Ultima modifica " & Format(rs.Fields("data_modifica").Value, "dd/MM/yyyy HH:mm").ToString & " da " & rs.Fields("autore_modifica").Value.ToString)
+                        Me.BunifuToolTip1.SetToolTip(Me.bt_cronologia, "Ultima modifica " & Format(rs.Fields("data_modifica").Value, "dd/MM/yyyy HH:mm") & " da " & rs.Fields("autore_modifica").Value.ToString)
                     Catch ex As Exception
                     End Try
                 Else
@@ -231,7 +231,7 @@ Partial Public Class visualizzamemo
         Try
             c.ConnectionString = loading.stringa_connect_db : c.Open()
             Dim rs As New Recordset
-            rs.Open("Select * From send_mail where id_documento =" & id, c, 1, 3)
+            rs.Open("Select * From send_mail where id_documento =" & id, c, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Try
                 If rs.RecordCount >= 1 Then
                     Me.bt_email_inviate.Visible = True
@@ -262,7 +262,7 @@ Partial Public Class visualizzamemo
 
         Try
             ' CInt throws if load never set id_allegato. The Catch below reports that.
-            rs.Open("Select * From preferiti where id_documento =" & CInt(Me.id_allegato), c, 1, 3)
+            rs.Open("Select * From preferiti where id_documento =" & CInt(Me.id_allegato), c, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             If rs.RecordCount >= 1 Then
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & " ha eliminato dai preferiti il documento  '" & Me.titolo.Text & "' ", True)
                 rs.Delete()
@@ -273,7 +273,7 @@ Partial Public Class visualizzamemo
                 rs.Fields("data").Value = Now
                 rs.Update()
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & " ha aggiunto ai preferiti il documento  '" & Me.titolo.Text & "' ", True)
-                Me.BunifuToolTip1.SetToolTip(Me.ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(Now, "dd/MM/yyyy HH:mm").ToString)
+                Me.BunifuToolTip1.SetToolTip(Me.ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(Now, "dd/MM/yyyy HH:mm"))
             End If
 
         Catch ex As Exception
@@ -282,7 +282,7 @@ Partial Public Class visualizzamemo
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally

@@ -59,7 +59,7 @@ Partial Public Class visualizzamemo
 
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore sul file."
-            msg_show.testo.Text = "Il file " & System.IO.Path.GetFileName(SaveFileDialog1.FileName.ToString).ToString & " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " & System.IO.Path.GetFileName(SaveFileDialog1.FileName) & " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()
@@ -82,14 +82,14 @@ Partial Public Class visualizzamemo
             Dim rs As New ADODB.Recordset
             ' Cursor type 1 (keyset) is needed for RecordCount to give a real count; a
             ' forward-only cursor reports -1.
-            rs.Open("Select * From preferiti where id_documento =" & id, conn, 1, 3)
+            rs.Open("Select * From preferiti where id_documento =" & id, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' Errors here are swallowed, and the outer Try swallows connection errors too, so the
             ' checkbox keeps its previous state on failure.
             Try
                 If rs.RecordCount >= 1 Then
                     ck_preferiti.Checked = True
                     ' The date shown comes from the first matching row.
-                    BunifuToolTip1.SetToolTip(ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm").ToString)
+                    BunifuToolTip1.SetToolTip(ck_preferiti, "Documento aggiunto ai preferiti in data " & Format(rs.Fields("data").Value, "dd/MM/yyyy HH:mm"))
                 Else
                     ck_preferiti.Checked = False
                 End If
@@ -101,7 +101,7 @@ Partial Public Class visualizzamemo
         Catch ex As Exception
 
         Finally
-            If conn.State <> 0 Then conn.Close()
+            If conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
         End Try
     End Sub
 

@@ -121,7 +121,7 @@ Partial Public Class visualizzamemo
             Dim c_memo As Integer
             ' Cursor type 1 is keyset and lock type 3 is optimistic. c_memo ends as the id of the
             ' last matching row, or stays 0 when no category "Memo" exists.
-            rs.Open("Select * From categorie where categorie='Memo'", conn, 1, 3)
+            rs.Open("Select * From categorie where categorie='Memo'", conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do While rs.EOF = False
                 c_memo = rs.Fields("id").Value
                 rs.Update()
@@ -131,7 +131,7 @@ Partial Public Class visualizzamemo
 
             ' The doc row must exist. If the recordset is at EOF, the field writes below throw and
             ' the outer Catch handles it.
-            rs.Open("Select * From doc where id = " & id_item, conn, 1, 3)
+            rs.Open("Select * From doc where id = " & id_item, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             rs.Fields("descrizione").Value = titolo.Text
             rs.Fields("testo").Value = testo.Text
@@ -209,12 +209,12 @@ Partial Public Class visualizzamemo
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
             ' Closing the connection also closes its open recordset.
-            If conn.State <> 0 Then conn.Close()
+            If conn.State <> ADODB.ObjectStateEnum.adStateClosed Then conn.Close()
         End Try
 
     End Sub
@@ -244,7 +244,7 @@ Partial Public Class visualizzamemo
             ' about 10.9%.
             Dim columnWidths() As Single = {800, 2600, 1600, 1600, 1600, 1600, 1200}
             pdftable.SetWidths(columnWidths)
-            pdftable.HorizontalAlignment = 1
+            pdftable.HorizontalAlignment = iTextSharp.text.Element.ALIGN_CENTER
             Dim fnt As Font = FontFactory.GetFont("Arial", 8, iTextSharp.text.Font.BOLD)
 
             pdftable.AddCell(New Phrase("N.Doc", fnt))
@@ -256,10 +256,6 @@ Partial Public Class visualizzamemo
             pdftable.AddCell(New Phrase("Data", fnt))
 
             Dim fonte As iTextSharp.text.Font = FontFactory.GetFont("Arial", 7, iTextSharp.text.Font.NORMAL)
-
-            Dim pdftable3 As PdfPTable
-            ' This is the same table object, not a copy. It holds only the header row.
-            pdftable3 = pdftable
 
             ' A4 is 595 points wide. With 100-point side margins about 395 points remain for
             ' content. Top and bottom margins are 25.
@@ -275,26 +271,26 @@ Partial Public Class visualizzamemo
             documento.Add(LOGO)
             'stampa titolo
             Dim testo1 As New Paragraph("REPORT DOCUMENTI")
-            testo1.Alignment = 1
+            testo1.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             documento.Add(testo1)
 
             Dim testo2 As New Paragraph("Fennevia Software Documentale")
-            testo2.Alignment = 1
+            testo2.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             testo2.Font.Size = 7
             documento.Add(testo2)
 
             Dim testo2_1 As New Paragraph("Versione " + FileVersionInfo.GetVersionInfo(Application.ExecutablePath).FileVersion)
-            testo2_1.Alignment = 1
+            testo2_1.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             testo2_1.Font.Size = 7
             documento.Add(testo2_1)
 
             Dim testo2_2 As New Paragraph(Format(Now, "dd/MM/yyyy HH:mm"))
-            testo2_2.Alignment = 1
+            testo2_2.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             testo2_2.Font.Size = 5
             documento.Add(testo2_2)
 
             documento.Add(Chunk.NEWLINE)
-            documento.Add(pdftable3)
+            documento.Add(pdftable)
             documento.Close()
 
             Do While IO.File.Exists(loading.percorsodoc.Text + "\stampa.pdf") = False
@@ -308,7 +304,7 @@ Partial Public Class visualizzamemo
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -345,8 +341,8 @@ Partial Public Class visualizzamemo
             Dim nota = titolo.Text
             ' Angle brackets are stripped from the title only. The note text goes into the PDF
             ' unchanged.
-            nota = Regex.Replace(nota, "<", "").ToString
-            nota = Regex.Replace(nota, ">", "").ToString
+            nota = Regex.Replace(nota, "<", "")
+            nota = Regex.Replace(nota, ">", "")
             Dim documento = New iTextSharp.text.Document(iTextSharp.text.PageSize.A4, 100.0F, 100.0F, 25.0F, 25.0F)
             fileotto = New FileStream(loading.percorsodoc.Text & "\temp\" & nomefile & ".pdf", FileMode.Create, FileAccess.Write, FileShare.None)
             Dim scriviotto = PdfWriter.GetInstance(documento, fileotto)
@@ -359,18 +355,18 @@ Partial Public Class visualizzamemo
             nomefilefinale = "memo_id_" & id_allegato & "-proto_" & numprotocollo & ".pdf"
             ' Underscores in the protocol are shown as slashes, so "12_7" prints as "12/7".
             Dim testo1 As New Paragraph("Memo con ID " & id_allegato.ToString & " prot." & numprotocollo.Replace("_", "/"))
-            testo1.Alignment = 1
+            testo1.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             documento.Add(testo1)
 
 
             Dim testo3 As New Paragraph("Data Inserimento : " & txt_data.Text)
             'centra il testo
-            testo3.Alignment = 1
+            testo3.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             testo3.Font.Size = 7
             documento.Add(testo3)
             Dim testo2 As New Paragraph("Titolo : " & nota)
             'centra il testo
-            testo2.Alignment = 1
+            testo2.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             testo2.Font.Size = 7
             documento.Add(testo2)
 
@@ -383,14 +379,14 @@ Partial Public Class visualizzamemo
             Next
 
             Dim testo4 As New Paragraph("Testo")
-            testo4.Alignment = 1
+            testo4.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             testo4.Font.Size = 9
             documento.Add(testo4)
             documento.Add(Chunk.NEWLINE)
 
             ' A carriage return is put before the note so its text starts on a new line.
             Dim testo5 As New Paragraph(Chr(13) & note_file.Text)
-            testo5.Alignment = 1
+            testo5.Alignment = iTextSharp.text.Element.ALIGN_CENTER
             testo5.Font.Size = 7
             documento.Add(testo5)
             documento.Add(Chunk.NEWLINE)
@@ -411,7 +407,7 @@ Partial Public Class visualizzamemo
             loading.ScriviLogErroreData("  - Utente " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
             Return
@@ -471,7 +467,7 @@ Partial Public Class visualizzamemo
             loading.ScriviLogErroreData("  - Utente " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -524,7 +520,7 @@ Partial Public Class visualizzamemo
 
         Dim query As String
         query = "Select * From carpette where id= " & CInt(cerca)
-        rs.Open(query, conn, 1, 3)
+        rs.Open(query, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         combo_sottocarpetta.Text = rs.Fields("nomecarpetta").Value
 
         rs.Close()

@@ -30,7 +30,7 @@ Public Class visualizzaunevento
           loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
           loading.ScriviLogErroreData("  ***  ", False)
           gestione_errore.Dispose()
-          gestione_errore.testo.Text = ex.Message.ToString
+          gestione_errore.testo.Text = ex.Message
           gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
           gestione_errore.ShowDialog()
         End If
@@ -100,7 +100,7 @@ Public Class visualizzaunevento
       loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
       loading.ScriviLogErroreData("  ***  ", False)
       gestione_errore.Dispose()
-      gestione_errore.testo.Text = ex.Message.ToString
+      gestione_errore.testo.Text = ex.Message
       gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
       gestione_errore.ShowDialog()
     End Try
@@ -190,7 +190,7 @@ Public Class visualizzaunevento
       loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
       loading.ScriviLogErroreData("  ***  ", False)
       gestione_errore.Dispose()
-      gestione_errore.testo.Text = ex.Message.ToString
+      gestione_errore.testo.Text = ex.Message
       gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
       gestione_errore.ShowDialog()
     End Try
@@ -274,7 +274,7 @@ Public Class visualizzaunevento
           loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
           loading.ScriviLogErroreData("  ***  ", False)
           gestione_errore.Dispose()
-          gestione_errore.testo.Text = ex.Message.ToString
+          gestione_errore.testo.Text = ex.Message
           gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
           gestione_errore.ShowDialog()
         End Try
@@ -285,7 +285,7 @@ Public Class visualizzaunevento
       loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
       loading.ScriviLogErroreData("  ***  ", False)
       gestione_errore.Dispose()
-      gestione_errore.testo.Text = ex.Message.ToString
+      gestione_errore.testo.Text = ex.Message
       gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
       gestione_errore.ShowDialog()
     End Try
