@@ -199,14 +199,14 @@ Partial Public Class cercadoc
             ' exists.
             Dim images As String() = Directory.GetFiles(Application.StartupPath + "\icon\icons")
             For Each fileName As String In images
-                icon = Path.GetExtension(fileName.Replace(".png", "").ToString.ToLower)
+                icon = Path.GetExtension(fileName.Replace(".png", "").ToLower)
 
-                If File.Exists(Application.StartupPath + "\icon\icons\" + Path.GetExtension(fileName.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") + ".png") Then
+                If File.Exists(Application.StartupPath + "\icon\icons\" + Path.GetExtension(fileName.Replace(".png", "").ToLower).ToLower.Replace(".", "") + ".png") Then
 
                     ' Skips extensions already present, since an ImageList key can be added only
                     ' once.
                     If Not mImageList.Images.ContainsKey(icon) Then
-                        mImageList.Images.Add(icon, ImmagineDaFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(fileName.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") + ".png"))
+                        mImageList.Images.Add(icon, ImmagineDaFile(Application.StartupPath + "\icon\icons\" + Path.GetExtension(fileName.Replace(".png", "").ToLower).ToLower.Replace(".", "") + ".png"))
                     End If
 
                 End If
@@ -264,20 +264,19 @@ Partial Public Class cercadoc
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 attendere.Close()
-                MessageBox.Show("Errore : " & ex.Message.ToString)
+                MessageBox.Show("Errore : " & ex.Message)
             End Try
 
             sql = "Select * From categorie ORDER BY categorie Asc"
-            ' 1 and 3 are the ADO values for a keyset cursor and optimistic locking.
             Try
-                rs.Open(sql, connection, 1, 3)
+                rs.Open(sql, connection, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 Do While Not rs.EOF
                     combo_carpette.Items.Add(New inseriscidocumenti.ExtendComboBox(rs.Fields("id").Value, rs.Fields("categorie").Value))
                     rs.MoveNext()
                 Loop
             Finally
-                If rs.State <> 0 Then rs.Close()
-                If connection.State <> 0 Then connection.Close()
+                If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
+                If connection.State <> ADODB.ObjectStateEnum.adStateClosed Then connection.Close()
             End Try
             Try
                 ' With no stored category the selection falls on "Tutte". Otherwise the stored
@@ -299,7 +298,7 @@ Partial Public Class cercadoc
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

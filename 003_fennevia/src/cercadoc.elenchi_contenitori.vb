@@ -106,7 +106,7 @@ Partial Public Class cercadoc
                 loading.ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -179,7 +179,7 @@ Partial Public Class cercadoc
                 loading.ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -252,7 +252,7 @@ Partial Public Class cercadoc
                 loading.ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -309,7 +309,7 @@ Partial Public Class cercadoc
     ''' The switches form a chain: subfolder, then file, then subfile. Turning a parent off turns
     ''' off everything below it.
     ''' </summary>
-    Private Sub avvio_evento_ValueChanged(sender As Object, e As EventArgs) Handles attiva_sottocarpetta.ValueChanged
+    Private Sub attiva_sottocarpetta_ValueChanged(sender As Object, e As EventArgs) Handles attiva_sottocarpetta.ValueChanged
 
         If attiva_sottocarpetta.Value = False Then
             attiva_fascicoli.Value = False

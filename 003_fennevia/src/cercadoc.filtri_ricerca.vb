@@ -154,7 +154,7 @@ Partial Public Class cercadoc
         End Try
 
     End Sub
-    Private Sub SwitchButton1_ValueChanged(sender As Object, e As EventArgs) Handles attiva_ricercacontenuto.ValueChanged
+    Private Sub attiva_ricercacontenuto_ValueChanged(sender As Object, e As EventArgs) Handles attiva_ricercacontenuto.ValueChanged
         ' Content search offers a single search mode; switching it off rebuilds the usual list.
         If attiva_ricercacontenuto.Value = True Then
             cercaper.Items.Clear()
@@ -220,7 +220,7 @@ Partial Public Class cercadoc
 
     End Sub
 
-    Private Sub cK_carca_nome_categoria_ValueChanged(sender As Object, e As EventArgs) Handles cK_cerca_nome_categoria.ValueChanged
+    Private Sub cK_cerca_nome_categoria_ValueChanged(sender As Object, e As EventArgs) Handles cK_cerca_nome_categoria.ValueChanged
         If cK_cerca_nome_categoria.Value = True Then
             parametricercanomecategoria(True)
         Else

@@ -165,7 +165,7 @@ Partial Public Class cercadoc
 
                                 ' IndexOf returns -1 when the term is absent. An empty search term
                                 ' returns 0, so every readable file counts as a hit.
-                                risultato = strstr.ToLower.ToString.IndexOf(nomedelfile.ToString.ToLower)
+                                risultato = strstr.ToLower.IndexOf(nomedelfile.ToLower)
 
                                 ' Under late binding the string is turned back into a number for
                                 ' the comparison, so this test is the same as risultato <> -1.
@@ -239,7 +239,7 @@ Partial Public Class cercadoc
                             If System.IO.Path.GetExtension(rscerca.Fields("percorso_allegato").Value.ToString()).ToLower = ".pdf" And File.Exists(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()) Then
                                 ' The same case-insensitive substring test as for text files,
                                 ' applied to the text PdfToText returns.
-                                risultato = PdfToText(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()).ToLower.ToString.IndexOf(nomedelfile.ToString.ToLower)
+                                risultato = PdfToText(loading.percorsodoc.Text & "\" & rscerca.Fields("percorso_allegato").Value.ToString()).ToLower.IndexOf(nomedelfile.ToLower)
 
                                 If risultato.ToString <> -1 Then
 
@@ -318,7 +318,7 @@ Partial Public Class cercadoc
                                 End Try
 
 
-                                risultato = strTestoDoc.ToLower.ToString.IndexOf(nomedelfile.ToString.ToLower)
+                                risultato = strTestoDoc.ToLower.IndexOf(nomedelfile.ToLower)
 
                                 If risultato.ToString <> -1 Then
                                     numerocontenutifile = numerocontenutifile + 1
@@ -412,7 +412,7 @@ Partial Public Class cercadoc
                                 Next
 
 
-                                risultato = strTestorec.ToLower.ToString.IndexOf(nomedelfile.ToString.ToLower)
+                                risultato = strTestorec.ToLower.IndexOf(nomedelfile.ToLower)
 
                                 If risultato.ToString <> -1 Then
                                     numerocontenutifile = numerocontenutifile + 1
@@ -481,7 +481,7 @@ Partial Public Class cercadoc
                     ' Without content search, the term is matched against the attachment title
                     ' only, ignoring case. The file itself is not opened, so missing files can
                     ' still be listed.
-                    If rscerca.Fields("titoloallegato").Value.ToString.ToLower.IndexOf(nomedelfile.ToString.ToLower).ToString <> -1 Then
+                    If rscerca.Fields("titoloallegato").Value.ToString.ToLower.IndexOf(nomedelfile.ToLower).ToString <> -1 Then
 
                         ListItem = ListView1.Items.Add("Allegato - " & rscerca.Fields("titoloallegato").Value.ToString & " " & rscerca.Fields("data").Value.ToString, categoriadoc)
                         ListItem.SubItems.Add(rscerca.Fields("documento").Value)

@@ -689,7 +689,7 @@ Partial Public Class cercadoc
                                     Dim ricerca As Integer
                                     ' The extracted PDF text and the search text are both
                                     ' lowercased before IndexOf.
-                                    ricerca = PdfToText(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value).ToLower.ToString.IndexOf(testodaricercare.ToString.ToLower)
+                                    ricerca = PdfToText(loading.percorsodoc.Text & "\" & rs1.Fields("documento").Value).ToLower.IndexOf(testodaricercare.ToString.ToLower)
 
                                     If ricerca.ToString <> -1 Then
                                         contatorerecord += 1
@@ -777,7 +777,7 @@ Partial Public Class cercadoc
                                     End Try
 
                                     Dim ricerca As Integer
-                                    ricerca = vedotesto.ToLower.ToString.IndexOf(testodaricercare.ToString.ToLower)
+                                    ricerca = vedotesto.ToLower.IndexOf(testodaricercare.ToString.ToLower)
 
                                     If ricerca.ToString <> -1 Then
                                         contatorerecord += 1
@@ -869,7 +869,7 @@ Partial Public Class cercadoc
                                     Next
 
                                     Dim ricerca As Integer
-                                    ricerca = stringatotale.ToLower.ToString.IndexOf(testodaricercare.ToString.ToLower).ToString
+                                    ricerca = stringatotale.ToLower.IndexOf(testodaricercare.ToString.ToLower).ToString
 
                                     If ricerca.ToString <> -1 Then
                                         contatorerecord += 1
@@ -1017,7 +1017,7 @@ Partial Public Class cercadoc
             ' message and trace.
             gestione_errore.Dispose()
 
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

@@ -96,8 +96,8 @@ Partial Public Class cercadoc
         connessione_protezione.ConnectionString = loading.stringa_connect_db
         connessione_protezione.Open()
         sql = "Select * From categorie where id =" & id
-        ' Cursor type 1 (keyset) gives a real RecordCount; a forward-only cursor would report -1.
-        rs.Open(sql, connessione_protezione, 1, 3)
+        ' A keyset cursor gives a real RecordCount; a forward-only cursor would report -1.
+        rs.Open(sql, connessione_protezione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.RecordCount > 0 Then
             risultato = rs.Fields("psw").Value.ToString
         End If
@@ -107,7 +107,7 @@ Partial Public Class cercadoc
     End Function
     Public Sub ricercanomecategoria()
         ListView1.Items.Clear()
-        Dim mail As System.Windows.Forms.ListViewItem
+        Dim riga As System.Windows.Forms.ListViewItem
         Dim icona As String = ""
         Dim connessione As ADODB.Connection
         Dim rs As ADODB.Recordset
@@ -148,7 +148,7 @@ Partial Public Class cercadoc
             ' sides matches the text anywhere in the name, so "abc" matches "xabcx".
             sql = "Select * From categorie where categorie Like '%" & textcerca.Text.Replace("'", "''") & "%'"
 
-            rs.Open(sql, connessione, 1, 3)
+            rs.Open(sql, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
             Do While Not rs.EOF
@@ -161,23 +161,23 @@ Partial Public Class cercadoc
                 ' Each row has ten columns. Columns 0–3 hold the category, folder, file and
                 ' sub-file names, and 4–7 hold their ids. Column 8 holds the row kind and column 9
                 ' the category password. A category row leaves columns 1–3 and 5–7 empty.
-                mail = ListView1.Items.Add(rs.Fields("categorie").Value.ToString, icona)
-                mail.SubItems.Add("")
-                mail.SubItems.Add("")
-                mail.SubItems.Add("")
-                mail.SubItems.Add(rs.Fields("id").Value)
+                riga = ListView1.Items.Add(rs.Fields("categorie").Value.ToString, icona)
+                riga.SubItems.Add("")
+                riga.SubItems.Add("")
+                riga.SubItems.Add("")
+                riga.SubItems.Add(rs.Fields("id").Value)
 
-                mail.SubItems.Add("")
-                mail.SubItems.Add("")
-                mail.SubItems.Add("")
-                mail.SubItems.Add("carpetta")
-                mail.SubItems.Add(rs.Fields("psw").Value.ToString)
+                riga.SubItems.Add("")
+                riga.SubItems.Add("")
+                riga.SubItems.Add("")
+                riga.SubItems.Add("carpetta")
+                riga.SubItems.Add(rs.Fields("psw").Value.ToString)
                 ' Beige marks the column that holds the matched name; the other name columns are
                 ' WhiteSmoke.
-                mail.SubItems(0).BackColor = Color.Beige
-                mail.SubItems(1).BackColor = Color.WhiteSmoke
-                mail.SubItems(2).BackColor = Color.WhiteSmoke
-                mail.SubItems(3).BackColor = Color.WhiteSmoke
+                riga.SubItems(0).BackColor = Color.Beige
+                riga.SubItems(1).BackColor = Color.WhiteSmoke
+                riga.SubItems(2).BackColor = Color.WhiteSmoke
+                riga.SubItems(3).BackColor = Color.WhiteSmoke
                 'permette di liberare risorse nel veloce ciclo che carica le icone
                 loading.Pausa(1)
                 rs.MoveNext()
@@ -186,7 +186,7 @@ Partial Public Class cercadoc
 
             'carpette
             sql = "Select * From carpette where nomecarpetta Like '%" & textcerca.Text.Replace("'", "''") & "%'"
-            rs.Open(sql, connessione, 1, 3)
+            rs.Open(sql, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not rs.EOF
                 If stopciclo = 1 Then Exit Do
                 risultatimetodicarpette = risultatimetodicarpette + 1
@@ -195,23 +195,23 @@ Partial Public Class cercadoc
 
                     icona = rs.Fields("icona").Value.ToString
                     caricaicona(icona)
-                    mail = ListView1.Items.Add(stampalista.listacarpette.Item(rs.Fields("id_categoria").Value.ToString).ToString, icona)
-                    mail.SubItems.Add(rs.Fields("nomecarpetta").Value.ToString)
-                    mail.SubItems.Add("")
-                    mail.SubItems.Add("")
-                    mail.SubItems.Add(rs.Fields("id_categoria").Value.ToString)
+                    riga = ListView1.Items.Add(stampalista.listacarpette.Item(rs.Fields("id_categoria").Value.ToString).ToString, icona)
+                    riga.SubItems.Add(rs.Fields("nomecarpetta").Value.ToString)
+                    riga.SubItems.Add("")
+                    riga.SubItems.Add("")
+                    riga.SubItems.Add(rs.Fields("id_categoria").Value.ToString)
 
-                    mail.SubItems.Add(rs.Fields("id").Value)
-                    mail.SubItems.Add("")
-                    mail.SubItems.Add("")
-                    mail.SubItems.Add("sottocarpetta")
+                    riga.SubItems.Add(rs.Fields("id").Value)
+                    riga.SubItems.Add("")
+                    riga.SubItems.Add("")
+                    riga.SubItems.Add("sottocarpetta")
                     ' The password is read from the parent category, one extra query and
                     ' connection per listed row.
-                    mail.SubItems.Add(protezionecarpetta(rs.Fields("id_categoria").Value.ToString))
-                    mail.SubItems(0).BackColor = Color.WhiteSmoke
-                    mail.SubItems(1).BackColor = Color.Beige
-                    mail.SubItems(2).BackColor = Color.WhiteSmoke
-                    mail.SubItems(3).BackColor = Color.WhiteSmoke
+                    riga.SubItems.Add(protezionecarpetta(rs.Fields("id_categoria").Value.ToString))
+                    riga.SubItems(0).BackColor = Color.WhiteSmoke
+                    riga.SubItems(1).BackColor = Color.Beige
+                    riga.SubItems(2).BackColor = Color.WhiteSmoke
+                    riga.SubItems(3).BackColor = Color.WhiteSmoke
 
 
                 End If
@@ -225,7 +225,7 @@ Partial Public Class cercadoc
             rs.Close()
             'fascicoli
             sql = "Select * From fascicolo INNER JOIN carpette ON  fascicolo.id_associato=carpette.id  where nomefascicolo Like '%" & textcerca.Text.Replace("'", "''") & "%'"
-            rs.Open(sql, connessione, 1, 3)
+            rs.Open(sql, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not rs.EOF
                 If stopciclo = 1 Then Exit Do
                 risultatimetodicarpette = risultatimetodicarpette + 1
@@ -238,21 +238,21 @@ Partial Public Class cercadoc
                     ' and id from both tables.
                     icona = rs.Fields("fascicolo.icona").Value.ToString
                     caricaicona(icona)
-                    mail = ListView1.Items.Add(stampalista.listacarpette.Item(rs.Fields("id_categoria").Value).ToString, icona)
-                    mail.SubItems.Add(stampalista.listasottocarpette.Item(rs.Fields("id_associato").Value).ToString)
-                    mail.SubItems.Add(rs.Fields("nomefascicolo").Value.ToString)
-                    mail.SubItems.Add("")
+                    riga = ListView1.Items.Add(stampalista.listacarpette.Item(rs.Fields("id_categoria").Value).ToString, icona)
+                    riga.SubItems.Add(stampalista.listasottocarpette.Item(rs.Fields("id_associato").Value).ToString)
+                    riga.SubItems.Add(rs.Fields("nomefascicolo").Value.ToString)
+                    riga.SubItems.Add("")
 
-                    mail.SubItems.Add(rs.Fields("id_categoria").Value.ToString)
-                    mail.SubItems.Add(rs.Fields("id_associato").Value.ToString)
-                    mail.SubItems.Add(rs.Fields("fascicolo.id").Value.ToString)
-                    mail.SubItems.Add("")
-                    mail.SubItems.Add("fascicolo")
-                    mail.SubItems.Add(protezionecarpetta(rs.Fields("id_categoria").Value.ToString))
-                    mail.SubItems(0).BackColor = Color.WhiteSmoke
-                    mail.SubItems(1).BackColor = Color.WhiteSmoke
-                    mail.SubItems(2).BackColor = Color.Beige
-                    mail.SubItems(3).BackColor = Color.WhiteSmoke
+                    riga.SubItems.Add(rs.Fields("id_categoria").Value.ToString)
+                    riga.SubItems.Add(rs.Fields("id_associato").Value.ToString)
+                    riga.SubItems.Add(rs.Fields("fascicolo.id").Value.ToString)
+                    riga.SubItems.Add("")
+                    riga.SubItems.Add("fascicolo")
+                    riga.SubItems.Add(protezionecarpetta(rs.Fields("id_categoria").Value.ToString))
+                    riga.SubItems(0).BackColor = Color.WhiteSmoke
+                    riga.SubItems(1).BackColor = Color.WhiteSmoke
+                    riga.SubItems(2).BackColor = Color.Beige
+                    riga.SubItems(3).BackColor = Color.WhiteSmoke
                 End If
                 totale_documenti_trovati.Text = "Sono stati trovati ( " & ListView1.Items.Count.ToString("D8") & " )"
                 If risultatimetodicarpette > 20 Then loading.Pausa(1) : risultatimetodicarpette = 0
@@ -261,7 +261,7 @@ Partial Public Class cercadoc
             rs.Close()
             'sottofascicoli
             sql = "Select * From sottofascicolo where nomesottofascicolo Like '%" & textcerca.Text.Replace("'", "''") & "%'"
-            rs.Open(sql, connessione, 1, 3)
+            rs.Open(sql, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not rs.EOF
                 If stopciclo = 1 Then Exit Do
                 risultatimetodicarpette = risultatimetodicarpette + 1
@@ -270,20 +270,20 @@ Partial Public Class cercadoc
 
                     icona = rs.Fields("icona").Value.ToString
                     caricaicona(icona)
-                    mail = ListView1.Items.Add(stampalista.listacarpette.Item(rs.Fields("id_carpetta").Value).ToString, icona)
-                    mail.SubItems.Add(stampalista.listasottocarpette.Item(rs.Fields("id_sottocarpetta").Value).ToString)
-                    mail.SubItems.Add(stampalista.listafascicolo.Item(rs.Fields("id_fascicolo").Value.ToString).ToString)
-                    mail.SubItems.Add(rs.Fields("nomesottofascicolo").Value.ToString)
-                    mail.SubItems.Add(rs.Fields("id_carpetta").Value.ToString)
-                    mail.SubItems.Add(rs.Fields("id_sottocarpetta").Value.ToString)
-                    mail.SubItems.Add(rs.Fields("id_fascicolo").Value.ToString)
-                    mail.SubItems.Add(rs.Fields("id").Value)
-                    mail.SubItems.Add("sottofascicolo")
-                    mail.SubItems.Add(protezionecarpetta(rs.Fields("id_carpetta").Value.ToString))
-                    mail.SubItems(0).BackColor = Color.WhiteSmoke
-                    mail.SubItems(1).BackColor = Color.WhiteSmoke
-                    mail.SubItems(2).BackColor = Color.WhiteSmoke
-                    mail.SubItems(3).BackColor = Color.Beige
+                    riga = ListView1.Items.Add(stampalista.listacarpette.Item(rs.Fields("id_carpetta").Value).ToString, icona)
+                    riga.SubItems.Add(stampalista.listasottocarpette.Item(rs.Fields("id_sottocarpetta").Value).ToString)
+                    riga.SubItems.Add(stampalista.listafascicolo.Item(rs.Fields("id_fascicolo").Value.ToString).ToString)
+                    riga.SubItems.Add(rs.Fields("nomesottofascicolo").Value.ToString)
+                    riga.SubItems.Add(rs.Fields("id_carpetta").Value.ToString)
+                    riga.SubItems.Add(rs.Fields("id_sottocarpetta").Value.ToString)
+                    riga.SubItems.Add(rs.Fields("id_fascicolo").Value.ToString)
+                    riga.SubItems.Add(rs.Fields("id").Value)
+                    riga.SubItems.Add("sottofascicolo")
+                    riga.SubItems.Add(protezionecarpetta(rs.Fields("id_carpetta").Value.ToString))
+                    riga.SubItems(0).BackColor = Color.WhiteSmoke
+                    riga.SubItems(1).BackColor = Color.WhiteSmoke
+                    riga.SubItems(2).BackColor = Color.WhiteSmoke
+                    riga.SubItems(3).BackColor = Color.Beige
                 End If
                 totale_documenti_trovati.Text = "Sono stati trovati ( " & ListView1.Items.Count.ToString("D8") & " )"
                 If risultatimetodicarpette > 20 Then loading.Pausa(1) : risultatimetodicarpette = 0
@@ -334,7 +334,7 @@ Partial Public Class cercadoc
                 ' Every doc row is counted, plus allegati rows when the attachments box is ticked.
                 ' The sum is kept in documentitotalisuldb.
                 Dim sql As String = "Select * From doc"
-                rs.Open(sql, connessione, 1, 3)
+                rs.Open(sql, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 'conta il totale dei documenti presenti ove non e espressamente richiesta una singola carpetta e sottocarpetta 
                 documentitotalisuldb = rs.RecordCount
                 rs.Close()
@@ -342,7 +342,7 @@ Partial Public Class cercadoc
                 If ck_allegati.Checked = True Then
                     'include allegati dopo aver contato i soli documenti delle carpette 
                     sql = "Select * From allegati"
-                    rs.Open(sql, connessione, 1, 3)
+                    rs.Open(sql, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     documentitotalisuldb += rs.RecordCount
                     rs.Close()
                 End If

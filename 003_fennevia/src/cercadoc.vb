@@ -3,7 +3,7 @@ Partial Public Class cercadoc
     ''' <summary>
     ''' Holds the text "0", not an Integer.
     ''' </summary>
-    Public flagricercalanciatadalformprincipale As String = CStr(0)
+    Public flagricercalanciatadalformprincipale As String = "0"
 
     Private documentitotalisuldb As Integer = 0
     Private contatoredoc As Integer = 0

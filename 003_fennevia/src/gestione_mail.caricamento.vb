@@ -41,8 +41,7 @@ Partial Public Class gestione_mail
         cn.ConnectionString = loading.stringa_connect_db
         cn.Open()
         sql_allegati = "Select * From allegati where id_documento =" & id
-        ' Cursor type 1 and lock type 3 are the ADODB keyset cursor and optimistic locking.
-        rs.Open(sql_allegati, cn, 1, 3)
+        rs.Open(sql_allegati, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
         Do Until rs.EOF = True
             ' The ImageList key is the lowercase extension, and the item added below picks its
@@ -144,7 +143,7 @@ Partial Public Class gestione_mail
         testo.SelectionAlignment = HorizontalAlignment.Right
     End Sub
     '-----------------------
-    Private Sub invioemail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub gestione_mail_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.SetStyle(ControlStyles.OptimizedDoubleBuffer, True)
         Me.DoubleBuffered = True
         ' Switching TopMost on and then off brings the window to the front without keeping it
@@ -176,10 +175,10 @@ Partial Public Class gestione_mail
         Try
             For Each foundFile As String In Directory.GetFiles(Application.StartupPath & "\icon\icons")
                 If File.Exists(foundFile) Then
-                    icona = Path.GetExtension(foundFile.Replace(".png", "").ToString.ToLower)
-                    If (File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(foundFile.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png")) Then
+                    icona = Path.GetExtension(foundFile.Replace(".png", "").ToLower)
+                    If (File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(foundFile.Replace(".png", "").ToLower).ToLower.Replace(".", "") & ".png")) Then
                         If Not mImageList.Images.ContainsKey(icona) Then
-                            mImageList.Images.Add(icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(foundFile.Replace(".png", "").ToString.ToLower).ToLower.Replace(".", "") & ".png"))
+                            mImageList.Images.Add(icona, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(foundFile.Replace(".png", "").ToLower).ToLower.Replace(".", "") & ".png"))
                         End If
                     End If
                 End If
@@ -233,7 +232,7 @@ Partial Public Class gestione_mail
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
             sql_rubrica = "Select * From rubrica_email"
-            rs.Open(sql_rubrica, cn, 1, 3)
+            rs.Open(sql_rubrica, cn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             Do Until rs.EOF = True
                 col.Add(rs.Fields("email").Value)
                 rs.MoveNext()
@@ -250,7 +249,7 @@ Partial Public Class gestione_mail
             ' Disposing the default instance first makes the next access create a fresh dialog, so
             ' text from an earlier error does not carry over.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally

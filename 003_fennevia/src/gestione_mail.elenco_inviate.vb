@@ -26,7 +26,7 @@ Partial Public Class gestione_mail
 
             Dim SQL As String = "Select * From send_mail ORDER BY Data Desc"
 
-            oRS.Open(SQL, oDbc1, 1, 3)
+            oRS.Open(SQL, oDbc1, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             Do Until oRS.EOF = True
                 ' The years are added as Integer, so Contains only matches an equal Integer. Each
                 ' year goes in once, and because rows come ordered by Data descending, new years
@@ -306,7 +306,7 @@ Partial Public Class gestione_mail
             If oRSMail.State <> ObjectStateEnum.adStateClosed Then oRSMail.Close()
             If oDbc.State <> ObjectStateEnum.adStateClosed Then oDbc.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

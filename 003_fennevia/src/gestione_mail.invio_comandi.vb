@@ -177,7 +177,7 @@ Partial Public Class gestione_mail
 
                 ' Only a server message containing "invalid domain" gets the short hint. Every
                 ' other SMTP failure opens the detailed error form with message and trace.
-                If ex.Message.ToString.Contains("invalid domain") = True Then
+                If ex.Message.Contains("invalid domain") = True Then
                     msg_show.Dispose()
                     msg_show.titolo.Text = "Errore."
                     msg_show.testo.Text = "Verificare le email e riprovare."
@@ -186,7 +186,7 @@ Partial Public Class gestione_mail
                     Exit Sub
                 Else
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                     Exit Sub
@@ -198,7 +198,7 @@ Partial Public Class gestione_mail
                 loading.ScriviLogErroreData("  ***  ", False)
                 attendere.Close()
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             Finally
@@ -271,7 +271,7 @@ Partial Public Class gestione_mail
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -305,10 +305,7 @@ Partial Public Class gestione_mail
         ' The context menu that offers deletion is shown only when the user id is "Programmatore".
         If login.txt_idutente.Text = "Programmatore" Then
             If e.Button = System.Windows.Forms.MouseButtons.Right Then
-                Dim myPos As Point
-                myPos.X = Control.MousePosition.X
-                myPos.Y = Control.MousePosition.Y
-                ContextMenuStrip1.Show(myPos.X, myPos.Y)
+                ContextMenuStrip1.Show(Control.MousePosition.X, Control.MousePosition.Y)
             End If
         End If
     End Sub
@@ -354,7 +351,7 @@ Partial Public Class gestione_mail
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End Try
@@ -393,7 +390,7 @@ Partial Public Class gestione_mail
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -487,10 +484,7 @@ Partial Public Class gestione_mail
 
     Private Sub lista_allegati_MouseClick(sender As Object, e As MouseEventArgs) Handles lista_allegati.MouseClick
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
-            Dim myPos As Point
-            myPos.X = Control.MousePosition.X
-            myPos.Y = Control.MousePosition.Y
-            men_allegati.Show(myPos.X, myPos.Y)
+            men_allegati.Show(Control.MousePosition.X, Control.MousePosition.Y)
         End If
     End Sub
 
@@ -542,7 +536,7 @@ Partial Public Class gestione_mail
         Panel5.BackColor = Color.Silver
     End Sub
 
-    Private Sub RichTextBox1_LinkClicked(sender As Object, e As LinkClickedEventArgs) Handles testo.LinkClicked
+    Private Sub testo_LinkClicked(sender As Object, e As LinkClickedEventArgs) Handles testo.LinkClicked
         ' Opens the clicked link with the system's default handler.
         ApriIndirizzo(e.LinkText)
     End Sub
@@ -557,7 +551,7 @@ Partial Public Class gestione_mail
     End Sub
 
 
-    Private Sub note_file_Enter(sender As Object, e As EventArgs) Handles testo.Enter
+    Private Sub testo_Enter(sender As Object, e As EventArgs) Handles testo.Enter
         ' The match is exact text, so a message typed identical to the placeholder is also cleared
         ' when the box gets focus.
         If testo.Text = placeholderText Then
@@ -566,7 +560,7 @@ Partial Public Class gestione_mail
         End If
     End Sub
 
-    Private Sub note_file_Leave(sender As Object, e As EventArgs) Handles testo.Leave
+    Private Sub testo_Leave(sender As Object, e As EventArgs) Handles testo.Leave
         ShowPlaceholderText()
     End Sub
 

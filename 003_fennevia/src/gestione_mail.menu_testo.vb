@@ -13,7 +13,7 @@ Partial Public Class gestione_mail
     ''' <summary>
     ''' Only the right button opens the menu; other buttons are ignored here.
     ''' </summary>
-    Private Sub richTextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles testo.MouseDown
+    Private Sub testo_MouseDown(sender As Object, e As MouseEventArgs) Handles testo.MouseDown
         If e.Button = MouseButtons.Right Then
             ' The menu is rebuilt on every right-click, so the Paste entry reflects the clipboard
             ' at that moment.

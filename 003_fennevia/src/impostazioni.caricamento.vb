@@ -83,9 +83,8 @@ Partial Public Class impostazioni
             loading.Pausa(1000)
             conn.ConnectionString = loading.stringa_connect_db
             conn.Open()
-            ' Row id=1 holds the login-check flag. Cursor 1 and lock 3 are ADO's keyset cursor and
-            ' optimistic lock.
-            r.Open("impostazioni where id=1", conn, 1, 3)
+            ' Row id=1 holds the login-check flag.
+            r.Open("impostazioni where id=1", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
             ' The flag is off only when the column equals this exact marker; any other value,
             ' including an empty one, counts as on. MD5 and SHA1 below must keep their exact
@@ -102,7 +101,7 @@ Partial Public Class impostazioni
             ' access, so the option then defaults to off instead of aborting the load.
             Try
 
-                r.Open("impostazioni where id=2", conn, 1, 3)
+                r.Open("impostazioni where id=2", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
                 If r.Fields("loginattiva").Value = SHA1(MD5("disablededitevento")) Then
                     avvio_evento_edit.Checked = False
                 Else
@@ -352,9 +351,9 @@ Partial Public Class impostazioni
     ''' </summary>
     Private Sub Button1_Click_1(sender As Object, e As EventArgs) Handles Button1.Click
         Try
-            Dim comando2 As New Windows.Forms.FolderBrowserDialog
-            If comando2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                percorsodropbox.Text = comando2.SelectedPath
+            Dim scegli_cartella As New Windows.Forms.FolderBrowserDialog
+            If scegli_cartella.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                percorsodropbox.Text = scegli_cartella.SelectedPath
                 loading.scrivi_ini(Application.StartupPath & "\impostazioni.ini", "Addon", "percorsodropbox", percorsodropbox.Text)
                 loading.percorsodropbox.Text = percorsodropbox.Text
                 principale.verificacloud()
@@ -367,7 +366,7 @@ Partial Public Class impostazioni
             ' Disposing the default instance first makes the next access build a fresh form, so no
             ' state is left over from an earlier error.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -378,9 +377,9 @@ Partial Public Class impostazioni
     ''' </summary>
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Try
-            Dim comando2 As New Windows.Forms.FolderBrowserDialog
-            If comando2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                percorso_onedrive.Text = comando2.SelectedPath
+            Dim scegli_cartella As New Windows.Forms.FolderBrowserDialog
+            If scegli_cartella.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                percorso_onedrive.Text = scegli_cartella.SelectedPath
                 loading.scrivi_ini(Application.StartupPath & "\impostazioni.ini", "Addon", "percorso_onedrive", percorso_onedrive.Text)
                 loading.percorso_onedrive.Text = percorso_onedrive.Text
                 principale.verificacloud()
@@ -391,7 +390,7 @@ Partial Public Class impostazioni
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -411,7 +410,7 @@ Partial Public Class impostazioni
         conn.Open()
         Try
 
-            r.Open("impostazioni where id=1", conn, 1, 3)
+            r.Open("impostazioni where id=1", conn, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
             If r.Fields("loginattiva").Value = SHA1(MD5("disabledlogin")) Then
                 controllologin.Checked = False
                 controllologin.Text = "Non attivo"
@@ -436,9 +435,9 @@ Partial Public Class impostazioni
     ''' </summary>
     Private Sub KryptonButton1_Click(sender As Object, e As EventArgs) Handles KryptonButton1.Click
         Try
-            Dim comando2 As New Windows.Forms.FolderBrowserDialog
-            If comando2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                percorso_googledrive.Text = comando2.SelectedPath
+            Dim scegli_cartella As New Windows.Forms.FolderBrowserDialog
+            If scegli_cartella.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                percorso_googledrive.Text = scegli_cartella.SelectedPath
                 loading.scrivi_ini(Application.StartupPath & "\impostazioni.ini", "Addon", "percorso_googledrive", percorso_googledrive.Text)
                 loading.percorso_googledrive.Text = percorso_googledrive.Text
                 principale.verificacloud()
@@ -449,7 +448,7 @@ Partial Public Class impostazioni
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -3,7 +3,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Gestori degli eventi della finestra Impostazioni che nessun altro pezzo della classe gestisce.
-''' Ogni scelta si salva dove l'avvio (loading.4.vb) e gli altri form la rileggono: impostazioni.ini,
+''' Ogni scelta si salva dove l'avvio (loading.passi_avvio.vb) e gli altri form la rileggono: impostazioni.ini,
 ''' System.invio.dll, update.dll e le tabelle impostazioni, attivazione e partner; quando il programma
 ''' ne tiene una copia in memoria (loading, principale) la copia viene aggiornata subito, come fanno
 ''' già i pulsanti Sfoglia della scheda cloud.
@@ -503,9 +503,9 @@ Partial Public Class impostazioni
     ''' </summary>
     Private Sub KryptonButton2_Click(sender As Object, e As EventArgs) Handles KryptonButton2.Click
         Try
-            Dim comando2 As New Windows.Forms.FolderBrowserDialog
-            If comando2.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                percorso_personalizzato.Text = comando2.SelectedPath
+            Dim scegli_cartella As New Windows.Forms.FolderBrowserDialog
+            If scegli_cartella.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                percorso_personalizzato.Text = scegli_cartella.SelectedPath
                 loading.scrivi_ini(file_impostazioni, "Addon", "percorso_personalizzato", percorso_personalizzato.Text)
                 loading.percorso_personalizzato.Text = percorso_personalizzato.Text
                 principale.verificacloud()
