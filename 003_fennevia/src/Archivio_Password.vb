@@ -194,7 +194,7 @@ Public Class Archivio_Password
 			attendere.Close()
 			loading.ScriviLogErroreData("  ***  ", False)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 			loading.ScriviLogErroreData("  ***  ", False)
 		End Try
 	End Sub
@@ -310,17 +310,17 @@ Public Class Archivio_Password
 		Catch ex As Exception
 			loading.ScriviLogErroreData("  ***  ", False)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 			gestione_errore.ShowDialog()
 		End Try
 	End Sub
 
 	Sub chiudi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-		If e.KeyChar = Chr(27) Then
+		If e.KeyChar = Chr(Keys.Escape) Then
 			Me.Close()
 		End If
 	End Sub
@@ -393,10 +393,10 @@ Public Class Archivio_Password
 		Catch ex As Exception
 			loading.ScriviLogErroreData("  ***  ", False)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 			gestione_errore.ShowDialog()
 		End Try
@@ -469,10 +469,10 @@ Public Class Archivio_Password
 				Catch ex As Exception
 					loading.ScriviLogErroreData("  ***  ", False)
 					loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-					loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+					loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 					loading.ScriviLogErroreData("  ***  ", False)
 					gestione_errore.Dispose()
-					gestione_errore.testo.Text = ex.Message.ToString
+					gestione_errore.testo.Text = ex.Message
 					gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 					gestione_errore.ShowDialog()
 				End Try
@@ -621,10 +621,10 @@ Public Class Archivio_Password
 
 			loading.ScriviLogErroreData("  ***  ", False)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 			gestione_errore.ShowDialog()
 
@@ -660,10 +660,10 @@ Public Class Archivio_Password
 		Catch ex As Exception
 			loading.ScriviLogErroreData("  ***  ", False)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 			gestione_errore.ShowDialog()
 		Finally
@@ -679,9 +679,9 @@ Public Class Archivio_Password
 			If SaveFileDialog1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 				' File.Copy without the overwrite flag throws when the chosen file already exists,
 				' even after the dialog's replace prompt. The Catch shows that error.
-				File.Copy(loading.percorsodoc.Text & "\temp\" & loading.rimuovicaratterinonvalidi(Environment.UserName) & "\stampa.pdf", SaveFileDialog1.FileName.ToString)
+				File.Copy(loading.percorsodoc.Text & "\temp\" & loading.rimuovicaratterinonvalidi(Environment.UserName) & "\stampa.pdf", SaveFileDialog1.FileName)
 
-				Do Until File.Exists(SaveFileDialog1.FileName.ToString) = True
+				Do Until File.Exists(SaveFileDialog1.FileName) = True
 				Loop
 				loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  " & "Esportato file di stampa Gestione Password", True)
 				principale.operazioneconclusa()
@@ -689,10 +689,10 @@ Public Class Archivio_Password
 		Catch ex As Exception
 			loading.ScriviLogErroreData("  ***  ", False)
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 			gestione_errore.ShowDialog()
 		Finally
@@ -709,11 +709,11 @@ Public Class Archivio_Password
 			Catch ex As Exception
 				loading.ScriviLogErroreData("  ***  ", False)
 				loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
-				loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim.ToString, True)
+				loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
 				loading.ScriviLogErroreData("  ***  ", False)
 				attendere.Close()
 				gestione_errore.Dispose()
-				gestione_errore.testo.Text = ex.Message.ToString
+				gestione_errore.testo.Text = ex.Message
 				gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 				gestione_errore.ShowDialog()
 			End Try

@@ -99,7 +99,7 @@ Public Class DocConverter : Implements IDisposable
 
         ' The file on disk decides the result, not the absence of an exception. If the file is
         ' missing, the caller's ByRef filename is cleared to an empty string.
-        If Not System.IO.File.Exists(filename.ToString) Then
+        If Not System.IO.File.Exists(filename) Then
             ret = DocConverterResult.DestinationFileNotCreate
             filename = ""
         End If

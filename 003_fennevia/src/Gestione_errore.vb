@@ -242,7 +242,7 @@ Public Class gestione_errore
 
             ' Only an "invalid domain" failure shows a message and stops here. Every other failure
             ' is logged, and a failure message is shown after the Try block.
-            If ex.Message.ToString.Contains("invalid domain") Then
+            If ex.Message.Contains("invalid domain") Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore."
                 msg_show.testo.Text = "Verificare le email e riprovare."

@@ -3,13 +3,13 @@ Imports System.Drawing.Drawing2D
 Imports System.Windows.Forms
 Partial Public Class guida_merge
 
-    Private Z As Boolean
+    Private trascinamento As Boolean
     Private X As Integer
     Private Y As Integer
     Private Sub Form1_MouseDown(ByVal sender As Object,
 ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             ' Store the cursor's offset from the form corner so the form does not jump to the
             ' cursor while dragging.
             X = Cursor.Position.X - Me.Left
@@ -18,7 +18,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
     End Sub
     Private Sub Form1_MouseMove(ByVal sender As Object,
 ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
-        If Z = True Then
+        If trascinamento = True Then
             Me.Top = Cursor.Position.Y - Y
             Me.Left = Cursor.Position.X - X
         End If
@@ -26,7 +26,7 @@ ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
     Private Sub Form1_MouseUp(ByVal sender As Object,
 ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
         ' Any button release ends the drag, but only the left button starts it.
-        Z = False
+        trascinamento = False
     End Sub
     Private Sub bt_chiudi_MouseHover(sender As Object, e As EventArgs) Handles bt_chiudi.MouseHover
         bt_chiudi.ForeColor = Color.Red

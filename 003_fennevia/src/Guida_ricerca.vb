@@ -62,7 +62,7 @@ Public Class Guida_ricerca
         bt_chiudi.Top = bt_chiudi.Height - 3
     End Sub
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
 
             Me.Close()
 

@@ -107,7 +107,7 @@ Public Class Modifica_Carpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -121,7 +121,7 @@ Public Class Modifica_Carpetta
     Private Sub Modifica_Carpetta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Access is refused when the raccoglitori_modifica flag is false, unless the user id is
         ' "Programmatore".
-        If CBool(login.raccoglitori_modifica) = False AndAlso login.txt_idutente.Text <> "Programmatore" Then
+        If login.raccoglitori_modifica = False AndAlso login.txt_idutente.Text <> "Programmatore" Then
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."
             msg_show.testo.Text = "L'utente non ha i permessi per accedere a questa funzione."
@@ -278,7 +278,7 @@ Public Class Modifica_Carpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -215,7 +215,7 @@ Public Class add_password
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -240,7 +240,7 @@ Public Class add_password
                 loading.ScriviLogErroreData("  ***  ", False)
                 attendere.Close()
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
 

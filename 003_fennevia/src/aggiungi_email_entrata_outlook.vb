@@ -70,7 +70,7 @@ Public Class aggiungi_email_entrata_outlook
 
     Public Sub chiudi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
         End If
 
@@ -144,7 +144,7 @@ Public Class aggiungi_email_entrata_outlook
             connessione.ConnectionString = loading.stringa_connect_db
             connessione.Open()
             Dim query As String = "Select COUNT(*) as TotalRecords From protocollo_email_entrata"
-            rsDati.Open(query, connessione, 1, 3)
+            rsDati.Open(query, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             If rsDati.Fields("TotalRecords").Value >= principale.maxinserimentiemail Then
                 splashdonazione.Dispose()
                 splashdonazione.conta = CInt(rsDati.Fields("TotalRecords").Value) / 5
@@ -488,7 +488,7 @@ Public Class aggiungi_email_entrata_outlook
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
         Finally
             attendere.Close()
@@ -682,7 +682,7 @@ Public Class aggiungi_email_entrata_outlook
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
         Finally
             attendere.Close()
@@ -867,7 +867,7 @@ Public Class aggiungi_email_entrata_outlook
         comando.ActiveConnection = connessione
         comando.CommandText = "Select * From doc where legame_di_riferimento_con_email=?"
         comando.Parameters.Append(comando.CreateParameter("legame", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(Len(stringa), 1), stringa))
-        rsDati.Open(comando, , 1, 3)
+        rsDati.Open(comando, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         If rsDati.RecordCount > 0 Then
             risultato = rsDati.Fields("id").Value & "|" & rsDati.Fields("documento").Value
         Else
@@ -994,7 +994,7 @@ Public Class aggiungi_email_entrata_outlook
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -1079,9 +1079,9 @@ Public Class aggiungi_email_entrata_outlook
         txtDest.Text = ""
         bt_salva_come_doc.Enabled = False
         bt_cerca.Enabled = False
-        Dim oo As New Microsoft.Office.Interop.Outlook.ApplicationClass
+        Dim appOutlook As New Microsoft.Office.Interop.Outlook.ApplicationClass
         Dim myCriteria As String = "IPM.Note"
-        Dim myNameSpace As Microsoft.Office.Interop.Outlook.NameSpace = oo.GetNamespace("MAPI")
+        Dim myNameSpace As Microsoft.Office.Interop.Outlook.NameSpace = appOutlook.GetNamespace("MAPI")
         'Root folder
         Dim root As Microsoft.Office.Interop.Outlook.MAPIFolder = myNameSpace.GetDefaultFolder(Microsoft.Office.Interop.Outlook.OlDefaultFolders.olFolderInbox)
 
@@ -1267,7 +1267,7 @@ Public Class aggiungi_email_entrata_outlook
                 loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End Try

@@ -91,7 +91,7 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -163,7 +163,7 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
                 loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End Try
@@ -176,7 +176,7 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
             SaveFileDialog1.Filter = "Salva File (*" + Path.GetExtension(lista_allegati.SelectedItems(0).SubItems(0).Text) + ")|*" + Path.GetExtension(lista_allegati.SelectedItems(0).SubItems(0).Text) & ""
             SaveFileDialog1.FileName = lista_allegati.SelectedItems(0).SubItems(1).Text
             If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                System.IO.File.Copy(lista_allegati.SelectedItems(0).SubItems(1).Text, SaveFileDialog1.FileName.ToString())
+                System.IO.File.Copy(lista_allegati.SelectedItems(0).SubItems(1).Text, SaveFileDialog1.FileName)
                 principale.operazioneconclusa()
             End If
         Catch ex As Exception
@@ -186,7 +186,7 @@ Public Class aggiungi_email_entrata_outlook_anteprima_mail
             loading.ScriviLogErroreData("  ***  ", False)
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore sul file."
-            msg_show.testo.Text = "Il file " + Path.GetFileName(SaveFileDialog1.FileName.ToString()).ToString + " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " + Path.GetFileName(SaveFileDialog1.FileName) + " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()

@@ -47,7 +47,7 @@ Public Class anno_archivio_email
 
     Public Sub chiudi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         'se digito ESC
-        If e.KeyChar = ChrW(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
 

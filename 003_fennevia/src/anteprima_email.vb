@@ -54,7 +54,7 @@ Public Class anteprima_email
     End Sub
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' Chr(27) is the Escape key.
-        If e.KeyChar = Chr(27) Then Close()
+        If e.KeyChar = Chr(Keys.Escape) Then Close()
     End Sub
     Private Sub load()
         Dim cn As New ADODB.Connection
@@ -66,7 +66,7 @@ Public Class anteprima_email
             ' gestione_mail.ListView1, so that list must have a selection. Without one, the
             ' exception goes to the error dialog below. The cursor and lock arguments 1 and 3 are
             ' ADODB's keyset cursor and optimistic lock.
-            rs.Open("Select * From send_mail where id = " & CInt(gestione_mail.ListView1.SelectedItems(0).SubItems(4).Text), cn, 1, 3)
+            rs.Open("Select * From send_mail where id = " & CInt(gestione_mail.ListView1.SelectedItems(0).SubItems(4).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             mittente.Text = rs.Fields("email_mittente").Value
             destinatario.Text = rs.Fields("email_destinatario").Value
             testo.Text = rs.Fields("messaggio").Value
@@ -160,7 +160,7 @@ Public Class anteprima_email
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -204,7 +204,7 @@ Public Class anteprima_email
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -276,7 +276,7 @@ Ricerca_di_doc:
             loading.ScriviLogErroreData("  - Utente " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -318,7 +318,7 @@ Attesa_doc:
                     loading.ScriviLogErroreData("  ***  ", False)
                     attendere.Close()
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try

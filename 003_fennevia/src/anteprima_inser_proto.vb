@@ -1,25 +1,25 @@
 Option Explicit On
 Public Class anteprima_inser_proto
     Public contatorechiusura As Integer
-    Private Z As Boolean
+    Private trascinamento As Boolean
     Private X As Integer
     Private Y As Integer
     Private vScrollHelper As Guna.UI.Lib.ScrollBar.ListViewScrollHelper  'Scrollbar per ListView1 (ricerca)
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Z = True                                  'Se il pulsante sinistro viene premuto, impostare Z come True
+            trascinamento = True                      'Se il pulsante sinistro viene premuto, impostare trascinamento come True
             X = MousePosition.X - Me.Left
             Y = MousePosition.Y - Me.Top
         End If
     End Sub
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
-        If Z Then
-            Me.Top = MousePosition.Y - Y              'Quando Z è impostato su True, capire il movimento del mouse attraverso MousePosition
+        If trascinamento Then
+            Me.Top = MousePosition.Y - Y              'Quando trascinamento è impostato su True, capire il movimento del mouse attraverso MousePosition
             Me.Left = MousePosition.X - X
         End If
     End Sub
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles MyBase.MouseUp
-        Z = False                                     'Se il mouse viene rilasciato, Z è impostato su false
+        trascinamento = False                         'Se il mouse viene rilasciato, trascinamento è impostato su false
     End Sub
     Private Sub ListView1_Resize(sender As Object, e As EventArgs) Handles ListView1.Resize
         ' Resize can fire before Load creates the helper.

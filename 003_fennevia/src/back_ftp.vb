@@ -8,12 +8,12 @@ Public Class back_ftp
     Dim scadenzaservizio
 
 #Region "Form trascinabile senza bordi e di dimens fissa"
-    Private Z As Boolean
+    Private trascinamento As Boolean
 
     Dim X As Integer
     Dim Y As Integer
     Public Sub chiudi_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = ChrW(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             ' se premo esc chiudo
             Me.Close()
         End If
@@ -21,7 +21,7 @@ Public Class back_ftp
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Z = True
+            trascinamento = True
 
             X = System.Windows.Forms.Cursor.Position.X - Me.Left
             Y = Windows.Forms.Cursor.Position.Y - Me.Top
@@ -29,14 +29,14 @@ Public Class back_ftp
     End Sub
     Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
 
-        If Z = True Then
+        If trascinamento = True Then
             Me.Top = Windows.Forms.Cursor.Position.Y - Y
             Me.Left = Windows.Forms.Cursor.Position.X - X
         End If
     End Sub
     Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
 
-        Z = False
+        trascinamento = False
     End Sub
     Private Sub bt_chiudi_MouseHover(sender As Object, e As EventArgs) Handles bt_chiudi.MouseHover
         bt_chiudi.ForeColor = Color.Red

@@ -53,7 +53,7 @@ Public Class contatta_programmatore
 #Region "CHIUDI CON ESC"
     Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' Chr(27) is the Escape key.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
@@ -283,7 +283,7 @@ Public Class contatta_programmatore
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

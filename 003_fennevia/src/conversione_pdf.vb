@@ -184,7 +184,7 @@ Public Class conversione_pdf
                         loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
                         loading.ScriviLogErroreData("  ***  ", False)
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString()
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                         gestione_errore.ShowDialog()
                     End Try
@@ -211,7 +211,7 @@ Public Class conversione_pdf
             loading.ScriviLogErroreData(ex.StackTrace, False)
             loading.ScriviLogErroreData("", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -257,7 +257,7 @@ Public Class conversione_pdf
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -306,7 +306,7 @@ Public Class conversione_pdf
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try

@@ -79,7 +79,7 @@ Public Class converti_carpetta_in_sottocarpetta
             cn.Open()
             ' The Memo and reminder-event categories are never offered as destinations.
             sqlselect = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
-            rs.Open(sqlselect, cn, 1, 3)
+            rs.Open(sqlselect, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 ' The folder being converted is left out so it cannot become a subfolder of
                 ' itself.
@@ -96,14 +96,14 @@ Public Class converti_carpetta_in_sottocarpetta
             carpetta_destinazione.SelectedIndex = 0
 
         Catch ex As Exception
-            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
             Exit Sub
@@ -124,7 +124,7 @@ Public Class converti_carpetta_in_sottocarpetta
 
             ' Cursor type 1 and lock type 3 are keyset and optimistic, which lets AddNew, Update
             ' and Delete work on the recordset.
-            rs.Open("carpette", cn, 1, 3)
+            rs.Open("carpette", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             rs.AddNew()
             rs.Fields("categorie").Value = carpetta_destinazione.Text
             Dim valoreid As Object
@@ -143,7 +143,7 @@ Public Class converti_carpetta_in_sottocarpetta
             loading.Pausa(9000)
             ' Takes both the folder's own documents (id_carpetta) and the memos attached to it
             ' (id_legame_memo), so both kinds move to the destination.
-            rs.Open("Select * From doc where id_carpetta=" & CInt(id_carpetta) & " or id_legame_memo=" & CInt(id_carpetta), cn, 1, 3)
+            rs.Open("Select * From doc where id_carpetta=" & CInt(id_carpetta) & " or id_legame_memo=" & CInt(id_carpetta), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 ' Memos are re-linked through the legame_memo fields, other documents through
                 ' categorie/id_carpetta. Both get id_associato set to the new subfolder and their
@@ -168,11 +168,11 @@ Public Class converti_carpetta_in_sottocarpetta
             rs.Close()
             ' The old category row is deleted only after its documents have been moved, so no
             ' document still points at it.
-            rs.Open("Select * From categorie where id=" & CInt(id_carpetta), cn, 1, 3)
+            rs.Open("Select * From categorie where id=" & CInt(id_carpetta), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             rs.Delete()
             rs.Close()
             'se ci sono delle cartelle dietro questa
-            rs.Open("Select * From carpette where id_categoria=" & CInt(id_carpetta), cn, 1, 3)
+            rs.Open("Select * From carpette where id_categoria=" & CInt(id_carpetta), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' Subfolders of the old category are dropped as well. Their documents were already
             ' moved to the new subfolder above, which is why they show up outside.
             While Not rs.EOF
@@ -193,14 +193,14 @@ Public Class converti_carpetta_in_sottocarpetta
 
         Catch ex As Exception
             If intransazione Then cn.RollbackTrans()
-            If cn IsNot Nothing AndAlso cn.State <> 0 Then cn.Close()
+            If cn IsNot Nothing AndAlso cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
 
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally

@@ -21,7 +21,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         ' Access is refused unless the user has raccoglitori_modifica or the user id text is
         ' Programmatore. msg_show is disposed first so its default instance is rebuilt before the
         ' new text is set.
-        If Not CBool(login.raccoglitori_modifica) AndAlso login.txt_idutente.Text <> "Programmatore" Then
+        If Not login.raccoglitori_modifica AndAlso login.txt_idutente.Text <> "Programmatore" Then
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."
             msg_show.testo.Text = "L'utente non ha i permessi per accedere a questa funzione."
@@ -81,7 +81,7 @@ Public Class converti_fascicolo_in_sottocarpetta
             stringa = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
             ' 1 and 3 are adOpenKeyset and adLockOptimistic, which the recordsets in this class
             ' need for AddNew, Update and Delete.
-            r.Open(stringa, conn, 1, 3)
+            r.Open(stringa, conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not r.EOF
                 carpette.Items.Add(New inseriscidocumenti.ExtendComboBox(r.Fields("id").Value, r.Fields("categorie").Value))
                 r.MoveNext()
@@ -113,7 +113,7 @@ Public Class converti_fascicolo_in_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -124,7 +124,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         Dim recordset As New ADODB.RecordsetClass
         connessione.ConnectionString = loading.stringa_connect_db
         connessione.Open()
-        recordset.Open("carpette", connessione, 1, 3)
+        recordset.Open("carpette", connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         recordset.AddNew()
         recordset.Fields("nomecarpetta").Value = titolonuovo
         ' An empty icon is stored as 0.
@@ -147,7 +147,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         Dim recordset As New ADODB.RecordsetClass
         connessione.ConnectionString = loading.stringa_connect_db
         connessione.Open()
-        recordset.Open("fascicolo", connessione, 1, 3)
+        recordset.Open("fascicolo", connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         recordset.AddNew()
         recordset.Fields("nomefascicolo").Value = titolonuovo
         If iconanuova = "" Then
@@ -168,7 +168,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         Dim recordset As New ADODB.RecordsetClass
         connessione.ConnectionString = loading.stringa_connect_db
         connessione.Open()
-        recordset.Open("categorie", connessione, 1, 3)
+        recordset.Open("categorie", connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         recordset.AddNew()
         recordset.Fields("categorie").Value = titolonuovo
         If iconanuova = "" Then
@@ -188,7 +188,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         Dim recordset As New ADODB.RecordsetClass
         connessione.ConnectionString = loading.stringa_connect_db
         connessione.Open()
-        recordset.Open("Select * From " & nometabella & " where id=" & id, connessione, 1, 3)
+        recordset.Open("Select * From " & nometabella & " where id=" & id, connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Dim y As Object = recordset.Fields("icona").Value
         recordset.Close()
         connessione.Close()
@@ -207,7 +207,7 @@ Public Class converti_fascicolo_in_sottocarpetta
         Dim recordset As New ADODB.Recordset
         ' Loads every document of the fascicolo selected in visualizza_sottocarpette, whose id is
         ' in its column 3.
-        recordset.Open("Select * From doc where CInt(id_fascicolo)  = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems(0).SubItems(3).Text), connessione, 1, 3)
+        recordset.Open("Select * From doc where CInt(id_fascicolo)  = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems(0).SubItems(3).Text), connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Do While recordset.EOF = False
             Dim MyItem As ListViewItem = lista_iniziale.Items.Add(recordset.Fields("id").Value)
 
@@ -292,7 +292,7 @@ Public Class converti_fascicolo_in_sottocarpetta
             Dim rs As New ADODB.Recordset
 
             For i = 0 To lista_finale.Items.Count - 1
-                rs.Open("Select * From doc where id=" & CInt(lista_finale.Items(i).SubItems(0).Text), connessione, 1, 3)
+                rs.Open("Select * From doc where id=" & CInt(lista_finale.Items(i).SubItems(0).Text), connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 Do While rs.EOF = False
                     ' Memo documents keep their category and record the destination in legame_memo
                     ' and id_legame_memo; all other documents move to the destination category.
@@ -322,14 +322,14 @@ Public Class converti_fascicolo_in_sottocarpetta
                 ' referring to a removed record. Rows are deleted once per document; a repeated id
                 ' finds EOF at once and deletes nothing.
                 For i = 0 To lista_iniziale.Items.Count - 1
-                    rs.Open("Select * From fascicolo where id= " & CInt(lista_iniziale.Items(i).SubItems(3).Text), connessione, 1, 3)
+                    rs.Open("Select * From fascicolo where id= " & CInt(lista_iniziale.Items(i).SubItems(3).Text), connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     Do While rs.EOF = False
                         ' 1 is adAffectCurrent, so only the current record is deleted.
                         rs.Delete(1)
                         rs.MoveNext()
                     Loop
                     rs.Close()
-                    rs.Open("Select * From sottofascicolo where id= " & CInt(lista_iniziale.Items(i).SubItems(4).Text), connessione, 1, 3)
+                    rs.Open("Select * From sottofascicolo where id= " & CInt(lista_iniziale.Items(i).SubItems(4).Text), connessione, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     Do While rs.EOF = False
                         rs.Delete(1)
                         rs.MoveNext()
@@ -355,7 +355,7 @@ Public Class converti_fascicolo_in_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

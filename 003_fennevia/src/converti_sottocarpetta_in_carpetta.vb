@@ -26,7 +26,7 @@ Public Class converti_sottocarpetta_in_carpetta
         Dim rs As New ADODB.Recordset
         cn.ConnectionString = loading.stringa_connect_db
         cn.Open()
-        rs.Open("categorie", cn, 1, 3)
+        rs.Open("categorie", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
         rs.Fields("categorie").Value = titolonuovo
         ' An empty icon is stored as 0.
@@ -44,7 +44,7 @@ Public Class converti_sottocarpetta_in_carpetta
         Dim rs As New ADODB.Recordset
         cn.ConnectionString = loading.stringa_connect_db
         cn.Open()
-        rs.Open("carpette", cn, 1, 3)
+        rs.Open("carpette", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
         rs.Fields("nomecarpetta").Value = titolonuovo
         If iconanuova = "" Then iconanuova = 0
@@ -63,7 +63,7 @@ Public Class converti_sottocarpetta_in_carpetta
         Dim rs As New ADODB.Recordset
         cn.ConnectionString = loading.stringa_connect_db
         cn.Open()
-        rs.Open("fascicolo", cn, 1, 3)
+        rs.Open("fascicolo", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
         rs.Fields("nomefascicolo").Value = titolonuovo
         If iconanuova = "" Then iconanuova = 0
@@ -83,7 +83,7 @@ Public Class converti_sottocarpetta_in_carpetta
         Dim rs As New ADODB.Recordset
         cn.ConnectionString = loading.stringa_connect_db
         cn.Open()
-        rs.Open("Select * From " & nometabella & " where id=" & id, cn, 1, 3)
+        rs.Open("Select * From " & nometabella & " where id=" & id, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Dim icona = rs.Fields("icona").Value
         rs.Close()
         cn.Close()
@@ -94,7 +94,7 @@ Public Class converti_sottocarpetta_in_carpetta
         cn.ConnectionString = loading.stringa_connect_db
         cn.Open()
         Dim rs As New ADODB.Recordset
-        rs.Open("Select * From doc where CInt(id_associato)  = " & CInt(principale.ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+        rs.Open("Select * From doc where CInt(id_associato)  = " & CInt(principale.ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         Dim lista As ListViewItem
         Do While rs.EOF = False
             lista = lista_iniziale.Items.Add(rs.Fields("id").Value)
@@ -228,7 +228,7 @@ Public Class converti_sottocarpetta_in_carpetta
             cn.Open()
             Dim rs4 As New ADODB.Recordset
             For I As Integer = 0 To lista_finale.Items.Count - 1
-                rs4.Open("Select * From doc where CInt(id)=" & CInt(lista_finale.Items(I).SubItems(0).Text), cn, 1, 3)
+                rs4.Open("Select * From doc where CInt(id)=" & CInt(lista_finale.Items(I).SubItems(0).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 Do While rs4.EOF = False
                     ' Memo documents keep their categorie value and store the new folder in the
                     ' legame_memo fields instead.
@@ -254,19 +254,19 @@ Public Class converti_sottocarpetta_in_carpetta
             ' the main list and the form still closes.
             Try
                 For i As Integer = 0 To lista_iniziale.Items.Count - 1
-                    rs4.Open("Select * From carpette where id=" & CInt(lista_iniziale.Items(i).SubItems(2).Text), cn, 1, 3)
+                    rs4.Open("Select * From carpette where id=" & CInt(lista_iniziale.Items(i).SubItems(2).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     Do While rs4.EOF = False
                         rs4.Delete(AffectEnum.adAffectCurrent)
                         rs4.MoveNext()
                     Loop
                     rs4.Close()
-                    rs4.Open("Select * From fascicolo where CInt(id_associato) = " & CInt(lista_iniziale.Items(i).SubItems(2).Text), cn, 1, 3)
+                    rs4.Open("Select * From fascicolo where CInt(id_associato) = " & CInt(lista_iniziale.Items(i).SubItems(2).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     Do While rs4.EOF = False
                         rs4.Delete(AffectEnum.adAffectCurrent)
                         rs4.MoveNext()
                     Loop
                     rs4.Close()
-                    rs4.Open("Select * From sottofascicolo where CInt(id_fascicolo) = " & CInt(lista_iniziale.Items(i).SubItems(3).Text), cn, 1, 3)
+                    rs4.Open("Select * From sottofascicolo where CInt(id_fascicolo) = " & CInt(lista_iniziale.Items(i).SubItems(3).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     Do While rs4.EOF = False
                         rs4.Delete(AffectEnum.adAffectCurrent)
                         rs4.MoveNext()
@@ -289,7 +289,7 @@ Public Class converti_sottocarpetta_in_carpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

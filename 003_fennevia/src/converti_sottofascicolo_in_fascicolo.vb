@@ -62,7 +62,7 @@ Public Class converti_sottofascicolo_in_fascicolo
             loading.ScriviLogErroreData("  ***  ")
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -86,7 +86,7 @@ Public Class converti_sottofascicolo_in_fascicolo
                 loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
                 loading.ScriviLogErroreData("  ***  ")
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -338,7 +338,7 @@ Public Class converti_sottofascicolo_in_fascicolo
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ")
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
             Exit Sub

@@ -42,7 +42,7 @@ Public Class crea_carpette
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -208,7 +208,7 @@ Public Class crea_carpette
 
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' Chr(27) is the Escape key.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
@@ -345,7 +345,7 @@ Public Class crea_carpette
                     loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End Try
@@ -366,7 +366,7 @@ Public Class crea_carpette
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -32,7 +32,7 @@ Public Class crea_fascicolo
             ' Only groups bound to 'SottoCarpette' are listed, the same category that the group
             ' manager is opened with below.
             sql = "Select * From gruppo_contenitori where legame_gruppo ='SottoCarpette' ORDER BY nomegruppo Asc"
-            rs.Open(sql, cn, 1, 3)
+            rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             Do Until rs.EOF = True
                 combo_gruppo.Items.Add(New inseriscidocumenti.ExtendComboBox(CType(rs.Fields("id").Value, Integer), CType(rs.Fields("nomegruppo").Value, String)))
@@ -47,7 +47,7 @@ Public Class crea_fascicolo
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -222,7 +222,7 @@ Public Class crea_fascicolo
                     loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
                     loading.ScriviLogErroreData("  ***  ", False)
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                 End If
@@ -240,7 +240,7 @@ Public Class crea_fascicolo
             ' The two special categories are never offered as a target folder.
             sql = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) " &
             "ORDER BY categorie Asc"
-            rs.Open(sql, cn, 1, 3)
+            rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             Do Until rs.EOF = True
                 combo_carpetta.Items.Add(New inseriscidocumenti.ExtendComboBox(CType(rs.Fields("id").Value, Integer), CType(rs.Fields("categorie").Value, String)))
@@ -267,7 +267,7 @@ Public Class crea_fascicolo
             Catch ex As Exception
                 attendere.Close()
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
 
@@ -286,7 +286,7 @@ Public Class crea_fascicolo
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -310,7 +310,7 @@ Public Class crea_fascicolo
                 loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End If
@@ -329,7 +329,7 @@ Public Class crea_fascicolo
 
         sql = "Select * From carpette where id_categoria=" & scelta_categoria.Value
 
-        rs.Open(sql, cn, 1, 3)
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
         ' The blank first entry is a plain string, not an ExtendComboBox; the selection handlers
@@ -375,7 +375,7 @@ Public Class crea_fascicolo
             cn.ConnectionString = loading.stringa_connect_db
             cn.Open()
             sql = "Select COUNT(*) as TotalRecords From fascicolo"
-            rs.Open(sql, cn, 1, 3)
+            rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             If rs.Fields("TotalRecords").Value >= principale.maxinserifascicoligratis Then
                 splashdonazione.Dispose()
                 ' For example, 50 dossiers give conta = 100.
@@ -418,7 +418,7 @@ Public Class crea_fascicolo
                 cn.Open()
                 Dim scelta_categoria = DirectCast(combo_sottocarpetta.SelectedItem, inseriscidocumenti.ExtendComboBox)
                 sql = "Select * From carpette where id=" & scelta_categoria.Value
-                rs.Open(sql, cn, 1, 3)
+                rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 ' Only the id of the last row returned is kept. With no rows,
                 ' flag_aggiungicarpetta_idassociato keeps its previous value.
                 Do Until rs.EOF = True
@@ -470,7 +470,7 @@ Public Class crea_fascicolo
 
             ' Opens the whole fascicolo table with a keyset cursor (1) and optimistic locking (3)
             ' only so that AddNew and Update can insert one row.
-            rs.Open("fascicolo", cn, 1, 3)
+            rs.Open("fascicolo", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' The create button stays disabled while the blank first entry is selected, so the
             ' selected item is expected to be an ExtendComboBox carrying the subfolder id.
             Dim scelta_categoria = DirectCast(combo_sottocarpetta.SelectedItem, inseriscidocumenti.ExtendComboBox).Value
@@ -495,15 +495,15 @@ Public Class crea_fascicolo
             principale.aggiornatotalecontatorecategorie()
             Me.Close()
         Catch ex As Exception
-            If rs.State <> 0 AndAlso rs.EditMode = 0 Then rs.Close()
-            If cn.State <> 0 Then cn.Close()
+            If rs.State <> ADODB.ObjectStateEnum.adStateClosed AndAlso rs.EditMode = ADODB.EditModeEnum.adEditNone Then rs.Close()
+            If cn.State <> ADODB.ObjectStateEnum.adStateClosed Then cn.Close()
 
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

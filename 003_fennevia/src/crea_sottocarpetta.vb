@@ -20,8 +20,7 @@ Public Class crea_sottocarpetta
             cn.ConnectionString = loading.stringa_connect_db ' imposta stringa di connessione
             cn.Open()
             Dim query As String = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
-            ' Cursor type 1 is adOpenKeyset and lock type 3 is adLockOptimistic.
-            rs.Open((query), cn, 1, 3)
+            rs.Open((query), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not rs.EOF()
                 'ricava valore e lo mette in ID  in modo da poterlo utilizzare in modo trasparente
                 ComboBox1.Items.Add(New inseriscidocumenti.ExtendComboBox(CInt(rs.Fields("id").Value), rs.Fields("categorie").Value))
@@ -55,7 +54,7 @@ Public Class crea_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -87,7 +86,7 @@ Public Class crea_sottocarpetta
             cn.Open()
             Dim query As String
             query = "Select COUNT(*) as TotalRecords From carpette"
-            rs.Open((query), cn, 1, 3)
+            rs.Open((query), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' This counts every row in carpette, not only rows created by this dialog.
             If rs.Fields("TotalRecords").Value >= principale.maxinserimentisottocarpettegratis Then
                 ' Disposing the default form instance makes the next access create a fresh one, so
@@ -232,7 +231,7 @@ Public Class crea_sottocarpetta
             cn.ConnectionString = loading.stringa_connect_db ' imposta stringa di connessione
             cn.Open()
             Dim query As String = "Select * From gruppo_contenitori where legame_gruppo ='Carpette' ORDER BY nomegruppo Asc"
-            rs.Open((query), cn, 1, 3)
+            rs.Open((query), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do While Not rs.EOF()
                 combo_gruppo.Items.Add(New inseriscidocumenti.ExtendComboBox(CInt(rs.Fields("id").Value), rs.Fields("nomegruppo").Value))
                 rs.MoveNext()
@@ -246,7 +245,7 @@ Public Class crea_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -267,7 +266,7 @@ Public Class crea_sottocarpetta
 
         ' Users without the insert permission are stopped here unless their id is Programmatore.
         ' Exit Sub skips all loading.
-        If CBool(login.raccoglitori_inserisci) = False Then
+        If login.raccoglitori_inserisci = False Then
             If login.txt_idutente.Text <> "Programmatore" Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore."
@@ -442,7 +441,7 @@ Public Class crea_sottocarpetta
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Creata sottocarpetta nella carpetta ' *" & ComboBox1.Text & "* con nome " & risultato & " ' ", True)
                 ' Opening the table by name with a keyset, optimistic cursor is what allows AddNew
                 ' and Update.
-                rs.Open(("carpette"), cn, 1, 3)
+                rs.Open(("carpette"), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 rs.AddNew()
                 rs.Fields.Item("categorie").Value = principale.appoggiocategoria
 
@@ -460,7 +459,7 @@ Public Class crea_sottocarpetta
                 rs.Close()
 
                 'rricava valore appena inserito in carpetta
-                rs.Open("Select top 1 id From carpette ORDER BY id desc", cn, 1, 3)
+                rs.Open("Select top 1 id From carpette ORDER BY id desc", cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 Dim id_carpetta = rs.Fields("id").Value
                 rs.Close()
                 cn.Close()
@@ -492,7 +491,7 @@ Public Class crea_sottocarpetta
             attendere.Close()
             chiudi_risorse(rs, cn)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

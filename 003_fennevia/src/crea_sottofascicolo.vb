@@ -31,7 +31,7 @@ Public Class crea_sottofascicolo
 			Conn.ConnectionString = loading.stringa_connect_db
 			Conn.Open()
 			Query = "Select * From gruppo_contenitori where legame_gruppo ='Fascicoli' ORDER BY nomegruppo Asc"
-			RS.Open(Query, Conn, 1, 3)
+			RS.Open(Query, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 			While RS.EOF <> True
 				combo_gruppo.Items.Add(New inseriscidocumenti.ExtendComboBox(RS.Fields("id").Value, RS.Fields("nomegruppo").Value))
 				RS.MoveNext()
@@ -44,7 +44,7 @@ Public Class crea_sottofascicolo
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
 			gestione_errore.ShowDialog()
 		End Try
@@ -210,7 +210,7 @@ Public Class crea_sottofascicolo
 					loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
 					loading.ScriviLogErroreData("  ***  ", False)
 					gestione_errore.Dispose()
-					gestione_errore.testo.Text = ex.Message.ToString
+					gestione_errore.testo.Text = ex.Message
 					gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
 					gestione_errore.ShowDialog()
 				End If
@@ -228,7 +228,7 @@ Public Class crea_sottofascicolo
 
 			' These two categories are never offered as a parent.
 			Query = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
-			RS.Open(Query, Conn, 1, 3)
+			RS.Open(Query, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 			While RS.EOF <> True
 				combo_carpetta.Items.Add(New inseriscidocumenti.ExtendComboBox(RS.Fields("id").Value, RS.Fields("categorie").Value))
 				RS.MoveNext()
@@ -265,7 +265,7 @@ Public Class crea_sottofascicolo
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
 			gestione_errore.ShowDialog()
 		End Try
@@ -288,7 +288,7 @@ Public Class crea_sottofascicolo
 				loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
 				loading.ScriviLogErroreData("  ***  ", False)
 				gestione_errore.Dispose()
-				gestione_errore.testo.Text = ex.Message.ToString
+				gestione_errore.testo.Text = ex.Message
 				gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
 				gestione_errore.ShowDialog()
 			End If
@@ -307,7 +307,7 @@ Public Class crea_sottofascicolo
 			' Value is the category id.
 			Dim extended As inseriscidocumenti.ExtendComboBox = combo_carpetta.SelectedItem
 			Query = "Select * From carpette where id_categoria=" & extended.Value
-			RS.Open(Query, Conn, 1, 3)
+			RS.Open(Query, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 			combo_sottocarpetta.Items.Add(" ")
 			While RS.EOF <> True
@@ -353,7 +353,7 @@ Public Class crea_sottofascicolo
 			Conn.ConnectionString = loading.stringa_connect_db
 			Conn.Open()
 			Query = "Select COUNT(*) as TotalRecords From sottofascicolo"
-			RS.Open(Query, Conn, 1, 3)
+			RS.Open(Query, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 			' Once the row count reaches the free limit, the splash gets twice the count, e.g. 50
 			' rows gives conta = 100. Loading then continues.
@@ -400,7 +400,7 @@ Public Class crea_sottofascicolo
 
 			Dim extended As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
 			Query = "Select * From fascicolo where id_associato=" & extended.Value
-			RS.Open(Query, Conn, 1, 3)
+			RS.Open(Query, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 			While RS.EOF <> True
 				combo_fascicoli.Items.Add(New inseriscidocumenti.ExtendComboBox(RS.Fields("id").Value, RS.Fields("nomefascicolo").Value))
 				RS.MoveNext()
@@ -464,7 +464,7 @@ Public Class crea_sottofascicolo
 			ultimoid = 1
 			' Opens the whole table with keyset cursor and optimistic locking (1, 3) so
 			' AddNew/Update can append the row.
-			RS.Open("sottofascicolo", Conn, 1, 3)
+			RS.Open("sottofascicolo", Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 			Dim extended As inseriscidocumenti.ExtendComboBox = combo_carpetta.SelectedItem
 			Dim extended_car As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
 			Dim extended_fas As inseriscidocumenti.ExtendComboBox = combo_fascicoli.SelectedItem
@@ -506,7 +506,7 @@ Public Class crea_sottofascicolo
 			loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
 			loading.ScriviLogErroreData("  ***  ", False)
 			gestione_errore.Dispose()
-			gestione_errore.testo.Text = ex.Message.ToString
+			gestione_errore.testo.Text = ex.Message
 			gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
 			gestione_errore.ShowDialog()
 		End Try
@@ -535,7 +535,7 @@ Public Class crea_sottofascicolo
 		Conn.Open()
 		Dim extended As inseriscidocumenti.ExtendComboBox = combo_sottocarpetta.SelectedItem
 		Query = "Select * From carpette where id_categoria=" & extended.Value
-		RS.Open(Query, Conn, 1, 3)
+		RS.Open(Query, Conn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 		While RS.EOF <> True
 			' Every row overwrites the flag, so the last row's id wins. With no rows the previous
 			' value stays.

@@ -99,7 +99,7 @@ Public Class cronologia_modifiche_doc
 
             ' Rows arrive newest first. That order is kept inside each group.
             Dim oAccessSQL As String = "Select * From doc_logmodifiche ORDER BY data_modifica DESC"
-            Dim fileeseguibile = CStr(0)
+            Dim estensione = "0"
             Dim errori As Integer = 0
             Dim contatorepausa = 0
             Dim carpettaprec As String = ""
@@ -118,22 +118,22 @@ Public Class cronologia_modifiche_doc
                     colore = colonna
 
                     Try
-                        fileeseguibile = Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower
+                        estensione = Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower
 
                         ' Memo and event categories replace the file extension with their own
                         ' image key. The ContainsKey guards keep the first image registered under
                         ' each key, so later branches never overwrite it.
                         If (oAccessRecordset.Fields("categorie").Value = "Memo") Then
-                            fileeseguibile = ".memo"
-                            If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
+                            estensione = ".memo"
+                            If mImageList.Images.ContainsKey(estensione) = False Then
+                                mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\memo1.png"))
                             End If
                         End If
 
                         If (oAccessRecordset.Fields("categorie").Value = "Eventi da ricordare") Then
-                            fileeseguibile = ".eventi"
-                            If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
+                            estensione = ".eventi"
+                            If mImageList.Images.ContainsKey(estensione) = False Then
+                                mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\evento.png"))
                             End If
                         End If
 
@@ -142,12 +142,12 @@ Public Class cronologia_modifiche_doc
                             ' Extensions with no matching png in icon\icons fall back to the
                             ' generic icon under the same key.
                             If File.Exists(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png") Then
-                                If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                    mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
+                                If mImageList.Images.ContainsKey(estensione) = False Then
+                                    mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\" & Path.GetExtension(loading.percorsodoc.Text & "\" & oAccessRecordset.Fields("documento").Value.ToString).ToLower.Replace(".", "") & ".png"))
                                 End If
                             Else
-                                If mImageList.Images.ContainsKey(fileeseguibile) = False Then
-                                    mImageList.Images.Add(fileeseguibile, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
+                                If mImageList.Images.ContainsKey(estensione) = False Then
+                                    mImageList.Images.Add(estensione, ImmagineDaFile(Application.StartupPath & "\icon\icons\estensionenonpresente.png"))
 
                                 End If
                             End If
@@ -160,9 +160,9 @@ Public Class cronologia_modifiche_doc
                     ' The field text is converted to Boolean. Deleted entries get a second line,
                     ' "Eliminato", under the modification date.
                     If oAccessRecordset.Fields("elemento_eliminato").Value.ToString Then
-                        carpetta = ListView1.Items.Add(oAccessRecordset.Fields("data_modifica").Value.ToString + vbLf + "Eliminato", fileeseguibile)
+                        carpetta = ListView1.Items.Add(oAccessRecordset.Fields("data_modifica").Value.ToString + vbLf + "Eliminato", estensione)
                     Else
-                        carpetta = ListView1.Items.Add(oAccessRecordset.Fields("data_modifica").Value.ToString, fileeseguibile)
+                        carpetta = ListView1.Items.Add(oAccessRecordset.Fields("data_modifica").Value.ToString, estensione)
                     End If
 
                     ' The SubItems must be added in this exact order, one per column, 16 cells in
@@ -385,7 +385,7 @@ Public Class cronologia_modifiche_doc
             loading.ScriviLogErroreData("  ***  ")
             '***********************************************************
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -478,7 +478,7 @@ Public Class cronologia_modifiche_doc
 
     Private Sub ListView1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles ListView1.MouseDoubleClick
         '*** Se non sono admin o non ha i permessi non deve fare niente
-        If Not CBool(login.visualizza_cronologia) AndAlso login.txt_idutente.Text <> "Programmatore" Then
+        If Not login.visualizza_cronologia AndAlso login.txt_idutente.Text <> "Programmatore" Then
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."
             msg_show.testo.Text = "L'utente non ha i permessi per accedere a questa funzione."

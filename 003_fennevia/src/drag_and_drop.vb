@@ -7,7 +7,7 @@ Public Class drag_and_drop
 
 #Region "Codici Per muovere form selezionato"
 
-    Private Z As Boolean
+    Private trascinamento As Boolean
     Private X As Integer
     Private Y As Integer
 
@@ -15,7 +15,7 @@ Public Class drag_and_drop
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
-            Z = True
+            trascinamento = True
 
             ' The cursor's offset from the form's corner, kept fixed while dragging so the form
             ' does not jump.
@@ -29,7 +29,7 @@ Public Class drag_and_drop
 
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
 
-        If Z Then
+        If trascinamento Then
 
             Me.Top = MousePosition.Y - Y
 
@@ -41,7 +41,7 @@ Public Class drag_and_drop
 
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
 
-        Z = False
+        trascinamento = False
 
     End Sub
 #End Region
@@ -57,7 +57,7 @@ Public Class drag_and_drop
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
 
-            Z = True
+            trascinamento = True
 
             X = MousePosition.X - Me.Left
 
@@ -69,7 +69,7 @@ Public Class drag_and_drop
 
     Private Sub GunaPanel1_MouseMove(sender As Object, e As MouseEventArgs) Handles sopra.MouseMove
 
-        If Z Then
+        If trascinamento Then
 
             Me.Top = MousePosition.Y - Y
 
@@ -81,7 +81,7 @@ Public Class drag_and_drop
 
     Private Sub GunaPanel1_MouseUp(sender As Object, e As MouseEventArgs) Handles sopra.MouseUp
 
-        Z = False
+        trascinamento = False
 
     End Sub
 

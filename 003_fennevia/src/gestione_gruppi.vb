@@ -58,7 +58,7 @@ Public Class gestione_gruppi
             End If
             ' rs.Open runs only when flag is "contenitori" or "documenti". Any other value leaves
             ' no query text, and the open fails into the error handler below.
-            rs.Open(stringa, cn, 1, 3)
+            rs.Open(stringa, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             Do Until rs.EOF = True
                 Dim mitem As ListViewItem
                 mitem = Me.ListView1.Items.Add(rs.Fields("nomegruppo").Value, 0)
@@ -97,7 +97,7 @@ Public Class gestione_gruppi
             loading.ScriviLogErroreData("  - Utente: " + fennevia.principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -187,10 +187,10 @@ Public Class gestione_gruppi
                 If flag = "contenitori" Then
                     ' Cursor type 1 (keyset) with lock type 3 (optimistic) lets Delete and Update
                     ' write back through the recordset.
-                    rs.Open("Select * From gruppo_contenitori where id = " & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                    rs.Open("Select * From gruppo_contenitori where id = " & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
                 ElseIf flag = "documenti" Then
-                    rs.Open("Select * From gruppo_documenti where id = " & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                    rs.Open("Select * From gruppo_documenti where id = " & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 End If
 
                 ' The group row is removed first. The loop below then resets every record that
@@ -202,23 +202,23 @@ Public Class gestione_gruppi
                 ' the list.
                 If flag = "contenitori" Then
                     If combo_categoria.Text = "Schermata Iniziale" Then
-                        rs.Open("Select * From categorie where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                        rs.Open("Select * From categorie where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     End If
                     If combo_categoria.Text = "Carpette" Then
-                        rs.Open("Select * From carpette where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                        rs.Open("Select * From carpette where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     End If
                     If combo_categoria.Text = "SottoCarpette" Then
-                        rs.Open("Select * From fascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                        rs.Open("Select * From fascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     End If
                     If combo_categoria.Text = "Fascicoli" Then
-                        rs.Open("Select * From sottofascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                        rs.Open("Select * From sottofascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     End If
                     If combo_categoria.Text = "SottoFascicoli" Then
-                        rs.Open("Select * From sottofascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                        rs.Open("Select * From sottofascicolo where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                     End If
 
                 ElseIf flag = "documenti" Then
-                    rs.Open("Select * From doc where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, 1, 3)
+                    rs.Open("Select * From doc where id_gruppo=" & CInt(ListView1.SelectedItems(0).SubItems(1).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
                 End If
@@ -246,7 +246,7 @@ Public Class gestione_gruppi
                 loading.ScriviLogErroreData("  - Utente: " + fennevia.principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString()
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End Try

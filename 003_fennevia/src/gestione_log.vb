@@ -11,7 +11,7 @@ Public Class gestione_log
 
     Private Sub gestione_log_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Access needs visualizza_log true or the user id "Programmatore".
-        If Not CBool(login.visualizza_log) AndAlso login.txt_idutente.Text <> "Programmatore" Then
+        If Not login.visualizza_log AndAlso login.txt_idutente.Text <> "Programmatore" Then
             ' Disposing the default instance makes the next access build a fresh form.
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."

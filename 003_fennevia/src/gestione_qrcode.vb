@@ -64,7 +64,7 @@ Public Class gestione_qrcode
             cn.Open()
             strsql = "Select * From qrcode ORDER BY id Asc"
             ' 1 and 3 are adOpenKeyset and adLockOptimistic.
-            rs.Open(strsql, cn, 1, 3)
+            rs.Open(strsql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While (rs.EOF <> True)
                 ' The first column holds the id, and the edit, print and delete actions read it
                 ' back with CInt. Image index 0 is the only icon in mImageList.
@@ -199,7 +199,7 @@ Public Class gestione_qrcode
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -253,7 +253,7 @@ Public Class gestione_qrcode
                             ' Each selected row opens its own keyset recordset on its id and
                             ' deletes that record. Any failure ends the loop, and rows already
                             ' deleted stay removed from both the table and the list.
-                            rs3.Open("Select * From qrcode where id = " & CInt(lv.Text), cn3, 1, 3)
+                            rs3.Open("Select * From qrcode where id = " & CInt(lv.Text), cn3, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                             rs3.Delete()
                             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  QRcorde (" & lv.Text & " - " & lv.SubItems(1).Text & ") eliminato.", True)
                             rs3.Close()
@@ -269,7 +269,7 @@ Public Class gestione_qrcode
                         loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore : " & ex.Message, True)
                         loading.ScriviLogErroreData("  ***  ", False)
                         gestione_errore.Dispose()
-                        gestione_errore.testo.Text = ex.Message.ToString
+                        gestione_errore.testo.Text = ex.Message
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                         gestione_errore.ShowDialog()
                     End Try

@@ -2,7 +2,7 @@ Imports ADODB
 
 Public Class gestione_utenti
     ''' <summary>
-    ''' Colonne dei diritti della tabella utenti (create da loading.4.vb al passo 28), nello stesso
+    ''' Colonne dei diritti della tabella utenti (create da loading.passi_avvio.vb al passo 28), nello stesso
     ''' ordine delle caselle del form e dell'array diritti di salva_utente.
     ''' </summary>
     Public Shared ReadOnly colonne_diritti As String() = {
@@ -48,7 +48,7 @@ Public Class gestione_utenti
         loading.ScriviLogErroreData("  - Utente: " & login.txt_idutente.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
         loading.ScriviLogErroreData("  ***  ", False)
         gestione_errore.Dispose()
-        gestione_errore.testo.Text = ex.Message.ToString
+        gestione_errore.testo.Text = ex.Message
         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
         gestione_errore.ShowDialog()
     End Sub

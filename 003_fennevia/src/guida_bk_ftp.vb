@@ -1,5 +1,5 @@
 Public Class guida_bk_ftp
-    Private Z As Boolean
+    Private trascinamento As Boolean
     Private X, Y As Integer
     ''' <summary>
     ''' Only presses on the bare form surface start a drag; presses on labels or pictures go to
@@ -7,7 +7,7 @@ Public Class guida_bk_ftp
     ''' </summary>
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             ' Cursor offset from the form's corner, so dragging doesn't jump; e.g. cursor X 500
             ' with Left 450 gives X 50, and moving to 600 sets Left 550.
             X = Cursor.Position.X - Me.Left
@@ -15,13 +15,13 @@ Public Class guida_bk_ftp
         End If
     End Sub
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        If Z = True Then
+        If trascinamento = True Then
             Me.Top = Cursor.Position.Y - Y
             Me.Left = Cursor.Position.X - X
         End If
     End Sub
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
-        Z = False
+        trascinamento = False
     End Sub
     Private Sub bt_chiudi_MouseHover(sender As Object, e As EventArgs) Handles bt_chiudi.MouseHover
         bt_chiudi.ForeColor = Color.Red
@@ -59,7 +59,7 @@ Public Class guida_bk_ftp
     End Sub
 
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = ChrW(27) Then Close()
+        If e.KeyChar = ChrW(Keys.Escape) Then Close()
     End Sub
 
     Private Sub visualizza_CheckedChanged(sender As Object, e As EventArgs) Handles visualizza.CheckedChanged

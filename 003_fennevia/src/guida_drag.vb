@@ -1,9 +1,9 @@
 Public Class guida_drag
-    Dim Z As Boolean
+    Dim trascinamento As Boolean
     Dim X, Y As Integer
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             ' Keeps the cursor's offset from the form's corner, so the grab point stays under the
             ' pointer. For example, cursor at 500 with Left at 420 gives 80.
             X = Cursor.Position.X - Me.Left
@@ -12,7 +12,7 @@ Public Class guida_drag
     End Sub
 
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        If Z Then
+        If trascinamento Then
             Me.Top = Cursor.Position.Y - Y
             Me.Left = Cursor.Position.X - X
         End If
@@ -20,7 +20,7 @@ Public Class guida_drag
 
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
         ' Any button release ends the drag, though only the left button starts one.
-        Z = False
+        trascinamento = False
     End Sub
     Private Sub bt_chiudi_MouseHover(sender As Object, e As EventArgs) Handles bt_chiudi.MouseHover
         bt_chiudi.ForeColor = Color.Red
@@ -62,7 +62,7 @@ Public Class guida_drag
 
     End Sub
     Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
         End If
     End Sub

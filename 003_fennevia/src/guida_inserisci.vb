@@ -3,12 +3,12 @@
 ''' [generale] guida_inserisci di impostazioni.ini vale 0; la spunta la porta a 1.
 ''' </summary>
 Public Class guida_inserisci
-    Dim Zg As Boolean
+    Dim trascinamento As Boolean
     Dim Xg, Yg As Integer
 
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Zg = True
+            trascinamento = True
             ' Scostamento del cursore dall'angolo del form, così il form si sposta senza saltare.
             Xg = Cursor.Position.X - Me.Left
             Yg = Cursor.Position.Y - Me.Top
@@ -16,14 +16,14 @@ Public Class guida_inserisci
     End Sub
 
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        If Zg Then
+        If trascinamento Then
             Me.Top = Cursor.Position.Y - Yg
             Me.Left = Cursor.Position.X - Xg
         End If
     End Sub
 
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
-        Zg = False
+        trascinamento = False
     End Sub
 
     Private Sub bt_chiudi_MouseHover(sender As Object, e As EventArgs) Handles bt_chiudi.MouseHover

@@ -1,12 +1,12 @@
 Public Class guida_split
 
 #Region "movimento form driguida"
-    Dim Zg As Boolean
+    Dim trascinamento As Boolean
     Dim Xg, Yg As Integer
 
     Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Zg = True
+            trascinamento = True
             ' Remember the cursor's offset from the form's corner so the form moves without
             ' jumping while the left button is held.
             Xg = Cursor.Position.X - Me.Left
@@ -15,14 +15,14 @@ Public Class guida_split
     End Sub
 
     Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
-        If Zg Then
+        If trascinamento Then
             Me.Top = Cursor.Position.Y - Yg
             Me.Left = Cursor.Position.X - Xg
         End If
     End Sub
 
     Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
-        Zg = False
+        trascinamento = False
     End Sub
 #End Region
 

@@ -155,12 +155,12 @@ Public Class inseriscipiudocumenti
                 End If
 
             Catch ex As Exception
-                loading.ScriviLogErroreData("  ***  ", 0)
-                loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-                loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-                loading.ScriviLogErroreData("  ***  ", 0)
+                loading.ScriviLogErroreData("  ***  ", False)
+                loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+                loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+                loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End Try
@@ -309,12 +309,12 @@ Public Class inseriscipiudocumenti
 
                         Catch ex As Exception
                             attendere.Close()
-                            loading.ScriviLogErroreData("  ***  ", 0)
-                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-                            loading.ScriviLogErroreData("  ***  ", 0)
+                            loading.ScriviLogErroreData("  ***  ", False)
+                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+                            loading.ScriviLogErroreData("  ***  ", False)
                             gestione_errore.Dispose()
-                            gestione_errore.testo.Text = ex.Message.ToString
+                            gestione_errore.testo.Text = ex.Message
                             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                             gestione_errore.ShowDialog()
                         End Try
@@ -414,14 +414,14 @@ Public Class inseriscipiudocumenti
                                 ProgressBar1.Value = 0
                             End Try
                         Catch ex As Exception
-                            loading.ScriviLogErroreData("  ***  ", 0)
-                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-                            loading.ScriviLogErroreData("  ***  ", 0)
+                            loading.ScriviLogErroreData("  ***  ", False)
+                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+                            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+                            loading.ScriviLogErroreData("  ***  ", False)
                             attendere.Close()
 
                             gestione_errore.Dispose()
-                            gestione_errore.testo.Text = ex.Message.ToString
+                            gestione_errore.testo.Text = ex.Message
                             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                             gestione_errore.ShowDialog()
                             Exit Sub
@@ -505,7 +505,7 @@ Public Class inseriscipiudocumenti
     Private Sub acquisiscipiupagine_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         'verifica permessi utente
-        If Not CBool(login.documenti_inserisci) Then
+        If Not login.documenti_inserisci Then
             If login.txt_idutente.Text <> "Programmatore" Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore."
@@ -552,12 +552,12 @@ Public Class inseriscipiudocumenti
             loading.Pausa(4000)
             SvuotaDir(loading.percorsodoc.Text + "\temp")
         Catch ex As Exception
-            loading.ScriviLogErroreData("  ***  ", 0)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -717,12 +717,12 @@ Public Class inseriscipiudocumenti
 
             disattivatasti()
 
-            loading.ScriviLogErroreData("  ***  ", 0)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -929,12 +929,12 @@ Public Class inseriscipiudocumenti
             disattivatasti()
 
             attendere.Close()
-            loading.ScriviLogErroreData("  ***  ", 0)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -1020,14 +1020,14 @@ Public Class inseriscipiudocumenti
                     End Try
 
                 Catch ex As Exception
-                    loading.ScriviLogErroreData("  ***  ", 0)
-                    loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-                    loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-                    loading.ScriviLogErroreData("  ***  ", 0)
+                    loading.ScriviLogErroreData("  ***  ", False)
+                    loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+                    loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+                    loading.ScriviLogErroreData("  ***  ", False)
                     attendere.Close()
 
                     gestione_errore.Dispose()
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                     gestione_errore.ShowDialog()
                     Exit Sub
@@ -1066,14 +1066,14 @@ Public Class inseriscipiudocumenti
         Catch ex As Exception
             attendere.Close()
 
-            loading.ScriviLogErroreData("  ***  ", 0)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -1091,7 +1091,7 @@ Public Class inseriscipiudocumenti
             Catch ex As Exception
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End Try
@@ -1145,12 +1145,12 @@ Public Class inseriscipiudocumenti
             loading.Pausa(9000)
         Catch ex As Exception
 
-            loading.ScriviLogErroreData("  ***  ", 0)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, 1)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            loading.ScriviLogErroreData("  ***  ", False)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

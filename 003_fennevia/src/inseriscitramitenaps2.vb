@@ -137,7 +137,7 @@ Public Class inseriscitramitenaps2
 
         ' Users without insert permission are turned away unless their login id is exactly
         ' "Programmatore".
-        If Not CBool(login.documenti_inserisci) Then
+        If Not login.documenti_inserisci Then
             If login.txt_idutente.Text <> "Programmatore" Then
                 ' Disposing the default instance makes the next reference build a fresh dialog, so
                 ' nothing from an earlier message carries over.
@@ -211,11 +211,11 @@ Public Class inseriscitramitenaps2
             Try
                 ' These three strings match the ones written by salvafileini. An unknown value
                 ' leaves the designer default, WIA.
-                If ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "driver_sorgente").ToString = "twain" Then
+                If ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "driver_sorgente") = "twain" Then
                     ck_driver_twain.Checked = True
-                ElseIf ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "driver_sorgente").ToString = "wia" Then
+                ElseIf ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "driver_sorgente") = "wia" Then
                     ck_driver_wia.Checked = True
-                ElseIf ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "driver_sorgente").ToString = "naps2esterno" Then
+                ElseIf ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "driver_sorgente") = "naps2esterno" Then
                     ck_driver_avanzata.Checked = True
                 End If
             Catch ex As Exception
@@ -229,36 +229,36 @@ Public Class inseriscitramitenaps2
                 ' only for an item already present. No handler fills the list for the external
                 ' driver, so its saved name is added here first.
                 If ck_driver_avanzata.Checked Then
-                    lista_sorgente.Items.Add(ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "sorgente_scanner").ToString)
+                    lista_sorgente.Items.Add(ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "sorgente_scanner"))
                     loading.Pausa(0)
-                    lista_sorgente.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "sorgente_scanner").ToString
+                    lista_sorgente.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "sorgente_scanner")
                 Else
-                    lista_sorgente.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "sorgente_scanner").ToString
+                    lista_sorgente.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "sorgente_scanner")
                 End If
 
                 ' Each value goes through VB's string-to-Boolean or string-to-Integer conversion.
                 ' A missing key reads as "" and throws, and the outer Catch then leaves this
                 ' setting and every later one at its default. Keep these keys in step with the
                 ' ones written by salvafileini.
-                ck_interfaccia.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "interfaccia").ToString
-                ck_interfaccia1.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "interfaccia1").ToString
-                allineamento.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "allineamento").ToString
-                scala.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "scala").ToString
-                alimentazione_carta.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "alimentazione_carta").ToString
-                prof_bit.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "prof_bit").ToString
-                dimensione_pagina.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dimensione_pagina").ToString
-                dpi.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dpi").ToString
-                luminosita.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "luminosita").ToString
-                contrasto.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "contrasto").ToString
-                compressione.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "compressione").ToString
-                soglia_bianco.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "soglia_bianco").ToString
-                elimina_page_vuote.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "elimina_page_vuote").ToString
-                capovolgi_front_retro.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "capovolgi_front_retro").ToString
-                adatta_pagina.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "adatta_pagina").ToString
-                allinea_pagine.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "allinea_pagine").ToString
+                ck_interfaccia.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "interfaccia")
+                ck_interfaccia1.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "interfaccia1")
+                allineamento.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "allineamento")
+                scala.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "scala")
+                alimentazione_carta.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "alimentazione_carta")
+                prof_bit.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "prof_bit")
+                dimensione_pagina.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dimensione_pagina")
+                dpi.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dpi")
+                luminosita.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "luminosita")
+                contrasto.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "contrasto")
+                compressione.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "compressione")
+                soglia_bianco.Value = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "soglia_bianco")
+                elimina_page_vuote.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "elimina_page_vuote")
+                capovolgi_front_retro.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "capovolgi_front_retro")
+                adatta_pagina.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "adatta_pagina")
+                allinea_pagine.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "allinea_pagine")
                 Try
                     ' A missing "ocr" key throws here and falls back to quality 95 with OCR on.
-                    ck_ocr.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "ocr").ToString
+                    ck_ocr.Checked = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "ocr")
                 Catch ex As Exception
                     compressione.Value = 95
                     ck_ocr.Checked = True
@@ -332,12 +332,12 @@ Public Class inseriscitramitenaps2
         WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "sorgente_scanner", lista_sorgente.Text)
         WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "interfaccia", ck_interfaccia.Checked.ToString)
         WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "interfaccia1", ck_interfaccia1.Checked.ToString)
-        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "allineamento", allineamento.Text.ToString)
-        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "scala", scala.Text.ToString)
-        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "alimentazione_carta", alimentazione_carta.Text.ToString)
-        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "prof_bit", prof_bit.Text.ToString)
-        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dimensione_pagina", dimensione_pagina.Text.ToString)
-        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dpi", dpi.Text.ToString)
+        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "allineamento", allineamento.Text)
+        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "scala", scala.Text)
+        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "alimentazione_carta", alimentazione_carta.Text)
+        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "prof_bit", prof_bit.Text)
+        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dimensione_pagina", dimensione_pagina.Text)
+        WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "dpi", dpi.Text)
         WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "luminosita", luminosita.Value.ToString)
         WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "contrasto", contrasto.Value.ToString)
         WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "compressione", compressione.Value.ToString)
@@ -461,12 +461,12 @@ Public Class inseriscitramitenaps2
                 dpi_impostazione = "Dpi1200"
             End If
             loading.Pausa(900)
-            Dim versione_widiriveraPI As String = ""
+            Dim versione_wia As String = ""
             ' Any other text, including TWAIN's "Standard", maps to Wia20.
             If versione_driver.Text = "Wia 1.0" Then
-                versione_widiriveraPI = "Wia10"
+                versione_wia = "Wia10"
             Else
-                versione_widiriveraPI = "Wia20"
+                versione_wia = "Wia20"
             End If
 
             ' Stays empty for the external driver, whose driver name is read from the settings
@@ -497,8 +497,8 @@ Public Class inseriscitramitenaps2
             stream2__2.WriteLine("<ScanProfile>")
             stream2__2.WriteLine("<Device>")
             If ck_driver_avanzata.Checked Then
-                stream2__2.WriteLine("<ID>" & ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternoid").ToString & "</ID>")
-                stream2__2.WriteLine("<Name>" & ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternonome").ToString & "</Name>")
+                stream2__2.WriteLine("<ID>" & ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternoid") & "</ID>")
+                stream2__2.WriteLine("<Name>" & ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternonome") & "</Name>")
             Else
                 If driver_sorgente = "wia" Then
                     ' deviceinfo is filled from index 1, following WIA's 1-based DeviceInfos, so
@@ -515,7 +515,7 @@ Public Class inseriscitramitenaps2
 
             stream2__2.WriteLine("</Device>")
             If ck_driver_avanzata.Checked Then
-                stream2__2.WriteLine("<DriverName>" & ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternotipo").ToString & "</DriverName>")
+                stream2__2.WriteLine("<DriverName>" & ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternotipo") & "</DriverName>")
             Else
                 stream2__2.WriteLine("<DriverName>" & driver_sorgente & "</DriverName>")
             End If
@@ -552,7 +552,7 @@ Public Class inseriscitramitenaps2
             stream2__2.WriteLine("<WiaRetryOnFailure>false</WiaRetryOnFailure>")
             stream2__2.WriteLine("<WiaDelayBetweenScans>false</WiaDelayBetweenScans>")
             stream2__2.WriteLine("<WiaDelayBetweenScansSeconds>2</WiaDelayBetweenScansSeconds>")
-            stream2__2.WriteLine("<WiaVersion>" & versione_widiriveraPI & "</WiaVersion>")
+            stream2__2.WriteLine("<WiaVersion>" & versione_wia & "</WiaVersion>")
             stream2__2.WriteLine("<FlipDuplexedPages>" & capovolgi_front_retro.Checked.ToString.ToLower & "</FlipDuplexedPages>")
 
             stream2__2.WriteLine("</ScanProfile>")
@@ -615,8 +615,7 @@ Public Class inseriscitramitenaps2
                 percorsofile = percorso_file_temp & ".pdf"
             End If
 
-            Dim ristro As String = "-o " & Chr(34) & percorsofile & Chr(34) & " -p  fennevia -v -f" & ocr & " --progress --pdfcompat A3-b "
-            prg.StartInfo.Arguments = ristro
+            prg.StartInfo.Arguments = "-o " & Chr(34) & percorsofile & Chr(34) & " -p  fennevia -v -f" & ocr & " --progress --pdfcompat A3-b "
 
             
             prg.Start()
@@ -704,7 +703,7 @@ Public Class inseriscitramitenaps2
             Call loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -767,7 +766,7 @@ Public Class inseriscitramitenaps2
                 Try
                     ' The saved version is restored before the fallback below picks the first
                     ' item.
-                    versione_driver.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "versione_driver").ToString
+                    versione_driver.Text = ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "versione_driver")
                 Catch ex As Exception
 
                 End Try
@@ -792,7 +791,7 @@ Public Class inseriscitramitenaps2
             Call loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -967,15 +966,15 @@ Public Class inseriscitramitenaps2
         ' profiles the last one wins.
         While reader__2.Read()
             If reader__2.NodeType = XmlNodeType.Element Then
-                If reader__2.Name = "ID" Then WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternoid", reader__2.ReadInnerXml.ToString)
-                If reader__2.Name = "Name" Then WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternonome", reader__2.ReadInnerXml.ToString)
-                If reader__2.Name = "DriverName" Then WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternotipo", reader__2.ReadInnerXml.ToString)
+                If reader__2.Name = "ID" Then WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternoid", reader__2.ReadInnerXml)
+                If reader__2.Name = "Name" Then WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternonome", reader__2.ReadInnerXml)
+                If reader__2.Name = "DriverName" Then WriteIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternotipo", reader__2.ReadInnerXml)
 
             End If
         End While
         reader__2.Dispose()
         loading.Pausa(9)
-        If Len(ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternonome").ToString) > 0 Then
+        If Len(ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternonome")) > 0 Then
             lista_sorgente.Items.Add(ReadIniData(Application.StartupPath & "\impostazioni_naps2.dll", "naps2esternonome"))
         End If
         loading.Pausa(9)

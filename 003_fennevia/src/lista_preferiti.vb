@@ -92,7 +92,7 @@ Public Class lista_preferiti
 
         Dim folderQry As String = "Select * From categorie"
         ' 1 and 3 are the ADODB keyset cursor and optimistic lock.
-        oRs.Open(folderQry, oCon, 1, 3)
+        oRs.Open(folderQry, oCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         While oRs.EOF = False
             Try
@@ -128,7 +128,7 @@ Public Class lista_preferiti
 
 
         Dim folderQry As String = "Select * From carpette"
-        oRs.Open(folderQry, oCon, 1, 3)
+        oRs.Open(folderQry, oCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         While oRs.EOF = False
             Try
@@ -162,7 +162,7 @@ Public Class lista_preferiti
 
 
         Dim folderQry As String = "Select * From fascicolo"
-        oRs.Open(folderQry, oCon, 1, 3)
+        oRs.Open(folderQry, oCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         While oRs.EOF = False
             Try
@@ -196,7 +196,7 @@ Public Class lista_preferiti
 
 
         Dim folderQry As String = "Select * From sottofascicolo"
-        oRs.Open(folderQry, oCon, 1, 3)
+        oRs.Open(folderQry, oCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         While oRs.EOF = False
             Try
@@ -244,7 +244,7 @@ Public Class lista_preferiti
             query = "Select * From preferiti INNER JOIN doc ON  preferiti.id_documento=doc.id ORDER BY preferiti.data desc"
 
 
-            oRs.Open(query, oCon, 1, 3)
+            oRs.Open(query, oCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             While oRs.EOF = False
 
@@ -491,13 +491,13 @@ Public Class lista_preferiti
             ' Disposing the default instance makes the next access create a fresh form, so text
             ' from an earlier error is not carried over.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
             attendere.Close()
-            If oRs.State <> 0 Then oRs.Close()
-            If oCon.State <> 0 Then oCon.Close()
+            If oRs.State <> ADODB.ObjectStateEnum.adStateClosed Then oRs.Close()
+            If oCon.State <> ADODB.ObjectStateEnum.adStateClosed Then oCon.Close()
         End Try
         ' Zero-padded to 8 digits, e.g. 42 rows give "00000042". It also runs after a failed fill,
         ' counting the rows added so far.
@@ -533,7 +533,7 @@ Public Class lista_preferiti
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
                 Exit Sub
@@ -579,7 +579,7 @@ Public Class lista_preferiti
 
             ' CInt turns the item text into a number before it is concatenated into the query.
             ' With no selected item, SelectedItems(0) throws and the Catch reports it.
-            oq.Open("Select * From preferiti where id_documento =" & CInt(ListView1.SelectedItems(0).SubItems(0).Text), oConn, 1, 3)
+            oq.Open("Select * From preferiti where id_documento =" & CInt(ListView1.SelectedItems(0).SubItems(0).Text), oConn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' With the keyset cursor (1) RecordCount gives the real count. The log line is written
             ' before the row is deleted.
             If oq.RecordCount >= 1 Then
@@ -592,11 +592,11 @@ Public Class lista_preferiti
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
-            If oq.State <> 0 Then oq.Close()
+            If oq.State <> ADODB.ObjectStateEnum.adStateClosed Then oq.Close()
             oConn.Close()
         End Try
         Timer1.Start()

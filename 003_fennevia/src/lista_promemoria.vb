@@ -639,7 +639,7 @@ Public Class lista_promemoria
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -664,7 +664,7 @@ Public Class lista_promemoria
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
                 ' Copy without overwrite throws if the target already exists. The Catch's message
                 ' is written for that case.
-                System.IO.File.Copy(loading.percorsodoc.Text & "\stampa.pdf", SaveFileDialog1.FileName.ToString())
+                System.IO.File.Copy(loading.percorsodoc.Text & "\stampa.pdf", SaveFileDialog1.FileName)
                 principale.operazioneconclusa()
             End If
 
@@ -677,7 +677,7 @@ Public Class lista_promemoria
             loading.ScriviLogErroreData("  ***  ", False)
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore sul file."
-            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName.ToString()).ToString & " non puo' essere sovrascritto, cambiare nome."
+            msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName) & " non puo' essere sovrascritto, cambiare nome."
             msg_show.icona = "autoclose"
             msg_show.contatorechiusura = 10
             msg_show.ShowDialog()
@@ -720,7 +720,7 @@ Public Class lista_promemoria
             loading.ScriviLogErroreData("  - Utente " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

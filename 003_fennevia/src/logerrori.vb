@@ -32,8 +32,8 @@ Public Class logerrori
         allegato.Text = Application.StartupPath & "\error.log"
         ' FileInfo.Length throws if error.log does not exist, so the log must be there when the
         ' dialog loads.
-        Dim favoriteFile__1 As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(allegato.Text)
-        dimensionifile.Text = loading.ritornadimensione(favoriteFile__1.Length, 1)
+        Dim infofile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(allegato.Text)
+        dimensionifile.Text = loading.ritornadimensione(infofile.Length, 1)
 
 
         Me.sopra1.BackColor = Color.FromArgb(loading.coloreuno + 35, loading.coloredue + 35, loading.coloretre + 35)
@@ -159,7 +159,7 @@ Public Class logerrori
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

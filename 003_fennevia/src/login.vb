@@ -2,7 +2,7 @@ Imports ADODB
 
 Public Class login
     ' Dati dell'utente che ha effettuato l'accesso, copiati dalla sua riga della tabella utenti.
-    ' All'avvio senza login (loading.4.vb, passo 35) vengono impostati tutti a True e
+    ' All'avvio senza login (loading.passi_avvio.vb, passo 35) vengono impostati tutti a True e
     ' datacreazione a "00/00/0000 00:00:00", per questo i campi di testo sono String.
     Public nomeutente As String = ""
     Public password_utente As String = ""
@@ -47,7 +47,7 @@ Public Class login
 
     ''' <summary>
     ''' Cerca l'utente nella tabella utenti e confronta password_utente con SHA1(MD5(password)),
-    ''' lo stesso hash con cui il programma crea l'Amministratore (loading.4.vb, passo 28).
+    ''' lo stesso hash con cui il programma crea l'Amministratore (loading.passi_avvio.vb, passo 28).
     ''' Se corrispondono copia nei campi pubblici i dati e i diritti della riga e restituisce True.
     ''' Gli errori del database arrivano al chiamante.
     ''' </summary>
@@ -165,7 +165,7 @@ Public Class login
                 ' Il ruolo ("Programmatore", "Partner") è il nome dell'utente: attiva_admin lo legge.
                 principale.amministratore = nomeutente
 
-                ' Come l'avvio senza login (loading.4.vb, passo 35): apre principale e nasconde
+                ' Come l'avvio senza login (loading.passi_avvio.vb, passo 35): apre principale e nasconde
                 ' questa finestra, che resta in memoria perché gli altri form ne leggono i campi.
                 principale.TopMost = True
                 principale.Show()
@@ -188,7 +188,7 @@ Public Class login
             loading.ScriviLogErroreData("  - Utente: " & txt_idutente.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -317,7 +317,7 @@ Public Class manutenzione
             loading.ScriviLogErroreData("  ***  ", False)
             ' A server reply about an invalid domain only asks the user to check the addresses.
             ' Any other SMTP failure opens the full error window with message and trace.
-            If ex.Message.ToString.Contains("invalid domain") Then
+            If ex.Message.Contains("invalid domain") Then
                 msg_show.Dispose()
                 msg_show.titolo.Text = "Errore."
                 msg_show.testo.Text = "Verificare le email e riprovare."
@@ -326,7 +326,7 @@ Public Class manutenzione
                 Exit Sub
             Else
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
             End If
@@ -337,7 +337,7 @@ Public Class manutenzione
             loading.ScriviLogErroreData("  ***  ", False)
             attendere.Close()
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

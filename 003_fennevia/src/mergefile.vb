@@ -98,7 +98,7 @@ Public Class mergefile
             ' ADODB rejects a parameter size of 0, so an empty category is sent with size 1.
             cmd.Parameters.Append(cmd.CreateParameter("categorie", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, categoria.Length), categoria))
 
-            rs.Open(cmd, , 1, 3)
+            rs.Open(cmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While (Not rs.EOF())
                 ' The extension test is case-sensitive, so files ending in ".PDF" are not listed.
                 If Path.GetExtension(rs.Fields("documento").Value) = ".pdf" Then
@@ -106,8 +106,8 @@ Public Class mergefile
                     If Not String.IsNullOrEmpty(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) Then
                         If File.Exists(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value) = True Then
 
-                            Dim fileyy As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value)
-                            filesize = loading.ritornadimensione(fileyy.Length, 1)
+                            Dim infofile As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(loading.percorsodoc.Text & "\" & rs.Fields("documento").Value)
+                            filesize = loading.ritornadimensione(infofile.Length, 1)
                         End If
                     End If
 
@@ -149,7 +149,7 @@ Public Class mergefile
             gestione_errore.Dispose()
 
 
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
 
@@ -568,7 +568,7 @@ Public Class mergefile
             gestione_errore.Dispose()
 
 
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
 
@@ -668,7 +668,7 @@ Public Class mergefile
 
                         ' Cursor type 1 and lock type 3 are adOpenKeyset and adLockOptimistic,
                         ' which allow AddNew and Delete.
-                        rs.Open("doc", con, 1, 3)
+                        rs.Open("doc", con, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                         rs.AddNew()
 
                         rs.Fields("descrizione").Value = nomedocumentoaggiungi
@@ -699,7 +699,7 @@ Public Class mergefile
 
                             For cancello As Integer = 0 To ListView2.Items.Count - 1
                                 ' CInt makes the id spliced into the SQL numeric.
-                                rs.Open("Select * From doc where id = " & CInt(ListView2.Items(cancello).SubItems(3).Text), con, 1, 3)
+                                rs.Open("Select * From doc where id = " & CInt(ListView2.Items(cancello).SubItems(3).Text), con, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
                                 rs.Delete()
                                 rs.Close()
@@ -736,7 +736,7 @@ Public Class mergefile
                     gestione_errore.Dispose()
 
 
-                    gestione_errore.testo.Text = ex.Message.ToString
+                    gestione_errore.testo.Text = ex.Message
                     gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
 

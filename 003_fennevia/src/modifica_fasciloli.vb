@@ -30,7 +30,7 @@ Public Class modifica_fasciloli
             db.Open()
 
             Dim sql As String = "Select * From gruppo_contenitori where legame_gruppo ='SottoCarpette' ORDER BY nomegruppo Asc"
-            rs.Open(sql, db, 1, 3)
+            rs.Open(sql, db, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 combo_gruppo.Items.Add(New inseriscidocumenti.ExtendComboBox(rs.Fields("id").Value, rs.Fields("nomegruppo").Value))
                 rs.MoveNext()
@@ -46,7 +46,7 @@ Public Class modifica_fasciloli
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -105,7 +105,7 @@ Public Class modifica_fasciloli
             ' The id comes from column 3 of the row selected in visualizza_sottocarpette. If no
             ' row is selected or the text is not numeric, the exception is swallowed, the name
             ' stays blank and iconaselect keeps its default.
-            rs.Open("Select * From fascicolo where id = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems(3).Text), db, 1, 3)
+            rs.Open("Select * From fascicolo where id = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems(3).Text), db, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             nomefascicolo.Text = rs.Fields("nomefascicolo").Value
             nomeoriginalefascicoli = rs.Fields("nomefascicolo").Value
 
@@ -256,7 +256,7 @@ Public Class modifica_fasciloli
             db.Open()
             Dim rs As New ADODB.Recordset
             Dim gruppo As inseriscidocumenti.ExtendComboBox = combo_gruppo.SelectedItem
-            rs.Open("Select * From fascicolo where id = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems(3).Text), db, 1, 3)
+            rs.Open("Select * From fascicolo where id = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems(3).Text), db, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             rs.Fields("nomefascicolo").Value = nomefascicolo.Text
             rs.Fields("icona").Value = list_icone.SelectedItems.Item(0).SubItems(1).Text
             ' Choosing the blank entry writes id_gruppo 0.
@@ -281,7 +281,7 @@ Public Class modifica_fasciloli
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -333,14 +333,14 @@ Public Class modifica_fasciloli
         Dim finfo As System.IO.FileInfo
         Dim lvi As ListViewItem
         For Each finfo In dinfo.GetFiles("*.png")
-            Dim rts As String = finfo.Name
+            Dim nomefile As String = finfo.Name
 
             ' The file name serves as both image key and stored code, so a custom icon is saved
             ' as, for example, "abc.png".
-            lvi = list_icone.Items.Add(finfo.Name, CStr(finfo.Name))
-            lvi.SubItems.Add(CStr(finfo.Name))
+            lvi = list_icone.Items.Add(finfo.Name, finfo.Name)
+            lvi.SubItems.Add(finfo.Name)
 
-            Select Case rts.Chars(0).ToString().ToUpper()
+            Select Case nomefile.Chars(0).ToString().ToUpper()
                 Case "A", "B", "C"
 
                     groupA.Items.Add(lvi)
@@ -362,7 +362,7 @@ Public Class modifica_fasciloli
 
                 Case Else
 
-                    If IsNumeric(rts.Chars(0).ToString()) Then
+                    If IsNumeric(nomefile.Chars(0).ToString()) Then
                         group0a9.Items.Add(lvi)
                     Else
                         groupaltri.Items.Add(lvi)

@@ -48,7 +48,7 @@ Public Class modifica_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -77,7 +77,7 @@ Public Class modifica_sottocarpetta
     Private Sub Modifica_Sotto_Carpetta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' The user "Programmatore" bypasses the modify permission.
-        If CBool(login.raccoglitori_modifica) = False AndAlso login.txt_idutente.Text <> "Programmatore" Then
+        If login.raccoglitori_modifica = False AndAlso login.txt_idutente.Text <> "Programmatore" Then
             ' Disposing the default instance makes the next access create a fresh form, so no
             ' state from an earlier message remains.
             msg_show.Dispose()
@@ -283,7 +283,7 @@ Public Class modifica_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         Finally
@@ -336,7 +336,7 @@ Public Class modifica_sottocarpetta
 
         Dim dir_icone_vecchie As New IO.DirectoryInfo(Application.StartupPath & "\icon\categorie")
         For Each dirfiletrovato As IO.FileInfo In dir_icone_vecchie.GetFiles("*.png")
-            Dim prova As String = dirfiletrovato.Name
+            Dim nomefile As String = dirfiletrovato.Name
 
             ' The file name serves as text, image key and stored icona value, so mImageList must
             ' hold these images under the same names.
@@ -345,7 +345,7 @@ Public Class modifica_sottocarpetta
 
             ' Items are grouped by the first letter of the file name. Other non-digit characters
             ' fall to "VARI".
-            Select Case prova.Chars(0).ToString.ToUpper
+            Select Case nomefile.Chars(0).ToString.ToUpper
                 Case "A", "B", "C"
                     aGroup1.Items.Add(itm)
                 Case "D", "E", "F", "G"
@@ -360,7 +360,7 @@ Public Class modifica_sottocarpetta
                     aGroup6.Items.Add(itm)
 
                 Case Else
-                    If IsNumeric(prova.Chars(0).ToString) Then
+                    If IsNumeric(nomefile.Chars(0).ToString) Then
                         aGroup8.Items.Add(itm)
                     Else
                         aGroup7.Items.Add(itm)

@@ -57,7 +57,7 @@ Public Class modifica_sottofasciloli
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -83,7 +83,7 @@ Public Class modifica_sottofasciloli
 
         ' Users without raccoglitori_modifica are refused unless their id is "Programmatore". Exit
         ' Sub stops the rest of Load after Close.
-        If Not CBool(login.raccoglitori_modifica) AndAlso login.txt_idutente.Text <> "Programmatore" Then
+        If Not login.raccoglitori_modifica AndAlso login.txt_idutente.Text <> "Programmatore" Then
             ' Disposing the default instance makes the next reference build a fresh form with no
             ' text left over from an earlier use.
             msg_show.Dispose()
@@ -293,7 +293,7 @@ Public Class modifica_sottofasciloli
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

@@ -22,8 +22,8 @@ Public Class organigramma
         Try
             ' The collapsed image is FolderClosed.png and the expanded one FolderOpen.png, as
             ' assigned below.
-            Dim cartellaaperta As Bitmap = CType(ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderClosed.png"), Bitmap)
-            Dim cartellachiusa As Bitmap = CType(ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderOpen.png"), Bitmap)
+            Dim cartellachiusa As Bitmap = CType(ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderClosed.png"), Bitmap)
+            Dim cartellaaperta As Bitmap = CType(ImmagineDaFile(Application.StartupPath & "\icon\icone_gerarchia\FolderOpen.png"), Bitmap)
 
             Dim Cn As New ADODB.ConnectionClass
             Dim Rs As New ADODB.RecordsetClass
@@ -43,8 +43,8 @@ Public Class organigramma
                 Dim newRoot As New DevComponents.AdvTree.Node
                 newRoot.Tag = numcate & "|sottocarpetta"
                 newRoot.Text = nomecate
-                newRoot.Image = CType(cartellaaperta, Image)
-                newRoot.ImageExpanded = CType(cartellachiusa, Image)
+                newRoot.Image = cartellachiusa
+                newRoot.ImageExpanded = cartellaaperta
                 newRoot.Cells.Add(New DevComponents.AdvTree.Cell("Carpetta (ID : " & numcate & ")"))
                 If ck_vis_categorie.Checked = True Then
                     newRoot.Cells.Add(New DevComponents.AdvTree.Cell("Sottocarpette ( " & principale.calcolatotalesottocarpette(numcate) & " ) - Fascicoli ( " & principale.CalcolaTotaleFascicoli(numcate) & " ) - SottoFascicoli ( " & principale.calcolatotalesottofascicoli(numcate) & " )"))
@@ -114,7 +114,7 @@ Public Class organigramma
 
     Public Sub chiudi_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
         ' Chr(27) is Escape.
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Close()
         End If
     End Sub
@@ -386,7 +386,7 @@ Public Class organigramma
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
 
@@ -425,7 +425,7 @@ Public Class organigramma
                 loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim(), True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString()
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
 
@@ -455,7 +455,7 @@ Public Class organigramma
                             ' AllDialogs shows the Windows progress and overwrite dialogs.
                             ' Cancelling one throws, so it lands in the Catch below with the
                             ' overwrite message like any other failure.
-                            FileIO.FileSystem.CopyFile(percorsofile, SaveFileDialog1.FileName.ToString(), FileIO.UIOption.AllDialogs)
+                            FileIO.FileSystem.CopyFile(percorsofile, SaveFileDialog1.FileName, FileIO.UIOption.AllDialogs)
                             principale.operazioneconclusa()
                         End If
                     Catch ex As Exception
@@ -465,7 +465,7 @@ Public Class organigramma
                         loading.ScriviLogErroreData("  ***  ", False)
                         msg_show.Dispose()
                         msg_show.titolo.Text = "Errore sul file."
-                        msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName.ToString()).ToString() & " non puo' essere sovrascritto, cambiare nome."
+                        msg_show.testo.Text = "Il file " & Path.GetFileName(SaveFileDialog1.FileName) & " non puo' essere sovrascritto, cambiare nome."
                         msg_show.icona = "autoclose"
                         msg_show.contatorechiusura = 10
                         msg_show.ShowDialog()

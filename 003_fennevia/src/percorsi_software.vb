@@ -2,7 +2,7 @@ Imports System.IO
 
 Public Class percorsi_software
     Public flagchiusura
-    Private Z As Boolean
+    Private trascinamento As Boolean
     Private X, Y As Integer
 
     Private Sub bt_chiudi_Click(sender As Object, e As EventArgs)
@@ -25,40 +25,40 @@ Public Class percorsi_software
     ''' </summary>
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             X = Windows.Forms.Cursor.Position.X - Me.Left
             Y = Windows.Forms.Cursor.Position.Y - Me.Top
         End If
     End Sub
     ''' <summary>
-    ''' The form is dragged only while Z is True, that is, between a left-button press and its
+    ''' The form is dragged only while trascinamento is True, that is, between a left-button press and its
     ''' release.
     ''' </summary>
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles Me.MouseMove
-        If Z Then
+        If trascinamento Then
             Me.Top = Windows.Forms.Cursor.Position.Y - Y
             Me.Left = Windows.Forms.Cursor.Position.X - X
         End If
     End Sub
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles Me.MouseUp
-        Z = False
+        trascinamento = False
     End Sub
 
     Private Sub GunaPanel1_MouseDown(sender As Object, e As MouseEventArgs)
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             X = Windows.Forms.Cursor.Position.X - Me.Left
             Y = Windows.Forms.Cursor.Position.Y - Me.Top
         End If
     End Sub
     Private Sub GunaPanel1_MouseMove(sender As Object, e As MouseEventArgs)
-        If Z Then
+        If trascinamento Then
             Me.Top = Windows.Forms.Cursor.Position.Y - Y
             Me.Left = Windows.Forms.Cursor.Position.X - X
         End If
     End Sub
     Private Sub GunaPanel1_MouseUp(sender As Object, e As MouseEventArgs)
-        Z = False
+        trascinamento = False
     End Sub
 
     Private Sub chiudi_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
@@ -121,12 +121,12 @@ Public Class percorsi_software
             ' stack trace.
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore : " + ex.Message, True)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore Trace : " + CType(ex.StackTrace.Replace(" ", "").Trim, String), True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
             ' Disposing first gives a fresh gestione_errore instance before its texts are set.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -141,11 +141,11 @@ Public Class percorsi_software
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore : " + ex.Message, True)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore Trace : " + CType(ex.StackTrace.Replace(" ", "").Trim, String), True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -161,11 +161,11 @@ Public Class percorsi_software
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore : " + ex.Message, True)
-            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore Trace : " + CType(ex.StackTrace.Replace(" ", "").Trim, String), True)
+            loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  " + "Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

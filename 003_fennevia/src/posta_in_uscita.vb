@@ -2,7 +2,7 @@ Imports ADODB
 
 Public Class posta_in_uscita
     ' Il server di posta in uscita è la riga id=1 di parametri_posta_uscita (host, nome_utente e
-    ' passw cifrati con loading.Crypt, come li legge loading.4.vb al passo 8). Le due parti della
+    ' passw cifrati con loading.Crypt, come li legge loading.passi_avvio.vb al passo 8). Le due parti della
     ' firma non hanno una colonna nella tabella: stanno in impostazioni.ini, sezione
     ' [Gestione email], con gli a capo scritti come <br>.
     Private Const sezione_firma As String = "Gestione email"
@@ -58,7 +58,7 @@ Public Class posta_in_uscita
             loading.ScriviLogErroreData("  - Utente: " & login.txt_idutente.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -129,7 +129,7 @@ Public Class posta_in_uscita
             loading.ScriviLogErroreData("  - Utente: " & login.txt_idutente.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try

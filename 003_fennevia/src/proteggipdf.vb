@@ -91,7 +91,7 @@ Public Class proteggipdf
         ' a valid parameter.
         cmd.Parameters.Append(cmd.CreateParameter("documento", ADODB.DataTypeEnum.adVarWChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(1, Len(nome_doc)), nome_doc))
         ' 1 and 3 are adOpenKeyset and adLockOptimistic, which make the recordset updatable.
-        rs.Open(cmd, , 1, 3)
+        rs.Open(cmd, , ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' An empty password clears the stored value instead of storing an encrypted empty string.
         If password = "" Then
             rs.Fields("protezione").Value = ""
@@ -145,7 +145,7 @@ Public Class proteggipdf
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -195,7 +195,7 @@ Public Class proteggipdf
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -255,7 +255,7 @@ Public Class proteggipdf
                         cnt.ConnectionString = loading.stringa_connect_db
                         cnt.Open()
                         loading.Pausa(9000)
-                        rs.Open("Select * From doc where id =" & idappoggio, cnt, 1, 3)
+                        rs.Open("Select * From doc where id =" & idappoggio, cnt, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                         ' The crypt flag is found by id, while the password is stored by name in
                         ' aggiorna_password. Both must refer to the same document.
                         rs.Fields("crypt").Value = True
@@ -314,7 +314,7 @@ Public Class proteggipdf
                             Dim rs As New ADODB.Recordset
                             cnt.ConnectionString = loading.stringa_connect_db
                             cnt.Open()
-                            rs.Open("Select * From doc where id =" & idappoggio, cnt, 1, 3)
+                            rs.Open("Select * From doc where id =" & idappoggio, cnt, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                             rs.Fields("crypt").Value = False
                             rs.Update()
                             rs.Close()
@@ -372,7 +372,7 @@ Public Class proteggipdf
             loading.ScriviLogErroreData("  ***  ", False)
             ' This resets the error dialog in the same way, through its default instance.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
             '******************************************************************************

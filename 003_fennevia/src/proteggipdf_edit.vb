@@ -10,7 +10,7 @@ Public Class proteggipdf_edit
     Public url As String
     Public idappoggio As Integer
     Public Sub chiudi_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = Chr(27) Then
+        If e.KeyChar = Chr(Keys.Escape) Then
             Me.Close()
         End If
     End Sub
@@ -130,7 +130,7 @@ Public Class proteggipdf_edit
             uscita.Close()
         Catch ex As Exception
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
         End Try
@@ -205,7 +205,7 @@ Public Class proteggipdf_edit
                 Dim adoRs As New ADODB.Recordset
                 ' Cursor type 1 and lock type 3 are the ADODB keyset cursor and optimistic
                 ' locking, which allow Update on the record.
-                adoRs.Open("Select * From doc where id =" & idappoggio, adoCon, 1, 3)
+                adoRs.Open("Select * From doc where id =" & idappoggio, adoCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 adoRs.Fields("documento").Value = url + result + ".pdf"
                 adoRs.Update()
                 adoRs.Close()

@@ -36,7 +36,7 @@ Public Class psw_provvisoria
         id_provvisorio.Text = Mid(loading.SHA1(sec_password), 1, 10)
     End Sub
     Sub chiudi_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = ChrW(27) Then
+        If e.KeyChar = ChrW(Keys.Escape) Then
             Me.Close()
         End If
     End Sub

@@ -16,7 +16,7 @@ Public Class riorganizza_documenti
         Me.TopMost = False
         Me.Icon = principale.Icon
         ' Stesso controllo di sposta_documento_categoria.
-        If Not CBool(login.documenti_modifica) _
+        If Not login.documenti_modifica _
             AndAlso (login.txt_idutente.Text <> "Programmatore" And login.txt_idutente.Text <> "Partner") Then
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."

@@ -201,17 +201,17 @@ prosegui_apertura:
                 ' Sub-item order must match the column order: 0 name, 1 e-mail, 2 id in the
                 ' zero-width column, then tel, cel, fax, via, cap, localita, nota at 3 to 9. The
                 ' e-mail pick, edit, delete and PDF export all read these positions by index.
-                If Len(CType(rs_db.Fields("email").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("email").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("email").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("email").Value) Else item.SubItems.Add("")
                 ' The row id is kept in the hidden column so edit and delete can read it back with
                 ' CInt and find the record again.
                 item.SubItems.Add(rs_db.Fields("id").Value)
-                If Len(CType(rs_db.Fields("tel").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("tel").Value) Else item.SubItems.Add("")
-                If Len(CType(rs_db.Fields("cel").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("cel").Value) Else item.SubItems.Add("")
-                If Len(CType(rs_db.Fields("fax").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("fax").Value) Else item.SubItems.Add("")
-                If Len(CType(rs_db.Fields("via").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("via").Value) Else item.SubItems.Add("")
-                If Len(CType(rs_db.Fields("cap").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("cap").Value) Else item.SubItems.Add("")
-                If Len(CType(rs_db.Fields("localita").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("localita").Value) Else item.SubItems.Add("")
-                If Len(CType(rs_db.Fields("nota").Value, Object).ToString) > 0 Then item.SubItems.Add(rs_db.Fields("nota").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("tel").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("tel").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("cel").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("cel").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("fax").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("fax").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("via").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("via").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("cap").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("cap").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("localita").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("localita").Value) Else item.SubItems.Add("")
+                If Len(rs_db.Fields("nota").Value.ToString) > 0 Then item.SubItems.Add(rs_db.Fields("nota").Value) Else item.SubItems.Add("")
 
                 ' nominativo(0) needs a non-empty name. An empty one throws, and the Catch ends
                 ' the load.
@@ -260,23 +260,23 @@ prosegui_apertura:
             conn_db.Close()
 
             '###
-            Dim zz As Integer
-            ' zz alternates per item, so items at index 1, 3, 5... get a beige background on every
+            Dim dispari As Integer
+            ' dispari alternates per item, so items at index 1, 3, 5... get a beige background on every
             ' column.
-            zz = 0
+            dispari = 0
             For i = 0 To ListView1.Items.Count - 1
                 loading.Pausa(90)
 
-                If zz = 1 Then
+                If dispari = 1 Then
                     ' Every item must have at least as many sub-items as there are columns (10),
                     ' or SubItems(e) throws.
                     For e = 0 To ListView1.Columns.Count - 1
                         ListView1.Items(i).SubItems(e).BackColor = Color.Beige
                     Next e
 
-                    zz = 0
+                    dispari = 0
                 Else
-                    zz = 1
+                    dispari = 1
                 End If
             Next i
 
@@ -290,7 +290,7 @@ prosegui_apertura:
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -339,7 +339,7 @@ prosegui_apertura:
 
         msg_show.Dispose()
         msg_show.titolo.Text = "Elimina il nominativo selezionato."
-        msg_show.testo.Text = "Sei sicuro di voler eliminare <b>" & CStr(ListView1.SelectedItems(0).SubItems(0).Text) & " - " & CStr(ListView1.SelectedItems(0).SubItems(1).Text) & "</b>"
+        msg_show.testo.Text = "Sei sicuro di voler eliminare <b>" & ListView1.SelectedItems(0).SubItems(0).Text & " - " & ListView1.SelectedItems(0).SubItems(1).Text & "</b>"
         msg_show.icona = "interrogativo"
         msg_show.bt_Si.Visible = True
         msg_show.bt_no.Visible = True
@@ -378,7 +378,7 @@ prosegui_apertura:
                 loading.ScriviLogErroreData("  ***  ", False)
 
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
 
@@ -427,15 +427,15 @@ prosegui_apertura:
 
             ' Going through Object.ToString turns a DBNull field into an empty string instead of
             ' throwing.
-            rubrina_nuovo_contatto.nome_cognome.Text = CType(rs_db.Fields("nome_cognome").Value, Object).ToString
-            rubrina_nuovo_contatto.email.Text = CType(rs_db.Fields("email").Value, Object).ToString
-            rubrina_nuovo_contatto.tel.Text = CType(rs_db.Fields("tel").Value, Object).ToString
-            rubrina_nuovo_contatto.cel.Text = CType(rs_db.Fields("cel").Value, Object).ToString
-            rubrina_nuovo_contatto.fax.Text = CType(rs_db.Fields("fax").Value, Object).ToString
-            rubrina_nuovo_contatto.via.Text = CType(rs_db.Fields("via").Value, Object).ToString
-            rubrina_nuovo_contatto.cap.Text = CType(rs_db.Fields("cap").Value, Object).ToString
-            rubrina_nuovo_contatto.localita.Text = CType(rs_db.Fields("localita").Value, Object).ToString
-            rubrina_nuovo_contatto.nota.Text = CType(rs_db.Fields("nota").Value, Object).ToString
+            rubrina_nuovo_contatto.nome_cognome.Text = rs_db.Fields("nome_cognome").Value.ToString
+            rubrina_nuovo_contatto.email.Text = rs_db.Fields("email").Value.ToString
+            rubrina_nuovo_contatto.tel.Text = rs_db.Fields("tel").Value.ToString
+            rubrina_nuovo_contatto.cel.Text = rs_db.Fields("cel").Value.ToString
+            rubrina_nuovo_contatto.fax.Text = rs_db.Fields("fax").Value.ToString
+            rubrina_nuovo_contatto.via.Text = rs_db.Fields("via").Value.ToString
+            rubrina_nuovo_contatto.cap.Text = rs_db.Fields("cap").Value.ToString
+            rubrina_nuovo_contatto.localita.Text = rs_db.Fields("localita").Value.ToString
+            rubrina_nuovo_contatto.nota.Text = rs_db.Fields("nota").Value.ToString
 
             ' The recordset and connection are closed before the modal dialog, so no connection is
             ' held while the user edits.
@@ -450,7 +450,7 @@ prosegui_apertura:
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -615,7 +615,7 @@ prosegui_apertura:
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -632,8 +632,8 @@ prosegui_apertura:
             Dim dialogcontroller As DialogResult = SaveFileDialog1.ShowDialog()
             If dialogcontroller = DialogResult.OK Then
                 ' True overwrites a file the user chose to replace in the dialog.
-                File.Copy(loading.percorsodoc.Text & "\temp\" & loading.rimuovicaratterinonvalidi(Environment.UserName) & "\stampa.pdf", SaveFileDialog1.FileName.ToString, True)
-                Do Until File.Exists(SaveFileDialog1.FileName.ToString)
+                File.Copy(loading.percorsodoc.Text & "\temp\" & loading.rimuovicaratterinonvalidi(Environment.UserName) & "\stampa.pdf", SaveFileDialog1.FileName, True)
+                Do Until File.Exists(SaveFileDialog1.FileName)
                 Loop
 
                 '###  LOG SCRITTURA
@@ -648,7 +648,7 @@ prosegui_apertura:
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -692,7 +692,7 @@ prosegui_apertura:
             loading.ScriviLogErroreData("  ***  ", False)
 
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

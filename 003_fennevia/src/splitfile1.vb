@@ -163,7 +163,7 @@ Public Class splitfile1
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
 
-            MessageBox.Show("Errore : " & ex.Message.ToString())
+            MessageBox.Show("Errore : " & ex.Message)
         End Try
 
         Return boolReturn

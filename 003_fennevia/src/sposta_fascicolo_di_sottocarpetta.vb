@@ -18,7 +18,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
             ' These two categories are never offered as move targets.
             sSQL = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
             ' Cursor type 1 (keyset) and lock type 3 (optimistic) give an updatable recordset.
-            rs.Open(sSQL, cn, 1, 3)
+            rs.Open(sSQL, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While rs.EOF = False
                 carpette.Items.Add(New inseriscidocumenti.ExtendComboBox(rs.Fields("id").Value, rs.Fields("categorie").Value))
                 rs.MoveNext()
@@ -57,7 +57,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
             loading.ScriviLogErroreData("  ***  ", False)
             ' Disposing first makes the next access to gestione_errore create a fresh instance.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 
@@ -78,7 +78,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
 
     Private Sub sposta_in_un_altra_sottocarpetta_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Access needs the edit permission, unless the user id is "Programmatore".
-        If (Not CBool(login.raccoglitori_modifica) AndAlso login.txt_idutente.Text <> "Programmatore") Then
+        If (Not login.raccoglitori_modifica AndAlso login.txt_idutente.Text <> "Programmatore") Then
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."
             msg_show.testo.Text = "L'utente non ha i permessi per accedere a questa funzione."
@@ -129,7 +129,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
         appocat = carpette.SelectedItem
         Dim sSQL As String
         sSQL = "Select * From carpette where id_categoria=" & appocat.Value
-        rs.Open(sSQL, cn, 1, 3)
+        rs.Open(sSQL, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' The blank entry has length 1, so choosing it keeps Button1 disabled under the length-2
         ' check; only real subfolders enable the move.
         sottocarpetta.Items.Add(" ")
@@ -187,7 +187,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
             ' The dossier id comes from column 3 of the selected row in visualizza_sottocarpette;
             ' that row must still be selected here and in each later query.
             sSQL = "Select * From fascicolo where CInt(id) = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems.Item(3).Text)
-            rs.Open(sSQL, cn, 1, 3)
+            rs.Open(sSQL, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             ' The move is logged before any update, so the entry is written even if a later step
             ' fails.
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Sottocarpetta " & nome_sottocarpetta.Text & " spostata spostato nella categoria " & carpette.Text, True)
@@ -197,7 +197,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
             rs.Update()
             rs.Close()
             sSQL = "Select * From sottofascicolo where CInt(id_fascicolo)  = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems.Item(3).Text)
-            rs.Open(sSQL, cn, 1, 3)
+            rs.Open(sSQL, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 rs.Fields("id_carpetta").Value = appo1.Value
                 rs.Fields("id_fascicolo").Value = CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems.Item(3).Text)
@@ -208,7 +208,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
             End While
             rs.Close()
             sSQL = "Select * From doc where CInt(id_fascicolo)  = " & CInt(visualizza_sottocarpette.ListView1.SelectedItems.Item(0).SubItems.Item(3).Text)
-            rs.Open(sSQL, cn, 1, 3)
+            rs.Open(sSQL, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 ' Memo documents keep their 'Memo' category; their link to the new category goes
                 ' into legame_memo and id_legame_memo instead.
@@ -244,7 +244,7 @@ Public Class sposta_fascicolo_di_sottocarpetta
             loading.ScriviLogErroreData("  - Utente: " & principale.label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
 

@@ -8,7 +8,7 @@ Public Class sposta_sotto_carpetta
             adoCon.Open()
             ' The two special categories are never offered as move targets.
             strsql = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) ORDER BY categorie Asc"
-            adorecordset.Open(strsql, adoCon, 1, 3)
+            adorecordset.Open(strsql, adoCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While adorecordset.EOF <> True
                 carpette.Items.Add(New inseriscidocumenti.ExtendComboBox(CInt(adorecordset.Fields("id").Value), CStr(adorecordset.Fields("categorie").Value)))
                 adorecordset.MoveNext()
@@ -34,14 +34,14 @@ Public Class sposta_sotto_carpetta
                 loading.ScriviLogErroreData("  ***  ", False)
             End Try
         Catch ex As Exception
-            If adoCon.State <> 0 Then adoCon.Close()
+            If adoCon.State <> ADODB.ObjectStateEnum.adStateClosed Then adoCon.Close()
             attendere.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -54,7 +54,7 @@ Public Class sposta_sotto_carpetta
     End Sub
     Private Sub spostasottocarpetta_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Users without modify rights are turned away unless the id field reads "Programmatore".
-        If Not CBool(login.raccoglitori_modifica) AndAlso login.txt_idutente.Text <> "Programmatore" Then
+        If Not login.raccoglitori_modifica AndAlso login.txt_idutente.Text <> "Programmatore" Then
             msg_show.Dispose()
             msg_show.titolo.Text = "Errore."
             msg_show.testo.Text = "L'utente non ha i permessi per accedere a questa funzione."
@@ -105,7 +105,7 @@ Public Class sposta_sotto_carpetta
                 ' Cursor type 1 and lock type 3 (keyset, optimistic) make the recordset updatable;
                 ' the subfolder id comes from the second column of the first selected row in the
                 ' main list.
-                adorecordset.Open("Select * From carpette where CInt(id) = " & CInt(principale.ListView1.SelectedItems(0).SubItems(1).Text), adoCon, 1, 3)
+                adorecordset.Open("Select * From carpette where CInt(id) = " & CInt(principale.ListView1.SelectedItems(0).SubItems(1).Text), adoCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 adorecordset.Fields("categorie").Value = carpette.Text
                 adorecordset.Fields("id_categoria").Value = temp.Value
                 ' This line is written before Update, so it is logged even if the update then
@@ -113,7 +113,7 @@ Public Class sposta_sotto_carpetta
                 loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Sottocarpetta " + nome_sottocarpetta.Text + " spostata spostato nella categoria " + carpette.Text, True)
                 adorecordset.Update()
                 adorecordset.Close()
-                adorecordset.Open("Select * From doc where CInt(id_associato)  = " & CInt(principale.ListView1.SelectedItems(0).SubItems(1).Text), adoCon, 1, 3)
+                adorecordset.Open("Select * From doc where CInt(id_associato)  = " & CInt(principale.ListView1.SelectedItems(0).SubItems(1).Text), adoCon, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 While adorecordset.EOF <> True
                     ' Memo documents keep their own category; only their memo link follows the
                     ' subfolder to the new category, while every other document changes category
@@ -140,13 +140,13 @@ Public Class sposta_sotto_carpetta
             principale.operazioneconclusa()
             Me.Close()
         Catch ex As Exception
-            If adoCon.State <> 0 Then adoCon.Close()
+            If adoCon.State <> ADODB.ObjectStateEnum.adStateClosed Then adoCon.Close()
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString()
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try

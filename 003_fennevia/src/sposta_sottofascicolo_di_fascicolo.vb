@@ -18,7 +18,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
             Dim sql As String
             ' These two categories are never offered as targets.
             sql = "Select * From categorie where (not(categorie='Eventi da ricordare') and not(categorie='Memo')) " + " ORDER BY categorie Asc"
-            rs.Open(sql, cn, 1, 3)
+            rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 combo_carpette.Items.Add(New inseriscidocumenti.ExtendComboBox(rs.Fields("id").Value, rs.Fields("categorie").Value))
                 rs.MoveNext()
@@ -57,7 +57,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
             ' Disposing the default form instance first makes the next access create a new one, so
             ' earlier error text does not carry over.
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -88,7 +88,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
                 loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -102,7 +102,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
         selezionatacat = combo_carpette.SelectedItem
         Dim sql As String
         sql = "Select * From carpette where id_categoria=" & selezionatacat.Value
-        rs.Open(sql, cn, 1, 3)
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         ' The " " item is a blank choice; its handler resets the flags to "0" instead of querying.
         ' With sorting on, a single space normally sorts ahead of names.
         combo_sottocarpetta.Items.Add(" ")
@@ -142,7 +142,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
                 loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
                 loading.ScriviLogErroreData("  ***  ", False)
                 gestione_errore.Dispose()
-                gestione_errore.testo.Text = ex.Message.ToString
+                gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                 gestione_errore.ShowDialog()
             End If
@@ -158,7 +158,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
         ' The combo has Sorted = True, so items are shown alphabetically whatever this ORDER BY
         ' returns.
         sql = "Select * From fascicolo where cint(id_associato)=" & selezionatacat.Value & " ORDER BY id Desc"
-        rs.Open(sql, cn, 1, 3)
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         combo_fascicoli.Items.Add(" ")
         While Not rs.EOF
             combo_fascicoli.Items.Add(New inseriscidocumenti.ExtendComboBox(rs.Fields("id").Value, rs.Fields("nomefascicolo").Value))
@@ -235,7 +235,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
         ' Apostrophes are doubled to keep the literal valid. The lookup is by name within the
         ' category, so duplicate names return the first matching id.
         sql = "Select * From carpette where id_categoria=" & selezionatacat.Value & " and nomecarpetta= '" & combo_sottocarpetta.Text.Replace("'", "''") & "'"
-        rs.Open(sql, cn, 1, 3)
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
         principale.flag_aggiungicarpetta_idassociato = rs.Fields("id").Value
         rs.Close()
         cn.Close()
@@ -256,7 +256,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
             ' The sub-dossier id is read from column 3 of the selected row in
             ' visualizza_fascicoli; CInt fails on non-numeric text. Every matching row is updated
             ' and logged once.
-            rs.Open("Select * From sottofascicolo where CInt(id)=" & CInt(visualizza_fascicoli.ListView1.SelectedItems(0).SubItems(3).Text), cn, 1, 3)
+            rs.Open("Select * From sottofascicolo where CInt(id)=" & CInt(visualizza_fascicoli.ListView1.SelectedItems(0).SubItems(3).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 rs.Fields("id_carpetta").Value = selezionatacat.Value
                 rs.Fields("id_fascicolo").Value = selezionato_fascicolo.Value
@@ -268,7 +268,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
             rs.Close()
             ' Documents keep the category name as text in categorie as well as the ids, so both
             ' are rewritten together. Here the sub-folder id goes in id_associato.
-            rs.Open("Select * From doc where CInt(id_sottofascicolo)  = " & CInt(visualizza_fascicoli.ListView1.SelectedItems(0).SubItems(3).Text), cn, 1, 3)
+            rs.Open("Select * From doc where CInt(id_sottofascicolo)  = " & CInt(visualizza_fascicoli.ListView1.SelectedItems(0).SubItems(3).Text), cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
             While Not rs.EOF
                 rs.Fields("categorie").Value = combo_carpette.Text
                 rs.Fields("id_carpetta").Value = selezionatacat.Value
@@ -297,7 +297,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore Trace : " + ex.StackTrace.Replace(" ", "").Trim(), True)
             loading.ScriviLogErroreData("  ***  ", False)
             gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message.ToString
+            gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
             gestione_errore.ShowDialog()
         End Try
@@ -325,7 +325,7 @@ Public Class sposta_sottofascicolo_di_fascicolo
         cn.Open()
         Dim sql As String
         sql = "Select * From fascicolo where id_associato=" & selezionatacat.Value & " and nomefascicolo= '" & combo_fascicoli.Text.Replace("'", "''") & "'"
-        rs.Open(sql, cn, 1, 3)
+        rs.Open(sql, cn, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
         ' Fields is read before the count check; the button is enabled only when a row matched.
         principale.flag_aggiungifascicolo_idassociato = rs.Fields("id").Value

@@ -4,16 +4,16 @@ Imports DevComponents.DotNetBar
 Public Class verifica_doppia_apertura_software
 
     ''' <summary>
-    ''' Z is true only between a left-button press and the next release on the title bar or form.
+    ''' trascinamento is true only between a left-button press and the next release on the title bar or form.
     ''' </summary>
-    Dim Z As Boolean
+    Dim trascinamento As Boolean
     Dim X As Integer
     Dim Y As Integer
 
 
     Private Sub GunaPanel1_MouseDown(sender As Object, e As MouseEventArgs) Handles sopra.MouseDown
         If e.Button = MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             ' Store the cursor's offset from the form's corner so the grabbed point stays under
             ' the cursor while dragging; e.g. cursor X 500 with Left 420 keeps an offset of 80.
             X = Cursor.Position.X - Left
@@ -22,7 +22,7 @@ Public Class verifica_doppia_apertura_software
     End Sub
 
     Private Sub GunaPanel1_MouseMove(sender As Object, e As MouseEventArgs) Handles sopra.MouseMove
-        If Z Then
+        If trascinamento Then
 
             Top = Cursor.Position.Y - Y
             Left = Cursor.Position.X - X
@@ -30,7 +30,7 @@ Public Class verifica_doppia_apertura_software
     End Sub
 
     Private Sub GunaPanel1_MouseUp(sender As Object, e As MouseEventArgs) Handles sopra.MouseUp
-        Z = False
+        trascinamento = False
     End Sub
     Private Sub chiudi_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         Try
@@ -70,14 +70,14 @@ Public Class verifica_doppia_apertura_software
 
     Private Sub Form1_MouseDown(sender As Object, e As MouseEventArgs) Handles MyBase.MouseDown
         If e.Button = MouseButtons.Left Then
-            Z = True
+            trascinamento = True
             X = Cursor.Position.X - Left
             Y = Cursor.Position.Y - Top
         End If
     End Sub
 
     Private Sub Form1_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
-        If Z Then
+        If trascinamento Then
 
             Top = Cursor.Position.Y - Y
             Left = Cursor.Position.X - X
@@ -85,7 +85,7 @@ Public Class verifica_doppia_apertura_software
     End Sub
 
     Private Sub Form1_MouseUp(sender As Object, e As MouseEventArgs) Handles MyBase.MouseUp
-        Z = False
+        trascinamento = False
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles bt_avvia.Click

@@ -91,25 +91,25 @@ Public Class verifica_mancanza_documenti
                 Next
             Catch ex As Exception
                 attendere.Close()
-                MsgBox(ex.Message, 48)
-                loading.ScriviLogErroreData("  *** Verifica documenti mancanti ", 0)
-                loading.ScriviLogErroreData("  - Errore : " & ex.Message, 1)
-                loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, 1)
-                loading.ScriviLogErroreData("  ***  ", 0)
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+                loading.ScriviLogErroreData("  *** Verifica documenti mancanti ", False)
+                loading.ScriviLogErroreData("  - Errore : " & ex.Message, True)
+                loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, True)
+                loading.ScriviLogErroreData("  ***  ", False)
                 Exit Sub
             End Try
 
-            Dim totaleme As Integer = 0
+            Dim indice As Integer = 0
             For gg = 0 To listview1.Items.Count - 1
                 ' The index is stepped back after each Remove because the following rows shift
                 ' down one place. The loop count is fixed at the start, so gg only counts passes.
                 ' Example: "si","no","si" gives remove at 0, keep at 0, remove at 1, leaving one
                 ' row.
-                If listview1.Items(totaleme).SubItems(8).Text = "si" Then
-                    listview1.Items(totaleme).Remove()
-                    totaleme = totaleme - 1
+                If listview1.Items(indice).SubItems(8).Text = "si" Then
+                    listview1.Items(indice).Remove()
+                    indice = indice - 1
                 End If
-                totaleme = totaleme + 1
+                indice = indice + 1
             Next
 
 
@@ -164,11 +164,11 @@ Public Class verifica_mancanza_documenti
 
         Catch ex As Exception
             attendere.Close()
-            MsgBox(ex.Message, 48)
-            loading.ScriviLogErroreData("  *** Documenti mancanti ", 0)
-            loading.ScriviLogErroreData("  - Errore : " & ex.Message, 1)
-            loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            loading.ScriviLogErroreData("  *** Documenti mancanti ", False)
+            loading.ScriviLogErroreData("  - Errore : " & ex.Message, True)
+            loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
         Finally
             If rs.State <> ObjectStateEnum.adStateClosed Then rs.Close()
             If cn.State <> ObjectStateEnum.adStateClosed Then cn.Close()
@@ -286,11 +286,11 @@ Public Class verifica_mancanza_documenti
             loading.Pausa(9000)
         Catch ex As Exception
             attendere.Close()
-            MsgBox(ex.Message, 48)
-            loading.ScriviLogErroreData("  *** Documenti Mancanti ", 0)
-            loading.ScriviLogErroreData("  - Errore : " & ex.Message, 1)
-            loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            loading.ScriviLogErroreData("  *** Documenti Mancanti ", False)
+            loading.ScriviLogErroreData("  - Errore : " & ex.Message, True)
+            loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
         Finally
             If pagina IsNot Nothing AndAlso pagina.IsOpen() Then
                 Try
@@ -387,11 +387,11 @@ Public Class verifica_mancanza_documenti
             ApriIndirizzo(loading.percorsodoc.Text & "\stampa.pdf")
         Catch ex As Exception
             attendere.Close()
-            MsgBox(ex.Message, 48)
-            loading.ScriviLogErroreData("  *** Documenti Mancanti ", 0)
-            loading.ScriviLogErroreData("  - Errore : " & ex.Message, 1)
-            loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, 1)
-            loading.ScriviLogErroreData("  ***  ", 0)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
+            loading.ScriviLogErroreData("  *** Documenti Mancanti ", False)
+            loading.ScriviLogErroreData("  - Errore : " & ex.Message, True)
+            loading.ScriviLogErroreData("  - Errore Trace : " & ex.StackTrace.Replace(" ", String.Empty).Trim, True)
+            loading.ScriviLogErroreData("  ***  ", False)
         End Try
     End Sub
 
