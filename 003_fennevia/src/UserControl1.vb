@@ -46,7 +46,7 @@ Public Class UserControl1
             ConnDB.Open()
 
             ' Optimistic locking lets this recordset be updated in place.
-            RS.Open("Select * From doc where id=" & CInt(bt_disattiva.Tag), ConnDB, 1, ADODB.LockTypeEnum.adLockOptimistic)
+            RS.Open("Select * From doc where id=" & CInt(bt_disattiva.Tag), ConnDB, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
             RS.Fields("ricorda").Value = False
             RS.Update()
@@ -85,7 +85,7 @@ Public Class UserControl1
             ConnDB.ConnectionString = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & loading.percorsodatabase.Text & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
             ConnDB.Open()
 
-            RS.Open("Select * From doc where id=" & CInt(Me.bt_invia.Tag), ConnDB, 1, ADODB.LockTypeEnum.adLockOptimistic)
+            RS.Open("Select * From doc where id=" & CInt(Me.bt_invia.Tag), ConnDB, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
 
 
             ' With no due date, data stays empty and the text reads with a blank date.
