@@ -139,16 +139,9 @@ Partial Public Class principale
             loading.Pausa(9000)
 
         Catch ex As Exception
-            loading.ScriviLogErroreData("  ***  ", False)
-            loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore : " & ex.Message, True)
             ' Spaces are stripped from the stack trace before it is logged, which makes the log
             ' line shorter but harder to read.
-            loading.ScriviLogErroreData("  - Utente: " & label_txt_user.Text & "  Errore Trace : " & ex.StackTrace.Replace(" ", "").Trim, True)
-            loading.ScriviLogErroreData("  ***  ", False)
-            gestione_errore.Dispose()
-            gestione_errore.testo.Text = ex.Message
-            gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
-            gestione_errore.ShowDialog()
+            segnala_errore(ex)
         End Try
     End Sub
 
