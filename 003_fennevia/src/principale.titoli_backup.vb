@@ -292,8 +292,8 @@ Partial Public Class principale
 
         gestione_mail.Dispose()
 		' creahtml has already reported a failed PDF: there is nothing to send.
-		If Not System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefilememo & ".pdf") Then visualizzamemo.Close() : Return
 		visualizzamemo.Close()
+		If Not System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nomefilememo & ".pdf") Then Return
 		Try
             ' A failed move is logged and ends the export; otherwise the loop that follows waits
             ' for the target file.

@@ -338,9 +338,9 @@ Partial Public Class visualizza_fascicoli
         loading.Pausa(9000)
         gestione_mail.Dispose()
         ' creahtml has already reported a failed PDF: there is nothing to send.
-        If System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nome & ".pdf") = False Then visualizzamemo.Close() : Exit Sub
-
         visualizzamemo.Close()
+        If System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & nome & ".pdf") = False Then Exit Sub
+
 
         Dim nomerif As Object
         ' The final name follows the pattern memo_id_<id>-proto_<number>_<year>-<time>.pdf. For

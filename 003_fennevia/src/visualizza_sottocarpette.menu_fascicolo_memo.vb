@@ -214,8 +214,8 @@ Partial Public Class visualizza_sottocarpette
         gestione_mail.Dispose()
         ' The temp file name is html_pdf with a second ".pdf" appended. creahtml has already
         ' reported a failed PDF: there is nothing to send.
-        If Not System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & html_pdf & ".pdf") Then visualizzamemo.Close() : Exit Sub
         visualizzamemo.Close()
+        If Not System.IO.File.Exists(loading.percorsodoc.Text & "\temp\" & html_pdf & ".pdf") Then Exit Sub
         ' The final name joins the document id, its protocol number and year, and the same kind of
         ' timestamp.
         Dim nomefile = "memo_id_" & ListView1.SelectedItems.Item(0).SubItems(5).Text & "-proto_" & principale.ritornanumeroprotocollo(ListView1.SelectedItems.Item(0).SubItems(5).Text) & "_" & principale.ritornaannoprotocollo(ListView1.SelectedItems.Item(0).SubItems(5).Text) & "-" & Now.ToString().Replace("/", "_").Replace(":", "_") & ".pdf"

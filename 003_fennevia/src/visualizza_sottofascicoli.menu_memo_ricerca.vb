@@ -187,8 +187,8 @@ Partial Public Class visualizza_sottofascicoli
         gestione_mail.Dispose()
         ' creahtml's output gets ".pdf" appended to a name that already ends in ".pdf". A failed
         ' PDF has already been reported by creahtml: there is nothing to send.
-        If Not File.Exists(loading.percorsodoc.Text & "\temp\" & htmlverifica & ".pdf") Then visualizzamemo.Close() : Exit Sub
         visualizzamemo.Close()
+        If Not File.Exists(loading.percorsodoc.Text & "\temp\" & htmlverifica & ".pdf") Then Exit Sub
         ' The final name holds the document id, its protocol number and year, and a timestamp, so
         ' repeated sends do not collide.
         Dim nomefilecopiato = "memo_id_" & ListView1.SelectedItems(0).SubItems(5).Text & "-proto_" & principale.ritornanumeroprotocollo(ListView1.SelectedItems(0).SubItems(5).Text) & "_" & principale.ritornaannoprotocollo(ListView1.SelectedItems(0).SubItems(5).Text) & "-" & (Now.ToString).Replace("/", "_").Replace(":", "_") & ".pdf"
