@@ -138,7 +138,6 @@ Public Class converti_carpetta_in_sottocarpetta
             ' The new subfolder's id is read back from the row just added.
             valoreid = rs.Fields("id").Value
             rs.Close()
-            loading.Pausa(9000)
 
             loading.Pausa(9000)
             ' Takes both the folder's own documents (id_carpetta) and the memos attached to it

@@ -68,7 +68,6 @@ Partial Public Class inseriscidocumenti
             ' such as the empty piece after a trailing "|", are skipped. aalle(0) is the shown
             ' name and aalle(1) is a file name under percorsodoc.
             Dim allegati = New ArrayList(lista_documenti_da_salvare.SelectedItems(0).SubItems(14).Text.Split("|"))
-            Dim elemento As Integer = 0
             For Each pp As String In allegati
                 If Len(pp) > 1 Then
                     Dim aalle() As String
@@ -79,7 +78,6 @@ Partial Public Class inseriscidocumenti
                     iconaogget = Icon.ExtractAssociatedIcon(loading.percorsodoc.Text + "\" + aalle(1))
                     mImageList.Images.Add(pp, iconaogget)
                     lista_allegati.Items.Add(aalle(0), pp).SubItems.Add(aalle(1))
-                    elemento = elemento + 1
                 End If
             Next
             loading.Pausa(900)

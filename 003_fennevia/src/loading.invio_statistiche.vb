@@ -217,8 +217,6 @@ Partial Public Class loading
             ' CInt throws on non-numeric or out-of-range text. That also ends the method without
             ' sending.
             mySmtpClient.Port = CInt(smtp_porta.Text)
-            myMailMessage.Dispose()
-            myMailMessage = New System.Net.Mail.MailMessage()
             myMailMessage.From = New MailAddress(from_)
             myMailMessage.To.Add(to_)
             myMailMessage.Subject = titolomail

@@ -221,7 +221,6 @@ Partial Public Class principale
                         gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim()
                         gestione_errore.ShowDialog()
 
-                        attendere.Close()
                         controlloerrore = 0
                         Exit Sub
 

@@ -71,11 +71,8 @@ Public Class visualizza_email_entrata
         titolo_form.ForeColor = Color.White
     End Sub
     Sub eleMess(ByVal messag As String)
-        Dim Testochr As String
         Dim inizio As Integer
         Dim fine As Integer
-        Dim ii As Short
-        Testochr = ""
         inizio = -1
         fine = -1
         messag = messag.Replace("=" & vbCrLf, "")

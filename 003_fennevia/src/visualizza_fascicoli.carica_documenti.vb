@@ -70,7 +70,6 @@ Partial Public Class visualizza_fascicoli
                 gestione_errore.testo.Text = ex.Message
                 gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
                 gestione_errore.ShowDialog()
-                If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
                 Exit Sub
 
             End Try

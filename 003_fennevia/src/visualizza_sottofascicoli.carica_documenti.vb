@@ -42,7 +42,6 @@ Partial Public Class visualizza_sottofascicoli
                 My.Forms.gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
 
                 My.Forms.gestione_errore.ShowDialog()
-                If rs.State <> ADODB.ObjectStateEnum.adStateClosed Then rs.Close()
                 Exit Sub
 
             End Try
