@@ -201,14 +201,18 @@ Public Class rubrina_nuovo_contatto
     ''' <summary>
     ''' Assigning Text raises TextChanged, so the Save state is re-checked as well.
     ''' </summary>
-    Private Sub cap_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cap.KeyPress
+    Private Sub solo_cifre(casella As Guna.UI.WinForms.GunaTextBox, e As KeyPressEventArgs)
         e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
-        If cap.Text <> EstraiNumeri(cap.Text) Then cap.Text = EstraiNumeri(cap.Text) : cap.SelectionStart = cap.Text.Length
+        Dim cifre As String = EstraiNumeri(casella.Text)
+        If casella.Text <> cifre Then casella.Text = cifre : casella.SelectionStart = casella.Text.Length
+    End Sub
+
+    Private Sub cap_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cap.KeyPress
+        solo_cifre(cap, e)
     End Sub
 
     Private Sub fax_KeyPress(sender As Object, e As KeyPressEventArgs) Handles fax.KeyPress
-        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
-        If fax.Text <> EstraiNumeri(fax.Text) Then fax.Text = EstraiNumeri(fax.Text) : fax.SelectionStart = fax.Text.Length
+        solo_cifre(fax, e)
     End Sub
 
     Private Sub fax_TextChanged(sender As Object, e As EventArgs) Handles fax.TextChanged
@@ -244,13 +248,11 @@ Public Class rubrina_nuovo_contatto
     End Sub
 
     Private Sub tel_KeyPress(sender As Object, e As KeyPressEventArgs) Handles tel.KeyPress
-        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
-        If tel.Text <> EstraiNumeri(tel.Text) Then tel.Text = EstraiNumeri(tel.Text) : tel.SelectionStart = tel.Text.Length
+        solo_cifre(tel, e)
     End Sub
 
     Private Sub cel_KeyPress(sender As Object, e As KeyPressEventArgs) Handles cel.KeyPress
-        e.Handled = Not Char.IsDigit(e.KeyChar) AndAlso Not Char.IsControl(e.KeyChar)
-        If cel.Text <> EstraiNumeri(cel.Text) Then cel.Text = EstraiNumeri(cel.Text) : cel.SelectionStart = cel.Text.Length
+        solo_cifre(cel, e)
     End Sub
 
 End Class

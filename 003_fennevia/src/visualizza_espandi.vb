@@ -47,18 +47,16 @@ Public Class visualizza_espandi
         ShowPlaceholderText()
     End Sub
 
-    Private lastContextMenu As ContextMenuStrip = Nothing
+    Private menu_note As ContextMenuStrip
 
     ' Creazione del menu contestuale
     Private Sub richTextBox1_MouseDown(sender As Object, e As MouseEventArgs) Handles note_file.MouseDown
         If e.Button = MouseButtons.Right Then
             ' Rilascia il menu contestuale precedente
-            If lastContextMenu IsNot Nothing Then
-                lastContextMenu.Dispose()
-            End If
+            If menu_note IsNot Nothing Then menu_note.Dispose()
             ' Creazione del menu contestuale
             Dim contextMenu As New ContextMenuStrip()
-            lastContextMenu = contextMenu
+            menu_note = contextMenu
             ' A new menu is built on each right-click, so the paste item reflects the clipboard at
             ' that moment.
             Dim copyMenuItem As New ToolStripMenuItem("Copia")
