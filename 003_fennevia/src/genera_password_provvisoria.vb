@@ -14,7 +14,7 @@ Public Class genera_password_provvisoria
 
     Private Sub KryptonButton1_Click(sender As Object, e As EventArgs) Handles KryptonButton1.Click
 
-        Dim stringa_intera As String = loading.SHA1(loading.MD5(id_installazione.Text & giorno.Text & anno.Text))
+        Dim stringa_intera As String = loading.SHA1(loading.MD5(id_installazione.Text & giorno.Text & Now.ToString("MM") & anno.Text))
         stringa_intera = stringa_intera.Substring(0, 20).Replace("-", "")
         pswgenerata.Text = stringa_intera
 
@@ -142,7 +142,7 @@ Public Class genera_password_provvisoria
     End Sub
 
     Private Sub ButtonX1_Click(sender As Object, e As EventArgs) Handles ButtonX1.Click
-        Dim stringa_intera As String = loading.SHA1(loading.MD5(id_installazione.Text & giorno.Text & anno.Text))
+        Dim stringa_intera As String = loading.SHA1(loading.MD5(id_installazione.Text & giorno.Text & Now.ToString("MM") & anno.Text))
         stringa_intera = stringa_intera.Substring(0, 20).Replace("-", "")
         pswgenerata.Text = stringa_intera
 

@@ -57,7 +57,7 @@ Public Class login
         Dim hash_password As String = loading.SHA1(loading.MD5(password))
         ' La password di servizio che recuperopassword manda per e-mail (e genera_password_provvisoria
         ' ricalcola): vale solo per l'utente che ha chiesto il reset, nel giorno in cui l'ha chiesto.
-        Dim password_servizio As String = loading.SHA1(loading.MD5(loading.id_installazione & "||" & utente & Now.Day & Now.Year)).Substring(0, 20).Replace("-", "")
+        Dim password_servizio As String = loading.SHA1(loading.MD5(loading.id_installazione & "||" & utente & Now.Day & Now.ToString("MM") & Now.Year)).Substring(0, 20).Replace("-", "")
         Dim trovato As Boolean = False
         Dim cn As New ADODB.Connection
         Dim rs As New ADODB.Recordset

@@ -61,7 +61,7 @@ Public Class recuperopassword
         End If
         Try
             '' password connessione per reset
-            Dim password_connessione As String = loading.SHA1(loading.MD5(loading.id_installazione & "||" & id_utente & Now.Day & Now.Year))
+            Dim password_connessione As String = loading.SHA1(loading.MD5(loading.id_installazione & "||" & id_utente & Now.Day & Now.ToString("MM") & Now.Year))
             password_connessione = password_connessione.Substring(0, 20).Replace("-", "")
             Dim password_visualizzazione As String = New String("*"c, password_connessione.Length)
             Dim email_visualizzazione As String = email_utente.Substring(0, email_utente.Length - 7) & "*******"

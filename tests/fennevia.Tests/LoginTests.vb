@@ -105,6 +105,9 @@ Public Class LoginTests
         Try
             Assert.True(f.verifica_credenziali("Amministratore", servizio))
             Assert.False(New Global.fennevia.login().verifica_credenziali("mario.rossi", servizio))
+            ' Vale solo oggi: quella dello stesso giorno senza il mese (uguale in ogni mese) no
+            Dim ld As Global.fennevia.loading = ArchivioDiProva.Caricamento
+            Assert.False(f.verifica_credenziali("Amministratore", ld.SHA1(ld.MD5(ld.id_installazione & "||Amministratore" & Now.Day & Now.Year)).Substring(0, 20).Replace("-", "")))
         Finally
             f.Dispose()
         End Try
