@@ -866,7 +866,7 @@ Partial Public Class loading
                 txt_email.Text = (leggi_ini(Application.StartupPath & "\impostazioni.ini", "Gestione email", "emailpersonale"))
 
                 Try
-                    If DateDiff("d", Now, Format(CDate(ultimapulizia.Text), "dd/MM/yyyy")) > 90 Then
+                    If DateDiff("d", Format(CDate(ultimapulizia.Text), "dd/MM/yyyy"), Now) > 90 Then
                         Process.Start(IO.Path.Combine(Application.StartupPath, "pulizie.exe"), "auto") 'avvio pulizia automatica
                         Pausa(1 * 9000)
 

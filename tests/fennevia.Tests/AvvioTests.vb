@@ -183,6 +183,10 @@ Public Class AvvioTests
     <Fact>
     Public Sub L_avvio_da_una_cartella_nuova_arriva_al_login_con_l_archivio_aperto()
         Dim log_prima As Integer = righe_log().Length
+        ' L'ultima pulizia programmata di 100 giorni fa
+        Dim pulizia As String = Path.Combine(Application.StartupPath, "pulizia.ini")
+        conserva(pulizia)
+        ArchivioDiProva.Caricamento.scrivi_ini(pulizia, "Generale", "ultimapulizia", Format(Now.AddDays(-100), "dd/MM/yyyy HH:mm:ss"))
         Dim dialoghi As List(Of String) = avvia()
         Dim ld As Global.fennevia.loading = ArchivioDiProva.Caricamento
         Dim accesso As Global.fennevia.login = Global.fennevia.My.MyProject.Forms.login
@@ -201,6 +205,8 @@ Public Class AvvioTests
         Assert.Equal("7", leggi("Backup", "giornodibackup"))
         Assert.Equal("120", leggi("Generale", "giornipromemoriacompattazione"))
         Assert.NotEqual("", leggi("Generale", "ultimacompattazioneautomatica"))
+        ' La pulizia programmata (pulizie.exe auto) rifatta e annotata oggi
+        Assert.Equal(Today, CDate(ld.leggi_ini(pulizia, "Generale", "ultimapulizia")).Date)
         ' e rilegge (il livello di compressione dei pdf serve già alla prima conversione di un'immagine)
         Assert.Equal("9", ld.livellocompressione.Text)
         ' L'esito del controllo della licenza e l'installazione registrati nell'archivio
