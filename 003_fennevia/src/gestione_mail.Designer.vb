@@ -497,8 +497,8 @@ Partial Class gestione_mail
         Me.destinatario.AcceptsReturn = False
         Me.destinatario.AcceptsTab = False
         Me.destinatario.AnimationSpeed = 200
-        Me.destinatario.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.None
-        Me.destinatario.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.None
+        Me.destinatario.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.destinatario.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.CustomSource
         Me.destinatario.AutoSizeHeight = True
         Me.destinatario.BackColor = System.Drawing.Color.White
         Me.destinatario.BackgroundImage = CType(resources.GetObject("destinatario.BackgroundImage"), System.Drawing.Image)

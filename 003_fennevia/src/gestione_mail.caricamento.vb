@@ -191,6 +191,7 @@ Partial Public Class gestione_mail
         loading.Pausa(900)
         Dim col As New AutoCompleteStringCollection()
         caricarubrica(col)
+        destinatario.AutoCompleteCustomSource = col
 
         bt_reset.Visible = False
         If tabella.SelectedTabIndex = 1 Then

@@ -476,6 +476,12 @@ Public Class RicercaPostaRubricaTests
         rs.Fields("percorso_allegato").Value = "listino.txt"
         rs.Update()
         rs.Close()
+        rs = archivio.Apri("rubrica_email")
+        rs.AddNew()
+        rs.Fields("nome_cognome").Value = "Cliente"
+        rs.Fields("email").Value = "cliente@esempio.it"
+        rs.Update()
+        rs.Close()
         Dim posta As New PostaDiProva()
         ' Le impostazioni di posta come le salva la finestra delle impostazioni.
         Dim caricamento As Global.fennevia.loading = ArchivioDiProva.Caricamento
@@ -491,6 +497,9 @@ Public Class RicercaPostaRubricaTests
         f.iddi = id_offerta
         Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() f.Show()))
         Assert.Equal({"offerta.pdf", "listino.txt"}, testi(f.lista_allegati))
+        ' Il destinatario si completa con gli indirizzi della rubrica.
+        Assert.Equal(AutoCompleteSource.CustomSource, f.destinatario.AutoCompleteSource)
+        Assert.Contains("cliente@esempio.it", f.destinatario.AutoCompleteCustomSource.Cast(Of String)())
 
         ' Senza destinatario non parte nulla.
         f.mittente.Text = "ufficio@esempio.it"
