@@ -159,12 +159,13 @@ Partial Public Class statistiche
             ' Paths are quoted so spaces in percorsodoc survive. The converter has to sit in the
             ' application's startup folder. Process.Start returns at once, without waiting for the
             ' conversion.
-            Process.Start(IO.Path.Combine(Application.StartupPath, "wkhtmltopdf.exe"), " -l --dpi 600 " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".html" & Chr(34) & " " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".pdf" & Chr(34))
+            Dim conversione As Process = Process.Start(IO.Path.Combine(Application.StartupPath, "wkhtmltopdf.exe"), " -l --dpi 600 " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".html" & Chr(34) & " " & Chr(34) & loading.percorsodoc.Text & "\temp\" & nome_html & ".pdf" & Chr(34))
             loading.Pausa(9000)
-            ' Leaves the loop only once the PDF file exists.
+            ' Leaves the loop once the converter has ended: the PDF is then complete, or missing
+            ' and ApriIndirizzo's FileNotFoundException shows in the error dialog below.
             Do
 
-            Loop Until File.Exists(loading.percorsodoc.Text & "\temp\" & nome_html & ".pdf")
+            Loop Until conversione.WaitForExit(100)
 
 
             ' Starting a file path opens the PDF in whatever program Windows associates with it.

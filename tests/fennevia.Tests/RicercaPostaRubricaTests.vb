@@ -396,6 +396,37 @@ Public Class RicercaPostaRubricaTests
     End Sub
 
     <Fact>
+    Public Sub Report_delle_statistiche_senza_il_pdf_del_convertitore_mostra_l_errore()
+        ' Al posto di wkhtmltopdf.exe un programma che esce senza scrivere il PDF (xunit.console.exe,
+        ' con argomenti che non conosce, lo dice ed esce).
+        Dim convertitore As String = Path.Combine(Application.StartupPath, "wkhtmltopdf.exe")
+        Dim originale As Byte() = File.ReadAllBytes(convertitore)
+        File.Copy(Path.Combine(Application.StartupPath, "xunit.console.exe"), convertitore, True)
+        ' Se il programma aspetta il PDF senza fine, dopo 30 s lo scrive questo guardiano.
+        Dim intervenuto As Boolean = False
+        Dim guardiano As New Threading.Timer(Sub(stato)
+                                                 For Each html As String In Directory.GetFiles(Path.Combine(archivio.cartella_documenti, "temp"), "Creo_report_*.html")
+                                                     If Not File.Exists(Path.ChangeExtension(html, ".pdf")) Then
+                                                         intervenuto = True
+                                                         File.WriteAllText(Path.ChangeExtension(html, ".pdf"), "")
+                                                     End If
+                                                 Next
+                                             End Sub, Nothing, 30000, Threading.Timeout.Infinite)
+        Dim f As New Global.fennevia.statistiche()
+        Try
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() f.Show()))
+            ' "Crea Report": il convertitore è finito senza PDF, e lo dice la finestra d'errore.
+            Dim dialoghi As List(Of String) = ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(f, "bt_crea_report_Click", f.bt_crea_report))
+            Assert.False(intervenuto, "Il report ha aspettato il PDF finché il guardiano non l'ha scritto")
+            Assert.Contains("Impossibile trovare il file specificato.", dialoghi.Single())
+        Finally
+            guardiano.Dispose()
+            f.Close()
+            File.WriteAllBytes(convertitore, originale)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Verifica_documenti_mancanti_elenca_file_assenti_e_li_stampa_in_pdf()
         Dim id_carpetta As Integer = carpetta("Tasse")
         documento("Presente", id_carpetta, "Tasse", "presente.pdf", 1, "c'e'")
