@@ -220,7 +220,7 @@ Partial Public Class visualizza_fascicoli
         End If
         split_pdf.Dispose()
         split_pdf.page = "fascicoli"
-        split_pdf.id_doc = ListView1.SelectedItems(0).SubItems(3).Text
+        split_pdf.id_doc = ListView1.SelectedItems(0).SubItems(5).Text
         split_pdf.ShowDialog()
         ' Runs only after the modal split dialog has closed.
         contatore()

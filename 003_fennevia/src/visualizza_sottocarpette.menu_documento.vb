@@ -422,8 +422,8 @@ Partial Public Class visualizza_sottocarpette
         Else
             split_pdf.Dispose()
             split_pdf.page = "piupagine"
-            ' split_pdf receives the value from column 3 of the selected row.
-            split_pdf.id_doc = ListView1.SelectedItems(0).SubItems(3).Text
+            ' split_pdf receives the document id from column 5 of the selected row.
+            split_pdf.id_doc = ListView1.SelectedItems(0).SubItems(5).Text
             split_pdf.ShowDialog()
         End If
 

@@ -203,7 +203,7 @@ Partial Public Class visualizza_sottofascicoli
 
         split_pdf.Dispose()
         split_pdf.page = "sottofascicoli"
-        split_pdf.id_doc = ListView1.SelectedItems(0).SubItems(3).Text
+        split_pdf.id_doc = ListView1.SelectedItems(0).SubItems(5).Text
         split_pdf.ShowDialog()
         contatore()
     End Sub

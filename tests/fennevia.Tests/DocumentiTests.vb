@@ -90,6 +90,54 @@ Public Class DocumentiTests
     End Sub
 
     <Fact>
+    Public Sub Split_dal_menu_della_vista_della_sottocarpetta_crea_due_documenti_nella_sottocarpetta()
+        Dim principale As Global.fennevia.principale = Global.fennevia.My.MyProject.Forms.principale
+        Assert.True(Global.fennevia.My.MyProject.Forms.login.verifica_credenziali("Amministratore", "admin"))
+        principale.ordinaper = "descrizione"
+        principale.ordinaper1 = "Asc"
+        ArchivioDiProva.Caricamento.visulizzatitolodeidocumenti = "4"
+        crea_pdf(Path.Combine(archivio.cartella_documenti, "originale.pdf"), 2)
+        Dim rs As ADODB.Recordset = archivio.Apri("carpette")
+        rs.AddNew()
+        rs.Fields("nomecarpetta").Value = "Anno 2024"
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select TOP 1 id From carpette ORDER BY id DESC")
+        Dim id_sotto As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        rs = archivio.Apri("doc")
+        rs.AddNew()
+        rs.Fields("descrizione").Value = "Contratto"
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("id_associato").Value = id_sotto
+        rs.Fields("documento").Value = "originale.pdf"
+        rs.Fields("data").Value = Format(Now, "dd/MM/yyyy HH:mm")
+        rs.Fields("giorni_promemoria").Value = 0
+        rs.Update()
+        rs.Close()
+
+        Dim v As Global.fennevia.visualizza_sottocarpette = Global.fennevia.My.MyProject.Forms.visualizza_sottocarpette
+        ArchivioDiProva.ConDialoghiChiusi(
+            Sub()
+                ' Come la apre un risultato di cercadoc.
+                v.id_sottocarpetta = id_sotto
+                v.appoggio_categoria = "Contratti"
+                v.nomesottocarpette = "Anno 2024"
+                v.Show()
+                Dim maniglia As IntPtr = v.ListView1.Handle
+                v.ListView1.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "Contratto").Selected = True
+                ArchivioDiProva.Esegui(v, "DividiUnDocumentoToolStripMenuItem_Click", Nothing)
+            End Sub,
+            ArchivioDiProva.Risposta(Of Global.fennevia.split_pdf)(
+            Function(s)
+                ArchivioDiProva.Esegui(s, "bt_dividi_tutto_Click", s.bt_dividi_tutto)
+                Return True
+            End Function))
+        Assert.Equal(2, archivio.Conta("Select * From doc where id_associato=" & id_sotto & " and descrizione like 'Contratto - pag. %'"))
+    End Sub
+
+    <Fact>
     Public Sub Un_promemoria_salvato_e_una_riga_di_eventi_da_ricordare()
         Dim f As New Global.fennevia.inserisci_promemoria()
         Dim scadenza As New Date(2030, 5, 1, 9, 30, 0)
