@@ -74,7 +74,7 @@ Partial Public Class visualizza_fascicoli
         ' a previous search is carried over. Every dialog opened this way starts clean.
         cercadoc.Dispose()
         cercadoc.caricacarpette()
-        cercadoc.combo_carpette.Text = nomesottocarpette
+        cercadoc.combo_carpette.Text = principale.appoggiocategoria
         ' The combos are filled in order: carpette, then sottocarpetta, then fascicoli. There is a
         ' pause before each later one is set.
         loading.Pausa(90)
@@ -89,7 +89,7 @@ Partial Public Class visualizza_fascicoli
         If e.KeyChar = ChrW(Keys.Enter) Then
             cercadoc.Dispose()
             cercadoc.caricacarpette()
-            cercadoc.combo_carpette.Text = nomesottocarpette
+            cercadoc.combo_carpette.Text = principale.appoggiocategoria
             loading.Pausa(90)
             cercadoc.combo_sottocarpetta.Text = nomesottocarpette
             loading.Pausa(90)

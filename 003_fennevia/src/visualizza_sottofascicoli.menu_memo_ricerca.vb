@@ -322,7 +322,7 @@ Partial Public Class visualizza_sottofascicoli
     Private Sub bt_ricerca_avanzata_Click(sender As Object, e As EventArgs) Handles bt_ricerca_avanzata.Click
         cercadoc.Dispose()
         cercadoc.caricacarpette()
-        cercadoc.combo_carpette.Text = nomesottocarpette
+        cercadoc.combo_carpette.Text = appoggio_categoria
         loading.Pausa(90)
         cercadoc.combo_sottocarpetta.Text = nomesottocarpette
         loading.Pausa(90)
@@ -342,7 +342,7 @@ Partial Public Class visualizza_sottofascicoli
         If e.KeyChar = Chr(Keys.Enter) Then
             cercadoc.Dispose()
             cercadoc.caricacarpette()
-            cercadoc.combo_carpette.Text = nomesottocarpette
+            cercadoc.combo_carpette.Text = appoggio_categoria
             loading.Pausa(90)
             cercadoc.combo_sottocarpetta.Text = nomesottocarpette
             loading.Pausa(90)
