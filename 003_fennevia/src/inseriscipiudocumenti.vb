@@ -389,7 +389,7 @@ Public Class inseriscipiudocumenti
 
                                     Dim Src As FileStream = New FileStream(loading.percorsodoc.Text + "\temp\" + nome_corto + "filetmp.pdf", FileMode.Open)
                                     Dim dest As FileStream = New FileStream(percorso_nome_doc_agg + ".pdf", FileMode.Create)
-                                    Dim Lenght As Long = Src.Length - 1
+                                    Dim Lenght As Long = Src.Length
                                     Dim _buffer(4096) As Byte
                                     Dim readByte As Integer
                                     While Not (Src.Position >= Lenght)
@@ -834,7 +834,7 @@ Public Class inseriscipiudocumenti
 
                                         Dim Src As FileStream = New FileStream(loading.percorsodoc.Text + "\temp\" + nome_corto + "filetmp.pdf", FileMode.Open)
                                         Dim dest As FileStream = New FileStream(percorso_nome_doc_agg + ".pdf", FileMode.Create)
-                                        Dim Lenght As Long = Src.Length - 1
+                                        Dim Lenght As Long = Src.Length
                                         Dim _buffer(4096) As Byte
                                         Dim readByte As Integer
                                         While Not (Src.Position >= Lenght)

@@ -53,16 +53,31 @@ Public Class InserimentoTests
         Return id
     End Function
 
-    Private Function crea_pdf(ByVal nome As String, ByVal testo As String) As String
+    Private Function crea_pdf(ByVal nome As String, ByVal testo As String, Optional ByVal parole_chiave As String = Nothing) As String
         Dim percorso As String = Path.Combine(file_di_prova, nome)
         Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
         Using uscita As New FileStream(percorso, FileMode.Create)
             PdfWriter.GetInstance(documento, uscita)
+            If parole_chiave IsNot Nothing Then documento.AddKeywords(parole_chiave)
             documento.Open()
             documento.Add(New iTextSharp.text.Paragraph(testo))
             documento.Close()
         End Using
         Return percorso
+    End Function
+
+    ''' <summary>Un pdf la cui copia sbloccata (quella che "Aggiungi da File" copia a blocchi di 1024 byte) è lunga 1024*k+1 byte.</summary>
+    Private Function crea_pdf_lungo_1024k_piu_1(ByVal nome As String) As String
+        Dim sbloccato As String = Path.Combine(archivio.cartella, "sbloccato.pdf")
+        Dim riempimento As Integer = 0
+        For tentativo As Integer = 1 To 5
+            Dim percorso As String = crea_pdf(nome, "Lettera", New String("x"c, riempimento))
+            Global.fennevia.unlock_pdf.sblocca_pdf(percorso, sbloccato)
+            Dim resto As Long = (New FileInfo(sbloccato).Length - 1) Mod 1024
+            If resto = 0 Then Return percorso
+            riempimento += CInt(1024 - resto)
+        Next
+        Throw New InvalidOperationException("Nessun pdf di 1024*k+1 byte")
     End Function
 
     ''' <summary>Un .docx minimo con il paragrafo "Contratto di locazione".</summary>
@@ -321,6 +336,20 @@ Public Class InserimentoTests
         lettore = New PdfReader(f.FileName.Text)
         Assert.Equal(1, lettore.NumberOfPages)
         lettore.Close()
+
+        ' Un pdf da "Aggiungi da File" (copia a blocchi, [Upload_File] traferimento_file_windows=0) lungo 1024*k+1 byte
+        ' una volta sbloccato: l'ultimo byte arriva anche nel documento.
+        Global.fennevia.My.MyProject.Forms.principale.trasfermento_file_windows = 0
+        ' Nessuna immagine di cui la finestra dei file faccia le miniature
+        File.Delete(Path.Combine(file_di_prova, "pagina.png"))
+        f = apri_nuovo_documento()
+        piu = Global.fennevia.My.MyProject.Forms.inseriscipiudocumenti
+        piu.page = "iseriscidocumento"
+        piu.dlgapri.FileName = crea_pdf_lungo_1024k_piu_1("lettera.pdf")
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(piu, "KryptonButton1_Click", piu.agg_file))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva))
+        Dim sbloccato As String = Directory.GetFiles(Path.Combine(archivio.cartella_documenti, "temp"), "*filetmp.pdf").Single()
+        Assert.Equal(File.ReadAllBytes(sbloccato), File.ReadAllBytes(f.FileName.Text))
     End Sub
 
     <Fact>
