@@ -6,7 +6,8 @@ Partial Public Class visualizza
 
     ''' <summary>
     ''' Deletes the selected attachment. List columns are 0 title, 1 stored file name under
-    ''' percorsodoc, 2 state ("add", "edit" or other), 3 size, 4 blank, 5 MD5.
+    ''' percorsodoc, 2 state ("add", "edit" or other), 3 size, 4 allegati.id (blank on rows
+    ''' added in this session), 5 MD5.
     ''' </summary>
     Private Sub ToolStripMenuItem11_Click(sender As Object, e As EventArgs) Handles bt_del_allegato.Click
         Try

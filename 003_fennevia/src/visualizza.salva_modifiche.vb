@@ -284,6 +284,10 @@ Partial Public Class visualizza
                 End If
 
                 If lista_allegati.Items(c).SubItems(2).Text = "edit" Then
+                    lRecordSet.MoveFirst()
+                    Do Until lRecordSet.EOF OrElse lRecordSet.Fields("id").Value = CInt(lista_allegati.Items(c).SubItems(4).Text)
+                        lRecordSet.MoveNext()
+                    Loop
                     lRecordSet.Fields("id_documento").Value = CInt(idappoggio)
                     lRecordSet.Fields("titoloallegato").Value = lista_allegati.Items(c).SubItems(0).Text
                     lRecordSet.Fields("percorso_allegato").Value = lista_allegati.Items(c).SubItems(1).Text

@@ -383,6 +383,46 @@ Public Class DocumentoTests
     End Sub
 
     <Fact>
+    Public Sub Modifica_titolo_del_secondo_allegato_cambia_la_sua_riga_e_non_la_prima()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        For Each allegato As String In {"planimetria", "visura"}
+            File.WriteAllText(Path.Combine(archivio.cartella_documenti, allegato & ".txt"), allegato)
+            Dim rs As ADODB.Recordset = archivio.Apri("allegati")
+            rs.AddNew()
+            rs.Fields("id_documento").Value = id
+            rs.Fields("titoloallegato").Value = allegato
+            rs.Fields("percorso_allegato").Value = allegato & ".txt"
+            rs.Update()
+            rs.Close()
+        Next
+        ' In modifica: Allegati > "Modifica titolo" sul secondo allegato, il nuovo titolo, poi Salva
+        Dim v As Global.fennevia.visualizza = apri(id)
+        Try
+            ArchivioDiProva.ConDialoghiChiusi(Sub()
+                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                                  v.lista_allegati.Items.Cast(Of ListViewItem)().Single(Function(i) i.Text = "visura").Selected = True
+                                                  ArchivioDiProva.Esegui(v, "ToolStripMenuItem3_Click", v.ToolStripMenuItem3)
+                                                  ArchivioDiProva.Esegui(v, "edit_Click", pulsante(v, "edit"))
+                                              End Sub,
+                                              ArchivioDiProva.Risposta(Of Global.fennevia.titolo_allegati)(Function(t)
+                                                                                                              t.txt_titolo.Text = "visura catastale"
+                                                                                                              t.bt_conferma.PerformClick()
+                                                                                                              Return True
+                                                                                                          End Function))
+        Finally
+            v.Dispose()
+        End Try
+        Dim righe As New List(Of String)
+        Dim r As ADODB.Recordset = archivio.Apri("Select * From allegati where id_documento=" & id & " ORDER BY id")
+        Do While Not r.EOF
+            righe.Add(r.Fields("titoloallegato").Value.ToString & "|" & r.Fields("percorso_allegato").Value.ToString)
+            r.MoveNext()
+        Loop
+        r.Close()
+        Assert.Equal({"planimetria|planimetria.txt", "visura catastale|visura.txt"}, righe)
+    End Sub
+
+    <Fact>
     Public Sub Esporta_il_documento_dal_menu_ne_salva_una_copia()
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf", 3)
         seleziona(id)
