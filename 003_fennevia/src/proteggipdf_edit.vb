@@ -175,7 +175,7 @@ Public Class proteggipdf_edit
 
         visualizza.Dispose()
 
-        visualizza_sottocarpette.Dispose()
+        If page <> "piupagine" Then visualizza_sottocarpette.Dispose()
         If System.IO.File.Exists(percoso_orig) Then
             If IsPasswordProtectedCorrect(percoso_orig, txt_vecchiapassword.Text) Then
                 ' ChangePasswordPDF shows its own error dialog and does not rethrow, so the list,

@@ -771,6 +771,54 @@ Public Class DocumentoTests
     End Sub
 
     <Fact>
+    Public Sub Modifica_password_dalla_vista_della_sottocarpetta_aggiorna_archivio_e_lista()
+        Dim rs As ADODB.Recordset = archivio.Apri("carpette")
+        rs.AddNew()
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields("nomecarpetta").Value = "Fornitori"
+        rs.Fields("icona").Value = "0"
+        rs.Fields("id_categoria").Value = id_carpetta
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select * From carpette where nomecarpetta='Fornitori'")
+        Dim id_sottocarpetta As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
+        rs = archivio.Apri("Select * From doc where id=" & id)
+        rs.Fields("id_associato").Value = id_sottocarpetta
+        rs.Update()
+        rs.Close()
+        ' La tessera Fornitori in Contratti apre la vista della sottocarpetta, dove si sceglie il documento
+        principale.visualizzadocumenti()
+        Dim maniglia As IntPtr = principale.ListView1.Handle
+        principale.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.Text.Split(ControlChars.Lf)(0) = "Fornitori").Selected = True
+        ArchivioDiProva.ConDialoghiChiusi(Sub() principale.ListView1a_MouseClick(principale.ListView1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)))
+        Dim vista As Global.fennevia.visualizza_sottocarpette = Global.fennevia.My.MyProject.Forms.visualizza_sottocarpette
+        maniglia = vista.ListView1.Handle
+        vista.ListView1.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems.Count > 5 AndAlso i.SubItems(5).Text = CStr(id)).Selected = True
+
+        ' "Proteggi", poi "Modifica password" dal menu del documento nella vista
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(vista, "ToolStripMenuItem3z_Click", vista.ToolStripMenuItem3),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf)(Function(p)
+                                                                                                     p.txt_password.Text = "segreta1"
+                                                                                                     p.pulsante.PerformClick()
+                                                                                                     Return True
+                                                                                                 End Function))
+        ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(vista, "ToolStripMenuItem4_Click", vista.ToolStripMenuItem4),
+                                          ArchivioDiProva.Risposta(Of Global.fennevia.proteggipdf_edit)(Function(p)
+                                                                                                          p.txt_vecchiapassword.Text = "segreta1"
+                                                                                                          p.txt_passwordnuova.Text = "nuova123"
+                                                                                                          p.pulsante.PerformClick()
+                                                                                                          Return True
+                                                                                                      End Function))
+        Dim cambiato As String = campo(id, "documento").ToString
+        Assert.NotEqual("contratto.pdf", cambiato)
+        Assert.StartsWith("contratto.pdf", cambiato)
+        Assert.Equal(2, pagine_pdf(Path.Combine(archivio.cartella_documenti, cambiato), "nuova123"))
+        Assert.Equal(cambiato, vista.ListView1.SelectedItems(0).SubItems(1).Text)
+    End Sub
+
+    <Fact>
     Public Sub Sproteggi_admin_toglie_la_password_salvata()
         Dim id As Integer = nuovo_documento("Contratto affitto", "contratto.pdf")
         seleziona(id)
