@@ -35,11 +35,32 @@ Public Class DocumentiTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Il pdf di due pagine "originale.pdf" archiviato come documento "Contratto" di Contratti, legato al
+    ''' contenitore dato (id_carpetta o id_associato); restituisce l'id della riga di doc.
+    ''' </summary>
+    Private Function contratto_di_due_pagine(ByVal campo_contenitore As String, ByVal id_contenitore As Integer) As Integer
+        crea_pdf(Path.Combine(archivio.cartella_documenti, "originale.pdf"), 2)
+        Dim rs As ADODB.Recordset = archivio.Apri("doc")
+        rs.AddNew()
+        rs.Fields("descrizione").Value = "Contratto"
+        rs.Fields("categorie").Value = "Contratti"
+        rs.Fields(campo_contenitore).Value = id_contenitore
+        rs.Fields("documento").Value = "originale.pdf"
+        rs.Fields("data").Value = Format(Now, "dd/MM/yyyy HH:mm")
+        rs.Fields("giorni_promemoria").Value = 0
+        rs.Update()
+        rs.Close()
+        rs = archivio.Apri("Select TOP 1 id From doc ORDER BY id DESC")
+        Dim id As Integer = CInt(rs.Fields("id").Value)
+        rs.Close()
+        Return id
+    End Function
+
     ' --- lavori ------------------------------------------------------------------------------
 
     <Fact>
     Public Sub Split_di_un_pdf_di_due_pagine_crea_due_documenti_nella_stessa_carpetta()
-        crea_pdf(Path.Combine(archivio.cartella_documenti, "originale.pdf"), 2)
         Dim rs As ADODB.Recordset = archivio.Apri("categorie")
         rs.AddNew()
         rs.Fields("categorie").Value = "Contratti"
@@ -49,18 +70,7 @@ Public Class DocumentiTests
         rs = archivio.Apri("Select TOP 1 id From categorie ORDER BY id DESC")
         Dim id_carpetta As Integer = CInt(rs.Fields("id").Value)
         rs.Close()
-        rs = archivio.Apri("doc")
-        rs.AddNew()
-        rs.Fields("descrizione").Value = "Contratto"
-        rs.Fields("categorie").Value = "Contratti"
-        rs.Fields("id_carpetta").Value = id_carpetta
-        rs.Fields("documento").Value = "originale.pdf"
-        rs.Fields("data").Value = Format(Now, "dd/MM/yyyy HH:mm")
-        rs.Update()
-        rs.Close()
-        rs = archivio.Apri("Select TOP 1 id From doc ORDER BY id DESC")
-        Dim id_originale As Integer = CInt(rs.Fields("id").Value)
-        rs.Close()
+        Dim id_originale As Integer = contratto_di_due_pagine("id_carpetta", id_carpetta)
 
         Dim f As New Global.fennevia.split_pdf()
         f.page = "principale."
@@ -96,7 +106,6 @@ Public Class DocumentiTests
         principale.ordinaper = "descrizione"
         principale.ordinaper1 = "Asc"
         ArchivioDiProva.Caricamento.visulizzatitolodeidocumenti = "4"
-        crea_pdf(Path.Combine(archivio.cartella_documenti, "originale.pdf"), 2)
         Dim rs As ADODB.Recordset = archivio.Apri("carpette")
         rs.AddNew()
         rs.Fields("nomecarpetta").Value = "Anno 2024"
@@ -106,16 +115,7 @@ Public Class DocumentiTests
         rs = archivio.Apri("Select TOP 1 id From carpette ORDER BY id DESC")
         Dim id_sotto As Integer = CInt(rs.Fields("id").Value)
         rs.Close()
-        rs = archivio.Apri("doc")
-        rs.AddNew()
-        rs.Fields("descrizione").Value = "Contratto"
-        rs.Fields("categorie").Value = "Contratti"
-        rs.Fields("id_associato").Value = id_sotto
-        rs.Fields("documento").Value = "originale.pdf"
-        rs.Fields("data").Value = Format(Now, "dd/MM/yyyy HH:mm")
-        rs.Fields("giorni_promemoria").Value = 0
-        rs.Update()
-        rs.Close()
+        contratto_di_due_pagine("id_associato", id_sotto)
 
         Dim v As Global.fennevia.visualizza_sottocarpette = Global.fennevia.My.MyProject.Forms.visualizza_sottocarpette
         ArchivioDiProva.ConDialoghiChiusi(
