@@ -96,7 +96,7 @@ Public Class proteggipdf_edit
         End Try
     End Function
 
-    Private Sub ChangePasswordPDF(ByVal sourcePdfPath As [String], ByVal outputPdfPath As [String], ByVal password As [String], ByVal PasswordNew As [String])
+    Private Function ChangePasswordPDF(ByVal sourcePdfPath As [String], ByVal outputPdfPath As [String], ByVal password As [String], ByVal PasswordNew As [String]) As Boolean
         Try
             Dim numberOfPages As Integer = 0
             Dim i As Integer = 0
@@ -128,13 +128,15 @@ Public Class proteggipdf_edit
             ' iTextSharp.LGPLv2.Core leaves the output stream open after Close, which keeps the
             ' file locked for the readers that open it with the password.
             uscita.Close()
+            Return True
         Catch ex As Exception
             gestione_errore.Dispose()
             gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+            Return False
         End Try
-    End Sub
+    End Function
 
 
     Private Sub pulsante_Click(sender As Object, e As EventArgs) Handles pulsante.Click
@@ -178,9 +180,9 @@ Public Class proteggipdf_edit
         If page <> "piupagine" Then visualizza_sottocarpette.Dispose()
         If System.IO.File.Exists(percoso_orig) Then
             If IsPasswordProtectedCorrect(percoso_orig, txt_vecchiapassword.Text) Then
-                ' ChangePasswordPDF shows its own error dialog and does not rethrow, so the list,
-                ' database and log updates below still run if the copy fails.
-                ChangePasswordPDF(percoso_orig, percoso_dest, txt_vecchiapassword.Text, txt_passwordnuova.Text)
+                ' ChangePasswordPDF shows its own error dialog; a failed copy stops here, before
+                ' the list, database and log updates below.
+                If Not ChangePasswordPDF(percoso_orig, percoso_dest, txt_vecchiapassword.Text, txt_passwordnuova.Text) Then Exit Sub
 
                 If page = "principale." Then
                     principale.ListView1.SelectedItems(0).ImageKey = 5
