@@ -118,14 +118,14 @@ Public Class verifica_categorie_mancanti
 
             ' These three passes must follow the removal above, so names are looked up only for
             ' rows whose file is missing. Each pass replaces the numeric id in its column with the
-            ' name, or with an empty string when the id is 0. Running a pass twice would hand a
-            ' name to CInt.
+            ' name, or with an empty string when the id is 0; an id whose row no longer exists
+            ' keeps its number. Running a pass twice would hand a name to CInt.
             For i = 0 To listview1.Items.Count - 1
                 If CInt(listview1.Items(i).SubItems(3).Text) <> 0 Then
                     loading.Pausa(1)
                     strsql = "Select * From carpette where id=" + CInt(listview1.Items(i).SubItems(3).Text).ToString
                     RS.Open(strsql, CONN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
-                    listview1.Items(i).SubItems(3).Text = RS.Fields("nomecarpetta").Value
+                    If Not RS.EOF Then listview1.Items(i).SubItems(3).Text = RS.Fields("nomecarpetta").Value
 
                     RS.Close()
                 Else
@@ -139,7 +139,7 @@ Public Class verifica_categorie_mancanti
                     loading.Pausa(1)
                     strsql = "Select * From fascicolo where id=" + CInt(listview1.Items(i).SubItems(4).Text).ToString
                     RS.Open(strsql, CONN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
-                    listview1.Items(i).SubItems(4).Text = RS.Fields("nomefascicolo").Value
+                    If Not RS.EOF Then listview1.Items(i).SubItems(4).Text = RS.Fields("nomefascicolo").Value
 
                     RS.Close()
                 Else
@@ -153,7 +153,7 @@ Public Class verifica_categorie_mancanti
                     loading.Pausa(1)
                     strsql = "Select * From sottofascicolo where id=" + CInt(listview1.Items(i).SubItems(5).Text).ToString
                     RS.Open(strsql, CONN, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
-                    listview1.Items(i).SubItems(5).Text = RS.Fields("nomesottofascicolo").Value
+                    If Not RS.EOF Then listview1.Items(i).SubItems(5).Text = RS.Fields("nomesottofascicolo").Value
 
                     RS.Close()
                 Else

@@ -116,12 +116,13 @@ Public Class verifica_mancanza_documenti
             For i = 0 To listview1.Items.Count - 1
                 ' The ids are resolved only after filtering, so queries run just for the missing
                 ' rows. Each pass replaces the id with a name, so these loops must run once; a
-                ' second CInt on a name would throw. An id of 0 means no folder and becomes blank.
+                ' second CInt on a name would throw. An id of 0 means no folder and becomes blank;
+                ' an id whose row no longer exists keeps its number.
                 If Not CInt(listview1.Items(i).SubItems(3).Text) = 0 Then
                     loading.Pausa(1)
                     sql = "Select * From carpette where id=" & CInt(listview1.Items(i).SubItems(3).Text)
                     rs.Open(sql, cn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
-                    listview1.Items(i).SubItems(3).Text = rs.Fields("nomecarpetta").Value
+                    If Not rs.EOF Then listview1.Items(i).SubItems(3).Text = rs.Fields("nomecarpetta").Value
                     rs.Close()
                 Else
                     listview1.Items(i).SubItems(3).Text = ""
@@ -135,7 +136,7 @@ Public Class verifica_mancanza_documenti
                     loading.Pausa(1)
                     sql = "Select * From fascicolo where id=" & CInt(listview1.Items(i).SubItems(4).Text)
                     rs.Open(sql, cn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
-                    listview1.Items(i).SubItems(4).Text = rs.Fields("nomefascicolo").Value
+                    If Not rs.EOF Then listview1.Items(i).SubItems(4).Text = rs.Fields("nomefascicolo").Value
                     rs.Close()
 
                 Else
@@ -149,7 +150,7 @@ Public Class verifica_mancanza_documenti
                     loading.Pausa(1)
                     sql = "Select * From sottofascicolo where id=" & CInt(listview1.Items(i).SubItems(5).Text)
                     rs.Open(sql, cn, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
-                    listview1.Items(i).SubItems(5).Text = rs.Fields("nomesottofascicolo").Value
+                    If Not rs.EOF Then listview1.Items(i).SubItems(5).Text = rs.Fields("nomesottofascicolo").Value
                     rs.Close()
                 Else
                     listview1.Items(i).SubItems(5).Text = ""

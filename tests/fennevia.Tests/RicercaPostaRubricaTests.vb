@@ -460,6 +460,25 @@ Public Class RicercaPostaRubricaTests
     End Sub
 
     <Fact>
+    Public Sub Verifica_documenti_mancanti_elenca_anche_il_documento_della_sottocarpetta_eliminata()
+        Dim id_carpetta As Integer = carpetta("Tasse")
+        Dim id_orfano As Integer = documento("Orfano", id_carpetta, "Tasse", "orfano.pdf", 1)
+        Dim rs As ADODB.Recordset = archivio.Apri("Select * From doc where id=" & id_orfano)
+        rs.Fields("id_associato").Value = 999
+        rs.Update()
+        rs.Close()
+
+        Dim f As New Global.fennevia.verifica_mancanza_documenti()
+        Try
+            Assert.Empty(ArchivioDiProva.ConDialoghiChiusi(Sub() f.Show()))
+            Assert.Equal("Documenti mancanti nella cartella ( 1 )", f.totale.Text)
+            Assert.Equal({"999"}, testi(f.listview1, 3))
+        Finally
+            f.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Elenco_preferiti_mostra_i_documenti_e_ne_toglie_uno()
         Dim id_carpetta As Integer = carpetta("Salute")
         Dim id_referto As Integer = documento("Referto", id_carpetta, "Salute", "referto.pdf", 1)
