@@ -326,7 +326,7 @@ Public Class inseriscipiudocumenti
 
                             Dim path_file_origine As String
                             Dim path_file_destinazione As String
-                            Dim risultato As Boolean
+                            Dim risultato As DocConverterResult
 
                             'copio il file da convertire a doc
                             System.IO.File.Copy(FileName.Text, loading.percorsodoc.Text + "\temp\" + nome_corto + ".doc")
@@ -340,6 +340,7 @@ Public Class inseriscipiudocumenti
                             path_file_destinazione = loading.percorsodoc.Text + "\temp\" + nome_corto + ".pdf"
 
                             risultato = wordConvert.ConvertToPDF1(path_file_origine, path_file_destinazione, loading.percorsodoc.Text + "\temp")
+                            If risultato <> DocConverterResult.OK Then Throw New FileNotFoundException("Conversione in PDF non riuscita.", FileName.Text)
 
                             Do While Not (fs.Exists(path_file_destinazione))
                                 loading.Pausa(9000)
@@ -408,7 +409,7 @@ Public Class inseriscipiudocumenti
                             Catch ex As OperationCanceledException
                                 Exit Sub
                             Catch ex As Exception
-
+                                Throw
                             Finally
                                 ProgressBar1.Visible = False
                                 ProgressBar1.Value = 0
@@ -857,7 +858,7 @@ Public Class inseriscipiudocumenti
                                     loading.Pausa(0)
                                     Exit Sub
                                 Catch ex As Exception
-
+                                    Throw
                                 Finally
                                     ProgressBar1.Visible = False
                                     ProgressBar1.Value = 0
@@ -1012,7 +1013,7 @@ Public Class inseriscipiudocumenti
                         End Using
 
                     Catch ex As Exception
-
+                        Throw
                     Finally
                         ProgressBar1.Visible = False
                         ProgressBar1.Value = 0

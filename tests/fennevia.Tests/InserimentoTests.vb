@@ -350,6 +350,15 @@ Public Class InserimentoTests
         ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva))
         Dim sbloccato As String = Directory.GetFiles(Path.Combine(archivio.cartella_documenti, "temp"), "*filetmp.pdf").Single()
         Assert.Equal(File.ReadAllBytes(sbloccato), File.ReadAllBytes(f.FileName.Text))
+
+        ' La sola pagina della lista non c'è più: Salva mostra l'errore e non consegna un file mancante.
+        f = apri_nuovo_documento()
+        Dim prima As String = f.FileName.Text
+        piu = Global.fennevia.My.MyProject.Forms.inseriscipiudocumenti
+        piu.page = "iseriscidocumento"
+        piu.ListView1.Items.Add(Path.Combine(file_di_prova, "sparita.pdf"), 0)
+        Assert.Contains("sparita.pdf", ArchivioDiProva.ConDialoghiChiusi(Sub() ArchivioDiProva.Esegui(piu, "KryptonButton2_Click", piu.salva)).Single())
+        Assert.Equal(prima, f.FileName.Text)
     End Sub
 
     <Fact>
