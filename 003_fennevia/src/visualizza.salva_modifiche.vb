@@ -84,6 +84,8 @@ Partial Public Class visualizza
         lRecordSet.Open("INSERT INTO doc_logmodifiche select * FROM doc WHERE id =" & id, lConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
         loading.pausa(9000)
         lRecordSet.Open("Select * From doc_logmodifiche where id =" & CInt(idappoggio), lConnection, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+        ' Earlier edits of the document left older rows with the same id; the copy just made is the last.
+        lRecordSet.MoveLast()
         ' Same text format as the document dates.
         lRecordSet.Fields("data_modifica").Value = Format(Now, "dd/MM/yyyy HH:mm")
         lRecordSet.Fields("autore_modifica").Value = principale.label_txt_user.Text
