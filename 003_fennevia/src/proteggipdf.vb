@@ -162,7 +162,7 @@ Public Class proteggipdf
             Return True
         End Try
     End Function
-    Private Sub eliminapsw(sourcePdfPath As String, outputPdfPath As String, ByVal password As String, ByVal PasswordNew As String)
+    Private Function eliminapsw(sourcePdfPath As String, outputPdfPath As String, ByVal password As String, ByVal PasswordNew As String) As Boolean
         Try
             Dim pageNumber As Integer = 0
             Dim currentPage As Integer = 0
@@ -189,6 +189,7 @@ Public Class proteggipdf
             ' As in CreatePDFPassword, the output stream stays open after Close: the unprotected file
             ' moved in place of the original would stay locked.
             uscita.Close()
+            Return True
         Catch ex As Exception
             loading.ScriviLogErroreData("  ***  ", False)
             loading.ScriviLogErroreData("  - Utente: " + principale.label_txt_user.Text + "  Errore : " + ex.Message, True)
@@ -198,10 +199,11 @@ Public Class proteggipdf
             gestione_errore.testo.Text = ex.Message
             gestione_errore.testo1.Text = ex.StackTrace.Replace(" ", "").Trim
             gestione_errore.ShowDialog()
+            Return False
         End Try
 
 
-    End Sub
+    End Function
     ''' <summary>
     ''' An unprotected file opens with any password, so this returns True for it as well.
     ''' </summary>
@@ -303,7 +305,8 @@ Public Class proteggipdf
                         ' The password is checked before the rewrite, so a wrong password never
                         ' touches the original file.
                         If IsPasswordProtectedCorrect(pathsource, txt_password.Text) Then  ' Non è protetto o password corretta
-                            eliminapsw(pathsource, outputPdfPath, txt_password.Text, " ")
+                            ' A failed copy stops here, before the original is replaced.
+                            If Not eliminapsw(pathsource, outputPdfPath, txt_password.Text, " ") Then Exit Sub
                             If System.IO.File.Exists(loading.percorsodoc.Text + "\" + url + "_temp.pdf") Then
                                 System.IO.File.Delete(loading.percorsodoc.Text + "\" + url)
                             End If
